@@ -1,0 +1,56 @@
+Partial Class Frm_calling
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Apphonetype As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Apphoneno As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Apphoneext As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents GridView2 As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents ToolStripDel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripDesign As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripClear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents OpenFileDialog As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents BtnRemoveItem As System.Windows.Forms.Button
+    Friend WithEvents BtnAddItem As System.Windows.Forms.Button
+    Friend WithEvents GridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents Machinelocationcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents BtnSeekPersoncode As System.Windows.Forms.Button
+    Friend WithEvents LbPersoncode As System.Windows.Forms.Label
+    Friend WithEvents TxtPersoncode As System.Windows.Forms.TextBox
+    Friend WithEvents LbTimes As System.Windows.Forms.Label
+    Friend WithEvents LbDays As System.Windows.Forms.Label
+    Friend WithEvents BtnSeekdoc As System.Windows.Forms.Button
+    Friend WithEvents TxtPersonname As System.Windows.Forms.TextBox
+    Friend WithEvents BtnAutorun As System.Windows.Forms.Button
+    Friend WithEvents LbPersonname As System.Windows.Forms.Label
+    Friend WithEvents LbDocno As System.Windows.Forms.Label
+    Friend WithEvents TxtDocno As System.Windows.Forms.TextBox
+    Friend WithEvents JobNo As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents TxtTimes As System.Windows.Forms.MaskedTextBox
+    Friend WithEvents TxtDays As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents RpMachine As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents Arcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Arname As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Artel As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Arfax As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Armobile As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Aremail As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Pdcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Brandcode As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Pdclass As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Machineno As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Currstatus As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents Callresult As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RpJobNo As DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents ImageList As System.Windows.Forms.ImageList
+End Class

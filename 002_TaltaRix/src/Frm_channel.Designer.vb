@@ -1,0 +1,392 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_channel
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_channel))
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.ToolStrip = New System.Windows.Forms.ToolStrip()
+        Me.ToolStripSave = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripDel = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripClear = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripPrint = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripDesign = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripExit = New System.Windows.Forms.ToolStripButton()
+        Me.GridControl = New DevExpress.XtraGrid.GridControl()
+        Me.GridView = New DevExpress.XtraGrid.Views.Grid.GridView()
+        Me.Channel = New DevExpress.XtraGrid.Columns.GridColumn()
+        Me.RepositoryItemTextEdit1 = New DevExpress.XtraEditors.Repository.RepositoryItemTextEdit()
+        Me.RepositoryItemComboBox = New DevExpress.XtraEditors.Repository.RepositoryItemComboBox()
+        Me.BtnRemoveItem = New System.Windows.Forms.Button()
+        Me.BtnAddItem = New System.Windows.Forms.Button()
+        Me.TabControl = New System.Windows.Forms.TabControl()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
+        Me.ToolStrip.SuspendLayout()
+        CType(Me.GridControl, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridView, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemTextEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.RepositoryItemComboBox, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TabControl.SuspendLayout()
+        Me.TabPage1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'ToolStrip
+        '
+        Me.ToolStrip.BackgroundImage = CType(resources.GetObject("ToolStrip.BackgroundImage"), System.Drawing.Image)
+        Me.ToolStrip.ImageScalingSize = New System.Drawing.Size(24, 24)
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripSave, Me.ToolStripDel, Me.ToolStripSeparator1, Me.ToolStripClear, Me.ToolStripPrint, Me.ToolStripDesign, Me.ToolStripSeparator2, Me.ToolStripExit})
+        Me.ToolStrip.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip.Name = "ToolStrip"
+        Me.ToolStrip.Size = New System.Drawing.Size(874, 31)
+        Me.ToolStrip.TabIndex = 0
+        Me.ToolStrip.Text = "เพิ่ม"
+        '
+        'ToolStripSave
+        '
+        Me.ToolStripSave.Image = CType(resources.GetObject("ToolStripSave.Image"), System.Drawing.Image)
+        Me.ToolStripSave.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripSave.Name = "ToolStripSave"
+        Me.ToolStripSave.Size = New System.Drawing.Size(86, 28)
+        Me.ToolStripSave.Text = "บันทึก (F2)"
+        Me.ToolStripSave.ToolTipText = "บันทึกข้อมูล"
+        '
+        'ToolStripDel
+        '
+        Me.ToolStripDel.Image = CType(resources.GetObject("ToolStripDel.Image"), System.Drawing.Image)
+        Me.ToolStripDel.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripDel.Name = "ToolStripDel"
+        Me.ToolStripDel.Size = New System.Drawing.Size(71, 28)
+        Me.ToolStripDel.Text = "ลบ (F3)"
+        Me.ToolStripDel.ToolTipText = "ลบข้อมูล"
+        '
+        'ToolStripSeparator1
+        '
+        Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
+        Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 31)
+        '
+        'ToolStripClear
+        '
+        Me.ToolStripClear.Image = CType(resources.GetObject("ToolStripClear.Image"), System.Drawing.Image)
+        Me.ToolStripClear.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripClear.Name = "ToolStripClear"
+        Me.ToolStripClear.Size = New System.Drawing.Size(74, 28)
+        Me.ToolStripClear.Text = "ล้าง (F4)"
+        Me.ToolStripClear.ToolTipText = "ล้างข้อความ"
+        '
+        'ToolStripPrint
+        '
+        Me.ToolStripPrint.Image = CType(resources.GetObject("ToolStripPrint.Image"), System.Drawing.Image)
+        Me.ToolStripPrint.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripPrint.Name = "ToolStripPrint"
+        Me.ToolStripPrint.Size = New System.Drawing.Size(81, 28)
+        Me.ToolStripPrint.Text = "พิมพ์ (F5)"
+        Me.ToolStripPrint.ToolTipText = "พิมพ์ข้อมูล"
+        '
+        'ToolStripDesign
+        '
+        Me.ToolStripDesign.Image = CType(resources.GetObject("ToolStripDesign.Image"), System.Drawing.Image)
+        Me.ToolStripDesign.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripDesign.Name = "ToolStripDesign"
+        Me.ToolStripDesign.Size = New System.Drawing.Size(97, 28)
+        Me.ToolStripDesign.Text = "ออกแบบ (F6)"
+        Me.ToolStripDesign.ToolTipText = "ออกแบบรายงาน"
+        '
+        'ToolStripSeparator2
+        '
+        Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
+        Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 31)
+        '
+        'ToolStripExit
+        '
+        Me.ToolStripExit.Image = CType(resources.GetObject("ToolStripExit.Image"), System.Drawing.Image)
+        Me.ToolStripExit.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripExit.Name = "ToolStripExit"
+        Me.ToolStripExit.Size = New System.Drawing.Size(77, 28)
+        Me.ToolStripExit.Text = "ออก (F9)"
+        Me.ToolStripExit.ToolTipText = "กลับสู่โปรแกรมหลัก"
+        '
+        'GridControl
+        '
+        Me.GridControl.Location = New System.Drawing.Point(6, 6)
+        Me.GridControl.LookAndFeel.Style = DevExpress.LookAndFeel.LookAndFeelStyle.Office2003
+        Me.GridControl.MainView = Me.GridView
+        Me.GridControl.Name = "GridControl"
+        Me.GridControl.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemComboBox, Me.RepositoryItemTextEdit1})
+        Me.GridControl.Size = New System.Drawing.Size(852, 476)
+        Me.GridControl.TabIndex = 57
+        Me.GridControl.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GridView})
+        '
+        'GridView
+        '
+        Me.GridView.Appearance.ColumnFilterButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.ColumnFilterButton.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridView.Appearance.ColumnFilterButton.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.ColumnFilterButton.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.ColumnFilterButton.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridView.Appearance.ColumnFilterButton.Options.UseBackColor = True
+        Me.GridView.Appearance.ColumnFilterButton.Options.UseBorderColor = True
+        Me.GridView.Appearance.ColumnFilterButton.Options.UseForeColor = True
+        Me.GridView.Appearance.ColumnFilterButtonActive.BackColor = System.Drawing.Color.FromArgb(CType(CType(247, Byte), Integer), CType(CType(251, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.GridView.Appearance.ColumnFilterButtonActive.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(154, Byte), Integer), CType(CType(190, Byte), Integer), CType(CType(243, Byte), Integer))
+        Me.GridView.Appearance.ColumnFilterButtonActive.BorderColor = System.Drawing.Color.FromArgb(CType(CType(247, Byte), Integer), CType(CType(251, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.GridView.Appearance.ColumnFilterButtonActive.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.ColumnFilterButtonActive.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridView.Appearance.ColumnFilterButtonActive.Options.UseBackColor = True
+        Me.GridView.Appearance.ColumnFilterButtonActive.Options.UseBorderColor = True
+        Me.GridView.Appearance.ColumnFilterButtonActive.Options.UseForeColor = True
+        Me.GridView.Appearance.Empty.BackColor = System.Drawing.Color.Azure
+        Me.GridView.Appearance.Empty.Options.UseBackColor = True
+        Me.GridView.Appearance.EvenRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(215, Byte), Integer))
+        Me.GridView.Appearance.EvenRow.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.EvenRow.Options.UseBackColor = True
+        Me.GridView.Appearance.EvenRow.Options.UseForeColor = True
+        Me.GridView.Appearance.FilterCloseButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.FilterCloseButton.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridView.Appearance.FilterCloseButton.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.FilterCloseButton.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.FilterCloseButton.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridView.Appearance.FilterCloseButton.Options.UseBackColor = True
+        Me.GridView.Appearance.FilterCloseButton.Options.UseBorderColor = True
+        Me.GridView.Appearance.FilterCloseButton.Options.UseForeColor = True
+        Me.GridView.Appearance.FilterPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(62, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(185, Byte), Integer))
+        Me.GridView.Appearance.FilterPanel.ForeColor = System.Drawing.Color.White
+        Me.GridView.Appearance.FilterPanel.Options.UseBackColor = True
+        Me.GridView.Appearance.FilterPanel.Options.UseForeColor = True
+        Me.GridView.Appearance.FixedLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(59, Byte), Integer), CType(CType(97, Byte), Integer), CType(CType(156, Byte), Integer))
+        Me.GridView.Appearance.FixedLine.Options.UseBackColor = True
+        Me.GridView.Appearance.FocusedCell.BackColor = System.Drawing.Color.White
+        Me.GridView.Appearance.FocusedCell.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.FocusedCell.Options.UseBackColor = True
+        Me.GridView.Appearance.FocusedCell.Options.UseForeColor = True
+        Me.GridView.Appearance.FocusedRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(49, Byte), Integer), CType(CType(106, Byte), Integer), CType(CType(197, Byte), Integer))
+        Me.GridView.Appearance.FocusedRow.ForeColor = System.Drawing.Color.White
+        Me.GridView.Appearance.FocusedRow.Options.UseBackColor = True
+        Me.GridView.Appearance.FocusedRow.Options.UseForeColor = True
+        Me.GridView.Appearance.FooterPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.FooterPanel.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridView.Appearance.FooterPanel.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.FooterPanel.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.FooterPanel.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridView.Appearance.FooterPanel.Options.UseBackColor = True
+        Me.GridView.Appearance.FooterPanel.Options.UseBorderColor = True
+        Me.GridView.Appearance.FooterPanel.Options.UseForeColor = True
+        Me.GridView.Appearance.GroupButton.BackColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridView.Appearance.GroupButton.BorderColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridView.Appearance.GroupButton.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.GroupButton.Options.UseBackColor = True
+        Me.GridView.Appearance.GroupButton.Options.UseBorderColor = True
+        Me.GridView.Appearance.GroupButton.Options.UseForeColor = True
+        Me.GridView.Appearance.GroupFooter.BackColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridView.Appearance.GroupFooter.BorderColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridView.Appearance.GroupFooter.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.GroupFooter.Options.UseBackColor = True
+        Me.GridView.Appearance.GroupFooter.Options.UseBorderColor = True
+        Me.GridView.Appearance.GroupFooter.Options.UseForeColor = True
+        Me.GridView.Appearance.GroupPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(62, Byte), Integer), CType(CType(109, Byte), Integer), CType(CType(185, Byte), Integer))
+        Me.GridView.Appearance.GroupPanel.ForeColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.GroupPanel.Options.UseBackColor = True
+        Me.GridView.Appearance.GroupPanel.Options.UseForeColor = True
+        Me.GridView.Appearance.GroupRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridView.Appearance.GroupRow.BorderColor = System.Drawing.Color.FromArgb(CType(CType(193, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(247, Byte), Integer))
+        Me.GridView.Appearance.GroupRow.Font = New System.Drawing.Font("Tahoma", 8.0!, System.Drawing.FontStyle.Bold)
+        Me.GridView.Appearance.GroupRow.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.GroupRow.Options.UseBackColor = True
+        Me.GridView.Appearance.GroupRow.Options.UseBorderColor = True
+        Me.GridView.Appearance.GroupRow.Options.UseFont = True
+        Me.GridView.Appearance.GroupRow.Options.UseForeColor = True
+        Me.GridView.Appearance.HeaderPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.HeaderPanel.BackColor2 = System.Drawing.Color.FromArgb(CType(CType(132, Byte), Integer), CType(CType(171, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridView.Appearance.HeaderPanel.BorderColor = System.Drawing.Color.FromArgb(CType(CType(221, Byte), Integer), CType(CType(236, Byte), Integer), CType(CType(254, Byte), Integer))
+        Me.GridView.Appearance.HeaderPanel.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.HeaderPanel.GradientMode = System.Drawing.Drawing2D.LinearGradientMode.Vertical
+        Me.GridView.Appearance.HeaderPanel.Options.UseBackColor = True
+        Me.GridView.Appearance.HeaderPanel.Options.UseBorderColor = True
+        Me.GridView.Appearance.HeaderPanel.Options.UseForeColor = True
+        Me.GridView.Appearance.HideSelectionRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(106, Byte), Integer), CType(CType(153, Byte), Integer), CType(CType(228, Byte), Integer))
+        Me.GridView.Appearance.HideSelectionRow.ForeColor = System.Drawing.Color.White
+        Me.GridView.Appearance.HideSelectionRow.Options.UseBackColor = True
+        Me.GridView.Appearance.HideSelectionRow.Options.UseForeColor = True
+        Me.GridView.Appearance.HorzLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(99, Byte), Integer), CType(CType(127, Byte), Integer), CType(CType(196, Byte), Integer))
+        Me.GridView.Appearance.HorzLine.Options.UseBackColor = True
+        Me.GridView.Appearance.OddRow.BackColor = System.Drawing.Color.White
+        Me.GridView.Appearance.OddRow.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.OddRow.Options.UseBackColor = True
+        Me.GridView.Appearance.OddRow.Options.UseForeColor = True
+        Me.GridView.Appearance.Preview.BackColor = System.Drawing.Color.FromArgb(CType(CType(249, Byte), Integer), CType(CType(252, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.GridView.Appearance.Preview.ForeColor = System.Drawing.Color.FromArgb(CType(CType(88, Byte), Integer), CType(CType(129, Byte), Integer), CType(CType(185, Byte), Integer))
+        Me.GridView.Appearance.Preview.Options.UseBackColor = True
+        Me.GridView.Appearance.Preview.Options.UseForeColor = True
+        Me.GridView.Appearance.Row.BackColor = System.Drawing.Color.White
+        Me.GridView.Appearance.Row.ForeColor = System.Drawing.Color.Black
+        Me.GridView.Appearance.Row.Options.UseBackColor = True
+        Me.GridView.Appearance.Row.Options.UseForeColor = True
+        Me.GridView.Appearance.RowSeparator.BackColor = System.Drawing.Color.White
+        Me.GridView.Appearance.RowSeparator.Options.UseBackColor = True
+        Me.GridView.Appearance.SelectedRow.BackColor = System.Drawing.Color.FromArgb(CType(CType(69, Byte), Integer), CType(CType(126, Byte), Integer), CType(CType(217, Byte), Integer))
+        Me.GridView.Appearance.SelectedRow.ForeColor = System.Drawing.Color.White
+        Me.GridView.Appearance.SelectedRow.Options.UseBackColor = True
+        Me.GridView.Appearance.SelectedRow.Options.UseForeColor = True
+        Me.GridView.Appearance.VertLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(99, Byte), Integer), CType(CType(127, Byte), Integer), CType(CType(196, Byte), Integer))
+        Me.GridView.Appearance.VertLine.Options.UseBackColor = True
+        Me.GridView.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.Channel})
+        Me.GridView.GridControl = Me.GridControl
+        Me.GridView.Name = "GridView"
+        Me.GridView.OptionsBehavior.AutoPopulateColumns = False
+        Me.GridView.OptionsCustomization.AllowColumnMoving = False
+        Me.GridView.OptionsCustomization.AllowGroup = False
+        Me.GridView.OptionsNavigation.AutoFocusNewRow = True
+        Me.GridView.OptionsView.EnableAppearanceEvenRow = True
+        Me.GridView.OptionsView.EnableAppearanceOddRow = True
+        Me.GridView.OptionsView.ShowGroupPanel = False
+        Me.GridView.OptionsView.ShowIndicator = False
+        Me.GridView.PaintStyleName = "Office2003"
+        '
+        'Channel
+        '
+        Me.Channel.Caption = "ช่องที่เก็บ"
+        Me.Channel.ColumnEdit = Me.RepositoryItemTextEdit1
+        Me.Channel.FieldName = "Channel"
+        Me.Channel.Name = "Channel"
+        Me.Channel.Visible = True
+        Me.Channel.VisibleIndex = 0
+        '
+        'RepositoryItemTextEdit1
+        '
+        Me.RepositoryItemTextEdit1.AutoHeight = False
+        Me.RepositoryItemTextEdit1.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.RepositoryItemTextEdit1.Name = "RepositoryItemTextEdit1"
+        '
+        'RepositoryItemComboBox
+        '
+        Me.RepositoryItemComboBox.AutoHeight = False
+        Me.RepositoryItemComboBox.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.RepositoryItemComboBox.Items.AddRange(New Object() {"1 = มือถือ", "2 = ที่บ้าน", "3 = ที่ทำงาน", "4 = แฟกซ์", "5 = อื่นๆ"})
+        Me.RepositoryItemComboBox.Name = "RepositoryItemComboBox"
+        '
+        'BtnRemoveItem
+        '
+        Me.BtnRemoveItem.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.BtnRemoveItem.ForeColor = System.Drawing.Color.Red
+        Me.BtnRemoveItem.Location = New System.Drawing.Point(39, 488)
+        Me.BtnRemoveItem.Name = "BtnRemoveItem"
+        Me.BtnRemoveItem.Size = New System.Drawing.Size(27, 23)
+        Me.BtnRemoveItem.TabIndex = 171
+        Me.BtnRemoveItem.TabStop = False
+        Me.BtnRemoveItem.Text = "-"
+        Me.BtnRemoveItem.UseVisualStyleBackColor = True
+        '
+        'BtnAddItem
+        '
+        Me.BtnAddItem.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.BtnAddItem.ForeColor = System.Drawing.Color.Blue
+        Me.BtnAddItem.Location = New System.Drawing.Point(6, 488)
+        Me.BtnAddItem.Name = "BtnAddItem"
+        Me.BtnAddItem.Size = New System.Drawing.Size(27, 23)
+        Me.BtnAddItem.TabIndex = 170
+        Me.BtnAddItem.TabStop = False
+        Me.BtnAddItem.Text = "+"
+        Me.BtnAddItem.UseVisualStyleBackColor = True
+        '
+        'TabControl
+        '
+        Me.TabControl.Controls.Add(Me.TabPage1)
+        Me.TabControl.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControl.ImageList = Me.ImageList
+        Me.TabControl.Location = New System.Drawing.Point(0, 31)
+        Me.TabControl.Name = "TabControl"
+        Me.TabControl.SelectedIndex = 0
+        Me.TabControl.Size = New System.Drawing.Size(874, 540)
+        Me.TabControl.TabIndex = 174
+        Me.TabControl.TabStop = False
+        '
+        'TabPage1
+        '
+        Me.TabPage1.BackColor = System.Drawing.SystemColors.Control
+        Me.TabPage1.Controls.Add(Me.GridControl)
+        Me.TabPage1.Controls.Add(Me.BtnRemoveItem)
+        Me.TabPage1.Controls.Add(Me.BtnAddItem)
+        Me.TabPage1.ImageIndex = 0
+        Me.TabPage1.Location = New System.Drawing.Point(4, 22)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage1.Size = New System.Drawing.Size(866, 514)
+        Me.TabPage1.TabIndex = 0
+        Me.TabPage1.Text = "ข้อมูลช่องที่เก็บสินค้า/อะไหล่"
+        '
+        'ImageList
+        '
+        Me.ImageList.ImageStream = CType(resources.GetObject("ImageList.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImageList.TransparentColor = System.Drawing.Color.Transparent
+        Me.ImageList.Images.SetKeyName(0, "pin_blue.png")
+        '
+        'Frm_channel
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(874, 571)
+        Me.Controls.Add(Me.TabControl)
+        Me.Controls.Add(Me.ToolStrip)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.Name = "Frm_channel"
+        Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "บันทึกรหัสช่องที่เก็บสินค้า/อะไหล่"
+        Me.ToolStrip.ResumeLayout(False)
+        Me.ToolStrip.PerformLayout()
+        CType(Me.GridControl, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridView, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemTextEdit1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.RepositoryItemComboBox, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TabControl.ResumeLayout(False)
+        Me.TabPage1.ResumeLayout(False)
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSave As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripDel As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripClear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripDesign As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents GridControl As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridView As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents Channel As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents RepositoryItemComboBox As DevExpress.XtraEditors.Repository.RepositoryItemComboBox
+    Friend WithEvents BtnRemoveItem As System.Windows.Forms.Button
+    Friend WithEvents BtnAddItem As System.Windows.Forms.Button
+    Friend WithEvents RepositoryItemTextEdit1 As DevExpress.XtraEditors.Repository.RepositoryItemTextEdit
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents ImageList As System.Windows.Forms.ImageList
+
+End Class

@@ -1,0 +1,403 @@
+Imports MySql.Data.MySqlClient
+Imports System.Data.OleDb
+Imports System.Data.SqlClient
+
+Partial Public Class Frm_job
+    Inherits System.Windows.Forms.Form
+
+    Private Sub EditData()
+        If mCanedit = "N" Then Exit Sub
+        If GridView.RowCount > 0 Then If CheckDupSN() = True Then Exit Sub
+        Select Case myModule.myDatabasetype
+            Case 0
+                myConn = New OleDbConnection
+                myCmd = New OleDbCommand
+                myDbType = New OleDbType
+            Case 1
+                myConn = New SqlConnection
+                myCmd = New SqlCommand
+                myDbType = New SqlDbType
+            Case 2
+                myConn = New MySqlConnection
+                myCmd = New MySqlCommand
+                myDbType = New MySqlDbType
+        End Select
+        If Trim(TxtDocno.Text).Length = 0 Then
+            MessageBox.Show(mWarningMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        '*************************  Edit Data
+        If MessageBox.Show(mEditMsg, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+            Exit Sub
+        End If
+        Try
+            Dim I As Integer
+            Dim mNewcost As Decimal
+            Dim mNewprice As Decimal
+            Dim mTotReduceitem As Decimal
+            Dim myType As String
+            Dim rowfound As Boolean
+            Cursor.Current = Cursors.WaitCursor
+            If myConn.State = ConnectionState.Open Then
+                myConn.Close()
+            End If
+            myConn.ConnectionString = myStrConn
+            myConn.Open()
+            Dim mysqlcmd As String
+            rowfound = False
+            rowfound = GridView.LocateByDisplayText(0, Stcode)
+            GridView.MoveFirst()
+            If rowfound = False Then
+                MessageBox.Show("ไม่มีการป้อนรายละเอียด โปรดตรวจสอบ ! ", "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
+            ''' Check Data in Detail
+            GridView.MoveFirst()
+            For I = 0 To GridView.RowCount - 1
+                If GridView.GetFocusedRowCellValue("Stcode").ToString.Length > 0 Then
+                    If Not (Trim(GridView.GetFocusedRowCellValue("Stcode")) = "-") Then
+                        ''' Check Locationmain
+                        If GridView.GetFocusedRowCellValue("Locationmain").ToString.Length = 0 Then
+                            MessageBox.Show(mWarningMsg3, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            Exit Sub
+                        End If
+                        'check serialnumber
+                        If GridView.GetFocusedRowCellValue("SNtype") = "Y" Then
+                            If GridView.GetFocusedRowCellValue("SN").ToString.Length = 0 Then
+                                MessageBox.Show(mWarningMsg4, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                Exit Sub
+                            End If
+                        End If
+
+                    End If
+                End If
+                GridView.MoveNext()
+            Next I
+            '*** End Check Data in Detail
+            mNewcost = Sumcost.SummaryItem.SummaryValue
+            mTotReduceitem = Reduceitem.SummaryItem.SummaryValue
+            mNewprice = Price.SummaryItem.SummaryValue
+            myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
+            mysqlcmd = "Select * From Jobhead " & _
+                        " Where Docno='" & TxtDocno.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mysqlcmd
+                .Connection = myConn
+                .Transaction = myTr
+                mySqldr = .ExecuteReader
+            End With
+            mySqldr.Read()
+            If mySqldr.HasRows = False Then
+                mySqldr.Close()
+                MessageBox.Show(mDupMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
+            mySqldr.Close()
+            '*****ReCall Stock   เอา Stock คงเหลือของวันที่เอกสารมา
+            RecallStock()
+
+            mysqlcmd = "Update  Jobhead Set "
+            mysqlcmd = mysqlcmd & "Days='" & CheckDate(TxtDays.DateTime) & "',"
+            mysqlcmd = mysqlcmd & "Times='" & TxtTimes.Text & "',"
+            mysqlcmd = mysqlcmd & "Servicetype='" & Mid(ComboServicetype.Text, 1, 1) & "',"
+            mysqlcmd = mysqlcmd & "Arcode='" & TxtArcode.Text & "',"
+            mysqlcmd = mysqlcmd & "Artitle='" & TxtArtitle.Text & "',"
+            mysqlcmd = mysqlcmd & "Arname='" & TxtArname.Text & "',"
+            mysqlcmd = mysqlcmd & "Araddr1='" & TxtAraddr1.Text & "',"
+            mysqlcmd = mysqlcmd & "Araddr2='" & TxtAraddr2.Text & "',"
+            mysqlcmd = mysqlcmd & "Artel='" & TxtArtel.Text & "',"
+            mysqlcmd = mysqlcmd & "Arfax='" & TxtArfax.Text & "',"
+            mysqlcmd = mysqlcmd & "Armobile='" & TxtArmobile.Text & "',"
+            mysqlcmd = mysqlcmd & "Aremail='" & TxtAremail.Text & "',"
+            mysqlcmd = mysqlcmd & "Arwebsite='" & TxtArwebsite.Text & "',"
+            mysqlcmd = mysqlcmd & "Artaxid='" & TxtArtaxid.Text & "',"
+            mysqlcmd = mysqlcmd & "Arbranchcode='" & TxtArbranchcode.Text & "',"
+            mysqlcmd = mysqlcmd & "Arpricetype='" & Mid(ComboArpricetype.Text, 1, 1) & "',"
+            mysqlcmd = mysqlcmd & "Pdcode='" & TxtPdcode.Text & "',"
+            mysqlcmd = mysqlcmd & "Brandcode='" & TxtBrandcode.Text & "',"
+            mysqlcmd = mysqlcmd & "Pdclass='" & TxtPdclass.Text & "',"
+            mysqlcmd = mysqlcmd & "Machineno='" & TxtMachineno.Text & "',"
+            mysqlcmd = mysqlcmd & "Pdtype='" & Mid(ComboPdtype.Text, 1, 1) & "',"
+            mysqlcmd = mysqlcmd & "Errorcode='" & TxtErrorcode.Text & "',"
+            mysqlcmd = mysqlcmd & "Errdes1='" & TxtErrdes1.Text & "',"
+            mysqlcmd = mysqlcmd & "Errdes2='" & TxtErrdes2.Text & "',"
+            mysqlcmd = mysqlcmd & "Errdes3='" & TxtErrdes3.Text & "',"
+            mysqlcmd = mysqlcmd & "Errdes4='" & TxtErrdes4.Text & "',"
+            mysqlcmd = mysqlcmd & "Accessory1='" & TxtAccessory1.Text & "',"
+            mysqlcmd = mysqlcmd & "Accessory2='" & TxtAccessory2.Text & "',"
+            mysqlcmd = mysqlcmd & "MachineENV1='" & TxtMachineENV1.Text & "',"
+            mysqlcmd = mysqlcmd & "MachineENV2='" & TxtMachineENV2.Text & "',"
+            mysqlcmd = mysqlcmd & "Warrantytype='" & Mid(ComboWarrantytype.Text, 1, 1) & "',"
+            mysqlcmd = mysqlcmd & "Warrantycardno='" & TxtWarrantycardno.Text & "',"
+            mysqlcmd = mysqlcmd & "Warrantyexp='" & TxtWarrantyexp.Text & "',"
+            mysqlcmd = mysqlcmd & "Transferjobno='" & TxtTransferjobno.Text & "',"
+            mysqlcmd = mysqlcmd & "Jobtype='" & Mid(ComboJobtype.Text, 1, 1) & "',"
+            mysqlcmd = mysqlcmd & "Paytype='" & Mid(ComboPaytype.Text, 1, 1) & "',"
+            mysqlcmd = mysqlcmd & "Maxmoney=" & TxtMaxmoney.Value & ","
+            mysqlcmd = mysqlcmd & "Finalday='" & CheckDate(TxtFinalday.DateTime) & "',"
+            mysqlcmd = mysqlcmd & "FinalTime='" & TxtFinalTime.Text & "',"
+            mysqlcmd = mysqlcmd & "Joblevel='" & Mid(ComboJoblevel.Text, 1, 1) & "',"
+            mysqlcmd = mysqlcmd & "Jobrecvcode='" & TxtJobrecvcode.Text & "',"
+            mysqlcmd = mysqlcmd & "Jobrecvname='" & TxtJobrecvname.Text & "',"
+            mysqlcmd = mysqlcmd & "Taxtype='" & Mid(ComboTaxtype.Text, 1, 1) & "',"
+            mysqlcmd = mysqlcmd & "Taxrate=" & TxtTaxrate.Value & ","
+            mysqlcmd = mysqlcmd & "Totalprice =" & mNewprice & ","
+            mysqlcmd = mysqlcmd & "Totalreduceitem=" & mTotReduceitem & ","
+            mysqlcmd = mysqlcmd & "Totalamount=" & TxtTotalamount.Value & ","
+            mysqlcmd = mysqlcmd & "Reducepercent=" & TxtReducepercent.Value & ","
+            mysqlcmd = mysqlcmd & "Totalreduce=" & TxtTotalreduce.Value & ","
+            mysqlcmd = mysqlcmd & "Totalall=" & TxtTotalall.Value & ","
+            mysqlcmd = mysqlcmd & "Totalcost=" & mNewcost & ","
+            mysqlcmd = mysqlcmd & "Totaltrade=" & TxtTotaltrade.Value & ","
+            mysqlcmd = mysqlcmd & "Totaltax=" & TxtTotaltax.Value & ","
+            mysqlcmd = mysqlcmd & "Comments='" & TxtComments.Text & "',"
+            mysqlcmd = mysqlcmd & "UserCode='" & myUserCode & "',"
+            mysqlcmd = mysqlcmd & "Currstatus='" & TxtCurrstatus.Text & "',"
+            mysqlcmd = mysqlcmd & "Servicevoice='" & Mid(ComboServicevoice.Text, 1, 3) & "' "
+            mysqlcmd = mysqlcmd & " Where Docno='" & TxtDocno.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mysqlcmd
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+            End With
+            '** ลบ Detail เดิม
+            mysqlcmd = "Delete From Jobdetail "
+            mysqlcmd = mysqlcmd & "Where Docno='" & TxtDocno.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mysqlcmd
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+            End With
+            ''' Add Detail ใหม่
+            GridView.MoveFirst()
+            For I = 0 To GridView.RowCount - 1
+                myType = GridView.GetFocusedRowCellValue("SNtype")
+                If GridView.GetFocusedRowCellValue("Stcode").ToString.Length > 0 Then
+                    If Not (Trim(GridView.GetFocusedRowCellValue("Stcode")) = "-") Then
+                        Cutstock()
+                    End If
+                    mysqlcmd = "Insert Into Jobdetail(Docno,Item,Stcode,Stdes,Stitem,Stcount,Locationmain,Stcut,Layer,Box,Channel,Cuttype,Costtype,"
+                    mysqlcmd = mysqlcmd & " SNtype,SN,Quan,Cutquan,Cost,Price,Sumcost,Sumprice,Reduceitempercent,Reduceitem,Amount, "
+                    mysqlcmd = mysqlcmd & " Sttype,Docref,Docrefno,Repairposition)"
+                    mysqlcmd = mysqlcmd & " Values ('" & TxtDocno.Text & "',"
+                    mysqlcmd = mysqlcmd & "" & I + 1 & ","
+                    mysqlcmd = mysqlcmd & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridView.GetFocusedRowCellValue("Stdes") & "',"
+                    mysqlcmd = mysqlcmd & "" & GridView.GetFocusedRowCellValue("Stitem") & ","
+                    mysqlcmd = mysqlcmd & "'" & GridView.GetFocusedRowCellValue("Stcount") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridView.GetFocusedRowCellValue("Locationmain") & "',"
+                    mysqlcmd = mysqlcmd & "" & GridView.GetFocusedRowCellValue("Stcut") & ","
+                    mysqlcmd = mysqlcmd & "'" & GridView.GetFocusedRowCellValue("Layer") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridView.GetFocusedRowCellValue("Box") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridView.GetFocusedRowCellValue("Channel") & "',"
+                    mysqlcmd = mysqlcmd & "'" & Mid(GridView.GetFocusedRowCellValue("Cuttype"), 1, 1) & "',"
+                    mysqlcmd = mysqlcmd & "'" & Mid(GridView.GetFocusedRowCellValue("Costtype"), 1, 1) & "',"
+                    mysqlcmd = mysqlcmd & "'" & Mid(GridView.GetFocusedRowCellValue("SNtype"), 1, 1) & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridView.GetFocusedRowCellValue("SN") & "',"
+                    mysqlcmd = mysqlcmd & "" & GridView.GetFocusedRowCellValue("Quan") & ","
+                    mysqlcmd = mysqlcmd & "" & GridView.GetFocusedRowCellValue("Cutquan") & ","
+                    mysqlcmd = mysqlcmd & "" & GridView.GetFocusedRowCellValue("Cost") & ","
+                    mysqlcmd = mysqlcmd & "" & GridView.GetFocusedRowCellValue("Price") & ","
+                    mysqlcmd = mysqlcmd & "" & GridView.GetFocusedRowCellValue("Sumcost") & ","
+                    mysqlcmd = mysqlcmd & "" & GridView.GetFocusedRowCellValue("Sumprice") & ","
+                    mysqlcmd = mysqlcmd & "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & ","
+                    mysqlcmd = mysqlcmd & "" & GridView.GetFocusedRowCellValue("Reduceitem") & ","
+                    mysqlcmd = mysqlcmd & "" & GridView.GetFocusedRowCellValue("Amount") & ","
+                    mysqlcmd = mysqlcmd & "'" & GridView.GetFocusedRowCellValue("Sttype") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridView.GetFocusedRowCellValue("Docref") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridView.GetFocusedRowCellValue("Docrefno") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridView.GetFocusedRowCellValue("Repairposition") & "')"
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mysqlcmd
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+
+                End If
+                GridView.MoveNext()
+            Next I
+            ''' Delete in table JobpPerson 
+            mysqlcmd = "Delete From Jobperson "
+            mysqlcmd = mysqlcmd & "Where Docno='" & TxtDocno.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mysqlcmd
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+            End With
+            ' Add New table JobPerson
+            GridViewPerson.MoveFirst()
+            For I = 0 To GridViewPerson.RowCount - 1
+                If GridViewPerson.GetFocusedRowCellValue("Personcode").ToString.Length > 0 Then
+                    mysqlcmd = "Insert Into Jobperson(Docno,Personcode,Personname,Labor,Commition)"
+                    mysqlcmd = mysqlcmd & " Values ('" & TxtDocno.Text & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridViewPerson.GetFocusedRowCellValue("Personcode") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridViewPerson.GetFocusedRowCellValue("Personname") & "',"
+                    mysqlcmd = mysqlcmd & "" & GridViewPerson.GetFocusedRowCellValue("Labor") & ","
+                    mysqlcmd = mysqlcmd & "" & GridViewPerson.GetFocusedRowCellValue("Commition") & ")"
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mysqlcmd
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+                End If
+                GridViewPerson.MoveNext()
+            Next I
+            '**** Update Jobmemo
+            mysqlcmd = "Update Jobmemo Set "
+            mysqlcmd = mysqlcmd & "Jobmemo1='" & TxtJobmemo1.Text & "',"
+            mysqlcmd = mysqlcmd & "Jobmemo2='" & TxtJobmemo2.Text & "',"
+            mysqlcmd = mysqlcmd & "Jobmemo3='" & TxtJobmemo3.Text & "',"
+            mysqlcmd = mysqlcmd & "Jobmemo4='" & TxtJobmemo4.Text & "',"
+            mysqlcmd = mysqlcmd & "Jobmemo5='" & TxtJobmemo5.Text & "' "
+            mysqlcmd = mysqlcmd & " Where Docno='" & TxtDocno.Text & "' "
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mysqlcmd
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+
+            End With
+            '** Delete JobStatus
+            mysqlcmd = "Delete From Jobstatus "
+            mysqlcmd = mysqlcmd & "Where Docno='" & TxtDocno.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mysqlcmd
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+
+            End With
+            '** Add new jobstatus
+            GridViewStatus.MoveFirst()
+            For I = 0 To GridViewStatus.RowCount - 1
+                If GridViewStatus.GetFocusedRowCellValue("Jobstatus").ToString.Length > 0 Then
+                    mysqlcmd = "Insert Into Jobstatus(Docno,Jobday,Jobtime,Jobstatus,Jobdescript,Reftype,Refdoc,Jobpersoncode,Jobpersonname,"
+                    mysqlcmd = mysqlcmd & " Machinelocationcode,Machinelocationdes )"
+                    mysqlcmd = mysqlcmd & " Values ('" & TxtDocno.Text & "',"
+                    mysqlcmd = mysqlcmd & "'" & CheckDate(GridViewStatus.GetFocusedRowCellValue("Jobday")) & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridViewStatus.GetFocusedRowCellValue("Jobtime") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridViewStatus.GetFocusedRowCellValue("Jobstatus") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridViewStatus.GetFocusedRowCellValue("Jobdescript") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridViewStatus.GetFocusedRowCellValue("Reftype") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridViewStatus.GetFocusedRowCellValue("Refdoc") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridViewStatus.GetFocusedRowCellValue("Jobpersoncode") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridViewStatus.GetFocusedRowCellValue("Jobpersonname") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridViewStatus.GetFocusedRowCellValue("Machinelocationcode") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridViewStatus.GetFocusedRowCellValue("Machinelocationdes") & "')"
+
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mysqlcmd
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+
+                End If
+                GridViewStatus.MoveNext()
+            Next I
+            '** Delete Substatus
+            mysqlcmd = "Delete From Jobsubstatuscode "
+            mysqlcmd = mysqlcmd & "Where Docno='" & TxtDocno.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mysqlcmd
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+
+            End With
+            'Add new Substatuscode
+            GridViewSubstatus.MoveFirst()
+            For I = 0 To GridViewSubstatus.RowCount - 1
+                If GridViewSubstatus.GetFocusedRowCellValue("Substatusdes").ToString.Length > 0 Then
+                    mysqlcmd = "Insert Into Jobsubstatuscode(Docno,Substatusday,Substatustime,Substatuscode,Substatusdes)"
+                    mysqlcmd = mysqlcmd & " Values ('" & TxtDocno.Text & "',"
+                    mysqlcmd = mysqlcmd & "'" & CheckDate(GridViewSubstatus.GetFocusedRowCellValue("Substatusday")) & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridViewSubstatus.GetFocusedRowCellValue("Substatustime") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridViewSubstatus.GetFocusedRowCellValue("Substatuscode") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridViewSubstatus.GetFocusedRowCellValue("Substatusdes") & "')"
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mysqlcmd
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+                End If
+                GridViewSubstatus.MoveNext()
+            Next I
+
+            '** Delete Jobdoclink
+            mysqlcmd = "Delete From Jobdoclink "
+            mysqlcmd = mysqlcmd & "Where Docno='" & TxtDocno.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mysqlcmd
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+
+            End With
+            'Add new Doclink
+            GridViewDoclink.MoveFirst()
+            For I = 0 To GridViewDoclink.RowCount - 1
+                If GridViewDoclink.GetFocusedRowCellValue("Joblinkdes").ToString.Length > 0 Then
+                    mysqlcmd = "Insert Into Jobdoclink(Docno,Joblinkitem,Joblinkdes,Joblinkfilepath )"
+                    mysqlcmd = mysqlcmd & " Values ('" & TxtDocno.Text & "',"
+                    mysqlcmd = mysqlcmd & "" & I + 1 & ","
+                    mysqlcmd = mysqlcmd & "'" & GridViewDoclink.GetFocusedRowCellValue("Joblinkdes") & "',"
+                    mysqlcmd = mysqlcmd & "'" & GridViewDoclink.GetFocusedRowCellValue("Joblinkfilepath") & "')"
+
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mysqlcmd
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+                End If
+                GridViewDoclink.MoveNext()
+            Next I
+            SetJobCurrStatus(myConn, myTr, TxtDocno.Text)
+            '****** Save Log
+            Select Case myDatabasetype
+                Case 0
+                    SaveLogAccess(Me.Text, Me.Name, TxtDocno.Text, "E", "", myConn, myCmd, myTr)
+                Case 1
+                    SaveLogSQLServer(Me.Text, Me.Name, TxtDocno.Text, "E", "", myConn, myCmd, myTr)
+                Case 2
+                    SaveLogMySQL(Me.Text, Me.Name, TxtDocno.Text, "E", "", myConn, myCmd, myTr)
+            End Select
+            '***************************
+            myTr.Commit()
+            GridView.MoveFirst()
+            If myClearText = "Y" Then ClearText()
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Try
+                myTr.Rollback()
+            Catch
+            End Try
+            Exit Sub
+        Finally
+            Me.Text = SetMode(mFormtext, "Add")
+            Cursor.Current = Cursors.Default
+            myConn.Close()
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,49 @@
+Partial Class Frm_main
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ControlBtnLang As DevComponents.DotNetBar.ButtonItem
+    Private WithEvents DefaultLookAndFeel As DevExpress.LookAndFeel.DefaultLookAndFeel
+    Friend WithEvents ToolsBtnArcode As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents mnuArgroupcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuArcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuRepArcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ToolsBtnApcode As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents mnuApgroupcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuApcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuRepApcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ToolsBtnStcode As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents mnuPdcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuMachinelocationcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuLayer As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuBox As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuChannel As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuBrandcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuStgroupcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuLocationcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuStcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ToolsBtnJobcode As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents mnuCarcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuErrorcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuRepairposition As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuSubstatuscode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuCancelcode As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents ToolsBtnPersoncode As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents RibbonPanel2 As DevComponents.DotNetBar.RibbonPanel
+    Friend WithEvents RibbonTabItem2 As DevComponents.DotNetBar.RibbonTabItem
+    Friend WithEvents ToolsBtnJob As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents RibbonPanel3 As DevComponents.DotNetBar.RibbonPanel
+    Friend WithEvents RibbonTabItem4 As DevComponents.DotNetBar.RibbonTabItem
+    Friend WithEvents ToolsBtnRepanalysis As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ToolsBtnRepSale As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ToolsBtnSale As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents RibbonPanel4 As DevComponents.DotNetBar.RibbonPanel
+    Friend WithEvents RibbonTabItem5 As DevComponents.DotNetBar.RibbonTabItem
+    Friend WithEvents ToolsBtnOpen As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ToolsBtnRecv As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ToolsBtnPo As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents ToolsBtnWork As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents mnuEA As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuPD As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuRC As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuCalling As DevComponents.DotNetBar.ButtonItem
+End Class

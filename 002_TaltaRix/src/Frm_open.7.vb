@@ -1,0 +1,412 @@
+Imports System.Data.SqlClient
+Imports MySql.Data.MySqlClient
+
+Partial Public Class Frm_open
+    Inherits System.Windows.Forms.Form
+
+    Private Sub EditData()
+        If mCanedit = "N" Then Exit Sub
+        If GridView.RowCount = 0 Then Exit Sub
+        If CheckDupSN() = True Then Exit Sub
+        If Trim(TxtDocno.Text).Length = 0 Then
+            MessageBox.Show(mWarningMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        If Trim(TxtPersoncode.Text).Length = 0 Then
+            MessageBox.Show(mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        If Mid(ComboOpentype.Text, 1, 1) = "1" Then
+            If Trim(TxtJobNo.Text).Length = 0 Then
+                MessageBox.Show(mWarningMsg3, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
+        End If
+        If Mid(ComboKeeptype.Text, 1, 1) = "1" Then
+            If Trim(TxtPersoncode.Text).Length = 0 Then
+                MessageBox.Show(mWarningMsg2, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
+        End If
+        If Mid(ComboKeeptype.Text, 1, 1) = "2" Then
+            If Trim(TxtCarcode.Text).Length = 0 Then
+                MessageBox.Show(mWarningMsg5, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
+        End If
+        Dim tStr As String
+        tStr = ""
+        If BtnAdjust.Visible = True Then
+            tStr = mAdjustMsg
+        Else
+            tStr = mEditMsg
+        End If
+        If MessageBox.Show(tStr, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+
+
+        Select Case myDatabasetype
+            Case 0
+                myConn = New OleDb.OleDbConnection
+                myCmd = New OleDb.OleDbCommand
+                myDbType = New OleDb.OleDbType
+            Case 1
+                myConn = New SqlConnection
+                myCmd = New SqlClient.SqlCommand
+                myDbType = New SqlDbType
+            Case 2
+                myConn = New MySqlConnection
+                myCmd = New MySqlCommand
+                myDbType = New MySqlDbType
+        End Select
+
+        Dim mysqlstr As String
+        Dim tStr2 As String
+        Dim t As Integer
+        Dim mChk As Boolean
+        Dim tStr4 As String, tJobNo As String
+        Dim tKeeptype As String, tPendingcode As String, tPendingname As String
+
+        mysqlstr = ""
+
+        Try
+
+            With myConn
+                If .State = ConnectionState.Open Then
+                    .Close()
+                End If
+                .ConnectionString = myStrConn
+                .Open()
+            End With
+
+            myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
+
+            '*************Check Stcode********************
+            mChk = GridView.LocateByDisplayText(0, Stcode, "")
+            GridView.MoveFirst()
+            If mChk = False Then
+                MessageBox.Show(mChkDes, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
+
+            GridView.MoveFirst()
+            For t = 0 To GridView.RowCount - 1
+                If GridView.GetFocusedRowCellValue("Stcode").Length > 0 Then
+                    If Trim(GridView.GetFocusedRowCellValue("Stcode")) <> "-" Then
+                        If GridView.GetFocusedRowCellValue("Locationmain").Length = 0 Then
+                            MessageBox.Show(mChkStock, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            Exit Sub
+                        End If
+                        If GridView.GetFocusedRowCellValue("SNtype") = "Y" Then
+                            If GridView.GetFocusedRowCellValue("SN").Length = 0 Then
+                                MessageBox.Show(mChkSNnumber, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                Exit Sub
+                            End If
+                        End If
+                    End If
+                End If
+                GridView.MoveNext()
+            Next
+
+            '**************Delete Old Recall Stock*****************
+            mysqlstr = "Select * From View_open  Where Docno='" + TxtDocno.Text + "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mysqlstr
+                .Connection = myConn
+                .Transaction = myTr
+                mySqldr = .ExecuteReader
+            End With
+            mySqldr.Read()
+            If mySqldr.HasRows = False Then
+                mySqldr.Close()
+                MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
+            tStr2 = mySqldr.Item("Stockstatus")
+            mySqldr.Close()
+
+            If (Mid(ComboKeeptype.Text, 1, 1) = "1" Or Mid(ComboKeeptype.Text, 1, 1) = "2") Then
+                If tStr2 = "N" Then
+                    MessageBox.Show(mWarningMsg6, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    Exit Sub
+                End If
+            End If
+
+            RecallStock()
+
+            tStr4 = ""
+            mysqlstr = "Select * From Openhead Where Docno='" + TxtDocno.Text + "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mysqlstr
+                .Connection = myConn
+                .Transaction = myTr
+                mySqldr = .ExecuteReader
+            End With
+            mySqldr.Read()
+            If mySqldr.HasRows = True Then
+                tStr4 = mySqldr.Item("JobNo")
+            End If
+            mySqldr.Close()
+
+            mysqlstr = "Delete From Jobstatus Where  Docno='" + tStr4 + "' And Reftype='" + Name + "'" +
+                        " And Refdoc='" + TxtDocno.Text + "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mysqlstr
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+            End With
+            mysqlstr = "Delete From Jobdetail Where  Docno='" + tStr4 + "' And Docref='" + Name + "'" +
+                        " And Docrefno='" + TxtDocno.Text + "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mysqlstr
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+            End With
+
+            CalJobMoney(myConn, myTr, tStr4)
+            SetJobCurrStatus(myConn, myTr, tStr4)
+
+            '*****************************Open Detail*******************************
+            Dim tItem As Integer
+            tItem = 0
+            If Trim(TxtJobNo.Text).Length > 0 Then
+                mysqlstr = "Select Max(item) As Chkmax From Jobdetail Where Docno='" + TxtJobNo.Text + "'"
+                With myCmd
+                    .CommandType = CommandType.Text
+                    .CommandText = mysqlstr
+                    .Connection = myConn
+                    mySqldr = .ExecuteReader
+                End With
+                mySqldr.Read()
+                If mySqldr.HasRows = True AndAlso Not IsDBNull(mySqldr.Item("Chkmax")) Then
+                    tItem = mySqldr.Item("Chkmax")
+                End If
+                mySqldr.Close()
+            End If
+
+            If Mid(ComboOpentype.Text, 1, 1) = "1" Then
+                tKeeptype = "3"
+            Else
+                tKeeptype = Mid(ComboKeeptype.Text, 1, 1)
+            End If
+
+
+
+            '*****************************Open Head*********************************
+            mysqlstr = "Update Openhead Set "
+            mysqlstr = mysqlstr + "Days='" + CheckDate(TxtDays.DateTime) + "',"
+            mysqlstr = mysqlstr + "Times='" + TxtTimes.Text + "',"
+            mysqlstr = mysqlstr + "Opentype='" + Mid(ComboOpentype.Text, 1, 1) + "',"
+            mysqlstr = mysqlstr + "JobNo='" + TxtJobNo.Text + "',"
+            mysqlstr = mysqlstr + "Arcode='" + TxtArcode.Text + "',"
+            mysqlstr = mysqlstr + "Arname='" + TxtArname.Text + "',"
+            mysqlstr = mysqlstr + "Artel='" + TxtArtel.Text + "',"
+            mysqlstr = mysqlstr + "Personcode='" + TxtPersoncode.Text + "',"
+            mysqlstr = mysqlstr + "Personname='" + TxtPersonname.Text + "',"
+            mysqlstr = mysqlstr + "Keeptype='" + tKeeptype + "',"
+            mysqlstr = mysqlstr + "Carcode='" + TxtCarcode.Text + "',"
+            mysqlstr = mysqlstr + "Carregno='" + TxtCarregno.Text + "',"
+            mysqlstr = mysqlstr + "Totalcost=" + CStr(TxtTotalcost.Value) + ","
+            mysqlstr = mysqlstr + "Comments='" + TxtComments.Text + "', "
+            mysqlstr = mysqlstr + "Usercode='" + myUserCode + "' "
+            mysqlstr = mysqlstr + "Where Docno='" & TxtDocno.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mysqlstr
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+            End With
+
+            mysqlstr = "Delete From Opendetail "
+            mysqlstr = mysqlstr + "Where Docno='" & TxtDocno.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = mysqlstr
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+            End With
+
+            If Mid(ComboOpentype.Text, 1, 1) = "1" Then
+                tJobNo = "J"
+            Else
+                tJobNo = "Y"
+            End If
+
+            '*****************************Stock detail*******************************
+            tPendingcode = "PR"
+            tPendingname = mPendingMsg
+            GridView.MoveFirst()
+            For t = 0 To GridView.RowCount - 1
+                If GridView.GetFocusedRowCellValue("Stcode").Length > 0 Then
+                    If Trim(GridView.GetFocusedRowCellValue("Stcode")) <> "-" Then
+                        If Trim(GridView.GetFocusedRowCellValue("Openstatus")) = "PR" Then
+                            Cutstock()
+                        Else
+                            tPendingcode = "WT"
+                            tPendingname = mWatingMsg
+                        End If
+                        If Trim(GridView.GetFocusedRowCellValue("Recvstatus")) = "RE" Then
+                            tPendingcode = "PR"
+                            tPendingname = mPendingMsg
+                        End If
+
+
+                    End If
+
+
+                    mysqlstr = "Insert Into Opendetail(Docno,Item,Stcode,Stdes,Stitem,Stcount,Locationmain,Stcut,Layer,Box,"
+                    mysqlstr += "Channel,Cuttype,Costtype,SNtype,SN,Quan,Cutquan,Cost,Price,Sumcost,Sumprice,Sttype,"
+                    mysqlstr += "Openstatus,Recvstatus,Returnquan,Addquan,Stockstatus)"
+                    mysqlstr = mysqlstr + " Values ('" + TxtDocno.Text + "',"
+                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Item") & ","
+                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
+                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Stdes") & "',"
+                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Stitem") & ","
+                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Stcount") & "',"
+                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Locationmain") & "',"
+                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Stcut") & ","
+                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Layer") & "',"
+                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Box") & "',"
+                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Channel") & "',"
+                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Cuttype") & "',"
+
+                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Costtype") & "',"
+                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("SNtype") & "',"
+                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("SN") & "',"
+                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Quan") & ","
+                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Cutquan") & ","
+                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Cost") & ","
+                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Price") & ","
+                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Sumcost") & ","
+                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Sumprice") & ","
+                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Sttype") & "',"
+
+                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Openstatus") & "',"
+                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Recvstatus") & "',"
+                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Returnquan") & ","
+                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Addquan") & ","
+                    mysqlstr = mysqlstr + "'" + tJobNo + "')"
+
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = mysqlstr
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+
+                    '***********Insert Jobdetail*************
+                    If Trim(TxtJobNo.Text).Length > 0 Then
+                        If Trim(GridView.GetFocusedRowCellValue("Openstatus")) = "PR" Then
+                            tItem = tItem + 1
+                            mysqlstr = "Insert Into Jobdetail(Docno,Item,Stcode,Stdes,Stitem,Stcount,Locationmain,Stcut,Layer,Box,Channel,Cuttype,Costtype,"
+                            mysqlstr += " SNtype,SN,Quan,Cutquan,Cost,Price,Sumcost,Sumprice,Reduceitempercent,Reduceitem,Amount, "
+                            mysqlstr += " Sttype,Docref,Docrefno,Repairposition)"
+                            mysqlstr = mysqlstr + " Values ('" + TxtJobNo.Text + "',"
+                            mysqlstr = mysqlstr & "" & tItem & ","
+                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
+                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Stdes") & "',"
+                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Stitem") & ","
+                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Stcount") & "',"
+                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Locationmain") & "',"
+                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Stcut") & ","
+                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Layer") & "',"
+                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Box") & "',"
+                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Channel") & "',"
+                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Cuttype") & "',"
+
+                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Costtype") & "',"
+                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("SNtype") & "',"
+                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("SN") & "',"
+                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Quan") & ","
+                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Cutquan") & ","
+                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Cost") & ","
+                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Price") & ","
+                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Sumcost") & ","
+                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Sumprice") & ","
+                            mysqlstr = mysqlstr & "" & 0 & ","
+                            mysqlstr = mysqlstr & "" & 0 & ","
+                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Sumprice") & ","
+                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Sttype") & "',"
+                            mysqlstr = mysqlstr + "'" & Me.Name & "',"
+                            mysqlstr = mysqlstr + "'" & TxtDocno.Text & "',"
+                            mysqlstr += "'')"
+
+                            With myCmd
+                                .CommandType = CommandType.Text
+                                .CommandText = mysqlstr
+                                .Connection = myConn
+                                .Transaction = myTr
+                                .ExecuteNonQuery()
+                            End With
+                        End If
+                    End If
+
+                End If
+                GridView.MoveNext()
+            Next
+
+            '*****************************Jobstatus*****************************
+            If Mid(ComboOpentype.Text, 1, 1) = "1" Then
+                mysqlstr = "Insert Into Jobstatus(Docno,Jobday,Jobtime,Jobstatus,Jobdescript,Reftype,Refdoc,Jobpersoncode,Jobpersonname,"
+                mysqlstr += "Machinelocationcode,Machinelocationdes) Values ("
+                mysqlstr = mysqlstr + "'" + TxtJobNo.Text + "',"
+                mysqlstr = mysqlstr + "'" + CheckDate(TxtDays.DateTime) + "',"
+                mysqlstr = mysqlstr + "'" + TxtTimes.Text + "',"
+                mysqlstr = mysqlstr + "'" + tPendingcode + "',"
+                mysqlstr = mysqlstr + "'" + tPendingname + "',"
+                mysqlstr = mysqlstr + "'" & Me.Name & "',"
+                mysqlstr = mysqlstr + "'" + TxtDocno.Text + "',"
+                mysqlstr = mysqlstr + "'" + TxtPersoncode.Text + "',"
+                mysqlstr = mysqlstr + "'" + TxtPersonname.Text + "',"
+                mysqlstr += "'',"
+                mysqlstr += "'')"
+                With myCmd
+                    .CommandType = CommandType.Text
+                    .CommandText = mysqlstr
+                    .Connection = myConn
+                    .Transaction = myTr
+                    .ExecuteNonQuery()
+                End With
+                SetJobCurrStatus(myConn, myTr, TxtJobNo.Text)
+                CalJobMoney(myConn, myTr, TxtJobNo.Text)
+
+            End If
+
+            Select Case myDatabasetype
+                Case 0
+                    SaveLogAccess(Me.Text, Name, TxtDocno.Text, "E", "", myConn, myCmd, myTr)
+                Case 1
+                    SaveLogSQLServer(Me.Text, Name, TxtDocno.Text, "E", "", myConn, myCmd, myTr)
+                Case 2
+                    SaveLogMySQL(Me.Text, Name, TxtDocno.Text, "E", "", myConn, myCmd, myTr)
+            End Select
+
+
+            myTr.Commit()
+            myConn.Close()
+            GridView.MoveFirst()
+            If myClearText = "Y" Then
+                ClearText()
+            End If
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg + ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Try
+                myTr.Rollback()
+            Catch
+
+            End Try
+        Finally
+            Me.Text = SetMode(mFormtext, "Add")
+            myConn.Close()
+        End Try
+    End Sub
+
+End Class

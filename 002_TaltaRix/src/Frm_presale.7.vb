@@ -1,0 +1,234 @@
+Imports MySql.Data
+Imports MySql.Data.MySqlClient
+Partial Public Class Frm_presale
+    Private Sub EditData()
+        If mCanedit = "N" Then Exit Sub
+        If Trim(TxtDocno.Text).Length = 0 Then
+            MessageBox.Show(mWarningMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Exit Sub
+        End If
+        If MessageBox.Show(mEditMsg, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Exit Sub
+        Select Case myDatabasetype
+            Case 0
+                myConn = New OleDb.OleDbConnection
+                myCmd = New OleDb.OleDbCommand
+            Case 1
+                myConn = New SqlClient.SqlConnection
+                myCmd = New SqlClient.SqlCommand
+            Case 2
+                myConn = New MySql.Data.MySqlClient.MySqlConnection
+                myCmd = New MySql.Data.MySqlClient.MySqlCommand
+        End Select
+        Dim strSql As String = ""
+        Try
+            Cursor.Current = Cursors.WaitCursor
+            With myConn
+                If .State = ConnectionState.Open Then .Close()
+                .ConnectionString = myStrConn
+                .Open()
+            End With
+            myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
+            strSql = "Select * From Presalehead  Where Docno='" & TxtDocno.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = strSql
+                .Connection = myConn
+                .Transaction = myTr
+                mySqldr = .ExecuteReader
+            End With
+            mySqldr.Read()
+            'Check Data
+            If mySqldr.HasRows = False Then
+                mySqldr.Close()
+                MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Exit Sub
+            End If
+            mySqldr.Close()
+            Dim mySalename As String = ""
+            strSql = "Select * From Personcode Where Personcode='" & TxtSalecode.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = strSql
+                .Connection = myConn
+                .Transaction = myTr
+                mySqldr = .ExecuteReader
+            End With
+            mySqldr.Read()
+            If mySqldr.HasRows = True Then mySalename = mySqldr.Item("Personname")
+            mySqldr.Close()
+            Dim myJobno As String = ""
+            strSql = "Select * From Presalehead Where Docno='" & TxtDocno.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = strSql
+                .Connection = myConn
+                .Transaction = myTr
+                mySqldr = .ExecuteReader
+            End With
+            mySqldr.Read()
+            If mySqldr.HasRows = True Then myJobno = mySqldr.Item("JobNo")
+            mySqldr.Close()
+            'ลบตาราง jobstatus
+            strSql = "Delete From Jobstatus Where  Docno='" & myJobno & "' And Reftype='" & Me.Name & "' And Refdoc='" & TxtDocno.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = strSql
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+            End With
+            SetJobCurrStatus(myConn, myTr, myJobno)
+            strSql = "Update Presalehead Set "
+            strSql = strSql & "Days='" & CheckDate(TxtDays.DateTime) & "',"
+            strSql = strSql & "Times='" & TxtTimes.Text & "',"
+            strSql = strSql & "JobNo='" & TxtJobNo.Text & "',"
+            strSql = strSql & "Arcode='" & TxtArcode.Text & "',"
+            strSql = strSql & "Artitle='" & TxtArtitle.Text & "',"
+            strSql = strSql & "Arname='" & TxtArname.Text & "',"
+            strSql = strSql & "Araddr1='" & TxtAraddr1.Text & "',"
+            strSql = strSql & "Araddr2='" & TxtAraddr2.Text & "',"
+            strSql = strSql & "Artel='" & TxtArtel.Text & "',"
+            strSql = strSql & "Arfax='" & TxtArfax.Text & "',"
+            strSql = strSql & "Pdcode='" & TxtPdcode.Text & "',"
+            strSql = strSql & "Pddes='" & TxtPddes.Text & "',"
+            strSql = strSql & "Brandcode='" & TxtBrandcode.Text & "',"
+            strSql = strSql & "Pdclass='" & TxtPdclass.Text & "',"
+            strSql = strSql & "Pdmodel='" & TxtPdmodel.Text & "',"
+            strSql = strSql & "PdSN='" & TxtPdSN.Text & "',"
+            strSql = strSql & "Errorcode='" & TxtErrorcode.Text & "',"
+            strSql = strSql & "Errdes1='" & TxtErrdes1.Text & "',"
+            strSql = strSql & "Errdes2='" & TxtErrdes2.Text & "',"
+            strSql = strSql & "Errdes3='" & TxtErrdes3.Text & "',"
+            strSql = strSql & "Errdes4='" & TxtErrdes4.Text & "',"
+            strSql = strSql & "Arpricetype='" & Mid(ComboArpricetype.Text, 1, 1) & "',"
+            strSql = strSql & "Saletype='" & Mid(ComboSaletype.Text, 1, 1) & "',"
+            strSql = strSql & "Dateline='" & CheckDate(TxtDateline.DateTime) & "',"
+            strSql = strSql & "Sendday='" & CheckDate(TxtSendday.DateTime) & "',"
+            strSql = strSql & "Sendtime='" & TxtSendtime.Text & "',"
+            strSql = strSql & "Taxtype='" & Mid(ComboTaxtype.Text, 1, 1) & "',"
+            strSql = strSql & "Taxrate=" & TxtTaxrate.Value & ","
+            strSql = strSql & "Totalprice=" & TxtTotalprice.Value & ","
+            strSql = strSql & "TotalReduceitem=" & TxtTotalreduceitem.Value & ","
+            strSql = strSql & "Totalamount=" & TxtTotalamount.Value & ","
+            strSql = strSql & "Reducepercent=" & TxtReducepercent.Value & ","
+            strSql = strSql & "Totalreduce=" & TxtTotalreduce.Value & ","
+            strSql = strSql & "Totalall=" & TxtTotalall.Value & ","
+            strSql = strSql & "Totalcost=" & TxtTotalall.Value & ","
+            strSql = strSql & "Totaltrade=" & TxtTotaltrade.Value & ","
+            strSql = strSql & "Totaltax=" & TxtTotaltax.Value & ","
+            strSql = strSql & "Comments='" & TxtComments.Text & "',"
+            strSql = strSql & "Condition1='" & TxtCondition1.Text & "',"
+            strSql = strSql & "Condition2='" & TxtCondition2.Text & "',"
+            strSql = strSql & "Condition3='" & TxtCondition3.Text & "',"
+            strSql = strSql & "Salecode='" & TxtSalecode.Text & "',"
+            strSql = strSql & "Salename='" & mySalename & "',"
+            strSql = strSql & "Usercode='" & myUserCode & "',"
+            strSql = strSql & "Presalestatus='" & Mid(ComboPresalestatus.Text, 1, 1) & "' "
+            strSql = strSql & "Where Docno='" & TxtDocno.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = strSql
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+            End With
+            'ลบตาราง
+            strSql = "Delete From Presaledetail "
+            strSql = strSql & "Where Docno='" & TxtDocno.Text & "'"
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = strSql
+                .Connection = myConn
+                .Transaction = myTr
+                .ExecuteNonQuery()
+            End With
+            If Trim(TxtJobNo.Text).Length > 0 Then
+                strSql = "Insert Into Jobstatus(Docno,Jobday,Jobtime,Jobstatus,Jobdescript,Reftype,Refdoc,Jobpersoncode,Jobpersonname,"
+                strSql = strSql & "Machinelocationcode,Machinelocationdes) Values ("
+                strSql = strSql & "'" & TxtJobNo.Text & "',"
+                strSql = strSql & "'" & CheckDate(TxtDays.DateTime) & "',"
+                strSql = strSql & "'" & TxtTimes.Text & "',"
+                strSql = strSql & "'QT',"
+                strSql = strSql & "'ออกใบเสนอราคา',"
+                strSql = strSql & "'" & Me.Name & "',"
+                strSql = strSql & "'" & TxtDocno.Text & "',"
+                strSql = strSql & "'" & TxtSalecode.Text & "',"
+                strSql = strSql & "'" & mySalename & "',"
+                strSql = strSql & "'',"
+                strSql = strSql & "'')"
+                With myCmd
+                    .CommandType = CommandType.Text
+                    .CommandText = strSql
+                    .Connection = myConn
+                    .Transaction = myTr
+                    .ExecuteNonQuery()
+                End With
+                SetJobCurrStatus(myConn, myTr, TxtJobNo.Text)
+            End If
+
+            'เพิ่มตาราง
+            GridView.MoveFirst()
+            For myRow = 0 To GridView.RowCount - 1
+                If GridView.GetFocusedRowCellValue("Stcode").Length > 0 Then
+                    strSql = "Insert Into Presaledetail(Docno,Item,Stcode,Stdes,Stitem,Stcount,Locationmain,Stcut,Layer,Box,"
+                    strSql = strSql & "Channel,Cuttype,Costtype,SNtype,SN,Quan,Cutquan,Cost,Price,Sumcost,Sumprice,"
+                    strSql = strSql & "Reduceitempercent,Reduceitem,Amount,Sttype)"
+                    strSql = strSql & " Values ('" & TxtDocno.Text & "',"
+                    strSql = strSql & "" & GridView.GetFocusedRowCellValue("Item") & ","
+                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
+                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Stdes") & "',"
+                    strSql = strSql & "" & GridView.GetFocusedRowCellValue("Stitem") & ","
+                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Stcount") & "',"
+                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Locationmain") & "',"
+                    strSql = strSql & "" & GridView.GetFocusedRowCellValue("Stcut") & ","
+                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Layer") & "',"
+                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Box") & "',"
+                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Channel") & "',"
+                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Cuttype") & "',"
+                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Costtype") & "',"
+                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("SNtype") & "',"
+                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("SN") & "',"
+                    strSql = strSql & "" & GridView.GetFocusedRowCellValue("Quan") & ","
+                    strSql = strSql & "" & GridView.GetFocusedRowCellValue("Cutquan") & ","
+                    strSql = strSql & "" & GridView.GetFocusedRowCellValue("Cost") & ","
+                    strSql = strSql & "" & GridView.GetFocusedRowCellValue("Price") & ","
+                    strSql = strSql & "" & GridView.GetFocusedRowCellValue("Sumcost") & ","
+                    strSql = strSql & "" & GridView.GetFocusedRowCellValue("Sumprice") & ","
+                    strSql = strSql & "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & ","
+                    strSql = strSql & "" & GridView.GetFocusedRowCellValue("Reduceitem") & ","
+                    strSql = strSql & "" & GridView.GetFocusedRowCellValue("Amount") & ","
+                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Sttype") & "')"
+                    With myCmd
+                        .CommandType = CommandType.Text
+                        .CommandText = strSql
+                        .Connection = myConn
+                        .Transaction = myTr
+                        .ExecuteNonQuery()
+                    End With
+                End If
+                GridView.MoveNext()
+            Next
+            Select Case myDatabasetype
+                Case 0
+                    SaveLogAccess(Me.Text, Me.Name, TxtDocno.Text, "E", "", myConn, myCmd, myTr)
+                Case 1
+                    SaveLogSQLServer(Me.Text, Me.Name, TxtDocno.Text, "E", "", myConn, myCmd, myTr)
+                Case 2
+                    SaveLogMySQL(Me.Text, Me.Name, TxtDocno.Text, "E", "", myConn, myCmd, myTr)
+            End Select
+            myTr.Commit()
+            GridView.MoveFirst()
+            If myClearText = "Y" Then ClearText()
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            Try
+                myTr.Rollback()
+            Catch
+            End Try
+        Finally
+            Text = SetMode(mFormtext, "Add")
+            Cursor.Current = Cursors.Default
+            myConn.Close()
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,386 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Frm_repcame
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_repcame))
+        Me.GroupBox = New System.Windows.Forms.GroupBox()
+        Me.RadioButton2 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton1 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton4 = New System.Windows.Forms.RadioButton()
+        Me.RadioButton3 = New System.Windows.Forms.RadioButton()
+        Me.BtnSeek = New System.Windows.Forms.Button()
+        Me.ToolStrip = New System.Windows.Forms.ToolStrip()
+        Me.ToolStripPrint = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripDesign = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator3 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripClear = New System.Windows.Forms.ToolStripButton()
+        Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
+        Me.ToolStripExit = New System.Windows.Forms.ToolStripButton()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.TxtEndday = New DevExpress.XtraEditors.DateEdit()
+        Me.TxtBeginday = New DevExpress.XtraEditors.DateEdit()
+        Me.TxtCode = New System.Windows.Forms.TextBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox()
+        Me.TabControl = New System.Windows.Forms.TabControl()
+        Me.TabPage1 = New System.Windows.Forms.TabPage()
+        Me.ComboCamestatus = New System.Windows.Forms.ComboBox()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
+        Me.GroupBox.SuspendLayout()
+        Me.ToolStrip.SuspendLayout()
+        CType(Me.TxtEndday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TxtEndday.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TxtBeginday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.TxtBeginday.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.TabControl.SuspendLayout()
+        Me.TabPage1.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'GroupBox
+        '
+        Me.GroupBox.Controls.Add(Me.RadioButton2)
+        Me.GroupBox.Controls.Add(Me.RadioButton1)
+        Me.GroupBox.Controls.Add(Me.RadioButton4)
+        Me.GroupBox.Controls.Add(Me.RadioButton3)
+        Me.GroupBox.Location = New System.Drawing.Point(6, 6)
+        Me.GroupBox.Name = "GroupBox"
+        Me.GroupBox.Size = New System.Drawing.Size(403, 502)
+        Me.GroupBox.TabIndex = 0
+        Me.GroupBox.TabStop = False
+        Me.GroupBox.Text = "เลือกชนิดรายงาน"
+        '
+        'RadioButton2
+        '
+        Me.RadioButton2.AutoSize = True
+        Me.RadioButton2.Location = New System.Drawing.Point(6, 53)
+        Me.RadioButton2.Name = "RadioButton2"
+        Me.RadioButton2.Size = New System.Drawing.Size(267, 17)
+        Me.RadioButton2.TabIndex = 1
+        Me.RadioButton2.Text = "รายงานข้อมูลการส่งเคลมสินค้า/อะไหล่ตามกำหนดรับ"
+        Me.RadioButton2.UseVisualStyleBackColor = True
+        '
+        'RadioButton1
+        '
+        Me.RadioButton1.AutoSize = True
+        Me.RadioButton1.Checked = True
+        Me.RadioButton1.Location = New System.Drawing.Point(6, 29)
+        Me.RadioButton1.Name = "RadioButton1"
+        Me.RadioButton1.Size = New System.Drawing.Size(244, 17)
+        Me.RadioButton1.TabIndex = 0
+        Me.RadioButton1.TabStop = True
+        Me.RadioButton1.Text = "รายงานข้อมูลการส่งเคลมสินค้า/อะไหล่ประจำวัน"
+        Me.RadioButton1.UseVisualStyleBackColor = True
+        '
+        'RadioButton4
+        '
+        Me.RadioButton4.AutoSize = True
+        Me.RadioButton4.Location = New System.Drawing.Point(6, 102)
+        Me.RadioButton4.Name = "RadioButton4"
+        Me.RadioButton4.Size = New System.Drawing.Size(265, 17)
+        Me.RadioButton4.TabIndex = 3
+        Me.RadioButton4.Text = "รายงานข้อมูลการส่งเคลมสินค้า/อะไหล่ตามรหัสสินค้า"
+        Me.RadioButton4.UseVisualStyleBackColor = True
+        '
+        'RadioButton3
+        '
+        Me.RadioButton3.AutoSize = True
+        Me.RadioButton3.Location = New System.Drawing.Point(6, 77)
+        Me.RadioButton3.Name = "RadioButton3"
+        Me.RadioButton3.Size = New System.Drawing.Size(265, 17)
+        Me.RadioButton3.TabIndex = 2
+        Me.RadioButton3.Text = "รายงานข้อมูลการส่งเคลมสินค้า/อะไหล่ตามผู้จำหน่าย"
+        Me.RadioButton3.UseVisualStyleBackColor = True
+        '
+        'BtnSeek
+        '
+        Me.BtnSeek.Image = CType(resources.GetObject("BtnSeek.Image"), System.Drawing.Image)
+        Me.BtnSeek.Location = New System.Drawing.Point(759, 103)
+        Me.BtnSeek.Name = "BtnSeek"
+        Me.BtnSeek.Size = New System.Drawing.Size(27, 23)
+        Me.BtnSeek.TabIndex = 151
+        Me.BtnSeek.TabStop = False
+        Me.BtnSeek.UseVisualStyleBackColor = True
+        '
+        'ToolStrip
+        '
+        Me.ToolStrip.BackgroundImage = CType(resources.GetObject("ToolStrip.BackgroundImage"), System.Drawing.Image)
+        Me.ToolStrip.ImageScalingSize = New System.Drawing.Size(24, 24)
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripPrint, Me.ToolStripDesign, Me.ToolStripSeparator3, Me.ToolStripClear, Me.ToolStripSeparator4, Me.ToolStripExit})
+        Me.ToolStrip.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip.Name = "ToolStrip"
+        Me.ToolStrip.Size = New System.Drawing.Size(874, 31)
+        Me.ToolStrip.TabIndex = 0
+        Me.ToolStrip.Text = "เพิ่ม"
+        '
+        'ToolStripPrint
+        '
+        Me.ToolStripPrint.Image = CType(resources.GetObject("ToolStripPrint.Image"), System.Drawing.Image)
+        Me.ToolStripPrint.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripPrint.Name = "ToolStripPrint"
+        Me.ToolStripPrint.Size = New System.Drawing.Size(81, 28)
+        Me.ToolStripPrint.Text = "พิมพ์ (F5)"
+        Me.ToolStripPrint.ToolTipText = "พิมพ์ข้อมูล"
+        '
+        'ToolStripDesign
+        '
+        Me.ToolStripDesign.Image = CType(resources.GetObject("ToolStripDesign.Image"), System.Drawing.Image)
+        Me.ToolStripDesign.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripDesign.Name = "ToolStripDesign"
+        Me.ToolStripDesign.Size = New System.Drawing.Size(97, 28)
+        Me.ToolStripDesign.Text = "ออกแบบ (F6)"
+        Me.ToolStripDesign.ToolTipText = "ออกแบบรายงาน"
+        '
+        'ToolStripSeparator3
+        '
+        Me.ToolStripSeparator3.Name = "ToolStripSeparator3"
+        Me.ToolStripSeparator3.Size = New System.Drawing.Size(6, 31)
+        '
+        'ToolStripClear
+        '
+        Me.ToolStripClear.Image = CType(resources.GetObject("ToolStripClear.Image"), System.Drawing.Image)
+        Me.ToolStripClear.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripClear.Name = "ToolStripClear"
+        Me.ToolStripClear.Size = New System.Drawing.Size(74, 28)
+        Me.ToolStripClear.Text = "ล้าง (F4)"
+        Me.ToolStripClear.ToolTipText = "ล้างข้อความ"
+        '
+        'ToolStripSeparator4
+        '
+        Me.ToolStripSeparator4.Name = "ToolStripSeparator4"
+        Me.ToolStripSeparator4.Size = New System.Drawing.Size(6, 31)
+        '
+        'ToolStripExit
+        '
+        Me.ToolStripExit.Image = CType(resources.GetObject("ToolStripExit.Image"), System.Drawing.Image)
+        Me.ToolStripExit.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ToolStripExit.Name = "ToolStripExit"
+        Me.ToolStripExit.Size = New System.Drawing.Size(77, 28)
+        Me.ToolStripExit.Text = "ออก (F9)"
+        Me.ToolStripExit.ToolTipText = "กลับสู่โปรแกรมหลัก"
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.Label2.Location = New System.Drawing.Point(497, 59)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(40, 13)
+        Me.Label2.TabIndex = 353
+        Me.Label2.Text = "ถึงวันที่"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.Label1.Location = New System.Drawing.Point(497, 35)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(55, 13)
+        Me.Label1.TabIndex = 352
+        Me.Label1.Text = "ตั้งแต่วันที่"
+        '
+        'TxtEndday
+        '
+        Me.TxtEndday.EditValue = New Date(2006, 2, 6, 0, 0, 0, 0)
+        Me.TxtEndday.Location = New System.Drawing.Point(591, 57)
+        Me.TxtEndday.Name = "TxtEndday"
+        Me.TxtEndday.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.TxtEndday.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F12)
+        Me.TxtEndday.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.TxtEndday.Size = New System.Drawing.Size(162, 20)
+        Me.TxtEndday.TabIndex = 1
+        '
+        'TxtBeginday
+        '
+        Me.TxtBeginday.EditValue = New Date(2006, 2, 6, 0, 0, 0, 0)
+        Me.TxtBeginday.Location = New System.Drawing.Point(591, 31)
+        Me.TxtBeginday.Name = "TxtBeginday"
+        Me.TxtBeginday.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo)})
+        Me.TxtBeginday.Properties.CloseUpKey = New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.F12)
+        Me.TxtBeginday.Properties.VistaTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton()})
+        Me.TxtBeginday.Size = New System.Drawing.Size(162, 20)
+        Me.TxtBeginday.TabIndex = 0
+        '
+        'TxtCode
+        '
+        Me.TxtCode.CharacterCasing = System.Windows.Forms.CharacterCasing.Upper
+        Me.TxtCode.Location = New System.Drawing.Point(591, 105)
+        Me.TxtCode.MaxLength = 15
+        Me.TxtCode.Name = "TxtCode"
+        Me.TxtCode.Size = New System.Drawing.Size(162, 20)
+        Me.TxtCode.TabIndex = 3
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.Label4.Location = New System.Drawing.Point(497, 108)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(71, 13)
+        Me.Label4.TabIndex = 140
+        Me.Label4.Text = "รหัสผู้จำหน่าย"
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.Label3.Location = New System.Drawing.Point(497, 83)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(38, 13)
+        Me.Label3.TabIndex = 138
+        Me.Label3.Text = "สถานะ"
+        '
+        'PictureBox1
+        '
+        Me.PictureBox1.Image = CType(resources.GetObject("PictureBox1.Image"), System.Drawing.Image)
+        Me.PictureBox1.Location = New System.Drawing.Point(793, 524)
+        Me.PictureBox1.Name = "PictureBox1"
+        Me.PictureBox1.Size = New System.Drawing.Size(48, 46)
+        Me.PictureBox1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.AutoSize
+        Me.PictureBox1.TabIndex = 144
+        Me.PictureBox1.TabStop = False
+        '
+        'TabControl
+        '
+        Me.TabControl.Controls.Add(Me.TabPage1)
+        Me.TabControl.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TabControl.ImageList = Me.ImageList
+        Me.TabControl.ImeMode = System.Windows.Forms.ImeMode.NoControl
+        Me.TabControl.Location = New System.Drawing.Point(0, 31)
+        Me.TabControl.Name = "TabControl"
+        Me.TabControl.SelectedIndex = 0
+        Me.TabControl.Size = New System.Drawing.Size(874, 540)
+        Me.TabControl.TabIndex = 148
+        Me.TabControl.TabStop = False
+        '
+        'TabPage1
+        '
+        Me.TabPage1.BackColor = System.Drawing.SystemColors.Control
+        Me.TabPage1.Controls.Add(Me.ComboCamestatus)
+        Me.TabPage1.Controls.Add(Me.Label5)
+        Me.TabPage1.Controls.Add(Me.GroupBox)
+        Me.TabPage1.Controls.Add(Me.Label1)
+        Me.TabPage1.Controls.Add(Me.Label2)
+        Me.TabPage1.Controls.Add(Me.Label4)
+        Me.TabPage1.Controls.Add(Me.TxtCode)
+        Me.TabPage1.Controls.Add(Me.Label3)
+        Me.TabPage1.Controls.Add(Me.TxtEndday)
+        Me.TabPage1.Controls.Add(Me.BtnSeek)
+        Me.TabPage1.Controls.Add(Me.TxtBeginday)
+        Me.TabPage1.ImageIndex = 0
+        Me.TabPage1.Location = New System.Drawing.Point(4, 23)
+        Me.TabPage1.Name = "TabPage1"
+        Me.TabPage1.Padding = New System.Windows.Forms.Padding(3)
+        Me.TabPage1.Size = New System.Drawing.Size(866, 513)
+        Me.TabPage1.TabIndex = 0
+        Me.TabPage1.Text = "รายงานข้อมูลการส่งเคลม สินค้า/อะไหล่"
+        '
+        'ComboCamestatus
+        '
+        Me.ComboCamestatus.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboCamestatus.FormattingEnabled = True
+        Me.ComboCamestatus.Items.AddRange(New Object() {"1 = ส่งเครม", "2 = รับจากการเครม"})
+        Me.ComboCamestatus.Location = New System.Drawing.Point(591, 80)
+        Me.ComboCamestatus.Name = "ComboCamestatus"
+        Me.ComboCamestatus.Size = New System.Drawing.Size(162, 21)
+        Me.ComboCamestatus.TabIndex = 356
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(222, Byte))
+        Me.Label5.Location = New System.Drawing.Point(497, 108)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(52, 13)
+        Me.Label5.TabIndex = 355
+        Me.Label5.Text = "รหัสสินค้า"
+        '
+        'ImageList
+        '
+        Me.ImageList.ImageStream = CType(resources.GetObject("ImageList.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImageList.TransparentColor = System.Drawing.Color.Transparent
+        Me.ImageList.Images.SetKeyName(0, "pin_blue.png")
+        '
+        'Frm_repcame
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(874, 571)
+        Me.Controls.Add(Me.TabControl)
+        Me.Controls.Add(Me.ToolStrip)
+        Me.Controls.Add(Me.PictureBox1)
+        Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
+        Me.KeyPreview = True
+        Me.MaximizeBox = False
+        Me.Name = "Frm_repcame"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
+        Me.Text = "รายงานข้อมูลการส่งเครม สินค้า/อะไหล่"
+        Me.GroupBox.ResumeLayout(False)
+        Me.GroupBox.PerformLayout()
+        Me.ToolStrip.ResumeLayout(False)
+        Me.ToolStrip.PerformLayout()
+        CType(Me.TxtEndday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TxtEndday.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TxtBeginday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.TxtBeginday.Properties, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.TabControl.ResumeLayout(False)
+        Me.TabPage1.ResumeLayout(False)
+        Me.TabPage1.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents GroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents BtnSeek As System.Windows.Forms.Button
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripPrint As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripDesign As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripClear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TxtCode As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
+    Friend WithEvents PictureBox1 As System.Windows.Forms.PictureBox
+    Friend WithEvents RadioButton1 As System.Windows.Forms.RadioButton
+    Friend WithEvents TxtEndday As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents TxtBeginday As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents TabControl As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents ImageList As System.Windows.Forms.ImageList
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents ComboCamestatus As System.Windows.Forms.ComboBox
+End Class
