@@ -1,9 +1,6 @@
 Partial Public Class Frm_RC
     Inherits System.Windows.Forms.Form
 
-    Dim mFormtext As String
-    Dim mChkLoop As Boolean
-    Dim mErrorMsg As String
 
 #Region " Private  Sub "
 

@@ -3,8 +3,6 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Frm_RC
     Inherits System.Windows.Forms.Form
 
-    Private mCanadd As String
-    Private mCanedit As String
 
     ''' <summary>
     ''' Loads the header of document SeekCode into the form and its detail rows into the grid, on a

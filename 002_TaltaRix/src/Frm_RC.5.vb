@@ -5,7 +5,6 @@ Partial Public Class Frm_RC
     Inherits System.Windows.Forms.Form
 
 #Region "Property"
-    Private mWarningMsg As String
 #End Region
 
 #Region "Private Sub & Function"

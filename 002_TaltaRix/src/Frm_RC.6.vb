@@ -3,7 +3,6 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Frm_RC
     Inherits System.Windows.Forms.Form
 
-    Dim mEditMsg As String
 
     Private Sub EditData()
         Dim mySql As String

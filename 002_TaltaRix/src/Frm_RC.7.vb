@@ -38,6 +38,7 @@ Partial Public Class Frm_RC
                 myCmd = New MySqlCommand
         End Select
 
+        Dim SQLString As String
         Dim myJobototal As String = ""
         ' The grid's JobNo column is the key stored as Docno in Jobstatus and Jobhead.
         Dim myDocno As Object = GridView.GetFocusedRowCellValue("JobNo")
@@ -145,6 +146,7 @@ Partial Public Class Frm_RC
             Case DatabaseName.MySQL
                 myCmd = New MySqlCommand
         End Select
+        Dim SQLString As String
         SQLString = "Select   *  From View_RC Where  Docno=" & ParamMarker("Docno") & " "
         SQLString = SQLString & " Order by Docno"
         ' The array has room for 1001 job numbers, indices 0 to 1000.

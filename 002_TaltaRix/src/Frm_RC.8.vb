@@ -11,8 +11,6 @@ Imports DevExpress.XtraGrid.Columns
 Partial Public Class Frm_RC
     Inherits System.Windows.Forms.Form
 
-    Dim mCandelete, mCanprint, mCandesign As String
-    Dim mDeleteMsg As String
 
     Private Function DocnoParam() As String
         If myDatabasetype = 0 Then

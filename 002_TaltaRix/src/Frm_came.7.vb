@@ -32,13 +32,13 @@ Partial Public Class Frm_came
 
             '---------------- เปิด Connection -------------------
             Select Case myDatabasetype
-                Case myDatabasetype.Microsoft_Access
+                Case DatabaseType.Microsoft_Access
                     myConn = New OleDbConnection
                     myCmd = New OleDbCommand
-                Case myDatabasetype.SQL2005
+                Case DatabaseType.Microsoft_SQL_Server
                     myConn = New SqlConnection
                     myCmd = New SqlCommand
-                Case myDatabasetype.MySQL5
+                Case DatabaseType.MySql
                     myConn = New MySqlConnection
                     myCmd = New MySqlCommand
             End Select
@@ -138,13 +138,13 @@ Partial Public Class Frm_came
     Private Sub CalculateCost()
         mChkLoop = False
         Select Case myDatabasetype
-            Case myDatabasetype.Microsoft_Access
+            Case DatabaseType.Microsoft_Access
                 myConn = New OleDbConnection
                 myCmd = New OleDbCommand
-            Case myDatabasetype.SQL2005
+            Case DatabaseType.Microsoft_SQL_Server
                 myConn = New SqlConnection
                 myCmd = New SqlCommand
-            Case myDatabasetype.MySQL5
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select

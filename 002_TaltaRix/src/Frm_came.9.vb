@@ -59,7 +59,7 @@ Partial Public Class Frm_came
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
 
-                myDbType = New SqlClient.SqlDbType
+                myDbType = New SqlDbType
             Case 2
                 myConn = New MySql.Data.MySqlClient.MySqlConnection
                 myCmd = New MySql.Data.MySqlClient.MySqlCommand

@@ -10,17 +10,17 @@ Partial Public Class Frm_main
     Private Sub SetLanguage()
         If myLanguage = "TH" Then
             myReportPath = Application.StartupPath + "\ReportsTH"
-            ' Image.FromFile throws if the icon file is missing, and ReadLanguageFile is then
+            ' File.OpenRead throws if the icon file is missing, and ReadLanguageFile is then
             ' skipped.
-            ControlBtnLang.Image = Image.FromFile(Application.StartupPath + "\Language\th.png")
+            ControlBtnLang.Image = Image.FromStream(File.OpenRead(Application.StartupPath + "\Language\th.png"))
         End If
         If myLanguage = "EN" Then
             myReportPath = Application.StartupPath + "\ReportsEN"
-            ControlBtnLang.Image = Image.FromFile(Application.StartupPath + "\Language\us.png")
+            ControlBtnLang.Image = Image.FromStream(File.OpenRead(Application.StartupPath + "\Language\us.png"))
         End If
         If myLanguage = "OT" Then
             myReportPath = Application.StartupPath + "\ReportsOT"
-            ControlBtnLang.Image = Image.FromFile(Application.StartupPath + "\Language\ot.png")
+            ControlBtnLang.Image = Image.FromStream(File.OpenRead(Application.StartupPath + "\Language\ot.png"))
         End If
         ReadLanguageFile()
     End Sub

@@ -34,7 +34,7 @@ Partial Public Class Frm_open
         Return "@" & mName
     End Function
 
-    Private Sub AddSeekParameter(ByVal mName As String, ByVal mValue As String)
+    Private Sub AddSeekParam(ByVal mName As String, ByVal mValue As String)
         Dim mParam As Object = myCmd.CreateParameter()
         mParam.ParameterName = "@" & mName
         mParam.Value = mValue
@@ -94,7 +94,7 @@ Partial Public Class Frm_open
                 .Connection = myConn
                 .Parameters.Clear()
             End With
-            AddSeekParameter("Arcode", TxtArcode.Text)
+            AddSeekParam("Arcode", TxtArcode.Text)
             mySqldr = myCmd.ExecuteReader
 
             ' The tier defaults to "A" when no customer matches TxtArcode. A null Arpricetype
@@ -116,11 +116,11 @@ Partial Public Class Frm_open
             End With
             ' These parameters must stay in the same order as the placeholders in the SQL. OleDb
             ' binds "?" by position and ignores the names.
-            AddSeekParameter("Stcode", SeekCode)
-            AddSeekParameter("Locationcode", mLocationCode)
-            AddSeekParameter("StLayer", mLayer)
-            AddSeekParameter("StBox", mBox)
-            AddSeekParameter("StChannel", mChannel)
+            AddSeekParam("Stcode", SeekCode)
+            AddSeekParam("Locationcode", mLocationCode)
+            AddSeekParam("StLayer", mLayer)
+            AddSeekParam("StBox", mBox)
+            AddSeekParam("StChannel", mChannel)
             mySqldr = myCmd.ExecuteReader
             mySqldr.Read()
 

@@ -3,14 +3,6 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Frm_opentool
     Inherits System.Windows.Forms.Form
 
-    Private Sub AddParam(ByVal name As String, ByVal value As Object)
-        ' CreateParameter builds a parameter for whichever provider myCmd was created as.
-        Dim p = myCmd.CreateParameter()
-        p.ParameterName = name
-        p.Value = value
-        myCmd.Parameters.Add(p)
-    End Sub
-
     Private Sub RecallStock()
         Dim xsql As String
         xsql = "Select   *  From View_opentool Where  Docno=@Docno"

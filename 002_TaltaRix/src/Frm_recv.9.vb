@@ -46,7 +46,7 @@ Partial Public Class Frm_recv
             Case Is = 1
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-                myDbType = New SqlClient.SqlDbType
+                myDbType = New SqlDbType
             Case Is = 2
                 myConn = New MySql.Data.MySqlClient.MySqlConnection
                 myCmd = New MySql.Data.MySqlClient.MySqlCommand

@@ -51,11 +51,49 @@ Partial Public Class Frm_repsale
     Friend WithEvents ComboLocationcode As System.Windows.Forms.ComboBox
     Friend WithEvents BtnRefresh As System.Windows.Forms.Button
     Friend WithEvents ImageList As System.Windows.Forms.ImageList
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+    Friend WithEvents GroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents RadioButton2 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton3 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton4 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton5 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton6 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton7 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton8 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton9 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton10 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton11 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton12 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton13 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton14 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton16 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton17 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton18 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton19 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton20 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton21 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton22 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton23 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton24 As System.Windows.Forms.RadioButton
+    Friend WithEvents RadioButton25 As System.Windows.Forms.RadioButton
+    Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripClear As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripExit As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
+    Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
 
     Dim mCanopen, mCanprint, mCandesign, mFormtext As String
     Dim mErrorMsg, mWarningMsg1, mWarningMsg2, mNotFoundMsg, mDupMsg As String
 
-    Private Sub Frm_repsale_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    Private Sub Frm_repsale_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = Keys.Enter Then
             ' Enter and Down both move to the next control, and Up moves back ("+" is Shift in
             ' SendKeys), giving keyboard-only field navigation.
@@ -92,7 +130,7 @@ Partial Public Class Frm_repsale
         Me.Close()
     End Sub
 
-    Private Sub Frm_repsale_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub Frm_repsale_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         If e.KeyChar = Chr(13) Then
             ' Marking Enter handled keeps the character from reaching the focused control after
             ' KeyDown has already moved focus.
@@ -101,7 +139,7 @@ Partial Public Class Frm_repsale
         End If
     End Sub
 
-    Private Sub Frm_repsale_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Frm_repsale_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' SetLanguage runs before CleckPermission so the translated error text is ready for its
         ' failure message, and the caption is stored only after translation.
         myModule.CreateLanguageFileNoGrid(Me, TabControl)
@@ -362,5 +400,161 @@ Partial Public Class Frm_repsale
 
     End Sub
 
+
+    ''' <summary>
+    ''' Each summary report shows only the filter that PrintData reads for it: a code range
+    ''' (TxtCode1/TxtCode2) or one of the type combos, all placed on the same spot.
+    ''' </summary>
+    Private Sub RadioButtonSummary_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton1.Click, RadioButton2.Click, RadioButton3.Click, RadioButton4.Click, RadioButton5.Click, RadioButton6.Click, RadioButton7.Click, RadioButton8.Click, RadioButton9.Click, RadioButton10.Click, RadioButton11.Click, RadioButton12.Click, RadioButton13.Click, RadioButton14.Click
+        Dim mCode As Boolean = RadioButton2.Checked Or RadioButton5.Checked Or RadioButton6.Checked Or RadioButton7.Checked Or RadioButton10.Checked Or RadioButton14.Checked
+        Label3.Visible = mCode : Label4.Visible = mCode
+        TxtCode1.Visible = mCode : TxtCode2.Visible = mCode
+        BtnSeek1.Visible = mCode : BtnSeek2.Visible = mCode
+        ' Codes are cleared on every switch, so a customer code is not reused as an item code.
+        TxtCode1.Text = "" : TxtCode2.Text = ""
+        Label5.Visible = RadioButton3.Checked : ComboTaxtype.Visible = RadioButton3.Checked
+        Label6.Visible = RadioButton4.Checked : ComboSaletype.Visible = RadioButton4.Checked
+        Label7.Visible = RadioButton8.Checked : ComboArpricetype.Visible = RadioButton8.Checked
+        Label8.Visible = RadioButton12.Checked : ComboSttype.Visible = RadioButton12.Checked
+        For Each mCombo As ComboBox In New ComboBox() {ComboTaxtype, ComboSaletype, ComboArpricetype, ComboSttype}
+            If mCombo.Visible And mCombo.SelectedIndex < 0 And mCombo.Items.Count > 0 Then mCombo.SelectedIndex = 0
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The same for the detail reports, with TxtCode3/TxtCode4, the second set of combos and the
+    ''' location list (with its refresh button).
+    ''' </summary>
+    Private Sub RadioButtonDetail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton15.Click, RadioButton16.Click, RadioButton17.Click, RadioButton18.Click, RadioButton19.Click, RadioButton20.Click, RadioButton21.Click, RadioButton22.Click, RadioButton23.Click, RadioButton24.Click, RadioButton25.Click
+        Dim mCode As Boolean = RadioButton16.Checked Or RadioButton19.Checked Or RadioButton20.Checked Or RadioButton21.Checked
+        Label16.Visible = mCode : Label15.Visible = mCode
+        TxtCode3.Visible = mCode : TxtCode4.Visible = mCode
+        BtnSeek3.Visible = mCode : BtnSeek4.Visible = mCode
+        TxtCode3.Text = "" : TxtCode4.Text = ""
+        Label12.Visible = RadioButton17.Checked : ComboTaxtype2.Visible = RadioButton17.Checked
+        Label11.Visible = RadioButton18.Checked : ComboSaletype2.Visible = RadioButton18.Checked
+        Label10.Visible = RadioButton22.Checked : ComboArpricetype2.Visible = RadioButton22.Checked
+        Label9.Visible = RadioButton23.Checked : Combosttype2.Visible = RadioButton23.Checked
+        Label17.Visible = RadioButton24.Checked Or RadioButton25.Checked
+        ComboLocationcode.Visible = Label17.Visible : BtnRefresh.Visible = Label17.Visible
+        For Each mCombo As ComboBox In New ComboBox() {ComboTaxtype2, ComboSaletype2, ComboArpricetype2, Combosttype2}
+            If mCombo.Visible And mCombo.SelectedIndex < 0 And mCombo.Items.Count > 0 Then mCombo.SelectedIndex = 0
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Opens the lookup for the kind of code the chosen report filters on, and puts the chosen
+    ''' code (myFormParameterStrA) into the box beside the button.
+    ''' </summary>
+    Private Sub BtnSeek_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeek1.Click, BtnSeek2.Click, BtnSeek3.Click, BtnSeek4.Click
+        Dim mText As TextBox
+        Dim mFrm As Form
+        If sender Is BtnSeek1 Then
+            mText = TxtCode1
+        ElseIf sender Is BtnSeek2 Then
+            mText = TxtCode2
+        ElseIf sender Is BtnSeek3 Then
+            mText = TxtCode3
+        Else
+            mText = TxtCode4
+        End If
+        If mText Is TxtCode1 Or mText Is TxtCode2 Then
+            If RadioButton2.Checked Or RadioButton10.Checked Then
+                mFrm = New Frm_seekarcode
+            ElseIf RadioButton5.Checked Then
+                mFrm = New Frm_seekstcode
+            ElseIf RadioButton6.Checked Then
+                mFrm = New Frm_seekpersoncode
+            ElseIf RadioButton7.Checked Then
+                mFrm = New Frm_seekusercode
+            Else
+                mFrm = New Frm_seeksale
+            End If
+        Else
+            If RadioButton16.Checked Then
+                mFrm = New Frm_seekarcode
+            ElseIf RadioButton19.Checked Then
+                mFrm = New Frm_seekstcode
+            ElseIf RadioButton20.Checked Then
+                mFrm = New Frm_seekpersoncode
+            Else
+                mFrm = New Frm_seekusercode
+            End If
+        End If
+        mFrm.Location = New Point(129, 101)
+        mFrm.ShowDialog(Me)
+        If Trim(myFormParameterStrA).Length > 0 Then
+            mText.Text = myFormParameterStrA
+        End If
+    End Sub
+
+    Private Sub BtnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRefresh.Click
+        Call SetLocationcode()
+    End Sub
+
+    ''' <summary>
+    ''' Fills ComboLocationcode with "code=description" items from Locationcode, after a first
+    ''' "all locations" item, and selects that first item.
+    ''' </summary>
+    Private Sub SetLocationcode()
+        Select Case myDatabasetype
+            Case 0
+                myConn = New OleDb.OleDbConnection
+                myCmd = New OleDb.OleDbCommand
+            Case 1
+                myConn = New SqlClient.SqlConnection
+                myCmd = New SqlClient.SqlCommand
+            Case 2
+                myConn = New MySqlConnection
+                myCmd = New MySqlCommand
+        End Select
+
+        Try
+            With myConn
+                If .State = ConnectionState.Open Then .Close()
+                .ConnectionString = myStrConn
+                .Open()
+            End With
+
+            With myCmd
+                .CommandType = CommandType.Text
+                .CommandText = "Select * From Locationcode Order by Locationcode"
+                .Connection = myConn
+                .Parameters.Clear()
+                mySqldr = .ExecuteReader
+            End With
+
+            ComboLocationcode.Items.Clear()
+            If myLanguage = "TH" Then
+                ComboLocationcode.Items.Add("ทั้งหมด")
+            Else
+                ComboLocationcode.Items.Add("ALL")
+            End If
+            Do While mySqldr.Read
+                ComboLocationcode.Items.Add(mySqldr.Item("Locationcode") & "=" & mySqldr.Item("Locationdes"))
+            Loop
+            mySqldr.Close()
+            ComboLocationcode.SelectedIndex = 0
+            myConn.Close()
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            myConn.Close()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' The location code of the selected ComboLocationcode item: the text before its first "=".
+    ''' The first item has no "=" and gives "".
+    ''' </summary>
+    Function GetLocationcode() As String
+        Dim a As String = ""
+        Dim I As Integer
+        For I = ComboLocationcode.Text.Length - 1 To 1 Step -1
+            If Mid(ComboLocationcode.Text, I, 1) = "=" Then
+                a = Mid(ComboLocationcode.Text, 1, I - 1)
+            End If
+        Next
+        GetLocationcode = a
+    End Function
 
 End Class

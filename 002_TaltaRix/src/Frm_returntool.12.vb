@@ -241,7 +241,7 @@ Partial Public Class Frm_returntool
         End Try
     End Sub
 
-    Private Sub RpSN_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+    Private Sub RpSN_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpSN.ButtonClick
         Dim myFrm_seektoolSN As New Frm_seektoolSN
 
         myFrm_seektoolSN.TxtToolcode.Text = GridView.GetFocusedRowCellValue("Toolcode")

@@ -159,7 +159,7 @@ Partial Public Class Frm_returntool
     End Try
   End Sub
 
-  Private Sub RpToolcode_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+  Private Sub RpToolcode_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpToolcode.ButtonClick
     Dim Frm As Frm_seektooldata = New Frm_seektooldata()
     Frm.Location = New Point(129, 101)
     Frm.ShowDialog(Me)
@@ -174,7 +174,7 @@ Partial Public Class Frm_returntool
 
   End Sub
 
-  Private Sub RpLocationmain_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+  Private Sub RpLocationmain_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpLocationmain.ButtonClick
     Dim Frm As Frm_seektoollocation = New Frm_seektoollocation
     Frm.TxtToolcode.Text = GridView.GetFocusedRowCellValue("Toolcode")
     Frm.TxtTooldes.Text = GridView.GetFocusedRowCellValue("Tooldes")
@@ -186,7 +186,7 @@ Partial Public Class Frm_returntool
     Call ShowLocationcode(myFormParameterStrA)
   End Sub
 
-  Private Sub RpToolcount_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs)
+  Private Sub RpToolcount_ButtonClick(sender As Object, e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpToolcount.ButtonClick
     Dim Frm As Frm_seektoolcount = New Frm_seektoolcount
     Frm.TxtToolcode.Text = GridView.GetFocusedRowCellValue("Toolcode")
     Frm.TxtTooldes.Text = GridView.GetFocusedRowCellValue("Tooldes")

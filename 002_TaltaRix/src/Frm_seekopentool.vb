@@ -207,7 +207,7 @@ Public Class Frm_seekopentool
             With myConn
                 ' ConnectionString can only be changed while the connection is closed.
                 If .State = ConnectionState.Open Then .Close()
-                .ConnectionString = myStrConn()
+                .ConnectionString = myStrConn
                 .Open()
             End With
             If myDatabasetype = 0 Then
@@ -281,7 +281,7 @@ Public Class Frm_seekopentool
         Try
             With myConn
                 If .State = ConnectionState.Open Then .Close()
-                .ConnectionString = myStrConn()
+                .ConnectionString = myStrConn
                 .Open()
             End With
             If myDatabasetype = 0 Then

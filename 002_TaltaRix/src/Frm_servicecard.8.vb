@@ -5,6 +5,7 @@ Partial Public Class Frm_servicecard
     Inherits System.Windows.Forms.Form
 
     Private Sub ShowArcode(ByVal SeekCode As String)
+        Dim sqlstring As String
         Select Case myDatabasetype
             Case 0
                 myCmd = New OleDbCommand
@@ -152,6 +153,7 @@ Partial Public Class Frm_servicecard
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
+        Dim sqlstring As String
         sqlstring = ""
         Try
 

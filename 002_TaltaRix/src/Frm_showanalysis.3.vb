@@ -9,27 +9,6 @@ Imports System.IO
 Partial Public Class Frm_showanalysis
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents TabControl As System.Windows.Forms.TabControl
-    Friend WithEvents ChartIncomeYear As DevExpress.XtraCharts.ChartControl
-    Friend WithEvents TxtIncomeyear As System.Windows.Forms.TextBox
-    Friend WithEvents LbTotalSaleyear As System.Windows.Forms.Label
-    Friend WithEvents ToolTip As System.Windows.Forms.ToolTip
-    Friend WithEvents ChartJob As DevExpress.XtraCharts.ChartControl
-    Friend WithEvents GridControlJob As DevExpress.XtraGrid.GridControl
-    Friend WithEvents GridViewJob As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents Currstatus As DevExpress.XtraGrid.Columns.GridColumn
-    Friend WithEvents TxtYearjob As System.Windows.Forms.TextBox
-    Friend WithEvents GridViewFinalday As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents Docno As DevExpress.XtraGrid.Columns.GridColumn
-    Friend WithEvents GridControlIncome As DevExpress.XtraGrid.GridControl
-    Friend WithEvents GridViewIncome As DevExpress.XtraGrid.Views.Grid.GridView
-    Friend WithEvents Months As DevExpress.XtraGrid.Columns.GridColumn
-    Friend WithEvents Income As DevExpress.XtraGrid.Columns.GridColumn
-    Friend WithEvents ComboWarrantytype As System.Windows.Forms.ComboBox
-    Friend WithEvents ComboBeginstatus As System.Windows.Forms.ComboBox
-    Friend WithEvents GridViewService As DevExpress.XtraGrid.Views.Grid.GridView
-
-    Dim mErrorMsg As String
 
     Private Sub SetLanguage()
         Dim mFile As String = Application.StartupPath & "\Language\" & Me.Name & ".ns"

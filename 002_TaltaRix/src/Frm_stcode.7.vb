@@ -18,13 +18,13 @@ Partial Public Class Frm_stcode
         End If
 
         Select Case myDatabasetype
-            Case DBtype.DBtypeOledb
+            Case DatabaseType.OLEDB
                 myConn = New OleDbConnection
                 myCmd = New OleDbCommand
-            Case DBtype.DBtypeSqlServer
+            Case DatabaseType.SqlServer
                 myConn = New SqlConnection
                 myCmd = New SqlCommand
-            Case DBtype.DBtypeMySQL
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
@@ -33,7 +33,7 @@ Partial Public Class Frm_stcode
         ' OleDb binds parameters by position and uses "?" in the SQL, while SqlClient and MySQL
         ' bind by the "@SeekCode" name. Each query below has exactly one placeholder, so the same
         ' name serves them all.
-        Dim myParam As String = If(myDatabasetype = DBtype.DBtypeOledb, "?", "@SeekCode")
+        Dim myParam As String = If(myDatabasetype = DatabaseType.OLEDB, "?", "@SeekCode")
 
         Try
 
@@ -184,13 +184,13 @@ Partial Public Class Frm_stcode
 
                 mySQL = "Select * From Stcodecount Where Stcode=" & myParam & " Order By Stitem"
                 Select Case myDatabasetype
-                    Case DBtype.DBtypeOledb
+                    Case DatabaseType.OLEDB
                         myAdapter = New OleDb.OleDbDataAdapter
                         myAdapter.SelectCommand = New OleDb.OleDbCommand(mySQL, myConn)
-                    Case DBtype.DBtypeSqlServer
+                    Case DatabaseType.SqlServer
                         myAdapter = New SqlClient.SqlDataAdapter
                         myAdapter.SelectCommand = New SqlClient.SqlCommand(mySQL, myConn)
-                    Case DBtype.DBtypeMySQL
+                    Case DatabaseType.MySql
                         myAdapter = New MySqlDataAdapter
                         myAdapter.SelectCommand = New MySqlCommand(mySQL, myConn)
                 End Select
@@ -206,13 +206,13 @@ Partial Public Class Frm_stcode
 
                 mySQL = "Select * From Stcodelocation Where Stcode=" & myParam & " Order By Locationcode"
                 Select Case myDatabasetype
-                    Case DBtype.DBtypeOledb
+                    Case DatabaseType.OLEDB
                         myAdapter = New OleDb.OleDbDataAdapter
                         myAdapter.SelectCommand = New OleDb.OleDbCommand(mySQL, myConn)
-                    Case DBtype.DBtypeSqlServer
+                    Case DatabaseType.SqlServer
                         myAdapter = New SqlClient.SqlDataAdapter
                         myAdapter.SelectCommand = New SqlClient.SqlCommand(mySQL, myConn)
-                    Case DBtype.DBtypeMySQL
+                    Case DatabaseType.MySql
                         myAdapter = New MySqlDataAdapter
                         myAdapter.SelectCommand = New MySqlCommand(mySQL, myConn)
                 End Select
@@ -225,13 +225,13 @@ Partial Public Class Frm_stcode
 
                 mySQL = "Select * From StcodeSN Where Stcode=" & myParam & " Order By Locationcode,SN"
                 Select Case myDatabasetype
-                    Case DBtype.DBtypeOledb
+                    Case DatabaseType.OLEDB
                         myAdapter = New OleDb.OleDbDataAdapter
                         myAdapter.SelectCommand = New OleDb.OleDbCommand(mySQL, myConn)
-                    Case DBtype.DBtypeSqlServer
+                    Case DatabaseType.SqlServer
                         myAdapter = New SqlClient.SqlDataAdapter
                         myAdapter.SelectCommand = New SqlClient.SqlCommand(mySQL, myConn)
-                    Case DBtype.DBtypeMySQL
+                    Case DatabaseType.MySql
                         myAdapter = New MySqlDataAdapter
                         myAdapter.SelectCommand = New MySqlCommand(mySQL, myConn)
                 End Select
