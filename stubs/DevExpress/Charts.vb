@@ -64,7 +64,6 @@ Namespace DevExpress.XtraCharts
         End Sub
     End Class
 
-    ''' <summary>Names the argument whose text is AxisValueSerializable on the X axis.</summary>
     Public Class CustomAxisLabel
         Public Property Name As String = ""
         Public Property AxisValueSerializable As String = ""
@@ -167,7 +166,6 @@ Namespace DevExpress.XtraCharts
         Public Property ValueScaleType As ScaleType = ScaleType.Numerical
         Public Property SeriesPointsSorting As SortingMode
         Public Property ShowInLegend As Boolean = True
-        ''' <summary>A LineSeriesView draws the points as a line; otherwise they are bars.</summary>
         Public Property View As Object
 
         Friend Sub Changed()

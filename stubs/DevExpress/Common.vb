@@ -35,7 +35,6 @@ Namespace DevExpress.Utils
         None
     End Enum
 
-    ''' <summary>A key combination, such as the F12 that opens an editor's popup.</summary>
     Public Class KeyShortcut
         Public Sub New(ByVal key As Keys)
             Me.Key = key
@@ -47,7 +46,6 @@ Namespace DevExpress.Utils
         Public Property FormatString As String = ""
         Public Property FormatType As FormatType = FormatType.None
 
-        ''' <summary>The value as text in FormatString ("n2" or "{0:n2}"); plain text without one.</summary>
         Public Function GetDisplayText(ByVal value As Object) As String
             If value Is Nothing OrElse IsDBNull(value) Then Return ""
             If FormatString = "" OrElse FormatType = FormatType.None Then Return value.ToString()
@@ -91,7 +89,6 @@ Namespace DevExpress.LookAndFeel
         Public Property UseWindowsXPTheme As Boolean
     End Class
 
-    ''' <summary>The application-wide look-and-feel setting; a stored value only.</summary>
     Public Class DefaultLookAndFeel
         Inherits Component
     End Class

@@ -6,8 +6,6 @@ Imports DevExpress.XtraEditors.Repository
 
 Namespace DevExpress.XtraEditors
 
-    ''' <summary>A date editor. EditValue is Nothing (shown blank) or a Date; DateTime reads
-    ''' Date.MinValue when empty; Text is the short date, or "" when empty.</summary>
     Public Class DateEdit
         Inherits DateTimePicker
         Implements ISupportInitialize
@@ -84,8 +82,6 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
-    ''' <summary>A number editor. Value is the Decimal typed or set; the text shows it in
-    ''' Properties.DisplayFormat when the editor is not being typed in.</summary>
     Public Class CalcEdit
         Inherits TextBox
 

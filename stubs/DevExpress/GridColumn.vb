@@ -1,5 +1,6 @@
-' Stand-in for the DevExpress XtraGrid columns and column summaries: a column binds a field of
-' the grid's DataTable, and a Sum summary adds that field up over the view's rows.
+' Stand-in for the DevExpress XtraGrid columns and summaries: a column shows the DataTable field
+' FieldName and is visible when VisibleIndex >= 0; a Sum summary's SummaryValue is the Decimal
+' total of its field over the view's rows.
 Imports DevExpress.Data
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors.Repository
@@ -19,8 +20,6 @@ Namespace DevExpress.XtraGrid
         Public Property DisplayFormat As String = ""
         Friend Column As GridColumn
 
-        ''' <summary>For a Sum: the total of the field over the view's rows (Decimal; empty and
-        ''' non-numeric cells count as nothing).</summary>
         Public ReadOnly Property SummaryValue As Object
             Get
                 If SummaryType <> SummaryItemType.Sum Then Return Nothing
@@ -77,7 +76,6 @@ Namespace DevExpress.XtraGrid.Columns
     End Class
 
     Public Class OptionsColumn
-        ''' <summary>False: the user cannot change the cell (code still writes it).</summary>
         Public Property AllowEdit As Boolean = True
         Public Property AllowFocus As Boolean = True
         Public Property AllowSort As DefaultBoolean = DefaultBoolean.Default
@@ -90,8 +88,6 @@ Namespace DevExpress.XtraGrid.Columns
         Public Property AllowFilter As Boolean = True
     End Class
 
-    ''' <summary>A grid column: FieldName names the DataTable column it shows. It is visible when
-    ''' VisibleIndex is 0 or more; visible columns are shown in VisibleIndex order.</summary>
     Public Class GridColumn
         Friend View As ColumnView
         Private mCaption As String = ""
@@ -144,7 +140,6 @@ Namespace DevExpress.XtraGrid.Columns
             End Set
         End Property
 
-        ''' <summary>The Name of the attached repository item, or "".</summary>
         Public ReadOnly Property ColumnEditName As String
             Get
                 Return If(mColumnEdit Is Nothing, "", mColumnEdit.Name)
@@ -181,7 +176,6 @@ Namespace DevExpress.XtraGrid.Columns
             End Set
         End Property
 
-        ''' <summary>The column's total: the first item in Summary.</summary>
         Public ReadOnly Property SummaryItem As DevExpress.XtraGrid.GridColumnSummaryItem
             Get
                 If Summary.Count > 0 AndAlso TypeOf Summary(0) Is DevExpress.XtraGrid.GridColumnSummaryItem Then Return DirectCast(Summary(0), DevExpress.XtraGrid.GridColumnSummaryItem)
@@ -193,7 +187,6 @@ Namespace DevExpress.XtraGrid.Columns
             End Get
         End Property
 
-        ''' <summary>Setting a new (empty) filter info clears the view's filter.</summary>
         Public WriteOnly Property FilterInfo As ColumnFilterInfo
             Set(ByVal value As ColumnFilterInfo)
                 If View IsNot Nothing Then View.ActiveFilterString = ""
@@ -226,7 +219,6 @@ Namespace DevExpress.XtraGrid.Columns
             End Get
         End Property
 
-        ''' <summary>The column with this FieldName (or, failing that, this Name), or Nothing.</summary>
         Default Public ReadOnly Property Item(ByVal fieldName As String) As GridColumn
             Get
                 Dim c = ColumnByFieldName(fieldName)
@@ -268,7 +260,6 @@ Namespace DevExpress.XtraGrid.Columns
         End Function
     End Class
 
-    ''' <summary>The visible columns in display order.</summary>
     Public Class GridColumnReadOnlyCollection
         Implements IEnumerable(Of GridColumn)
         Private ReadOnly mList As List(Of GridColumn)

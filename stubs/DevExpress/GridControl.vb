@@ -32,9 +32,7 @@ Namespace DevExpress.XtraGrid
     Public Class GridControl
         Inherits DataGridView
 
-        ''' <summary>The handle of no row.</summary>
         Public Const InvalidRowHandle As Integer = Integer.MinValue
-        ''' <summary>The key that presses a button-edit cell's button.</summary>
         Friend Const ButtonShortcut As Keys = Keys.F12
         Friend Const ButtonWidth As Integer = 18
 
@@ -61,7 +59,6 @@ Namespace DevExpress.XtraGrid
         Public ReadOnly Property EmbeddedNavigator As New ControlNavigator
         Public ReadOnly Property LookAndFeel As New UserLookAndFeel
 
-        ''' <summary>The designer's list of views: the same list as Views.</summary>
         Public ReadOnly Property ViewCollection As ViewRepositoryCollection
             Get
                 Return Views
@@ -80,7 +77,6 @@ Namespace DevExpress.XtraGrid
             End Set
         End Property
 
-        ''' <summary>The DataTable the main view shows.</summary>
         Public Shadows Property DataSource As Object
             Get
                 Return mDataSource
@@ -106,7 +102,6 @@ Namespace DevExpress.XtraGrid
 
         ' ---- showing the view -------------------------------------------------------------
 
-        ''' <summary>Shows the view's data again once the current message is done.</summary>
         Friend Sub RequestRefresh(ByVal layout As Boolean)
             If layout Then mLayoutDirty = True
             mDataDirty = True
@@ -201,7 +196,6 @@ Namespace DevExpress.XtraGrid
 
         ' ---- what the view asks of the grid -----------------------------------------------
 
-        ''' <summary>Posts the text being typed in a cell to the DataTable.</summary>
         Friend Sub CommitUserEdit()
             If mSyncing OrElse mCommitting OrElse Not IsCurrentCellInEditMode Then Return
             Dim editor = TryCast(EditingControl, IDataGridViewEditingControl)
@@ -297,7 +291,6 @@ Namespace DevExpress.XtraGrid
             End Try
         End Sub
 
-        ''' <summary>The button-edit item of the focused cell, when the user may press its button.</summary>
         Private Function CurrentButtonEdit() As RepositoryItemButtonEdit
             If CurrentCell Is Nothing OrElse CurrentCell.ReadOnly Then Return Nothing
             Dim gc = ColumnAt(CurrentCell.ColumnIndex)
@@ -411,9 +404,6 @@ Namespace DevExpress.XtraGrid
         End Sub
     End Class
 
-    ''' <summary>A grid cell that edits with its column's repository item: a combo offering the
-    ''' item's choices, or a text box with the item's character casing; a button-edit cell draws
-    ''' its button at the right.</summary>
     Friend Class GridCell
         Inherits DataGridViewTextBoxCell
 
@@ -428,8 +418,6 @@ Namespace DevExpress.XtraGrid
             End Get
         End Property
 
-        ''' <summary>Typed text to the field's type: numbers with group separators, dates in the
-        ''' current culture; an empty text is DBNull.</summary>
         Public Overrides Function ParseFormattedValue(ByVal formattedValue As Object, ByVal cellStyle As DataGridViewCellStyle, ByVal formattedValueTypeConverter As System.ComponentModel.TypeConverter, ByVal valueTypeConverter As System.ComponentModel.TypeConverter) As Object
             Dim s = TryCast(formattedValue, String)
             Dim t = If(OwningColumn Is Nothing, ValueType, OwningColumn.ValueType)
@@ -486,7 +474,6 @@ Namespace DevExpress.XtraGrid
         End Property
     End Class
 
-    ''' <summary>The in-cell editor of a combo column: free text, with the item's choices in the list.</summary>
     Friend Class GridComboEditor
         Inherits ComboBox
         Implements IDataGridViewEditingControl

@@ -1,6 +1,8 @@
 ' Stand-in for the DevExpress XtraGrid views: a view reads and writes the rows of the grid's
-' DataTable through row handles (0 .. RowCount-1 in display order) and keeps the focused row.
-' The GridControl that shows the view raises the view's key, mouse and focus events.
+' DataTable by row handle (0 .. RowCount-1 in display order) and keeps the focused row. An empty
+' cell of a text field reads as "" (code trims, compares and joins it), of another field as DBNull;
+' a handle with no row reads as Nothing. Code writes raise CellValueChanged. The GridControl that
+' shows the view raises its key, mouse and focus events.
 Imports System.ComponentModel
 Imports System.Linq
 Imports DevExpress.Utils
@@ -49,7 +51,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public Property Name As String = ""
 
-        ''' <summary>The grid that shows this view.</summary>
         Public Property GridControl As DevExpress.XtraGrid.GridControl
             Get
                 Return mGrid
@@ -60,7 +61,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Set
         End Property
 
-        ''' <summary>Columns or data changed: the grid shows the view anew.</summary>
         Friend Sub LayoutChanged()
             If Not InInit AndAlso mGrid IsNot Nothing AndAlso mGrid.MainView Is Me Then mGrid.RequestRefresh(True)
         End Sub
@@ -78,8 +78,6 @@ Namespace DevExpress.XtraGrid.Views.Base
         End Sub
     End Class
 
-    ''' <summary>Rows and columns of the grid's data source. An empty cell of a text field reads
-    ''' as "", of any other field as DBNull; a handle with no row reads as Nothing.</summary>
     Public MustInherit Class ColumnView
         Inherits BaseView
 
@@ -104,7 +102,6 @@ Namespace DevExpress.XtraGrid.Views.Base
 
         Public ReadOnly Property Columns As GridColumnCollection
 
-        ''' <summary>Visible columns in VisibleIndex order.</summary>
         Public ReadOnly Property VisibleColumns As GridColumnReadOnlyCollection
             Get
                 Dim list = Columns.Where(Function(c) c.Visible).ToList()
@@ -120,14 +117,14 @@ Namespace DevExpress.XtraGrid.Views.Base
             End Get
         End Property
 
-        ''' <summary>Binds the view to a DataTable (or DataView); the first row gets the focus.</summary>
         Friend Sub SetDataSource(ByVal source As Object)
-            If mData IsNot Nothing Then RemoveHandler mData.ListChanged, AddressOf OnListChanged
-            mTable = Nothing
+            If mData IsNot Nothing Then
+                RemoveHandler mData.ListChanged, AddressOf OnListChanged
+                mData.Dispose()
+            End If
             mData = Nothing
-            If TypeOf source Is DataView Then source = DirectCast(source, DataView).Table
-            If TypeOf source Is DataTable Then
-                mTable = DirectCast(source, DataTable)
+            mTable = TryCast(source, DataTable)
+            If mTable IsNot Nothing Then
                 mData = New DataView(mTable)
                 ApplyFilter()
                 AddHandler mData.ListChanged, AddressOf OnListChanged
@@ -205,7 +202,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return CellValue(r, mTable.Columns(fieldName))
         End Function
 
-        ''' <summary>An empty text field reads as "", so that code can trim, compare and join it.</summary>
         Private Shared Function CellValue(ByVal r As DataRow, ByVal dc As DataColumn) As Object
             Dim v = r(dc)
             If IsDBNull(v) AndAlso dc.DataType Is GetType(String) Then Return ""
@@ -220,14 +216,11 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return GetRowCellValue(mFocused, column)
         End Function
 
-        ''' <summary>The cell as the grid shows it: "" when empty, else the column's DisplayFormat.</summary>
         Public Function GetRowCellDisplayText(ByVal rowHandle As Integer, ByVal column As GridColumn) As String
             If column Is Nothing Then Return ""
             Return column.DisplayFormat.GetDisplayText(GetRowCellValue(rowHandle, column))
         End Function
 
-        ''' <summary>Writes the cell into the DataTable and raises CellValueChanged. An empty text
-        ''' or Nothing stores DBNull in a non-text field.</summary>
         Public Sub SetRowCellValue(ByVal rowHandle As Integer, ByVal column As GridColumn, ByVal value As Object)
             Dim r = GetDataRow(rowHandle)
             If r Is Nothing OrElse column Is Nothing OrElse Not mTable.Columns.Contains(column.FieldName) Then Return
@@ -242,7 +235,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             SetRowCellValue(mFocused, column, value)
         End Sub
 
-        ''' <summary>Adds an empty row to the DataTable and focuses it.</summary>
         Public Sub AddNewRow()
             If mTable Is Nothing Then Return
             If GridControl IsNot Nothing Then GridControl.CommitUserEdit()
@@ -256,7 +248,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             Next
         End Sub
 
-        ''' <summary>Deletes the row from the DataTable; the focus stays at that position.</summary>
         Public Sub DeleteRow(ByVal rowHandle As Integer)
             Dim r = GetDataRow(rowHandle)
             If r Is Nothing Then Return
@@ -266,8 +257,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             If wasFocused AndAlso mFocused = before Then RaiseEvent FocusedRowChanged(Me, New FocusedRowChangedEventArgs(before, mFocused))
         End Sub
 
-        ''' <summary>The handle of the first row from startRowHandle on whose display text in the
-        ''' column equals text, or GridControl.InvalidRowHandle.</summary>
         Public Function LocateByDisplayText(ByVal startRowHandle As Integer, ByVal column As GridColumn, Optional ByVal text As String = "") As Integer
             For i = Math.Max(0, startRowHandle) To RowCount - 1
                 If GetRowCellDisplayText(i, column) = text Then Return i
@@ -275,7 +264,6 @@ Namespace DevExpress.XtraGrid.Views.Base
             Return DevExpress.XtraGrid.GridControl.InvalidRowHandle
         End Function
 
-        ''' <summary>A filter such as "[Col] LIKE '%text%'" over the rows; "" shows all rows.</summary>
         Public Property ActiveFilterString As String
             Get
                 Return mFilter
@@ -369,7 +357,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
     End Class
 
     Public Class GridOptionsSelection
-        ''' <summary>True: the user can select several rows (GetSelectedRows).</summary>
         Public Property MultiSelect As Boolean
     End Class
 
@@ -380,7 +367,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Public Property ShowDetailButtons As Boolean = True
         Public Property ShowFilterPanelMode As DevExpress.XtraGrid.Views.Base.ShowFilterPanelMode
         Public Property ShowGroupPanel As Boolean = True
-        ''' <summary>Shows the row header column.</summary>
         Public Property ShowIndicator As Boolean = True
     End Class
 
@@ -428,7 +414,6 @@ Namespace DevExpress.XtraGrid.Views.Grid
             End Get
         End Property
 
-        ''' <summary>Handles of the rows the user selected, in row order.</summary>
         Public Function GetSelectedRows() As Integer()
             If GridControl IsNot Nothing AndAlso GridControl.MainView Is Me Then Return GridControl.SelectedRowHandles().ToArray()
             Return If(FocusedRowHandle >= 0, {FocusedRowHandle}, New Integer() {})

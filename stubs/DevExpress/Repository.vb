@@ -41,7 +41,6 @@ Namespace DevExpress.XtraEditors.Controls
 
     Public Delegate Sub ButtonPressedEventHandler(ByVal sender As Object, ByVal e As ButtonPressedEventArgs)
 
-    ''' <summary>The choices a combo editor offers.</summary>
     Public Class ComboBoxItemCollection
         Inherits System.Collections.ObjectModel.Collection(Of Object)
         Public Sub AddRange(ByVal items As Object())
@@ -69,7 +68,6 @@ End Namespace
 
 Namespace DevExpress.XtraEditors.Repository
 
-    ''' <summary>Editor settings shared by a grid column (ColumnEdit) or an editor (Properties).</summary>
     Public MustInherit Class RepositoryItem
         Inherits Component
         Implements ISupportInitialize
@@ -90,7 +88,6 @@ Namespace DevExpress.XtraEditors.Repository
 
     Public Class RepositoryItemTextEdit
         Inherits RepositoryItem
-        ''' <summary>Upper or Lower changes what the user types before it reaches the cell.</summary>
         Public Property CharacterCasing As CharacterCasing = CharacterCasing.Normal
         Public Property MaxLength As Integer
         Public ReadOnly Property DisplayFormat As New FormatInfo
@@ -98,7 +95,6 @@ Namespace DevExpress.XtraEditors.Repository
         Public ReadOnly Property Mask As New DevExpress.XtraEditors.Mask.MaskProperties
     End Class
 
-    ''' <summary>A text editor with buttons; pressing a button raises ButtonClick.</summary>
     Public Class RepositoryItemButtonEdit
         Inherits RepositoryItemTextEdit
         Public Event ButtonClick As DevExpress.XtraEditors.Controls.ButtonPressedEventHandler
