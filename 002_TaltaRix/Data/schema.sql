@@ -333,7 +333,6 @@ CREATE TABLE IF NOT EXISTS Channel (
 CREATE TABLE IF NOT EXISTS Company (
   Companyname          VARCHAR(150) DEFAULT '',
   CompanySname         VARCHAR(150) DEFAULT '',
-  Companyshortname     VARCHAR(150) DEFAULT '',
   CompanyBranchcode    VARCHAR(50) DEFAULT '',
   Companyaddr1         VARCHAR(150) DEFAULT '',
   Companyaddr2         VARCHAR(150) DEFAULT '',

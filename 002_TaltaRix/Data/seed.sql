@@ -12,12 +12,12 @@ FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Personcode);
 -- The one company row. Frm_login.SetCompany reads every column into the globals (a NULL would
 -- stop the login): running document numbers on with 5 digits (Runningdoc/Runningdigit),
 -- VAT 7 %, tax setting 1, bill layout 1, program log kept 15 days, job process off.
-INSERT INTO Company (Companyname, CompanySname, Companyshortname, CompanyBranchcode, Companyaddr1,
+INSERT INTO Company (Companyname, CompanySname, CompanyBranchcode, Companyaddr1,
   Companyaddr2, Companytel, Companyfax, Companytax, Companyreg, Companymail, Companyweb, Taxrate,
   Runningdoc, Runningdigit, ClearText, Settax, Datebegin, Printbilltype, Printservicebilltype,
   Setbarcode, Cashdrawer, Comportno, Seekauto, Logclear, Jobprocess, Billtaxfile, Billtmpfile,
   Servicetaxfile, Servicetmpfile)
-SELECT 'บริษัท ของท่าน จำกัด', 'บริษัทของท่าน', 'บริษัทของท่าน', '00000', '', '', '', '', '', '', '', '', 7,
+SELECT 'บริษัท ของท่าน จำกัด', 'บริษัทของท่าน', '00000', '', '', '', '', '', '', '', '', 7,
   'Y', '5', 'Y', '1', '2024-01-01', '1', '1', 'N', 'N', 'COM1', 'Y', 15, 'N', '', '', '', ''
 FROM DUAL WHERE NOT EXISTS (SELECT 1 FROM Company);
 

@@ -470,7 +470,7 @@ Public Class Frm_readcpuid
                     TxtCompanyname.Text = ""
                 End Try
                 Try
-                    TxtCompanyshortname.Text = mySqldr.Item("Companyshortname")
+                    TxtCompanyshortname.Text = mySqldr.Item("CompanySname")
                 Catch
                     TxtCompanyshortname.Text = ""
                 End Try
