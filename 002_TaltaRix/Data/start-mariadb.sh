@@ -25,7 +25,7 @@ if ! mariadb-admin --socket="$sock" -uroot ping >/dev/null 2>&1; then
   fi
   nohup mariadbd --user=root --datadir="$dir" --socket="$sock" --port=3306 \
     --bind-address=127.0.0.1 --lower-case-table-names=1 --pid-file="$dir/mariadbd.pid" \
-    --character-set-server=utf8mb4 --collation-server=utf8mb4_general_ci \
+    --character-set-server=utf8mb4 --collation-server=utf8mb4_general_ci --max-connections=2000 \
     --log-error="$dir/error.log" >/dev/null 2>&1 &
   pid=$!
   for _ in $(seq 60); do
