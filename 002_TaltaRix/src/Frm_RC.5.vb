@@ -21,7 +21,6 @@ Partial Public Class Frm_RC
     Private Sub AddData()
         Dim mySql As String = ""
         Dim mydr As OleDb.OleDbDataReader
-        Dim mytr As OleDb.OleDbTransaction
         Dim mydrsqlclient As SqlClient.SqlDataReader
         Dim mytrsqlclient As SqlClient.SqlTransaction
         Dim mydrmysql As MySql.Data.MySqlClient.MySqlDataReader

@@ -6,8 +6,11 @@ Imports MySql.Data.MySqlClient
 Public Class Frm_barcodejob
     Private mErrorMsg As String = "ไม่สามารถจัดการข้อมูล เนื่องจาก "
     Private Sub Frm_barcodejob_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' The language file's captions must not replace the opener's values in the hidden labels.
+        Dim mOpener As String = LabelChkFrm.Text, mPerson As String = LabelChkPerson.Text
         CreateLanguageFileNoGrid(Me, TabControl)
         Call SetLanguage()
+        LabelChkFrm.Text = mOpener : LabelChkPerson.Text = mPerson
         TxtJobno.Text = ""
         TxtJobno.Focus()
     End Sub

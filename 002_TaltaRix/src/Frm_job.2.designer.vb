@@ -531,7 +531,7 @@ Partial Class Frm_job
         'Docrefno
         '
         Me.Docrefno.Caption = "เลขที่อ้างอิง"
-        Me.Docrefno.FieldName = "Docref"
+        Me.Docrefno.FieldName = "Docrefno"
         Me.Docrefno.Name = "Docrefno"
         Me.Docrefno.OptionsColumn.AllowEdit = False
         Me.Docrefno.OptionsColumn.AllowFocus = False

@@ -18,8 +18,8 @@ Partial Public Class Frm_open
     ''' </summary>
     Private Sub ShowLocationfirst(ByVal SeekCode As String)
 
-        Dim Mydr As SqlDataReader
-        Dim Mycmd As New SqlCommand
+        Dim Mydr As Object
+        Dim Mycmd As Object = myConn.CreateCommand()
         Dim Sql, ItemCode As String
         Try
             If SeekCode.Length = 0 Then

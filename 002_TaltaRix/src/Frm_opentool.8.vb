@@ -5,7 +5,7 @@ Imports MySql.Data.MySqlClient
 Partial Public Class Frm_opentool
     Inherits System.Windows.Forms.Form
 
-    Private Function AddParam(ByVal cmd As System.Data.IDbCommand, ByVal value As Object) As String
+    Private Function AddParam(ByVal cmd As Object, ByVal value As Object) As String
         Dim p As System.Data.IDbDataParameter = cmd.CreateParameter()
         Dim name As String = "@p" & cmd.Parameters.Count
         p.ParameterName = name

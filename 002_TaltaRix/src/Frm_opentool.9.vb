@@ -115,11 +115,10 @@ Partial Public Class Frm_opentool
                     End If
 
 
-                    ' For serial-tracked tools, every serial row of this tool at the location
-                    ' is set to status 'Y', not only the serial on the line.
+                    ' For serial-tracked tools, the serial on the line is set back to status 'Y'.
                     If xToolsntype = "Y" Then
                         xsql = "Update ToolcodeSN Set SNStatus ='Y'  Where Toolcode=@Toolcode "
-                        xsql = xsql & " And Locationcode=@Locationcode"
+                        xsql = xsql & " And Locationcode=@Locationcode And SN=@SN"
                         myCmd.CommandType = CommandType.Text
                         myCmd.CommandText = xsql
                         myCmd.Connection = myConn
@@ -127,6 +126,7 @@ Partial Public Class Frm_opentool
                         myCmd.Parameters.Clear()
                         AddParam("@Toolcode", xitem & "")
                         AddParam("@Locationcode", xLocationmain & "")
+                        AddParam("@SN", xlocationquans & "")
                         myCmd.ExecuteNonQuery()
                     End If
 

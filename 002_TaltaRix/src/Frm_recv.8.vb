@@ -5,7 +5,6 @@ Partial Public Class Frm_recv
         Dim Myds As DataSet
         Dim MyStr As String
         Dim Mydr As OleDb.OleDbDataReader
-        Dim MysqlDr As SqlClient.SqlDataReader
         Dim MyMysqldr As MySql.Data.MySqlClient.MySqlDataReader
         Dim Ex As Exception
         Dim I As Integer
@@ -106,7 +105,7 @@ Partial Public Class Frm_recv
         ' left unchanged.
         If myFormParameterStrA.Length > 0 Then
             ShowStcount(myFormParameterStrA)
-            GridView.SetFocusedRowCellValue(GridView.Columns("Item"), myFormParameterStrA)
+            GridView.SetFocusedRowCellValue(GridView.Columns("Stitem"), myFormParameterStrA)
             mChkLoop = True
         End If
     End Sub
@@ -115,7 +114,6 @@ Partial Public Class Frm_recv
         Dim Myds As DataSet
         Dim MyStr, MyStcode, mCntR As String
         Dim Mydr As OleDb.OleDbDataReader
-        Dim MysqlDr As SqlClient.SqlDataReader
         Dim MyMysqldr As MySql.Data.MySqlClient.MySqlDataReader
         Dim Ex As Exception
         Dim I As Integer

@@ -361,6 +361,7 @@ Partial Class Frm_repapcode
         '
         Me.ComboAptype.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboAptype.FormattingEnabled = True
+        Me.ComboAptype.Items.AddRange(New Object() {"1 = บุคคลธรรมดา", "2 = องค์กรเอกชน", "3 = ราชการ", "4 = รัฐวิสาหกิจ", "5 = อื่นๆ"})
         Me.ComboAptype.Location = New System.Drawing.Point(575, 130)
         Me.ComboAptype.Name = "ComboAptype"
         Me.ComboAptype.Size = New System.Drawing.Size(154, 21)
@@ -498,6 +499,7 @@ Partial Class Frm_repapcode
         '
         Me.ComboAptype2.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.ComboAptype2.FormattingEnabled = True
+        Me.ComboAptype2.Items.AddRange(New Object() {"1 = บุคคลธรรมดา", "2 = องค์กรเอกชน", "3 = ราชการ", "4 = รัฐวิสาหกิจ", "5 = อื่นๆ"})
         Me.ComboAptype2.Location = New System.Drawing.Point(575, 130)
         Me.ComboAptype2.Name = "ComboAptype2"
         Me.ComboAptype2.Size = New System.Drawing.Size(154, 21)

@@ -38,8 +38,11 @@ Public Class Frm_seekopentool
     Private Sub Frm_seekopentool_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' SetLanguage clears ComboOpentype and ShowLangCombo refills it, so ClearText must run
         ' after it; ClearText sets SelectedIndex 0, which needs the list filled.
+        ' The language file's captions must not replace the caller's form name in LabelForm.
+        Dim mOpener As String = LabelForm.Text
         Call CreateLanguageFileWithGrid(Me, TabControl, GridControl)
         Call SetLanguage()
+        LabelForm.Text = mOpener
         Call ClearText()
         ' Cleared on load so a caller gets an empty document number unless a row is
         ' double-clicked.

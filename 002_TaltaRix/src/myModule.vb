@@ -1856,7 +1856,7 @@ Module myModule
                                 mTabs = mChkctl.Controls(mrDTabs)
                                 If TypeOf mTabs Is Label Then
                                     mlabels = CType(mTabs, Label)
-                                    w.WriteLine("LAB," & mlabels.Name & ",," & mlabels.Text & ",,")
+                                    w.WriteLine("LAB," & mlabels.Name & ",," & Replace(mlabels.Text, vbCrLf, "") & ",,")
                                 End If
                                 If TypeOf mTabs Is Button Then
                                     mbtns = CType(mTabs, Button)
@@ -1881,7 +1881,7 @@ Module myModule
                                     For rps = 0 To mGrBox.Controls.Count - 1
                                         ' An RBT line is written for every child of the group box,
                                         ' not just for radio buttons.
-                                        w.WriteLine("RBT," & mGrBox.Controls(rps).Name & "," & mGrBox.Name & "," & mGrBox.Controls(rps).Text & ",,")
+                                        w.WriteLine("RBT," & mGrBox.Controls(rps).Name & "," & mGrBox.Name & "," & Replace(mGrBox.Controls(rps).Text, vbCrLf, "") & ",,")
                                     Next rps
                                 End If
                                 If TypeOf mTabs Is CheckBox Then
@@ -1963,7 +1963,7 @@ Module myModule
                                 mTabs = mChkctl.Controls(mrDTabs)
                                 If TypeOf mTabs Is Label Then
                                     mlabels = CType(mTabs, Label)
-                                    w.WriteLine("LAB," & mlabels.Name & ",," & mlabels.Text & ",,")
+                                    w.WriteLine("LAB," & mlabels.Name & ",," & Replace(mlabels.Text, vbCrLf, "") & ",,")
                                 End If
                                 If TypeOf mTabs Is Button Then
                                     mbtns = CType(mTabs, Button)
@@ -1984,7 +1984,7 @@ Module myModule
                                     mGrBox = CType(mTabs, GroupBox)
                                     w.WriteLine("GRB," & mGrBox.Name & ",," & mGrBox.Text & ",,")
                                     For rps = 0 To mGrBox.Controls.Count - 1
-                                        w.WriteLine("RBT," & mGrBox.Controls(rps).Name & "," & mGrBox.Name & "," & mGrBox.Controls(rps).Text & ",,")
+                                        w.WriteLine("RBT," & mGrBox.Controls(rps).Name & "," & mGrBox.Name & "," & Replace(mGrBox.Controls(rps).Text, vbCrLf, "") & ",,")
                                     Next rps
                                 End If
                                 If TypeOf mTabs Is CheckBox Then

@@ -302,6 +302,9 @@ Public Module Harness
     ''' </summary>
     Public Function LoggedIn() As Frm_main
         Watch()
+        ' The program leaves pooled connections open (its shared myConn is replaced before it is
+        ' closed); a fresh pool for each test keeps one test's leftovers from starving the next.
+        MySqlConnection.ClearAllPools()
         If mStandard AndAlso IsLoggedIn() Then
             For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot mMain).ToList()
                 f.Close()

@@ -74,6 +74,12 @@ Public Class IssueFormsTests
         Assert.Equal("02-123-4567", myCompanyTel)
         Assert.Equal(10D, myTaxrate)
         Assert.Equal("3", myPrintbilltype)
+
+        ' The globals outlive the test: log in again on the seed company for the tests after it.
+        Harness.ResetDatabase()
+        Harness.OnDialog(Of Frm_login)(Sub(l) Harness.LogIn(l))
+        Harness.Click(main.BtnQLogin)
+        Harness.WaitFor(Function() myTaxrate = 7D, "the seed company at login")
     End Sub
 
     <Fact>

@@ -1,0 +1,671 @@
+' Master-data jobs J12-J31 (issue 9), each run as its user runs it: the main window's command
+' opens the form, the form's own buttons add, find (seek dialog), edit, print, design and delete,
+' and the test database shows what was written. Then the rules the jobs rest on: running codes
+' from Docno, stock taken from serial numbers, the per-form rights.
+Imports System.Reflection
+Imports DevExpress.XtraGrid.Views.Base
+Imports Xunit
+
+Public Class MasterDataTests
+
+    Private Const ErrorPrefix As String = "ไม่สามารถจัดการข้อมูล"
+
+#Region "Helpers"
+
+    ''' <summary>A control or tool-strip item of a form by its designer name.</summary>
+    Private Shared Function Part(ByVal owner As Object, ByVal name As String) As Object
+        Dim t = owner.GetType()
+        Do While t IsNot Nothing
+            Dim p = t.GetProperty(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
+            If p IsNot Nothing Then Return p.GetValue(owner)
+            Dim f = t.GetField(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
+            If f IsNot Nothing Then Return f.GetValue(owner)
+            t = t.BaseType
+        Loop
+        Throw New MissingMemberException(owner.GetType().Name, name)
+    End Function
+
+    ''' <summary>The main window's command, as the user clicks it; returns the form it opened.</summary>
+    Private Shared Function Open(Of T As Form)(ByVal command As String) As T
+        Dim main = Harness.LoggedIn()
+        Dim f = Harness.Click(Part(main, command))
+        Assert.IsAssignableFrom(Of T)(f)
+        Assert.True(f.MdiParent Is main)
+        Return DirectCast(f, T)
+    End Function
+
+    ''' <summary>Saves (or deletes) with the form's button, answering Yes to its question.</summary>
+    Private Shared Sub Confirm(ByVal f As Form, ByVal button As String)
+        Harness.Answer(DialogResult.Yes)
+        Harness.Click(Part(f, button))
+        Assert.DoesNotContain(Harness.Messages, Function(m) m.StartsWith(ErrorPrefix))
+    End Sub
+
+    ''' <summary>The user leaves a text box: its Leave handler runs.</summary>
+    Private Shared Sub Leave(ByVal c As Control)
+        GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>A function key pressed on the form (F2 save, F3 delete, F5 print, F6 design).</summary>
+    Private Shared Function Key(ByVal f As Form, ByVal k As Keys) As Form
+        Dim before = Application.OpenForms.Cast(Of Form)().ToList()
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {New KeyEventArgs(k)})
+        Application.DoEvents()
+        Return Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) Not before.Contains(x) AndAlso Not x.IsDisposed AndAlso x.GetType().Name <> "MessageBoxForm")
+    End Function
+
+    ''' <summary>Writes a grid cell as the user's edit does.</summary>
+    Private Shared Sub SetCell(ByVal view As ColumnView, ByVal rowHandle As Integer, ByVal field As String, ByVal value As Object)
+        view.SetRowCellValue(rowHandle, view.Columns(field), value)
+    End Sub
+
+    ''' <summary>Raises an event of a grid view or editor the way its control does.</summary>
+    Private Shared Sub Raise(ByVal source As Object, ByVal eventName As String, ByVal e As EventArgs)
+        Dim t = source.GetType()
+        Do While t IsNot Nothing
+            Dim f = t.GetField(eventName & "Event", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
+            If f IsNot Nothing Then
+                Dim d = TryCast(f.GetValue(source), [Delegate])
+                If d IsNot Nothing Then d.DynamicInvoke(source, e)
+                Return
+            End If
+            t = t.BaseType
+        Loop
+        Throw New MissingMemberException(source.GetType().Name, eventName)
+    End Sub
+
+    Private Shared mFound As Integer
+
+    ''' <summary>
+    ''' For the next lookup dialog: type text, search with its own button and double-click the
+    ''' single row found (the way a seek dialog hands back its choice).
+    ''' </summary>
+    Private Shared Sub Pick(ByVal text As String, Optional ByVal box As String = "TxtSeek", Optional ByVal search As String = "BtnSeek")
+        mFound = -1
+        Harness.OnDialog(Of Form)(
+            Sub(d)
+                Assert.StartsWith("Frm_seek", d.GetType().Name)
+                DirectCast(Part(d, box), TextBox).Text = text
+                Harness.Click(Part(d, search))
+                Dim view = DirectCast(Part(d, "GridView"), ColumnView)
+                mFound = view.RowCount
+                view.FocusedRowHandle = 0
+                Raise(view, "DoubleClick", EventArgs.Empty)
+            End Sub)
+    End Sub
+
+    ''' <summary>The form's seek button, then the lookup as in Pick.</summary>
+    Private Shared Sub Seek(ByVal f As Form, ByVal button As String, ByVal text As String)
+        Pick(text)
+        Harness.Click(Part(f, button))
+        Assert.Equal(1, mFound)
+    End Sub
+
+    ''' <summary>The button of a grid cell's editor, then the lookup as in Pick.</summary>
+    Private Shared Sub SeekInCell(ByVal editor As Object, ByVal text As String, Optional ByVal box As String = "TxtSeek", Optional ByVal search As String = "BtnSeek")
+        Pick(text, box, search)
+        Raise(editor, "ButtonClick", New DevExpress.XtraEditors.Controls.ButtonPressedEventArgs(New DevExpress.XtraEditors.Controls.EditorButton()))
+        Application.DoEvents()
+        Assert.Equal(1, mFound)
+    End Sub
+
+    ''' <summary>F5: the report window shows the form's variables and its tables; returns the first.</summary>
+    Private Shared Function Print(ByVal f As Form, ByVal report As String) As DataTable
+        Dim w = Key(f, Keys.F5)
+        Assert.NotNull(w)
+        Assert.Equal(report, w.Name)
+        Dim grids = w.Controls.Find("Variables", True).Concat(FindGrids(w)).Cast(Of DataGridView)().Distinct().ToList()
+        Dim vars = DirectCast(grids(0).DataSource, DataTable)
+        Assert.Contains(vars.Rows.Cast(Of DataRow)(), Function(r) CStr(r(0)) = "Companyname" AndAlso CStr(r(1)) = myCompanyName)
+        Dim first = DirectCast(grids(1).DataSource, DataTable)
+        w.Close()
+        Return first
+    End Function
+
+    Private Shared Function Pictures(ByVal c As Control) As IEnumerable(Of PictureBox)
+        Return c.Controls.OfType(Of PictureBox)().Concat(c.Controls.Cast(Of Control)().SelectMany(Function(x) Pictures(x)))
+    End Function
+
+    Private Shared Function FindGrids(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) If(TypeOf x Is DataGridView, {x}, FindGrids(x)))
+    End Function
+
+    ''' <summary>F6: the designer opens (modal) on the same report.</summary>
+    Private Shared Sub Design(ByVal f As Form, ByVal report As String)
+        Dim caption As String = Nothing
+        Harness.OnDialog(Of Form)(Sub(d)
+                                      caption = d.Text & "|" & d.Name
+                                      d.Close()
+                                  End Sub)
+        Key(f, Keys.F6)
+        Assert.NotNull(caption)
+        Assert.StartsWith("Report Designer", caption)
+        Assert.EndsWith("|" & report, caption)
+    End Sub
+
+    ''' <summary>Save with the required field empty: only the form's warning, nothing written.</summary>
+    Private Shared Sub SaveEmpty(ByVal f As Form, ByVal table As String)
+        Harness.Clear()
+        Harness.Click(Part(f, "ToolStripSave"))
+        Assert.Single(Harness.Messages)
+        Assert.Contains("โปรดตรวจสอบ", Harness.Messages(0))
+        Assert.Equal(0, Harness.Rows("Select * From " & table).Rows.Count)
+        Harness.Clear()
+    End Sub
+
+    Private Shared Function Cell(ByVal sql As String, ByVal ParamArray args As Object()) As Object
+        Dim t = Harness.Rows(sql, args)
+        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
+    End Function
+
+    Private Shared Sub Exec(ByVal sql As String, ByVal ParamArray args As Object())
+        Harness.Rows(sql, args)
+    End Sub
+
+    Private Shared Sub Fresh()
+        Harness.ResetDatabase()
+    End Sub
+
+#End Region
+
+#Region "Code lists: one code, descriptions, seek dialog (J12 J14 J16 J17 J21 J22 J23 J25 J26 J28 J29)"
+
+    ''' <summary>
+    ''' The code forms: table T has the code column T and the description columns fields; the form
+    ''' has TxtT and Txt+field, BtnSeek opens Frm_seekt; Rep_t.mrt lists the rows (rows printed: all,
+    ''' or only the code on screen for the fault codes).
+    ''' </summary>
+    <Theory>
+    <InlineData("J12", "mnuArgroupcode", "Argroupcode", "Argroupdes", 2)>
+    <InlineData("J14", "mnuApgroupcode", "Apgroupcode", "Apgroupdes", 2)>
+    <InlineData("J16", "mnuPdcode", "Pdcode", "Pddes", 2)>
+    <InlineData("J17", "mnuMachinelocationcode", "Machinelocationcode", "Machinelocationdes", 2)>
+    <InlineData("J21", "mnuBrandcode", "Brandcode", "Branddes", 2)>
+    <InlineData("J22", "mnuStgroupcode", "Stgroupcode", "Stgroupdes", 2)>
+    <InlineData("J23", "mnuLocationcode", "Locationcode", "Locationdes", 2)>
+    <InlineData("J25", "mnuCarcode", "Carcode", "Carbrand,Carclass,Carmodel,Carcolor,Carregno", 2)>
+    <InlineData("J26", "mnuErrorcode", "Errorcode", "Errdes1,Errdes2,Repairdes1,Repairdes5,Brandcode,Branddes,Pdcode,Pddes", 1)>
+    <InlineData("J28", "mnuSubstatuscode", "Substatuscode", "Substatusdes", 2)>
+    <InlineData("J29", "mnuCancelcode", "Cancelcode", "Canceldes1,Canceldes2", 2)>
+    Public Sub CodeListJob(ByVal job As String, ByVal command As String, ByVal table As String, ByVal fields As String, ByVal printed As Integer)
+        Fresh()
+        Dim f = Open(Of Form)(command)
+        Assert.Equal("Frm_" & table.ToLower(), f.Name)
+        Dim des = fields.Split(","c)
+        Dim box = Function(name As String) DirectCast(Part(f, "Txt" & name), TextBox)
+        SaveEmpty(f, table)
+
+        ' Two rows of the user's own input (the first description word is searched for later).
+        For Each row In {New With {.Code = "K1", .Word = "Alpha"}, New With {.Code = "K2", .Word = "Bravo"}}
+            box(table).Text = row.Code
+            For i = 0 To des.Length - 1
+                box(des(i)).Text = row.Word & " " & des(i) & " ทดสอบ"
+            Next
+            Confirm(f, "ToolStripSave")
+            Assert.Equal("", box(table).Text)
+        Next
+        Dim stored = Harness.Rows("Select * From " & table & " Order By " & table)
+        Assert.Equal({"K1", "K2"}, stored.Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(table))).ToArray())
+        For Each d In des
+            Assert.Equal("Bravo " & d & " ทดสอบ", CStr(stored.Rows(1)(d)))
+        Next
+
+        ' The same code again is refused.
+        box(table).Text = "K1"
+        Harness.Clear()
+        Harness.Answer(DialogResult.Yes)
+        Harness.Click(Part(f, "ToolStripSave"))
+        Assert.Equal(2, Harness.Messages.Count)
+        Assert.Contains("ซ้ำ", Harness.Messages(1))
+        Assert.Equal(2, Harness.Rows("Select * From " & table).Rows.Count)
+        Harness.Click(Part(f, "ToolStripClear"))
+
+        ' Found again through the lookup: the form shows the row in edit mode.
+        Seek(f, "BtnSeek", "Bravo")
+        Assert.Equal("K2", box(table).Text)
+        Assert.Equal("Bravo " & des(0) & " ทดสอบ", box(des(0)).Text)
+        Assert.Equal("E", ChkMode(f.Text))
+
+        Assert.Equal(printed, Print(f, "Rep_" & table.ToLower()).Rows.Count)
+        Design(f, "Rep_" & table.ToLower())
+
+        box(des(0)).Text = "Charlie แก้ไข"
+        If table = "Errorcode" Then
+            ' A fault code's brand and product group come from their lookups.
+            Exec("Insert Into Brandcode Values ('BR9','Brand nine')")
+            Exec("Insert Into Pdcode Values ('PD9','Printer')")
+            Seek(f, "BtnSeekBrandcode", "nine")
+            Seek(f, "BtnSeekPdcode", "Printer")
+            Assert.Equal("Brand nine", box("Branddes").Text)
+        End If
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("Charlie แก้ไข", Cell("Select " & des(0) & " From " & table & " Where " & table & "='K2'"))
+        If table = "Errorcode" Then Assert.Equal("BR9|PD9|Printer", Cell("Select Concat(Brandcode,'|',Pdcode,'|',Pddes) From Errorcode Where Errorcode='K2'"))
+        Assert.Equal("A", ChkMode(f.Text))
+
+        box(table).Text = "K1"
+        Confirm(f, "ToolStripDel")
+        Assert.Equal({"K2"}, Harness.Rows("Select * From " & table).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(table))).ToArray())
+        Assert.Equal("", box(table).Text)
+    End Sub
+
+#End Region
+
+#Region "Lists edited in a grid (J18 J19 J20 J27)"
+
+    ''' <summary>
+    ''' Layers, boxes, channels and repair positions: the whole table is one grid; the first save
+    ''' inserts the rows, a later one replaces the list, delete empties the table.
+    ''' </summary>
+    <Theory>
+    <InlineData("J18", "mnuLayer", "Layer")>
+    <InlineData("J19", "mnuBox", "Box")>
+    <InlineData("J20", "mnuChannel", "Channel")>
+    <InlineData("J27", "mnuRepairposition", "Repairposition")>
+    Public Sub GridListJob(ByVal job As String, ByVal command As String, ByVal table As String)
+        Fresh()
+        Dim f = Open(Of Form)(command)
+        Dim view = DirectCast(Part(f, "GridView"), ColumnView)
+        Dim list = Function() Harness.Rows("Select * From " & table & " Order By " & table).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray()
+
+        For Each value In {"A-1", "B-2"}
+            If view.RowCount = 0 OrElse CStr(view.GetRowCellValue(view.RowCount - 1, table) & "") <> "" Then Harness.Click(Part(f, "BtnAddItem"))
+            SetCell(view, view.RowCount - 1, table, value)
+        Next
+        Confirm(f, "ToolStripSave")
+        Assert.Equal({"A-1", "B-2"}, list())
+        Assert.Equal(2, view.RowCount)
+
+        Assert.Equal(2, Print(f, "Rep_" & table.ToLower()).Rows.Count)
+        Design(f, "Rep_" & table.ToLower())
+
+        ' The grid is the list: a changed and a removed row reach the table on the next save.
+        SetCell(view, 0, table, "A-9")
+        view.FocusedRowHandle = 1
+        Harness.Click(Part(f, "BtnRemoveItem"))
+        Harness.Click(Part(f, "BtnAddItem"))
+        SetCell(view, view.RowCount - 1, table, "C-3")
+        Confirm(f, "ToolStripSave")
+        Assert.Equal({"A-9", "C-3"}, list())
+
+        Confirm(f, "ToolStripDel")
+        Assert.Empty(list())
+    End Sub
+
+#End Region
+
+#Region "Customers and suppliers with phones and contacts (J13 J15)"
+
+    ''' <summary>
+    ''' A customer (supplier) with the running code, a group, a phone, a contact and a picture, and
+    ''' a second one with a typed code; found by name, printed, edited (address, phones), deleted
+    ''' with its phones and contacts.
+    ''' </summary>
+    <Theory>
+    <InlineData("J13", "mnuArcode", "Ar", "BtnAutorun", "BtnSeekcode", "BtnAddPhone")>
+    <InlineData("J15", "mnuApcode", "Ap", "BtnRundoc", "BtnSeek", "BtnAddItem")>
+    Public Sub PartnerJob(ByVal job As String, ByVal command As String, ByVal p As String, ByVal autorun As String, ByVal seekButton As String, ByVal addPhone As String)
+        Fresh()
+        Exec("Insert Into " & p & "groupcode Values ('G1','กลุ่มหนึ่ง')")
+        Dim f = Open(Of Form)(command)
+        Dim box = Function(name As String) DirectCast(Part(f, "Txt" & p & name), TextBox)
+        SaveEmpty(f, p & "code")
+
+        ' The first one takes the running code; it has a phone and a contact person.
+        Harness.Click(Part(f, autorun))
+        Assert.Equal(p.ToUpper() & "00001", box("code").Text)
+        box("name").Text = "สมชาย ใจดี"
+        box("addr1").Text = "1 ถนนสุขุมวิท"
+        DirectCast(Part(f, "Combo" & p & "type"), ComboBox).SelectedIndex = 1
+        Dim phones = DirectCast(Part(f, "GridView"), ColumnView)
+        SetCell(phones, 0, p & "phonetype", "1 = มือถือ")
+        SetCell(phones, 0, p & "phoneno", "0812345678")
+        Dim people = DirectCast(Part(f, "GridViewContact"), ColumnView)
+        SetCell(people, 0, p & "contactname", "มาลี")
+        SetCell(people, 0, p & "contacttel", "021234567")
+        ' A picture chosen in the file dialog is kept with the record.
+        Dim pic = IO.Path.Combine(IO.Path.GetTempPath(), "md-picture.png")
+        Using b As New Bitmap(8, 6)
+            b.Save(pic, Imaging.ImageFormat.Png)
+        End Using
+        Dim dialog = DirectCast(Part(f, "OpenFileDialog"), OpenFileDialog)
+        Harness.OnDialog(Of Form)(Sub(d)
+                                      dialog.FileName = pic
+                                      d.DialogResult = DialogResult.OK
+                                  End Sub)
+        Harness.Click(Part(f, "BtnOpenFile"))
+        Confirm(f, "ToolStripSave")
+
+        box("code").Text = "X-2"
+        box("name").Text = "Wichai Trading"
+        Confirm(f, "ToolStripSave")
+
+        Dim code1 = p.ToUpper() & "00001"
+        Dim one = Harness.Rows("Select * From " & p & "code Where " & p & "code=@p0", code1)
+        Assert.Equal(1, one.Rows.Count)
+        Assert.Equal("สมชาย ใจดี", one.Rows(0)(p & "name"))
+        Assert.Equal("2", one.Rows(0)(p & "type"))
+        Assert.Equal("G1", Trim(CStr(one.Rows(0)(p & "groupcode"))))
+        Assert.Equal(1, CInt(Cell("Select " & p & "docrun From Docno")))
+        Assert.Equal("0812345678", Cell("Select " & p & "phoneno From " & p & "phone Where " & p & "code=@p0 And " & p & "phonetype='1'", code1))
+        Assert.Equal("มาลี", Cell("Select " & p & "contactname From " & p & "contact Where " & p & "code=@p0", code1))
+        Assert.Equal(2, Harness.Rows("Select * From " & p & "code").Rows.Count)
+        Assert.Equal(IO.File.ReadAllBytes(pic), DirectCast(one.Rows(0)(p & "picture"), Byte()))
+
+        ' Found by name in the lookup, printed, edited.
+        Seek(f, seekButton, "Wichai")
+        Assert.Equal("X-2", box("code").Text)
+        Assert.Equal(1, Print(f, "Rep_" & p.ToLower() & "code").Rows.Count)
+        Design(f, "Rep_" & p.ToLower() & "code")
+        box("addr1").Text = "99 ถนนพระราม 4"
+        Harness.Click(Part(f, addPhone))
+        SetCell(phones, phones.RowCount - 1, p & "phoneno", "029999999")
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("99 ถนนพระราม 4", Cell("Select " & p & "addr1 From " & p & "code Where " & p & "code='X-2'"))
+        Assert.Equal("029999999", Cell("Select " & p & "phoneno From " & p & "phone Where " & p & "code='X-2'"))
+
+        Seek(f, seekButton, "สมชาย")
+        Assert.Equal(code1, box("code").Text)
+        Assert.Contains(Pictures(f), Function(x) x.Image IsNot Nothing AndAlso x.Image.Width = 8)
+        Confirm(f, "ToolStripDel")
+        Assert.Equal(0, Harness.Rows("Select * From " & p & "code Where " & p & "code=@p0", code1).Rows.Count)
+        Assert.Equal(0, Harness.Rows("Select * From " & p & "phone Where " & p & "code=@p0", code1).Rows.Count)
+        Assert.Equal(0, Harness.Rows("Select * From " & p & "contact Where " & p & "code=@p0", code1).Rows.Count)
+    End Sub
+
+#End Region
+
+#Region "Goods/parts and tools (J24 J31)"
+
+    ''' <summary>J24: an item with two units, stock in two places, found, printed, edited, deleted.</summary>
+    <Fact>
+    Public Sub J24_GoodsAndParts()
+        Fresh()
+        Exec("Insert Into Stgroupcode Values ('SG','อะไหล่')")
+        Exec("Insert Into Pdcode Values ('PD','โทรศัพท์')")
+        Exec("Insert Into Brandcode Values ('BR','Brand')")
+        Exec("Insert Into Locationcode Values ('W1','คลังหนึ่ง'),('W2','คลังสอง')")
+        Exec("Insert Into Layer Values ('L1')")
+        Exec("Insert Into Box Values ('BX1')")
+        Exec("Insert Into Channel Values ('CH1')")
+        Dim f = Open(Of Frm_stcode)("mnuStcode")
+        SaveEmpty(f, "Stcodemain")
+
+        Harness.Click(f.BtnAutorun)
+        Assert.Equal("ST00001", f.TxtStcode.Text)
+        f.TxtStdes.Text = "จอ LCD รุ่นทดสอบ"
+        f.TxtStcount.Text = "ชิ้น"
+        Leave(f.TxtStcount)
+        SetCell(f.GridView, 0, "PriceA", 150D)
+        Harness.Click(f.BtnAddItem)
+        Dim u = f.GridView.RowCount - 1
+        SetCell(f.GridView, u, "Usecount", "กล่อง")
+        SetCell(f.GridView, u, "Stcut", 10D)
+        SetCell(f.GridView, u, "PriceA", 1400D)
+        SetCell(f.GridViewLocation, 0, "Locationquan", 5D)
+        ' The second place is picked through the lookups of the grid's cells.
+        Harness.Click(f.BtnAddItemStcodelocation)
+        Dim l = f.GridViewLocation.RowCount - 1
+        Assert.Equal(l, f.GridViewLocation.FocusedRowHandle)
+        SeekInCell(f.RpLocationcode, "สอง")
+        SeekInCell(f.BtnLayer, "L", "TxtDes", "BtnSeekcode")
+        SeekInCell(f.BtnBox, "X", "TxtDes", "BtnSeekcode")
+        SeekInCell(f.BtnChannel, "H", "TxtDes", "BtnSeekcode")
+        SetCell(f.GridViewLocation, l, "Locationquan", 3D)
+        Confirm(f, "ToolStripSave")
+
+        Dim item = Harness.Rows("Select * From Stcodemain Where Stcode='ST00001'")
+        Assert.Equal(1, item.Rows.Count)
+        Assert.Equal("SG", Trim(CStr(item.Rows(0)("Stgroupcode"))))
+        Assert.Equal("W1", Trim(CStr(item.Rows(0)("Locationmain"))))
+        Assert.Equal(1, CInt(Cell("Select Stcoderun From Docno")))
+        Assert.Equal({"1 ชิ้น 1 150", "2 กล่อง 10 1400"},
+                     Harness.Rows("Select Stitem,Usecount,Stcut,PriceA From Stcodecount Where Stcode='ST00001' Order By Stitem").Rows.Cast(Of DataRow)().
+                         Select(Function(r) CInt(r(0)) & " " & CStr(r(1)) & " " & CDec(r(2)).ToString("0") & " " & CDec(r(3)).ToString("0")).ToArray())
+        Assert.Equal({"W1||||5", "W2|L1|BX1|CH1|3"},
+                     Harness.Rows("Select * From Stcodelocation Where Stcode='ST00001' Order By Locationcode").Rows.Cast(Of DataRow)().
+                         Select(Function(r) String.Join("|", Trim(CStr(r("Locationcode"))), r("StLayer"), r("StBox"), r("StChannel"), CDec(r("Locationquan")).ToString("0"))).ToArray())
+
+        f.TxtStcode.Text = "P-2"
+        f.TxtStdes.Text = "สายไฟ"
+        f.TxtStcount.Text = "เส้น"
+        Leave(f.TxtStcount)
+        Confirm(f, "ToolStripSave")
+        Assert.Equal(2, Harness.Rows("Select * From Stcodemain").Rows.Count)
+
+        Seek(f, "BtnSeekcode", "LCD")
+        Assert.Equal("ST00001", f.TxtStcode.Text)
+        Assert.Equal(2, f.GridView.RowCount)
+        Assert.Equal(1, Print(f, "Rep_stcode").Rows.Count)
+        Design(f, "Rep_stcode")
+        f.TxtStdes.Text = "จอ LCD แก้ไข"
+        SetCell(f.GridViewLocation, 0, "Locationquan", 7D)
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("จอ LCD แก้ไข", Cell("Select Stdes From Stcodemain Where Stcode='ST00001'"))
+        Assert.Equal(7D, CDec(Cell("Select Locationquan From Stcodelocation Where Stcode='ST00001' And Locationcode='W1'")))
+        Assert.Equal(2, CInt(Cell("Select Count(*) From Stcodecount Where Stcode='ST00001'")))
+
+        f.TxtStcode.Text = "ST00001"
+        Confirm(f, "ToolStripDel")
+        For Each t In {"Stcodemain", "Stcodecount", "Stcodelocation", "StcodeSN"}
+            Assert.Equal(0, CInt(Cell("Select Count(*) From " & t & " Where Stcode='ST00001'")))
+        Next
+    End Sub
+
+    ''' <summary>J31: a tool kept by serial number (its stock counts the serials in the store), found, printed, edited, deleted.</summary>
+    <Fact>
+    Public Sub J31_Tools()
+        Fresh()
+        Exec("Insert Into Brandcode Values ('BR','Brand')")
+        Exec("Insert Into Locationcode Values ('W1','คลังหนึ่ง')")
+        Dim f = Open(Of Frm_toolcode)("mnuToolcode")
+        SaveEmpty(f, "Toolcodemain")
+
+        Harness.Click(f.BtnAutorun)
+        Assert.Equal("TL00001", f.TxtToolcode.Text)
+        f.TxtTooldes.Text = "สว่านไฟฟ้า"
+        f.TxtToolcount.Text = "ตัว"
+        Leave(f.TxtToolcount)
+        f.ComboToolsntype.SelectedIndex = f.ComboToolsntype.FindStringExact("Y")
+        For Each sn In {"D-01", "D-02", "D-03"}
+            If f.GridViewSN.RowCount = 0 OrElse CStr(f.GridViewSN.GetRowCellValue(f.GridViewSN.RowCount - 1, "SN") & "") <> "" Then Harness.Click(f.BtnAdditemSN)
+            Dim h = f.GridViewSN.RowCount - 1
+            SetCell(f.GridViewSN, h, "Locationcode", "W1")
+            SetCell(f.GridViewSN, h, "SN", sn)
+            SetCell(f.GridViewSN, h, "SNstatus", If(sn = "D-03", "N", "Y"))
+        Next
+        Confirm(f, "ToolStripSave")
+        f.TxtToolcode.Text = "T-2"
+        f.TxtTooldes.Text = "ไขควง"
+        f.TxtToolcount.Text = "อัน"
+        Leave(f.TxtToolcount)
+        Confirm(f, "ToolStripSave")
+
+        Assert.Equal(2, Harness.Rows("Select * From Toolcodemain").Rows.Count)
+        Assert.Equal(1, CInt(Cell("Select Toolcoderun From Docno")))
+        Assert.Equal("ตัว", Cell("Select Usecount From Toolcodecount Where Toolcode='TL00001' And Toolitem='1'"))
+        Assert.Equal(3, CInt(Cell("Select Count(*) From ToolcodeSN Where Toolcode='TL00001'")))
+        Assert.Equal(2D, CDec(Cell("Select Locationquan From Toolcodelocation Where Toolcode='TL00001' And Locationcode='W1'")))
+        Assert.Equal(2D, CDec(Cell("Select Toolquan From Toolcodemain Where Toolcode='TL00001'")))
+
+        Seek(f, "BtnSeekcode", "สว่าน")
+        Assert.Equal("TL00001", f.TxtToolcode.Text)
+        Assert.Equal(1, Print(f, "Rep_toolcode").Rows.Count)
+        Design(f, "Rep_toolcode")
+        f.TxtTooldes.Text = "สว่านแก้ไข"
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("สว่านแก้ไข", Cell("Select Tooldes From Toolcodemain Where Toolcode='TL00001'"))
+
+        f.TxtToolcode.Text = "TL00001"
+        Confirm(f, "ToolStripDel")
+        For Each t In {"Toolcodemain", "Toolcodecount", "Toolcodelocation", "ToolcodeSN"}
+            Assert.Equal(0, CInt(Cell("Select Count(*) From " & t & " Where Toolcode='TL00001'")))
+        Next
+    End Sub
+
+#End Region
+
+#Region "Employees and program users (J30)"
+
+    <Fact>
+    Public Sub J30_EmployeesAndUsers()
+        Fresh()
+        Dim main = Harness.LoggedIn()
+        Dim f = DirectCast(Harness.Click(main.ToolsBtnPersoncode), Frm_personcode)
+        Harness.Clear()
+        Harness.Click(f.ToolStripSave)
+        Assert.Single(Harness.Messages)
+        Assert.Equal(1, Harness.Rows("Select * From Personcode").Rows.Count)
+
+        Harness.Click(f.BtnRundoc)
+        Dim code1 = Trim(myCompanyBranchcode) & "EM00001"
+        Assert.Equal(code1, f.TxtPersoncode.Text)
+        f.TxtPersonname.Text = "ช่างสมศักดิ์"
+        f.ComboPrguser.SelectedIndex = 0
+        f.TxtPasswords.Text = "pw1"
+        SetCell(f.GridView, 0, "Personphonetype", "1 = มือถือ")
+        SetCell(f.GridView, 0, "Personphoneno", "0899999999")
+        Confirm(f, "ToolStripSave")
+        f.TxtPersoncode.Text = "P-2"
+        f.TxtPersonname.Text = "Somsri"
+        f.ComboPrguser.SelectedIndex = 1
+        Confirm(f, "ToolStripSave")
+
+        Dim one = Harness.Rows("Select * From Personcode Where Personcode=@p0", code1)
+        Assert.Equal("ช่างสมศักดิ์", one.Rows(0)("Personname"))
+        Assert.Equal("Y", one.Rows(0)("Prguser"))
+        Assert.Equal("pw1", one.Rows(0)("Passwords"))
+        Assert.Equal("N", Cell("Select Prguser From Personcode Where Personcode='P-2'"))
+        Assert.Equal(1, CInt(Cell("Select Personcoderun From Docno")))
+        Assert.Equal("0899999999", Cell("Select Personphoneno From Personphone Where Personcode=@p0", code1))
+
+        Seek(f, "BtnSeek", "Somsri")
+        Assert.Equal("P-2", f.TxtPersoncode.Text)
+        Assert.Equal(1, Print(f, "Rep_personcode").Rows.Count)
+        Design(f, "Rep_personcode")
+        f.TxtPositions.Text = "ช่างซ่อม"
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("ช่างซ่อม", Cell("Select Positions From Personcode Where Personcode='P-2'"))
+
+        f.TxtPersoncode.Text = code1
+        Confirm(f, "ToolStripDel")
+        Assert.Equal(0, Harness.Rows("Select * From Personcode Where Personcode=@p0", code1).Rows.Count)
+        Assert.Equal(0, Harness.Rows("Select * From Personphone Where Personcode=@p0", code1).Rows.Count)
+    End Sub
+
+#End Region
+
+#Region "Rules the jobs rest on"
+
+    ''' <summary>Running numbers: the digit setting pads the number, a longer number stays whole.</summary>
+    <Fact>
+    Public Sub RunDigitPadsToTheCompanysSetting()
+        Dim saved = myRunDigit
+        Try
+            Dim cases = {("3", 7, "007"), ("3", 1234, "1234"), ("4", 42, "0042"), ("5", 999, "00999"),
+                         ("5", 100000, "100000"), ("6", 10000, "010000"), ("7", 1, "0000001")}
+            For Each c In cases
+                myRunDigit = c.Item1
+                Assert.Equal(c.Item3, RunDigit(c.Item2))
+            Next
+        Finally
+            myRunDigit = saved
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Each auto-run code continues from its own counter in Docno; the number is taken only with
+    ''' a saved record, and a counter set by Frm_docno is followed.
+    ''' </summary>
+    <Fact>
+    Public Sub AutoRunCodesFollowTheirOwnCounter()
+        Fresh()
+        Exec("Update Docno Set Ardocref='CU', Ardocrun=41, Stcoderun=7")
+        Dim f = Open(Of Frm_arcode)("mnuArcode")
+        Harness.Click(f.BtnAutorun)
+        Assert.Equal("CU00042", f.TxtArcode.Text)
+        ' Leaving without saving takes no number.
+        Harness.Click(f.ToolStripClear)
+        Harness.Click(f.BtnAutorun)
+        Assert.Equal("CU00042", f.TxtArcode.Text)
+        f.TxtArname.Text = "One"
+        Confirm(f, "ToolStripSave")
+        Harness.Click(f.BtnAutorun)
+        Assert.Equal("CU00043", f.TxtArcode.Text)
+        f.TxtArname.Text = "Two"
+        Confirm(f, "ToolStripSave")
+        Assert.Equal({"CU00042", "CU00043"}, Harness.Rows("Select Arcode From Arcode Order By Arcode").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+        Assert.Equal(43, CInt(Cell("Select Ardocrun From Docno")))
+        Assert.Equal(7, CInt(Cell("Select Stcoderun From Docno")))
+        Assert.Equal(2, CInt(Cell("Select Count(*) From Programlog Where Formname='Frm_arcode' And Eventdata='A'")))
+    End Sub
+
+    ''' <summary>
+    ''' An item kept by serial number: its stock per place is the count of serials still in stock
+    ''' (status Y) in that place, and its quantity their total.
+    ''' </summary>
+    <Fact>
+    Public Sub SerialNumbersMakeTheStockOfAnItem()
+        Fresh()
+        Exec("Insert Into Locationcode Values ('W1','คลังหนึ่ง'),('W2','คลังสอง')")
+        Dim f = Open(Of Frm_stcode)("mnuStcode")
+        f.TxtStcode.Text = "SN-ITEM"
+        f.TxtStdes.Text = "มือถือ"
+        f.TxtStcount.Text = "เครื่อง"
+        Leave(f.TxtStcount)
+        f.ComboSNtype.SelectedIndex = f.ComboSNtype.FindStringExact("Y")
+        Dim sn = f.GridViewSN
+        Dim rows = {("W1", "A1", "Y"), ("W1", "A2", "Y"), ("W2", "B1", "Y"), ("W2", "B2", "N")}
+        For i = 0 To rows.Length - 1
+            If i > 0 Then Harness.Click(f.BtnAdditemSN)
+            Dim h = sn.RowCount - 1
+            SetCell(sn, h, "Locationcode", rows(i).Item1)
+            SetCell(sn, h, "SN", rows(i).Item2)
+            SetCell(sn, h, "SNstatus", rows(i).Item3)
+        Next
+        Confirm(f, "ToolStripSave")
+        Assert.Equal(4, CInt(Cell("Select Count(*) From StcodeSN Where Stcode='SN-ITEM'")))
+        Assert.Equal({"W1 2", "W2 1"},
+                     Harness.Rows("Select Locationcode,Locationquan From Stcodelocation Where Stcode='SN-ITEM' Order By Locationcode").Rows.Cast(Of DataRow)().
+                         Select(Function(r) Trim(CStr(r(0))) & " " & CDec(r(1)).ToString("0")).ToArray())
+        Assert.Equal(3D, CDec(Cell("Select Stquan From Stcodemain Where Stcode='SN-ITEM'")))
+    End Sub
+
+    ''' <summary>
+    ''' The rights of a Permission row hold in the form: no add/edit keeps Save from writing, no
+    ''' delete keeps the row, no print/design leaves those buttons off; no open keeps the command
+    ''' from opening the form.
+    ''' </summary>
+    <Fact>
+    Public Sub PermissionRowLimitsTheForm()
+        Fresh()
+        Exec("Insert Into Brandcode Values ('B1','One')")
+        Exec("Insert Into Permission (Usercode,Formname,Canopen,Canadd,Canedit,Candelete,Canprint,Candesign) Values ('ADMIN','Frm_brandcode','Y','N','N','N','N','N')")
+        Dim f = Open(Of Frm_brandcode)("mnuBrandcode")
+        Harness.Clear()
+        Assert.False(f.ToolStripSave.Enabled)
+        Assert.False(f.ToolStripDel.Enabled)
+        Assert.False(f.ToolStripPrint.Enabled)
+        Assert.False(f.ToolStripDesign.Enabled)
+        ' The function keys reach the same routines as the disabled buttons.
+        f.TxtBrandcode.Text = "B2"
+        f.TxtBranddes.Text = "Two"
+        Key(f, Keys.F2)
+        f.TxtBrandcode.Text = "B1"
+        Key(f, Keys.F3)
+        Assert.Null(Key(f, Keys.F5))
+        Key(f, Keys.F6)
+        Assert.Equal({"B1"}, Harness.Rows("Select Brandcode From Brandcode").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+        Assert.Empty(Harness.Messages)
+        Assert.Empty(Harness.Opened)
+
+        f.Close()
+        Exec("Update Permission Set Canopen='N' Where Formname='Frm_brandcode'")
+        Dim main = Harness.LoggedIn()
+        Harness.Click(main.mnuBrandcode)
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(x) TypeOf x Is Frm_brandcode)
+    End Sub
+
+#End Region
+
+End Class

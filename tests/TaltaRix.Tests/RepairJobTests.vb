@@ -1,0 +1,723 @@
+' Repair-job flow J32-J40 (issue 10), each run as its user runs it: the main window's command
+' opens the form, the form's own buttons and keys save, find (seek dialog), edit, print (F5),
+' design (F6) and delete, and the test database shows what was written. The documents follow the
+' same jobs through their statuses (Jobhead.Currstatus from the newest Jobstatus row): intake BJ,
+' assignment EA, work PD, completion RC, call C1, quotation QT, bill DC; cancellation CL. Each
+' document is dated the next day at its own time, as its user types it, so the newest status
+' row is the one of the latest step. Then the rules the jobs rest on: running numbers from
+' Docno, stock cut by the parts of a job, money sums by pay and tax type.
+Imports System.Globalization
+Imports System.Reflection
+Imports System.Threading
+Imports DevExpress.XtraGrid.Views.Base
+Imports Xunit
+
+Public Class RepairJobTests
+
+    Private Const ErrorPrefix As String = "ไม่สามารถจัดการข้อมูล"
+    Private Shared ReadOnly NextDay As Date = Date.Today.AddDays(1)
+
+#Region "Helpers"
+
+    ''' <summary>A control, grid view or tool-strip item of a form by its designer name.</summary>
+    Private Shared Function Part(ByVal owner As Object, ByVal name As String) As Object
+        Dim t = owner.GetType()
+        Do While t IsNot Nothing
+            Dim f = t.GetField(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly Or BindingFlags.IgnoreCase)
+            If f IsNot Nothing Then Return f.GetValue(owner)
+            Dim p = t.GetProperty(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly Or BindingFlags.IgnoreCase)
+            If p IsNot Nothing Then Return p.GetValue(owner)
+            t = t.BaseType
+        Loop
+        Throw New MissingMemberException(owner.GetType().Name, name)
+    End Function
+
+    ''' <summary>The main window's command, as the user clicks it; returns the form it opened.</summary>
+    Private Shared Function Open(Of T As Form)(ByVal command As String) As T
+        Dim main = Harness.LoggedIn()
+        Dim f = Harness.Click(Part(main, command))
+        Assert.IsType(Of T)(f)
+        Assert.True(f.MdiParent Is main)
+        Assert.Empty(Harness.Messages)
+        Return DirectCast(f, T)
+    End Function
+
+    ''' <summary>Presses a button that asks first (save, delete), answering Yes; no error box follows.</summary>
+    Private Shared Sub Confirm(ByVal f As Form, ByVal button As String)
+        Harness.Clear()
+        Harness.Answer(DialogResult.Yes, DialogResult.Yes)
+        Harness.Click(Part(f, button))
+        Assert.NotEmpty(Harness.Messages)
+        Assert.DoesNotContain(Harness.Messages, Function(m) m.StartsWith(ErrorPrefix) OrElse m.StartsWith("Error"))
+        Harness.Clear()
+    End Sub
+
+    ''' <summary>The user leaves a text box: its Leave handler runs.</summary>
+    Private Shared Sub Leave(ByVal c As Control)
+        GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Types into a text box of the form and leaves it.</summary>
+    Private Shared Sub Type(ByVal f As Form, ByVal box As String, ByVal text As String)
+        Dim c = DirectCast(Part(f, box), Control)
+        c.Text = text
+        Leave(c)
+    End Sub
+
+    ''' <summary>A function key pressed on the form; returns the form it opened, if any.</summary>
+    Private Shared Function Key(ByVal f As Form, ByVal k As Keys) As Form
+        Dim before = Application.OpenForms.Cast(Of Form)().ToList()
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {New KeyEventArgs(k)})
+        Application.DoEvents()
+        Return Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) Not before.Contains(x) AndAlso Not x.IsDisposed AndAlso x.GetType().Name <> "MessageBoxForm")
+    End Function
+
+    ''' <summary>Writes a grid cell as the user's edit does (the row focused first).</summary>
+    Private Shared Sub SetCell(ByVal view As ColumnView, ByVal row As Integer, ByVal field As String, ByVal value As Object)
+        view.FocusedRowHandle = row
+        view.SetRowCellValue(row, view.Columns(field), value)
+    End Sub
+
+    ''' <summary>Clicks (or double-clicks) a row of a grid view: its handlers run on the focused row.</summary>
+    Private Shared Sub ClickRow(ByVal view As ColumnView, ByVal row As Integer, Optional ByVal kind As String = "DoubleClick")
+        view.FocusedRowHandle = row
+        Dim t = view.GetType()
+        Do While t IsNot Nothing
+            Dim f = t.GetField(kind & "Event", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
+            If f IsNot Nothing Then
+                Dim d = TryCast(f.GetValue(view), [Delegate])
+                If d IsNot Nothing Then d.DynamicInvoke(view, EventArgs.Empty)
+                Return
+            End If
+            t = t.BaseType
+        Loop
+        Throw New MissingMemberException(view.GetType().Name, kind)
+    End Sub
+
+    ''' <summary>
+    ''' Presses a seek button; in the lookup the dates (or the given search) are set, its own button
+    ''' searches and the row whose field holds key is double-clicked.
+    ''' </summary>
+    Private Shared Sub Seek(ByVal f As Form, ByVal button As String, ByVal key As String, Optional ByVal field As String = "Docno",
+                            Optional ByVal search As Action(Of Form) = Nothing)
+        Dim found As Integer = -1
+        Harness.OnDialog(Of Form)(
+            Sub(d)
+                Assert.StartsWith("Frm_seek", d.GetType().Name, StringComparison.OrdinalIgnoreCase)
+                If search IsNot Nothing Then
+                    search(d)
+                Else
+                    DirectCast(Part(d, "TxtBeginday"), DevExpress.XtraEditors.DateEdit).DateTime = Date.Today.AddDays(-1)
+                    DirectCast(Part(d, "TxtEndday"), DevExpress.XtraEditors.DateEdit).DateTime = Date.Today.AddDays(2)
+                End If
+                Harness.Click(Part(d, "BtnSeek"))
+                Dim view = DirectCast(Part(d, "GridView"), ColumnView)
+                For i = 0 To view.RowCount - 1
+                    If CStr(view.GetRowCellValue(i, field)) = key Then found = i
+                Next
+                If found >= 0 Then ClickRow(view, found) Else d.Close()
+            End Sub)
+        Harness.Click(Part(f, button))
+        Assert.True(found >= 0, key & " not found by the seek dialog")
+    End Sub
+
+    ''' <summary>Picks a job in Frm_seekjob by its number (the dialog's Docno search).</summary>
+    Private Shared Sub SeekJob(ByVal f As Form, ByVal button As String, ByVal job As String)
+        Seek(f, button, job, "Docno", Sub(d)
+                                          Dim s = DirectCast(d, Frm_seekjob)
+                                          s.RadioButton3.Checked = True
+                                          s.TxtSeek.Text = job
+                                      End Sub)
+    End Sub
+
+    ''' <summary>F5: the report window shows the form's variables and the rows of table.</summary>
+    Private Shared Function Print(ByVal f As Form, ByVal table As String) As DataTable
+        Harness.Clear()
+        Dim w = Key(f, Keys.F5)
+        Assert.True(w IsNot Nothing, "no report window: " & String.Join(" | ", Harness.Messages))
+        Dim vars = DirectCast(w.Controls.Find("Variables", True).Single(), DataGridView)
+        Assert.Contains(vars.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells(0).Value) = "Companyname" AndAlso CStr(r.Cells(1).Value) = myCompanyName)
+        Dim grid = DirectCast(w.Controls.Find(table, True).FirstOrDefault(), DataGridView)
+        Assert.True(grid IsNot Nothing, w.Name & " shows no " & table & " but " & String.Join(",", w.Controls(0).Controls.OfType(Of DataGridView)().Select(Function(g) g.Name & "(" & g.RowCount & ")")))
+        w.Close()
+        Return DirectCast(grid.DataSource, DataTable)
+    End Function
+
+    ''' <summary>F6: the report designer opens (modal) on the form's report.</summary>
+    Private Shared Sub Design(ByVal f As Form)
+        Dim caption As String = Nothing
+        Harness.OnDialog(Of Form)(Sub(d)
+                                      caption = d.Text
+                                      d.Close()
+                                  End Sub)
+        Key(f, Keys.F6)
+        Assert.NotNull(caption)
+        Assert.StartsWith("Report Designer", caption)
+    End Sub
+
+    ''' <summary>Save with the document number empty: the form's own warning, nothing written.</summary>
+    Private Shared Sub SaveEmpty(ByVal f As Form, ByVal table As String)
+        Harness.Click(Part(f, "ToolStripClear"))
+        Dim before = Count(table)
+        Harness.Clear()
+        Harness.Answer(DialogResult.Yes)
+        Harness.Click(Part(f, "ToolStripSave"))
+        Assert.Contains(Harness.Messages, Function(m) m.Contains("โปรดตรวจสอบ"))
+        Assert.Equal(before, Count(table))
+        Harness.Clear()
+    End Sub
+
+    Private Shared Function Cell(ByVal sql As String, ByVal ParamArray args As Object()) As Object
+        Dim t = Harness.Rows(sql, args)
+        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
+    End Function
+
+    Private Shared Function Count(ByVal table As String, Optional ByVal where As String = "1=1", Optional ByVal arg As Object = Nothing) As Integer
+        Return CInt(Cell("Select Count(*) From " & table & " Where " & where, arg))
+    End Function
+
+    Private Shared Sub Exec(ByVal sql As String, ByVal ParamArray args As Object())
+        Harness.Rows(sql, args)
+    End Sub
+
+    Private Shared Function Money(ByVal value As Object) As String
+        Return CDec(value).ToString("0.00", CultureInfo.InvariantCulture)
+    End Function
+
+    Private Shared Function Status(ByVal job As String) As String
+        Return CStr(Cell("Select Currstatus From Jobhead Where Docno=@p0", job))
+    End Function
+
+    Private Shared Function Stock(ByVal stcode As String) As Decimal
+        Return CDec(Cell("Select Stquan From Stcodemain Where Stcode=@p0", stcode))
+    End Function
+
+#End Region
+
+#Region "Data: technicians, a stocked part, a labour item; jobs taken in and moved on"
+
+    ''' <summary>
+    ''' A fresh database with two technicians, part P001 (10 in L1, cut from stock) and labour S001.
+    ''' </summary>
+    Private Shared Sub Fresh()
+        Harness.ResetDatabase()
+        Exec("Insert Into Substatuscode(Substatuscode,Substatusdes) Values ('W1','Waiting for parts')")
+        Exec("Insert Into Personcode(Personcode,Personname,Prguser) Values ('T01','Somsak Chang','N'),('T02','Wichai Chang','N')")
+        Exec("Insert Into Stcodemain(Stcode,Stdes,Cuttype,Costtype,Stdcost,Stquan,Stcount,Locationmain,SNtype,Sttype) Values " &
+             "('P001','Fan motor','Y','1',80,10,'pcs','L1','N','1'),('S001','Labour','N','1',0,0,'job','L1','N','2')")
+        Exec("Insert Into Stcodecount(Stcode,Stitem,Usecount,Stcut,PriceA,PriceB,PriceC,PriceD,PriceE) Values " &
+             "('P001',1,'pcs',1,150,140,130,120,110),('S001',1,'job',1,300,300,300,300,300)")
+        Exec("Insert Into Stcodelocation(Stcode,Locationcode,StLayer,StBox,StChannel,Locationquan) Values ('P001','L1','','','',10),('S001','L1','','','',0)")
+    End Sub
+
+    ''' <summary>Takes in a job on Frm_job: customer, machine, parts (code, quantity); returns its number.</summary>
+    Private Shared Function Intake(ByVal f As Frm_job, ByVal customer As String, ByVal technician As String, ByVal ParamArray parts As Object()) As String
+        Harness.Click(f.BtnAutorun)
+        f.TxtArname.Text = customer
+        f.TxtMachineno.Text = "SN-" & customer
+        f.TxtErrdes1.Text = "Does not start"
+        For i = 0 To parts.Length \ 2 - 1
+            SetCell(f.GridView, i, "Stcode", parts(2 * i))
+            SetCell(f.GridView, i, "Quan", parts(2 * i + 1))
+        Next
+        If technician IsNot Nothing Then SetCell(f.GridViewPerson, 0, "Personcode", technician)
+        f.TxtJobmemo1.Text = "Memo of " & customer
+        If customer = "Customer A" Then
+            SetCell(f.GridViewSubstatus, 0, "Substatuscode", "W1")
+            SetCell(f.GridViewDoclink, 0, "Joblinkdes", "Photo of the machine")
+        End If
+        Confirm(f, "ToolStripSave")
+        Return CStr(Cell("Select Docno From Jobhead Where Arname=@p0", customer))
+    End Function
+
+    ''' <summary>
+    ''' Saves a work document (Frm_EA, Frm_PD, Frm_RC, Frm_calling) for the jobs: next running
+    ''' number, the next day at time, the technician typed, the job numbers typed into the rows.
+    ''' </summary>
+    Private Shared Function Work(ByVal f As Form, ByVal time As String, ByVal person As String, ByVal ParamArray jobs As String()) As String
+        Harness.Click(Part(f, "BtnAutorun"))
+        DirectCast(Part(f, "TxtDays"), DevExpress.XtraEditors.DateEdit).DateTime = NextDay
+        DirectCast(Part(f, "TxtTimes"), Control).Text = time
+        Type(f, "TxtPersoncode", person)
+        Dim view = DirectCast(Part(f, "GridView"), ColumnView)
+        For i = 0 To jobs.Length - 1
+            SetCell(view, i, "JobNo", jobs(i))
+            Assert.Equal("SN-", Left(CStr(view.GetRowCellValue(i, "Machineno")), 3))
+        Next
+        Dim docno = DirectCast(Part(f, "TxtDocno"), Control).Text
+        Confirm(f, "ToolStripSave")
+        Return docno
+    End Function
+
+    ''' <summary>A quotation on Frm_presale for a job: labour and one part.</summary>
+    Private Shared Function Quote(ByVal f As Frm_presale, ByVal job As String) As String
+        Harness.Click(f.BtnAutorun)
+        f.TxtDays.DateTime = NextDay
+        f.TxtTimes.Text = "09:05"
+        SeekJob(f, "BtnSeekJob", job)
+        Assert.Equal(job, f.TxtJobNo.Text)
+        SetCell(f.GridView, 0, "Stcode", "S001")
+        Harness.Click(f.BtnAddItem)
+        SetCell(f.GridView, 1, "Stcode", "P001")
+        f.TxtSalecode.Text = "T01"
+        Dim docno = f.TxtDocno.Text
+        Confirm(f, "ToolStripSave")
+        Return docno
+    End Function
+
+    ''' <summary>A repair bill on Frm_jobbill for a job: its parts, a tax bill number, paid in cash.</summary>
+    Private Shared Function Bill(ByVal f As Frm_jobbill, ByVal job As String) As String
+        Harness.Click(f.BtnAutorun)
+        f.TxtDays.DateTime = NextDay
+        f.TxtTimes.Text = "09:06"
+        SeekJob(f, "BtnSeekJobno", job)
+        Assert.Equal(job, f.TxtJobNo.Text)
+        Harness.Click(f.BtnAutorunTax)
+        SetCell(f.GridViewPay, 0, "Part", "Cash")
+        SetCell(f.GridViewPay, 0, "Paymoney", f.TxtTotalall.Value)
+        Dim docno = f.TxtDocno.Text
+        Confirm(f, "ToolStripSave")
+        Return docno
+    End Function
+
+    Private Shared ReadOnly Steps As String() = {"BJ", "EA", "PD", "RC", "C1", "QT", "DC"}
+
+    ''' <summary>
+    ''' Two jobs taken in (customer A: two fan motors and labour; B: one fan motor), then carried
+    ''' through the documents up to the status stage, each step checked on both jobs.
+    ''' </summary>
+    Private Shared Function Chain(ByVal stage As String) As String()
+        Fresh()
+        Dim f = Open(Of Frm_job)("ToolsBtnJob")
+        Dim a = Intake(f, "Customer A", Nothing, "P001", 2D, "S001", 1D)
+        Dim b = Intake(f, "Customer B", Nothing, "P001", 1D)
+        Dim n = Array.IndexOf(Steps, stage)
+        For i = 1 To n
+            Select Case Steps(i)
+                Case "EA" : Work(Open(Of Frm_EA)("mnuEA"), "09:01", "T01", a, b)
+                Case "PD" : Work(Open(Of Frm_PD)("mnuPD"), "09:02", "T01", a, b)
+                Case "RC" : Work(Open(Of Frm_RC)("mnuRC"), "09:03", "T01", a, b)
+                Case "C1" : Work(Open(Of Frm_calling)("mnuCalling"), "09:04", "ADMIN", a, b)
+                Case "QT"
+                    Dim q = Open(Of Frm_presale)("ToolsBtnPresale")
+                    Quote(q, a) : Quote(q, b)
+                Case "DC"
+                    Dim j = Open(Of Frm_jobbill)("ToolsBtnJobbill")
+                    Bill(j, a) : Bill(j, b)
+            End Select
+            Assert.Equal({Steps(i), Steps(i)}, {Status(a), Status(b)})
+        Next
+        Assert.Equal(Steps(n), Status(a))
+        Return {a, b}
+    End Function
+
+#End Region
+
+#Region "One test a job"
+
+    <Fact>
+    Public Sub J32_JobIntakeCutsStockAndIsFoundEditedPrintedDeleted()
+        Fresh()
+        Dim f = Open(Of Frm_job)("ToolsBtnJob")
+        Dim a = Intake(f, "Customer A", "T01", "P001", 2D, "S001", 1D)
+        Dim b = Intake(f, "Customer B", Nothing, "P001", 1D)
+        Assert.Equal({"JB00001", "JB00002"}, {a, b})
+        ' A: 2 x 150 + 300 labour, VAT 7 % included; a technician makes it assigned (BJ then EA).
+        Dim head = Harness.Rows("Select Currstatus,Totalamount,Totalall,Totaltax,Totalcost From Jobhead Where Docno=@p0", a).Rows(0)
+        Assert.Equal({"EA", "600.00", "600.00", "39.25", "160.00"}, {CStr(head(0)), Money(head(1)), Money(head(2)), Money(head(3)), Money(head(4))})
+        Assert.Equal("BJ", Status(b))
+        Assert.Equal(2, Count("Jobdetail", "Docno=@p0", a))
+        Assert.Equal("Somsak Chang", Cell("Select Personname From Jobperson Where Docno=@p0", a))
+        Assert.Equal("Memo of Customer A", Cell("Select Jobmemo1 From Jobmemo Where Docno=@p0", a))
+        Assert.Equal("Waiting for parts", Cell("Select Substatusdes From Jobsubstatuscode Where Docno=@p0", a))
+        Assert.Equal("Photo of the machine", Cell("Select Joblinkdes From Jobdoclink Where Docno=@p0", a))
+        Assert.Equal({"BJ", "EA"}, Harness.Rows("Select Jobstatus From Jobstatus Where Docno=@p0 Order By Jobstatus", a).Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        Assert.Equal(7D, Stock("P001"))
+        Assert.Equal(7D, CDec(Cell("Select Locationquan From Stcodelocation Where Stcode='P001'")))
+        Assert.Equal(2, CInt(Cell("Select Jobnodocrun From Docno")))
+        Assert.Equal(2, Count("Programlog", "Formname='Frm_job' And Eventdata='A'"))
+
+        ' Found again through its seek dialog (by customer name), edited: three motors instead of two.
+        Seek(f, "BtnSeekcode", b, , Sub(d)
+                                         Dim s = DirectCast(d, Frm_seekjob)
+                                         s.RadioButton4.Checked = True
+                                         s.TxtSeek.Text = "Customer B"
+                                     End Sub)
+        Assert.Equal("Customer B", f.TxtArname.Text)
+        Assert.Equal("P001", f.GridView.GetRowCellValue(0, "Stcode"))
+        SetCell(f.GridView, 0, "Quan", 3D)
+        f.TxtErrdes1.Text = "Noisy"
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("Noisy", Cell("Select Errdes1 From Jobhead Where Docno=@p0", b))
+        Assert.Equal(3D, CDec(Cell("Select Quan From Jobdetail Where Docno=@p0", b)))
+        Assert.Equal(5D, Stock("P001"))
+
+        ' Printed (job slip with its lines) and designed, then deleted: its parts go back to stock.
+        SeekJob(f, "BtnSeekcode", b)
+        f.ComboPrinttype.SelectedIndex = 1
+        Assert.Equal(1, Print(f, "Jobdetail").Rows.Count)
+        Design(f)
+        Confirm(f, "ToolStripDel")
+        Assert.Equal(0, Count("Jobhead", "Docno=@p0", b))
+        Assert.Equal(0, Count("Jobdetail", "Docno=@p0", b))
+        Assert.Equal(0, Count("Jobstatus", "Docno=@p0", b))
+        Assert.Equal(8D, Stock("P001"))
+        SaveEmpty(f, "Jobhead")
+    End Sub
+
+    <Fact>
+    Public Sub J33_AssignmentSetsTechniciansAndStatusEA()
+        Dim jobs = Chain("BJ")
+        Dim f = Open(Of Frm_EA)("mnuEA")
+        Dim ea = Work(f, "09:01", "T01", jobs)
+        Assert.Equal({"EA", "EA"}, jobs.Select(AddressOf Status).ToArray())
+        Assert.Equal(2, Count("EAdetail", "Docno=@p0", ea))
+        Assert.Equal("Somsak Chang", Cell("Select Personname From Jobperson Where Docno=@p0", jobs(0)))
+        Assert.Equal(ea, Cell("Select Refdoc From Jobstatus Where Jobstatus='EA' And Docno=@p0", jobs(1)))
+
+        ' Found and edited: the other technician takes both jobs.
+        Seek(f, "BtnSeekdoc", ea)
+        Assert.Equal(jobs(1), f.GridView.GetRowCellValue(1, "JobNo"))
+        Type(f, "TxtPersoncode", "T02")
+        Confirm(f, "ToolStripSave")
+        Assert.Equal({"T02"}, Harness.Rows("Select Distinct Personcode From Jobperson").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        Assert.Equal("EA", Status(jobs(0)))
+
+        Seek(f, "BtnSeekdoc", ea)
+        Assert.Equal(2, Print(f, "EAdetail").Rows.Count)
+        Design(f)
+        Confirm(f, "ToolStripDel")
+        Assert.Equal(0, Count("EAhead"))
+        Assert.Equal(0, Count("Jobperson"))
+        Assert.Equal({"BJ", "BJ"}, jobs.Select(AddressOf Status).ToArray())
+        SaveEmpty(f, "EAhead")
+    End Sub
+
+    <Fact>
+    Public Sub J34_WorkStartSetsStatusPD()
+        Dim jobs = Chain("EA")
+        Dim f = Open(Of Frm_PD)("mnuPD")
+        Dim pd = Work(f, "09:02", "T01", jobs)
+        Assert.Equal({"PD", "PD"}, jobs.Select(AddressOf Status).ToArray())
+        Assert.Equal(2, Count("PDdetail", "Docno=@p0", pd))
+
+        Seek(f, "BtnSeekdoc", pd)
+        f.TxtTimes.Text = "09:12"
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("09:12", Cell("Select Jobtime From Jobstatus Where Jobstatus='PD' And Docno=@p0", jobs(0)))
+        Assert.Equal("PD", Status(jobs(1)))
+
+        Seek(f, "BtnSeekdoc", pd)
+        Assert.Equal(2, Print(f, "PDdetail").Rows.Count)
+        Design(f)
+        Confirm(f, "ToolStripDel")
+        Assert.Equal(0, Count("PDdetail"))
+        Assert.Equal({"EA", "EA"}, jobs.Select(AddressOf Status).ToArray())
+        SaveEmpty(f, "PDhead")
+    End Sub
+
+    <Fact>
+    Public Sub J35_RepairCompletedSetsStatusRCAndRepairPositions()
+        Dim jobs = Chain("PD")
+        Dim f = Open(Of Frm_RC)("mnuRC")
+        Dim rc = Work(f, "09:03", "T01", jobs)
+        Assert.Equal({"RC", "RC"}, jobs.Select(AddressOf Status).ToArray())
+        Assert.Equal(2, Count("RCdetail", "Docno=@p0", rc))
+
+        ' The lines of the clicked job show below; their repair position is saved into the job.
+        Seek(f, "BtnSeekdoc", rc)
+        ClickRow(f.GridView, 0, "Click")
+        Assert.Equal(2, f.GridViewDes.RowCount)
+        SetCell(f.GridViewDes, 0, "Repairposition", "Motor")
+        Confirm(f, "BtnUpdateJob")
+        Assert.Equal("Motor", Cell("Select Repairposition From Jobdetail Where Docno=@p0 And Item=1", jobs(0)))
+
+        Assert.Equal(2, Print(f, "RCdetail").Rows.Count)
+        Design(f)
+        Confirm(f, "ToolStripDel")
+        Assert.Equal(0, Count("RCdetail"))
+        Assert.Equal({"PD", "PD"}, jobs.Select(AddressOf Status).ToArray())
+        SaveEmpty(f, "RChead")
+    End Sub
+
+    <Fact>
+    Public Sub J36_CallTellsCustomersTheJobIsDone()
+        Dim jobs = Chain("RC")
+        Dim f = Open(Of Frm_calling)("mnuCalling")
+        Harness.Click(f.BtnAutorun)
+        f.TxtDays.DateTime = NextDay
+        f.TxtTimes.Text = "09:04"
+        SetCell(f.GridView, 0, "JobNo", jobs(0))
+        SetCell(f.GridView, 0, "Callresult", "Will come tomorrow")
+        SetCell(f.GridView, 1, "JobNo", jobs(1))
+        Dim cl = f.TxtDocno.Text
+        Confirm(f, "ToolStripSave")
+        Assert.Equal({"C1", "C1"}, jobs.Select(AddressOf Status).ToArray())
+        Assert.Equal("Will come tomorrow", Cell("Select Callresult From Callingdetail Where JobNo=@p0", jobs(0)))
+
+        Seek(f, "BtnSeekdoc", cl)
+        Assert.Equal(jobs(0), f.GridView.GetRowCellValue(0, "JobNo"))
+        Assert.Equal(2, Print(f, "Callingdetail").Rows.Count)
+        Design(f)
+        Confirm(f, "ToolStripDel")
+        Assert.Equal(0, Count("Callingdetail"))
+        Assert.Equal({"RC", "RC"}, jobs.Select(AddressOf Status).ToArray())
+        SaveEmpty(f, "Callinghead")
+    End Sub
+
+    <Fact>
+    Public Sub J37_QuotationQuotesPartsAndLabour()
+        Dim jobs = Chain("C1")
+        Dim f = Open(Of Frm_presale)("ToolsBtnPresale")
+        Dim qt = Quote(f, jobs(0))
+        Quote(f, jobs(1))
+        Assert.Equal({"QT", "QT"}, jobs.Select(AddressOf Status).ToArray())
+        Dim head = Harness.Rows("Select JobNo,Arname,Totalamount,Totalall From Presalehead Where Docno=@p0", qt).Rows(0)
+        Assert.Equal({jobs(0), "Customer A", "450.00", "450.00"}, {CStr(head(0)), CStr(head(1)), Money(head(2)), Money(head(3))})
+        Assert.Equal(2, Count("Presaledetail", "Docno=@p0", qt))
+        Assert.Equal(7D, Stock("P001"))    ' only the three motors of the intakes are out of stock
+
+        Seek(f, "BtnSeekcode", qt)
+        Assert.Equal(jobs(0), f.TxtJobNo.Text)
+        f.TxtComments.Text = "Valid 30 days"
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("Valid 30 days", Cell("Select Comments From Presalehead Where Docno=@p0", qt))
+        Assert.Equal("QT", Status(jobs(0)))
+
+        Seek(f, "BtnSeekcode", qt)
+        Assert.Equal(2, Print(f, "Presaledetail").Rows.Count)
+        Design(f)
+        Confirm(f, "ToolStripDel")
+        Assert.Equal(0, Count("Presaledetail", "Docno=@p0", qt))
+        Assert.Equal({"C1", "QT"}, jobs.Select(AddressOf Status).ToArray())
+        SaveEmpty(f, "Presalehead")
+    End Sub
+
+    <Fact>
+    Public Sub J38_BillClosesTheJob()
+        Dim jobs = Chain("QT")
+        Dim f = Open(Of Frm_jobbill)("ToolsBtnJobbill")
+        Dim sv = Bill(f, jobs(0))
+        Bill(f, jobs(1))
+        Assert.Equal({"DC", "DC"}, jobs.Select(AddressOf Status).ToArray())
+        Dim head = Harness.Rows("Select JobNo,Servicetaxdoc,Totalall,Totaltax From Jobbillhead Where Docno=@p0", sv).Rows(0)
+        Assert.Equal({jobs(0), "SX00001", "600.00", "39.25"}, {CStr(head(0)), CStr(head(1)), Money(head(2)), Money(head(3))})
+        Assert.Equal(2, Count("Jobbilldetail", "Docno=@p0", sv))
+        Assert.Equal(600D, CDec(Cell("Select Paymoney From Jobbillpay Where Docno=@p0", sv)))
+        Assert.Equal({2, 2}, {CInt(Cell("Select Servicedocrun From Docno")), CInt(Cell("Select Servicetaxdocrun From Docno"))})
+
+        Seek(f, "BtnSeekcode", sv)
+        Assert.Equal(jobs(0), f.TxtJobNo.Text)
+        f.TxtComments.Text = "Paid at counter"
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("Paid at counter", Cell("Select Comments From Jobbillhead Where Docno=@p0", sv))
+
+        Seek(f, "BtnSeekcode", sv)
+        Assert.Equal(2, Print(f, "View_jobbill").Rows.Count)
+        Design(f)
+        Confirm(f, "ToolStripDel")
+        Assert.Equal(0, Count("Jobbillpay", "Docno=@p0", sv))
+        Assert.Equal({"QT", "DC"}, jobs.Select(AddressOf Status).ToArray())
+        SaveEmpty(f, "Jobbillhead")
+    End Sub
+
+    <Fact>
+    Public Sub J39_CancellationSetsStatusCL()
+        Fresh()
+        Dim job = Intake(Open(Of Frm_job)("ToolsBtnJob"), "Customer C", Nothing, "P001", 1D)
+        Dim f = Open(Of Frm_canceljob)("ToolsBtnCanceljob")
+        Harness.Click(f.BtnAutorun)
+        f.TxtDays.DateTime = NextDay
+        f.TxtTimes.Text = "09:07"
+        Type(f, "TxtJobNo", job)
+        Assert.Equal("Customer C", f.TxtArname.Text)
+        f.ComboJobstatus.SelectedIndex = 0
+        f.TxtCanceldes1.Text = "Customer changed mind"
+        Dim cj = f.TxtDocno.Text
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("CL", Status(job))
+        Assert.Equal({job, "CL", "Customer changed mind"}, Harness.Rows("Select JobNo,Jobstatus,Canceldes1 From Canceljob Where Docno=@p0", cj).Rows(0).ItemArray.Select(Function(x) CStr(x)).ToArray())
+
+        Seek(f, "BtnSeekcode", cj)
+        Assert.Equal(job, f.TxtJobNo.Text)
+        f.TxtComments.Text = "Returned unrepaired"
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("Returned unrepaired", Cell("Select Comments From Canceljob Where Docno=@p0", cj))
+        Assert.Equal("CL", Status(job))
+
+        Seek(f, "BtnSeekcode", cj)
+        Assert.Equal(1, Print(f, "Canceljob").Rows.Count)
+        Design(f)
+        Confirm(f, "ToolStripDel")
+        Assert.Equal(0, Count("Canceljob"))
+        Assert.Equal("BJ", Status(job))
+        SaveEmpty(f, "Canceljob")
+    End Sub
+
+    <Fact>
+    Public Sub J40_ServiceCardSchedulesVisitsAndTechnicians()
+        ' The visit schedule is worked out in the user's Thai regional settings (Buddhist years).
+        Dim culture = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("th-TH")
+        Try
+            Fresh()
+            Dim f = Open(Of Frm_servicecard)("ToolsBtnServicecard")
+            Harness.Click(f.BtnAutorun)
+            f.TxtArname.Text = "Customer A"
+            f.TxtBegincontract.DateTime = New Date(2027, 1, 1)
+            f.TxtEndcontract.DateTime = New Date(2027, 3, 31)
+            Harness.OnDialog(Of Frm_calccard)(Sub(d)
+                                                  d.ComboCondition.SelectedIndex = 1
+                                                  d.TxtDay.Value = 15
+                                                  Harness.Click(d.BtnOK)
+                                              End Sub)
+            Harness.Click(f.BtnCalc)
+            Assert.Equal(3, f.GridView.RowCount)
+            f.GridView.FocusedRowHandle = 0
+            Harness.OnDialog(Of Frm_personcard)(Sub(d)
+                                                    Harness.Click(d.BtnAddItem)
+                                                    SetCell(d.GridViewPerson, 0, "Personcode", "T01")
+                                                    Harness.Click(d.BtnOK)
+                                                End Sub)
+            Harness.Click(f.BtnPerson)
+            Dim card = f.TxtCardno.Text
+            Confirm(f, "ToolStripSave")
+            Assert.Equal("Customer A", Cell("Select Arname From Servicecardhead Where Cardno=@p0", card))
+            Assert.Equal({"2027-01-15", "2027-02-15", "2027-03-15"}, Harness.Rows("Select Dayappoint From Servicecarddetail Where Cardno=@p0 Order By Items", card).Rows.Cast(Of DataRow).Select(Function(r) CDate(r(0)).ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)).ToArray())
+            Assert.Equal("Somsak Chang", Cell("Select Personname From Servicecardperson Where Cardno=@p0 And Items=1", card))
+
+            Seek(f, "BtnSeekCardno", card, "Cardno", Sub(d)
+                                                          DirectCast(Part(d, "RadioButton1"), RadioButton).Checked = True
+                                                          DirectCast(Part(d, "TxtSeek"), TextBox).Text = "Customer"
+                                                      End Sub)
+            Assert.Equal("Customer A", f.TxtArname.Text)
+            f.TxtComments.Text = "Quarterly check"
+            Confirm(f, "ToolStripSave")
+            Assert.Equal("Quarterly check", Cell("Select Comments From Servicecardhead Where Cardno=@p0", card))
+
+            Seek(f, "BtnSeekCardno", card, "Cardno", Sub(d) DirectCast(Part(d, "TxtSeek"), TextBox).Text = "Customer")
+            Assert.Equal(3, Print(f, "Servicecarddetail").Rows.Count)
+            Design(f)
+            ' Deleting a card cancels it (status C); its visits stay on record.
+            Confirm(f, "ToolStripDel")
+            Assert.Equal("C", Cell("Select Cardstatus From Servicecardhead Where Cardno=@p0", card))
+            Assert.Equal(3, Count("Servicecarddetail"))
+            SaveEmpty(f, "Servicecardhead")
+        Finally
+            Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+#End Region
+
+#Region "Rules the jobs rest on"
+
+    <Fact>
+    Public Sub Numbering_TakesTheNextNumberOnSaveOnlyAndRefusesATakenNumber()
+        Fresh()
+        Dim f = Open(Of Frm_job)("ToolsBtnJob")
+        Harness.Click(f.BtnAutorun)
+        Harness.Click(f.BtnAutorun)
+        Assert.Equal("JB00001", f.TxtDocno.Text)
+        Assert.Equal(0, CInt(Cell("Select Jobnodocrun From Docno")))
+        f.TxtArname.Text = "Customer A"
+        Confirm(f, "ToolStripSave")
+        Assert.Equal(1, CInt(Cell("Select Jobnodocrun From Docno")))
+
+        ' A number typed by hand is kept as typed and leaves the counter alone; a taken one is refused.
+        f.TxtDocno.Text = "JB-HAND"
+        f.TxtArname.Text = "Customer B"
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("Customer B", Cell("Select Arname From Jobhead Where Docno='JB-HAND'"))
+        f.TxtDocno.Text = "JB00001"
+        f.TxtArname.Text = "Customer C"
+        Harness.Answer(DialogResult.Yes)
+        Harness.Click(f.ToolStripSave)
+        Assert.Contains(Harness.Messages, Function(m) m.Contains("ซ้ำ"))
+        Assert.Equal("Customer A", Cell("Select Arname From Jobhead Where Docno='JB00001'"))
+        Assert.Equal(2, Count("Jobhead"))
+        Assert.Equal(1, CInt(Cell("Select Jobnodocrun From Docno")))
+        Harness.Click(f.BtnAutorun)
+        Assert.Equal("JB00002", f.TxtDocno.Text)
+    End Sub
+
+    <Fact>
+    Public Sub Stock_SerialPartTakesTheFirstFreeSerialAndGivesItBackOnDelete()
+        Fresh()
+        Exec("Insert Into Stcodemain(Stcode,Stdes,Cuttype,Costtype,Stdcost,Stquan,Stcount,Locationmain,SNtype,Sttype) Values ('P002','Compressor','Y','1',900,2,'pcs','L1','Y','1')")
+        Exec("Insert Into Stcodecount(Stcode,Stitem,Usecount,Stcut,PriceA) Values ('P002',1,'pcs',1,1500)")
+        Exec("Insert Into Stcodelocation(Stcode,Locationcode,StLayer,StBox,StChannel,Locationquan) Values ('P002','L1','','','',2)")
+        Exec("Insert Into StcodeSN(Stcode,Locationcode,SNLayer,SNBox,SNChannel,SN,SNstatus) Values ('P002','L1','','','','CP-2','Y'),('P002','L1','','','','CP-1','Y')")
+        Dim f = Open(Of Frm_job)("ToolsBtnJob")
+        Dim job = Intake(f, "Customer A", Nothing, "P002", 1D)
+        Assert.Equal("CP-1", Cell("Select SN From Jobdetail Where Docno=@p0", job))
+        Assert.Equal({"N", "Y"}, Harness.Rows("Select SNstatus From StcodeSN Order By SN").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        Assert.Equal(1D, Stock("P002"))
+
+        SeekJob(f, "BtnSeekcode", job)
+        Confirm(f, "ToolStripDel")
+        Assert.Equal({"Y", "Y"}, Harness.Rows("Select SNstatus From StcodeSN Order By SN").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+        Assert.Equal(2D, Stock("P002"))
+    End Sub
+
+    <Fact>
+    Public Sub Status_DeletingAnEarlierDocumentKeepsTheNewestStatus()
+        Dim jobs = Chain("PD")
+        Dim f = Open(Of Frm_EA)("mnuEA")
+        Seek(f, "BtnSeekdoc", "EA00001")
+        Confirm(f, "ToolStripDel")
+        Assert.Equal({"PD", "PD"}, jobs.Select(AddressOf Status).ToArray())
+        Assert.Equal(0, Count("Jobstatus", "Jobstatus='EA'"))
+        Assert.Equal(0, Count("Jobperson"))
+    End Sub
+
+    <Fact>
+    Public Sub Status_BarcodeScanTakesOnlyJobsAtTheStepBefore()
+        Dim jobs = Chain("BJ")
+        Dim f = Open(Of Frm_EA)("mnuEA")
+        Work(f, "09:01", "T01", jobs(0))
+        ' Job A is assigned already: its scan is refused; job B, just taken in, is taken.
+        For Each job In {jobs(0), jobs(1)}
+            Harness.OnDialog(Of Frm_barcodejob)(Sub(d)
+                                                    d.TxtJobno.Text = job
+                                                    Leave(d.TxtJobno)
+                                                    If Not d.IsDisposed AndAlso d.Visible Then Harness.Click(d.BtnClose)
+                                                End Sub)
+            Harness.Click(f.BtnBarcode)
+        Next
+        Assert.Equal(jobs(1), f.GridView.GetRowCellValue(0, "JobNo"))
+        Assert.Equal("Customer B", f.GridView.GetRowCellValue(0, "Arname"))
+        Assert.Equal("", CStr(f.GridView.GetRowCellValue(1, "JobNo")))
+    End Sub
+
+    <Fact>
+    Public Sub Money_PartsOnlyJobWithItemDiscountAndTaxAdded()
+        Fresh()
+        Dim f = Open(Of Frm_job)("ToolsBtnJob")
+        Harness.Click(f.BtnAutorun)
+        f.TxtArname.Text = "Customer A"
+        f.ComboPaytype.SelectedIndex = 0
+        f.ComboTaxtype.SelectedIndex = 1
+        SetCell(f.GridView, 0, "Stcode", "P001")
+        SetCell(f.GridView, 0, "Quan", 2D)
+        SetCell(f.GridView, 1, "Stcode", "S001")
+        ' 10 % off the motors through the discount calculator of the line.
+        f.GridView.FocusedRowHandle = 0
+        Harness.OnDialog(Of Frm_seekcalreduce)(Sub(d)
+                                                   d.TxtReducepercent.Value = 10
+                                                   Harness.Click(d.BtnCal)
+                                                   Harness.Click(d.BtnOK)
+                                               End Sub)
+        f.RpReduceitem.GetType().GetMethod("RaiseButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f.RpReduceitem, {f.RpReduceitem})
+        Harness.Click(f.BtnCalc)
+        Confirm(f, "ToolStripSave")
+        ' Parts only: 2 x 150 less 30, labour left out; 7 % tax added on top.
+        Dim head = Harness.Rows("Select Totalamount,Totalreduceitem,Totaltrade,Totaltax,Totalall,Paytype,Taxtype From Jobhead").Rows(0)
+        Assert.Equal({"270.00", "30.00", "270.00", "18.90", "288.90", "1", "2"},
+                     {Money(head(0)), Money(head(1)), Money(head(2)), Money(head(3)), Money(head(4)), CStr(head(5)), CStr(head(6))})
+        Assert.Equal(270D, CDec(Cell("Select Amount From Jobdetail Where Stcode='P001'")))
+    End Sub
+
+#End Region
+
+End Class
