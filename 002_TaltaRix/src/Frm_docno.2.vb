@@ -159,6 +159,7 @@ Partial Public Class Frm_docno
         Call SaveData()
     End Sub
     Private Sub SaveData()
+        If mCanadd = "N" Then Exit Sub
         ' Answering No leaves before any connection is opened.
         If MessageBox.Show(mAddMsg, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
         ' Each save starts with a new connection and command, so myCmd holds only the parameters

@@ -748,9 +748,9 @@ Module myModule
             mySqldr.Read()
             If mySqldr.HasRows = True Then
                 mCanopen = mySqldr.Item("Canopen").ToString.ToUpper
-                myConn.Close()
 
             End If
+            myConn.Close()
 
         Catch exp As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & exp.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)

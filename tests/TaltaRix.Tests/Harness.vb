@@ -29,6 +29,20 @@
 ' - Start(...) writes the option files and shows Frm_main without logging in, for tests of the
 '   start itself; register OnDialog handlers before it.
 ' - Rows(sql, args...) reads the test database (args bound as @p0, @p1 ...).
+' - Cell(sql, args...) is its first value, Exec(sql, args...) runs it, Count(table[, where, arg]) counts rows.
+' - Part(form, "Name") is a control, grid view or tool-strip item of a form by its designer name.
+' - Open(Of Frm_x)("mnuX" or Function(m) m.mnuX) clicks the main window's command; returns the MDI child.
+' - Key(form, Keys.F5) presses a key on a form (its KeyDown) and returns a form it left open.
+' - Leave(control) runs its Leave handler, as when the user leaves it.
+' - Raise(source, "Event", e) raises an event of a grid view or editor as its control does.
+' - DoubleClickRow(view, row) focuses a grid row and double-clicks it (a lookup hands back its choice).
+' - Value(view, row, "field") is a grid cell as text.
+' - Pick(Of Frm_seekx)("field", key[, prepare]) double-clicks the row holding key in the next lookup.
+' - NoError() asserts that no message box told of a data error (ErrorPrefix).
+' - Confirm(form, "ToolStripSave") presses a button answering Yes to its question; then NoError().
+' - SaveEmpty(form, table) saves with the required field empty: only the warning, no row in table.
+' - Design(form, "Rep_x") presses F6: the report designer opens on that report.
+' - Descendants(control) lists every control inside it, depth first.
 ' - All tests run on one thread, which owns every form (assembly attribute below).
 ' - Database: MariaDB on 127.0.0.1:3306 (the port the program fixes), started with
 '   `bash 002_TaltaRix/Data/start-mariadb.sh DATADIR taltarix_tests`, which creates the user
@@ -38,6 +52,7 @@ Imports System.IO
 Imports System.Reflection
 Imports System.Runtime.ExceptionServices
 Imports System.Threading
+Imports DevExpress.XtraGrid.Views.Base
 Imports MySql.Data.MySqlClient
 Imports Xunit
 
@@ -346,6 +361,155 @@ Public Module Harness
         mMain = Nothing
         Application.DoEvents()
     End Sub
+
+#End Region
+
+#Region "Helpers of the test files"
+
+    ''' <summary>How the program's error box after a failed command begins.</summary>
+    Public Const ErrorPrefix As String = "ไม่สามารถจัดการข้อมูล"
+
+    ''' <summary>The first value a query reads, Nothing when it reads no row.</summary>
+    Public Function Cell(ByVal sql As String, ByVal ParamArray args As Object()) As Object
+        Dim t = Rows(sql, args)
+        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
+    End Function
+
+    Public Sub Exec(ByVal sql As String, ByVal ParamArray args As Object())
+        Rows(sql, args)
+    End Sub
+
+    Public Function Count(ByVal table As String, Optional ByVal where As String = "1=1", Optional ByVal arg As Object = Nothing) As Integer
+        Return CInt(Cell("Select Count(*) From " & table & " Where " & where, arg))
+    End Function
+
+    ''' <summary>A control, grid view or tool-strip item of a form by its designer name.</summary>
+    Public Function Part(ByVal owner As Object, ByVal name As String) As Object
+        Const flags As BindingFlags = BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly Or BindingFlags.IgnoreCase
+        Dim t = owner.GetType()
+        Do While t IsNot Nothing
+            Dim p = t.GetProperty(name, flags)
+            If p IsNot Nothing Then Return p.GetValue(owner)
+            Dim f = t.GetField(name, flags)
+            If f IsNot Nothing Then Return f.GetValue(owner)
+            t = t.BaseType
+        Loop
+        Throw New MissingMemberException(owner.GetType().Name, name)
+    End Function
+
+    ''' <summary>The main window's command, as the user clicks it; returns the form it opened.</summary>
+    Public Function Open(Of T As Form)(ByVal command As String) As T
+        Return Open(Of T)(Function(m) Part(m, command))
+    End Function
+
+    Public Function Open(Of T As Form)(ByVal command As Func(Of Frm_main, Object)) As T
+        Dim main = LoggedIn()
+        Dim f = Click(command(main))
+        Assert.IsAssignableFrom(Of T)(f)
+        Assert.Same(main, f.MdiParent)
+        Return DirectCast(f, T)
+    End Function
+
+    ''' <summary>A key pressed on the form (F2 save, F5 print, F6 design); returns a form it opened.</summary>
+    Public Function Key(ByVal f As Form, ByVal k As Keys) As Form
+        Dim before = Application.OpenForms.Cast(Of Form)().ToList()
+        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {New KeyEventArgs(k)})
+        Application.DoEvents()
+        Return Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) Not before.Contains(x) AndAlso Not x.IsDisposed AndAlso x.GetType().Name <> "MessageBoxForm")
+    End Function
+
+    ''' <summary>The user leaves a text box: its Leave handler runs.</summary>
+    Public Sub Leave(ByVal c As Control)
+        GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Raises an event of a grid view or editor the way its control does.</summary>
+    Public Sub Raise(ByVal source As Object, ByVal eventName As String, ByVal e As EventArgs)
+        Dim t = source.GetType()
+        Do While t IsNot Nothing
+            Dim f = t.GetField(eventName & "Event", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
+            If f IsNot Nothing Then
+                Dim d = TryCast(f.GetValue(source), [Delegate])
+                If d IsNot Nothing Then d.DynamicInvoke(source, e)
+                Return
+            End If
+            t = t.BaseType
+        Loop
+        Throw New MissingMemberException(source.GetType().Name, eventName)
+    End Sub
+
+    ''' <summary>Double-clicks a row of a grid view (how a seek dialog hands back its choice).</summary>
+    Public Sub DoubleClickRow(ByVal view As ColumnView, ByVal row As Integer)
+        view.FocusedRowHandle = row
+        Raise(view, "DoubleClick", EventArgs.Empty)
+    End Sub
+
+    Public Function Value(ByVal view As ColumnView, ByVal row As Integer, ByVal field As String) As String
+        Return Convert.ToString(view.GetRowCellValue(row, field))
+    End Function
+
+    ''' <summary>
+    ''' Next lookup dialog of type T: prepare runs first (e.g. search), then the row whose column
+    ''' field holds key is double-clicked; returns the values of that column seen in its grid.
+    ''' </summary>
+    Public Function Pick(Of T As Form)(ByVal field As String, ByVal key As String, Optional ByVal prepare As Action(Of T) = Nothing) As List(Of String)
+        Dim seen As New List(Of String)
+        OnDialog(Of T)(
+            Sub(d)
+                If prepare IsNot Nothing Then prepare(d)
+                Dim view = DirectCast(Part(d, "GridView"), ColumnView)
+                For i = 0 To view.RowCount - 1
+                    seen.Add(Value(view, i, field))
+                Next
+                DoubleClickRow(view, Math.Max(0, seen.IndexOf(key)))
+            End Sub)
+        Return seen
+    End Function
+
+    ''' <summary>No message box shown (since the last Clear) tells of a data error.</summary>
+    Public Sub NoError()
+        Dim errors = Messages.Where(Function(m) m.StartsWith(ErrorPrefix)).ToList()
+        Assert.True(errors.Count = 0, String.Join(" | ", errors))
+    End Sub
+
+    ''' <summary>Presses a button answering Yes to the form's question; no error may follow.</summary>
+    Public Sub Confirm(ByVal f As Form, ByVal button As String)
+        Answer(DialogResult.Yes)
+        Click(Part(f, button))
+        NoError()
+    End Sub
+
+    ''' <summary>Save with the required field empty: only the form's warning, nothing written.</summary>
+    Public Sub SaveEmpty(ByVal f As Form, ByVal table As String)
+        Clear()
+        Click(Part(f, "ToolStripSave"))
+        Assert.Single(Messages)
+        Assert.Contains("โปรดตรวจสอบ", Messages(0))
+        Assert.Equal(0, Count(table))
+        Clear()
+    End Sub
+
+    ''' <summary>F6: the designer opens (modal) on the same report.</summary>
+    Public Sub Design(ByVal f As Form, ByVal report As String)
+        Dim caption As String = Nothing
+        OnDialog(Of Form)(Sub(d)
+                              caption = d.Text & "|" & d.Name
+                              d.Close()
+                          End Sub)
+        Key(f, Keys.F6)
+        Assert.NotNull(caption)
+        Assert.StartsWith("Report Designer", caption)
+        Assert.EndsWith("|" & report, caption)
+    End Sub
+
+    Public Iterator Function Descendants(ByVal c As Control) As IEnumerable(Of Control)
+        For Each child As Control In c.Controls
+            Yield child
+            For Each d In Descendants(child)
+                Yield d
+            Next
+        Next
+    End Function
 
 #End Region
 

@@ -6,47 +6,6 @@ Imports Xunit
 
 Public Class IssueFormsTests
 
-    Private Shared Function Part(ByVal owner As Object, ByVal name As String) As Object
-        Dim t = owner.GetType()
-        Do While t IsNot Nothing
-            Dim p = t.GetProperty(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If p IsNot Nothing Then Return p.GetValue(owner)
-            Dim f = t.GetField(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If f IsNot Nothing Then Return f.GetValue(owner)
-            t = t.BaseType
-        Loop
-        Throw New MissingMemberException(owner.GetType().Name, name)
-    End Function
-
-    Private Shared Function Open(Of T As Form)(ByVal command As String) As T
-        Dim main = Harness.LoggedIn()
-        Dim f = Harness.Click(Part(main, command))
-        Assert.IsType(Of T)(f)
-        Assert.True(f.MdiParent Is main)
-        Return DirectCast(f, T)
-    End Function
-
-    Private Shared Function Key(ByVal f As Form, ByVal k As Keys) As Form
-        Dim before = Application.OpenForms.Cast(Of Form)().ToList()
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {New KeyEventArgs(k)})
-        Application.DoEvents()
-        Return Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) Not before.Contains(x) AndAlso Not x.IsDisposed AndAlso x.GetType().Name <> "MessageBoxForm")
-    End Function
-
-    Private Shared Sub Raise(ByVal source As Object, ByVal eventName As String, ByVal ParamArray args As Object())
-        Dim t = source.GetType()
-        Do While t IsNot Nothing
-            Dim f = t.GetField(eventName & "Event", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If f IsNot Nothing Then
-                Dim d = TryCast(f.GetValue(source), [Delegate])
-                If d IsNot Nothing Then d.DynamicInvoke(args)
-                Return
-            End If
-            t = t.BaseType
-        Loop
-        Throw New MissingMemberException(source.GetType().Name, eventName)
-    End Sub
-
     <Fact>
     Public Sub CompanyProfileSavedAndLoadedAtNextLogin()
         Harness.ResetDatabase()
@@ -123,8 +82,7 @@ Public Class IssueFormsTests
                 Assert.Equal("Frm_seek" & table.ToLower(), d.Name)
                 Dim seek = DirectCast(Part(d, "GridView"), ColumnView)
                 listed = seek.RowCount
-                seek.FocusedRowHandle = 1
-                Raise(seek, "DoubleClick", seek, EventArgs.Empty)
+                DoubleClickRow(seek, 1)
             End Sub)
         Dim btn = Part(f, button)
         btn.GetType().GetMethod("RaiseButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(btn, {btn})

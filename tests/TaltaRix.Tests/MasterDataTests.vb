@@ -2,76 +2,16 @@
 ' opens the form, the form's own buttons add, find (seek dialog), edit, print, design and delete,
 ' and the test database shows what was written. Then the rules the jobs rest on: running codes
 ' from Docno, stock taken from serial numbers, the per-form rights.
-Imports System.Reflection
 Imports DevExpress.XtraGrid.Views.Base
 Imports Xunit
 
 Public Class MasterDataTests
 
-    Private Const ErrorPrefix As String = "ไม่สามารถจัดการข้อมูล"
-
 #Region "Helpers"
-
-    ''' <summary>A control or tool-strip item of a form by its designer name.</summary>
-    Private Shared Function Part(ByVal owner As Object, ByVal name As String) As Object
-        Dim t = owner.GetType()
-        Do While t IsNot Nothing
-            Dim p = t.GetProperty(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If p IsNot Nothing Then Return p.GetValue(owner)
-            Dim f = t.GetField(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If f IsNot Nothing Then Return f.GetValue(owner)
-            t = t.BaseType
-        Loop
-        Throw New MissingMemberException(owner.GetType().Name, name)
-    End Function
-
-    ''' <summary>The main window's command, as the user clicks it; returns the form it opened.</summary>
-    Private Shared Function Open(Of T As Form)(ByVal command As String) As T
-        Dim main = Harness.LoggedIn()
-        Dim f = Harness.Click(Part(main, command))
-        Assert.IsAssignableFrom(Of T)(f)
-        Assert.True(f.MdiParent Is main)
-        Return DirectCast(f, T)
-    End Function
-
-    ''' <summary>Saves (or deletes) with the form's button, answering Yes to its question.</summary>
-    Private Shared Sub Confirm(ByVal f As Form, ByVal button As String)
-        Harness.Answer(DialogResult.Yes)
-        Harness.Click(Part(f, button))
-        Assert.DoesNotContain(Harness.Messages, Function(m) m.StartsWith(ErrorPrefix))
-    End Sub
-
-    ''' <summary>The user leaves a text box: its Leave handler runs.</summary>
-    Private Shared Sub Leave(ByVal c As Control)
-        GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>A function key pressed on the form (F2 save, F3 delete, F5 print, F6 design).</summary>
-    Private Shared Function Key(ByVal f As Form, ByVal k As Keys) As Form
-        Dim before = Application.OpenForms.Cast(Of Form)().ToList()
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {New KeyEventArgs(k)})
-        Application.DoEvents()
-        Return Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) Not before.Contains(x) AndAlso Not x.IsDisposed AndAlso x.GetType().Name <> "MessageBoxForm")
-    End Function
 
     ''' <summary>Writes a grid cell as the user's edit does.</summary>
     Private Shared Sub SetCell(ByVal view As ColumnView, ByVal rowHandle As Integer, ByVal field As String, ByVal value As Object)
         view.SetRowCellValue(rowHandle, view.Columns(field), value)
-    End Sub
-
-    ''' <summary>Raises an event of a grid view or editor the way its control does.</summary>
-    Private Shared Sub Raise(ByVal source As Object, ByVal eventName As String, ByVal e As EventArgs)
-        Dim t = source.GetType()
-        Do While t IsNot Nothing
-            Dim f = t.GetField(eventName & "Event", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If f IsNot Nothing Then
-                Dim d = TryCast(f.GetValue(source), [Delegate])
-                If d IsNot Nothing Then d.DynamicInvoke(source, e)
-                Return
-            End If
-            t = t.BaseType
-        Loop
-        Throw New MissingMemberException(source.GetType().Name, eventName)
     End Sub
 
     Private Shared mFound As Integer
@@ -89,8 +29,7 @@ Public Class MasterDataTests
                 Harness.Click(Part(d, search))
                 Dim view = DirectCast(Part(d, "GridView"), ColumnView)
                 mFound = view.RowCount
-                view.FocusedRowHandle = 0
-                Raise(view, "DoubleClick", EventArgs.Empty)
+                DoubleClickRow(view, 0)
             End Sub)
     End Sub
 
@@ -114,53 +53,13 @@ Public Class MasterDataTests
         Dim w = Key(f, Keys.F5)
         Assert.NotNull(w)
         Assert.Equal(report, w.Name)
-        Dim grids = w.Controls.Find("Variables", True).Concat(FindGrids(w)).Cast(Of DataGridView)().Distinct().ToList()
+        Dim grids = w.Controls.Find("Variables", True).Concat(Descendants(w).OfType(Of DataGridView)()).Cast(Of DataGridView)().Distinct().ToList()
         Dim vars = DirectCast(grids(0).DataSource, DataTable)
         Assert.Contains(vars.Rows.Cast(Of DataRow)(), Function(r) CStr(r(0)) = "Companyname" AndAlso CStr(r(1)) = myCompanyName)
         Dim first = DirectCast(grids(1).DataSource, DataTable)
         w.Close()
         Return first
     End Function
-
-    Private Shared Function Pictures(ByVal c As Control) As IEnumerable(Of PictureBox)
-        Return c.Controls.OfType(Of PictureBox)().Concat(c.Controls.Cast(Of Control)().SelectMany(Function(x) Pictures(x)))
-    End Function
-
-    Private Shared Function FindGrids(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control)().SelectMany(Function(x) If(TypeOf x Is DataGridView, {x}, FindGrids(x)))
-    End Function
-
-    ''' <summary>F6: the designer opens (modal) on the same report.</summary>
-    Private Shared Sub Design(ByVal f As Form, ByVal report As String)
-        Dim caption As String = Nothing
-        Harness.OnDialog(Of Form)(Sub(d)
-                                      caption = d.Text & "|" & d.Name
-                                      d.Close()
-                                  End Sub)
-        Key(f, Keys.F6)
-        Assert.NotNull(caption)
-        Assert.StartsWith("Report Designer", caption)
-        Assert.EndsWith("|" & report, caption)
-    End Sub
-
-    ''' <summary>Save with the required field empty: only the form's warning, nothing written.</summary>
-    Private Shared Sub SaveEmpty(ByVal f As Form, ByVal table As String)
-        Harness.Clear()
-        Harness.Click(Part(f, "ToolStripSave"))
-        Assert.Single(Harness.Messages)
-        Assert.Contains("โปรดตรวจสอบ", Harness.Messages(0))
-        Assert.Equal(0, Harness.Rows("Select * From " & table).Rows.Count)
-        Harness.Clear()
-    End Sub
-
-    Private Shared Function Cell(ByVal sql As String, ByVal ParamArray args As Object()) As Object
-        Dim t = Harness.Rows(sql, args)
-        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
-    End Function
-
-    Private Shared Sub Exec(ByVal sql As String, ByVal ParamArray args As Object())
-        Harness.Rows(sql, args)
-    End Sub
 
     Private Shared Sub Fresh()
         Harness.ResetDatabase()
@@ -268,7 +167,7 @@ Public Class MasterDataTests
         Dim view = DirectCast(Part(f, "GridView"), ColumnView)
         Dim list = Function() Harness.Rows("Select * From " & table & " Order By " & table).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray()
 
-        For Each value In {"A-1", "B-2"}
+        For Each value As String In {"A-1", "B-2"}
             If view.RowCount = 0 OrElse CStr(view.GetRowCellValue(view.RowCount - 1, table) & "") <> "" Then Harness.Click(Part(f, "BtnAddItem"))
             SetCell(view, view.RowCount - 1, table, value)
         Next
@@ -366,7 +265,7 @@ Public Class MasterDataTests
 
         Seek(f, seekButton, "สมชาย")
         Assert.Equal(code1, box("code").Text)
-        Assert.Contains(Pictures(f), Function(x) x.Image IsNot Nothing AndAlso x.Image.Width = 8)
+        Assert.Contains(Descendants(f).OfType(Of PictureBox)(), Function(x) x.Image IsNot Nothing AndAlso x.Image.Width = 8)
         Confirm(f, "ToolStripDel")
         Assert.Equal(0, Harness.Rows("Select * From " & p & "code Where " & p & "code=@p0", code1).Rows.Count)
         Assert.Equal(0, Harness.Rows("Select * From " & p & "phone Where " & p & "code=@p0", code1).Rows.Count)

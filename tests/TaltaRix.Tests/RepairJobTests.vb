@@ -14,32 +14,15 @@ Imports Xunit
 
 Public Class RepairJobTests
 
-    Private Const ErrorPrefix As String = "ไม่สามารถจัดการข้อมูล"
     Private Shared ReadOnly NextDay As Date = Date.Today.AddDays(1)
 
 #Region "Helpers"
 
-    ''' <summary>A control, grid view or tool-strip item of a form by its designer name.</summary>
-    Private Shared Function Part(ByVal owner As Object, ByVal name As String) As Object
-        Dim t = owner.GetType()
-        Do While t IsNot Nothing
-            Dim f = t.GetField(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly Or BindingFlags.IgnoreCase)
-            If f IsNot Nothing Then Return f.GetValue(owner)
-            Dim p = t.GetProperty(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly Or BindingFlags.IgnoreCase)
-            If p IsNot Nothing Then Return p.GetValue(owner)
-            t = t.BaseType
-        Loop
-        Throw New MissingMemberException(owner.GetType().Name, name)
-    End Function
-
-    ''' <summary>The main window's command, as the user clicks it; returns the form it opened.</summary>
+    ''' <summary>The main window's command (Harness.Open); no message box on the way.</summary>
     Private Shared Function Open(Of T As Form)(ByVal command As String) As T
-        Dim main = Harness.LoggedIn()
-        Dim f = Harness.Click(Part(main, command))
-        Assert.IsType(Of T)(f)
-        Assert.True(f.MdiParent Is main)
+        Dim f = Harness.Open(Of T)(command)
         Assert.Empty(Harness.Messages)
-        Return DirectCast(f, T)
+        Return f
     End Function
 
     ''' <summary>Presses a button that asks first (save, delete), answering Yes; no error box follows.</summary>
@@ -52,11 +35,6 @@ Public Class RepairJobTests
         Harness.Clear()
     End Sub
 
-    ''' <summary>The user leaves a text box: its Leave handler runs.</summary>
-    Private Shared Sub Leave(ByVal c As Control)
-        GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
-
     ''' <summary>Types into a text box of the form and leaves it.</summary>
     Private Shared Sub Type(ByVal f As Form, ByVal box As String, ByVal text As String)
         Dim c = DirectCast(Part(f, box), Control)
@@ -64,34 +42,10 @@ Public Class RepairJobTests
         Leave(c)
     End Sub
 
-    ''' <summary>A function key pressed on the form; returns the form it opened, if any.</summary>
-    Private Shared Function Key(ByVal f As Form, ByVal k As Keys) As Form
-        Dim before = Application.OpenForms.Cast(Of Form)().ToList()
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {New KeyEventArgs(k)})
-        Application.DoEvents()
-        Return Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) Not before.Contains(x) AndAlso Not x.IsDisposed AndAlso x.GetType().Name <> "MessageBoxForm")
-    End Function
-
     ''' <summary>Writes a grid cell as the user's edit does (the row focused first).</summary>
     Private Shared Sub SetCell(ByVal view As ColumnView, ByVal row As Integer, ByVal field As String, ByVal value As Object)
         view.FocusedRowHandle = row
         view.SetRowCellValue(row, view.Columns(field), value)
-    End Sub
-
-    ''' <summary>Clicks (or double-clicks) a row of a grid view: its handlers run on the focused row.</summary>
-    Private Shared Sub ClickRow(ByVal view As ColumnView, ByVal row As Integer, Optional ByVal kind As String = "DoubleClick")
-        view.FocusedRowHandle = row
-        Dim t = view.GetType()
-        Do While t IsNot Nothing
-            Dim f = t.GetField(kind & "Event", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If f IsNot Nothing Then
-                Dim d = TryCast(f.GetValue(view), [Delegate])
-                If d IsNot Nothing Then d.DynamicInvoke(view, EventArgs.Empty)
-                Return
-            End If
-            t = t.BaseType
-        Loop
-        Throw New MissingMemberException(view.GetType().Name, kind)
     End Sub
 
     ''' <summary>
@@ -115,7 +69,7 @@ Public Class RepairJobTests
                 For i = 0 To view.RowCount - 1
                     If CStr(view.GetRowCellValue(i, field)) = key Then found = i
                 Next
-                If found >= 0 Then ClickRow(view, found) Else d.Close()
+                If found >= 0 Then DoubleClickRow(view, found) Else d.Close()
             End Sub)
         Harness.Click(Part(f, button))
         Assert.True(found >= 0, key & " not found by the seek dialog")
@@ -165,19 +119,6 @@ Public Class RepairJobTests
         Assert.Contains(Harness.Messages, Function(m) m.Contains("โปรดตรวจสอบ"))
         Assert.Equal(before, Count(table))
         Harness.Clear()
-    End Sub
-
-    Private Shared Function Cell(ByVal sql As String, ByVal ParamArray args As Object()) As Object
-        Dim t = Harness.Rows(sql, args)
-        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
-    End Function
-
-    Private Shared Function Count(ByVal table As String, Optional ByVal where As String = "1=1", Optional ByVal arg As Object = Nothing) As Integer
-        Return CInt(Cell("Select Count(*) From " & table & " Where " & where, arg))
-    End Function
-
-    Private Shared Sub Exec(ByVal sql As String, ByVal ParamArray args As Object())
-        Harness.Rows(sql, args)
     End Sub
 
     Private Shared Function Money(ByVal value As Object) As String
@@ -426,7 +367,8 @@ Public Class RepairJobTests
 
         ' The lines of the clicked job show below; their repair position is saved into the job.
         Seek(f, "BtnSeekdoc", rc)
-        ClickRow(f.GridView, 0, "Click")
+        f.GridView.FocusedRowHandle = 0
+        Raise(f.GridView, "Click", EventArgs.Empty)
         Assert.Equal(2, f.GridViewDes.RowCount)
         SetCell(f.GridViewDes, 0, "Repairposition", "Motor")
         Confirm(f, "BtnUpdateJob")

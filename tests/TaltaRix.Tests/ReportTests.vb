@@ -32,15 +32,6 @@ Public Class ReportTests
         Harness.Rows(sql, args)
     End Sub
 
-    ''' <summary>The main window's command, as the user clicks it; returns the report form.</summary>
-    Private Shared Function Open(Of T As Form)(ByVal command As Func(Of Frm_main, Object)) As T
-        Dim main = Harness.LoggedIn()
-        Dim f = Harness.Click(command(main))
-        Assert.IsType(Of T)(f)
-        Assert.Same(main, f.MdiParent)
-        Return DirectCast(f, T)
-    End Function
-
     ''' <summary>The user clicks a report kind.</summary>
     Private Shared Sub Pick(ByVal kind As RadioButton)
         Harness.Click(kind)
@@ -54,7 +45,7 @@ Public Class ReportTests
 
     Private Shared Function Read(ByVal w As Form) As Shown
         Dim s As New Shown With {.Name = w.Name}
-        For Each g In All(w).OfType(Of DataGridView)()
+        For Each g In Descendants(w).OfType(Of DataGridView)()
             Dim t = DirectCast(g.DataSource, DataTable)
             If t.TableName = "Variables" Then
                 For Each r As DataRow In t.Rows
@@ -65,15 +56,6 @@ Public Class ReportTests
             End If
         Next
         Return s
-    End Function
-
-    Private Shared Iterator Function All(ByVal c As Control) As IEnumerable(Of Control)
-        For Each x As Control In c.Controls
-            Yield x
-            For Each y In All(x)
-                Yield y
-            Next
-        Next
     End Function
 
     ''' <summary>Print (F5): the preview window the click opened, read and closed.</summary>
@@ -87,18 +69,10 @@ Public Class ReportTests
         Return s
     End Function
 
-    ''' <summary>The user presses a function key on the form (F5 print, F6 design).</summary>
-    Private Shared Sub Press(ByVal f As Form, ByVal key As Keys)
-        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {New KeyEventArgs(key)})
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>F5 on the form: the preview window it opened, read and closed.</summary>
-    Private Shared Function PreviewByKey(ByVal f As Form, ByVal key As Keys) As Shown
+    Private Shared Function PreviewByKey(ByVal f As Form, ByVal k As Keys) As Shown
         Harness.Messages.Clear()
-        Dim before = Application.OpenForms.Cast(Of Form)().ToList()
-        Press(f, key)
-        Dim w = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) Not before.Contains(x))
+        Dim w = Key(f, k)
         Assert.True(w IsNot Nothing, "No report window. Messages: " & String.Join(" | ", Harness.Messages))
         Dim s = Read(w)
         w.Close()
@@ -668,8 +642,8 @@ Public Class ReportTests
             Days(f.TxtBeginday, f.TxtEndday, #9/1/2011#, #9/1/2011#)
             ' F5 and F6 reach the same print code, which checks the rights again.
             Dim before = Application.OpenForms.Count
-            Press(f, Keys.F5)
-            Press(f, Keys.F6)
+            Key(f, Keys.F5)
+            Key(f, Keys.F6)
             Assert.Equal(before, Application.OpenForms.Count)
             Assert.Empty(Harness.Messages)
         Finally

@@ -128,13 +128,4 @@ Public Class StartupTests
         End If
     End Sub
 
-    Private Shared Iterator Function Descendants(ByVal c As Control) As IEnumerable(Of Control)
-        For Each child As Control In c.Controls
-            Yield child
-            For Each d In Descendants(child)
-                Yield d
-            Next
-        Next
-    End Function
-
 End Class

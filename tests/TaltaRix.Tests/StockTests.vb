@@ -10,31 +10,7 @@ Imports Xunit
 
 Public Class StockTests
 
-    Private Const ErrorPrefix As String = "ไม่สามารถจัดการข้อมูล"
-
 #Region "Helpers"
-
-    ''' <summary>A control or tool-strip item of a form by its designer name.</summary>
-    Private Shared Function Part(ByVal owner As Object, ByVal name As String) As Object
-        Dim t = owner.GetType()
-        Do While t IsNot Nothing
-            Dim f = t.GetField(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If f IsNot Nothing Then Return f.GetValue(owner)
-            Dim p = t.GetProperty(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If p IsNot Nothing Then Return p.GetValue(owner)
-            t = t.BaseType
-        Loop
-        Throw New MissingMemberException(owner.GetType().Name, name)
-    End Function
-
-    ''' <summary>The main window's command, as the user clicks it; returns the form it opened.</summary>
-    Private Shared Function Open(Of T As Form)(ByVal command As String) As T
-        Dim main = Harness.LoggedIn()
-        Dim f = Harness.Click(Part(main, command))
-        Assert.IsType(Of T)(f)
-        Assert.True(f.MdiParent Is main)
-        Return DirectCast(f, T)
-    End Function
 
     ''' <summary>Presses a button answering Yes to the form's question; no error may follow.</summary>
     Private Shared Sub Confirm(ByVal f As Form, ByVal button As String)
@@ -47,19 +23,6 @@ Public Class StockTests
         Dim errors = Harness.Messages.Where(Function(m) m.StartsWith(ErrorPrefix) OrElse m.StartsWith("Error !")).ToList()
         Assert.True(errors.Count = 0, String.Join(" | ", errors))
     End Sub
-
-    ''' <summary>The user leaves a text box: its Leave handler runs.</summary>
-    Private Shared Sub Leave(ByVal c As Control)
-        GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>A function key pressed on the form (F5 print, F6 design); returns a form it opened.</summary>
-    Private Shared Function Key(ByVal f As Form, ByVal k As Keys) As Form
-        Dim before = Application.OpenForms.Cast(Of Form)().ToList()
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {New KeyEventArgs(k)})
-        Application.DoEvents()
-        Return Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) Not before.Contains(x) AndAlso Not x.IsDisposed AndAlso x.GetType().Name <> "MessageBoxForm")
-    End Function
 
     ''' <summary>The user types into a cell of a line: the row gets the focus, the cell the value.</summary>
     Private Shared Sub Type(ByVal view As ColumnView, ByVal row As Integer, ByVal field As String, ByVal value As Object)
@@ -89,38 +52,9 @@ Public Class StockTests
     ''' <summary>A lookup of type T opened by a cell button: its row whose field holds key is double-clicked.</summary>
     Private Shared Sub PickInLookup(Of T As Form)(ByVal view As ColumnView, ByVal row As Integer, ByVal cell As String, ByVal field As String, ByVal key As String,
                                                  Optional ByVal prepare As Action(Of T) = Nothing)
-        Dim rows As New List(Of String)
-        Harness.OnDialog(Of T)(
-            Sub(d)
-                If prepare IsNot Nothing Then prepare(d)
-                Dim lookup = DirectCast(Part(d, "GridView"), ColumnView)
-                For i = 0 To lookup.RowCount - 1
-                    rows.Add(Value(lookup, i, field))
-                Next
-                DoubleClickRow(lookup, Math.Max(0, rows.IndexOf(key)))
-            End Sub)
+        Dim rows = Pick(Of T)(field, key, prepare)
         PressCellButton(view, row, cell)
         Assert.Contains(key, rows)
-    End Sub
-
-    Private Shared Function Value(ByVal view As ColumnView, ByVal row As Integer, ByVal field As String) As String
-        Return Convert.ToString(view.GetRowCellValue(row, field))
-    End Function
-
-    ''' <summary>Double-clicks the focused row of a lookup grid (how a seek dialog hands back its choice).</summary>
-    Private Shared Sub DoubleClickRow(ByVal view As ColumnView, ByVal rowHandle As Integer)
-        view.FocusedRowHandle = rowHandle
-        Dim t = view.GetType()
-        Do While t IsNot Nothing
-            Dim f = t.GetField("DoubleClickEvent", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If f IsNot Nothing Then
-                Dim d = TryCast(f.GetValue(view), [Delegate])
-                If d IsNot Nothing Then d.DynamicInvoke(view, EventArgs.Empty)
-                Return
-            End If
-            t = t.BaseType
-        Loop
-        Throw New MissingMemberException(view.GetType().Name, "DoubleClick")
     End Sub
 
     ''' <summary>
@@ -128,16 +62,7 @@ Public Class StockTests
     ''' documents) and the row whose column field holds key is double-clicked.
     ''' </summary>
     Private Shared Sub Seek(Of T As Form)(ByVal f As Form, ByVal button As Object, ByVal field As String, ByVal key As String)
-        Dim rows As New List(Of String)
-        Harness.OnDialog(Of T)(
-            Sub(d)
-                Harness.Click(Part(d, "BtnSeek"))
-                Dim view = DirectCast(Part(d, "GridView"), ColumnView)
-                For i = 0 To view.RowCount - 1
-                    rows.Add(Value(view, i, field))
-                Next
-                DoubleClickRow(view, Math.Max(0, rows.IndexOf(key)))
-            End Sub)
+        Dim rows = Pick(Of T)(field, key, Sub(d) Harness.Click(Part(d, "BtnSeek")))
         Harness.Click(button)
         Assert.Contains(key, rows)
         NoError()
@@ -158,16 +83,8 @@ Public Class StockTests
 
     ''' <summary>F6: the designer opens (modal) on the same report.</summary>
     Private Shared Sub Design(ByVal f As Form, ByVal report As String)
-        Dim caption As String = Nothing
-        Harness.OnDialog(Of Form)(Sub(d)
-                                      caption = d.Text & "|" & d.Name
-                                      d.Close()
-                                  End Sub)
-        Key(f, Keys.F6)
+        Harness.Design(f, report)
         NoError()
-        Assert.NotNull(caption)
-        Assert.StartsWith("Report Designer", caption)
-        Assert.EndsWith("|" & report, caption)
     End Sub
 
     ''' <summary>R (the next running number), then save.</summary>
@@ -175,29 +92,6 @@ Public Class StockTests
         Harness.Click(Part(f, "BtnAutorun"))
         Confirm(f, "ToolStripSave")
     End Sub
-
-    ''' <summary>Save with the document number empty: only the form's warning, nothing written.</summary>
-    Private Shared Sub SaveEmpty(ByVal f As Form, ByVal table As String)
-        Harness.Clear()
-        Harness.Click(Part(f, "ToolStripSave"))
-        Assert.Single(Harness.Messages)
-        Assert.Contains("โปรดตรวจสอบ", Harness.Messages(0))
-        Assert.Equal(0, Count(table))
-        Harness.Clear()
-    End Sub
-
-    Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray args As Object()) As Object
-        Dim t = Harness.Rows(sql, args)
-        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
-    End Function
-
-    Private Shared Sub Exec(ByVal sql As String, ByVal ParamArray args As Object())
-        Harness.Rows(sql, args)
-    End Sub
-
-    Private Shared Function Count(ByVal table As String, Optional ByVal where As String = "1=1") As Integer
-        Return CInt(Scalar("Select Count(*) From " & table & " Where " & where))
-    End Function
 
     ''' <summary>The rows of a query, each its values joined by spaces (numbers without decimals).</summary>
     Private Shared Function Lines(ByVal sql As String) As String()
@@ -209,7 +103,7 @@ Public Class StockTests
     Private Shared Function Stock(ByVal code As String) As String
         Dim places = Harness.Rows("Select Locationcode,Locationquan From Stcodelocation Where Stcode=@p0 Order By Locationcode", code).Rows.Cast(Of DataRow)().
             Select(Function(r) Trim(CStr(r(0))) & "=" & CDec(r(1)).ToString("0.##"))
-        Return CDec(Scalar("Select Stquan From Stcodemain Where Stcode=@p0", code)).ToString("0.##") & " | " & String.Join(" ", places)
+        Return CDec(Cell("Select Stquan From Stcodemain Where Stcode=@p0", code)).ToString("0.##") & " | " & String.Join(" ", places)
     End Function
 
     ''' <summary>Serial numbers of an item: "SN@place:status ...".</summary>
@@ -275,7 +169,7 @@ Public Class StockTests
         Assert.Equal(1, Count("Salehead", "Docno='SL00001' And Taxdoc='TX00001' And Arcode='AR1' And Totalall=5360"))
         Assert.Equal(2, Count("Saledetail", "Docno='SL00001'"))
         Assert.Equal(1, Count("Salepay", "Docno='SL00001' And Paymoney=5360"))
-        Assert.Equal("1 1", Scalar("Select Concat(Saledocrun,' ',Taxdocrun) From Docno"))
+        Assert.Equal("1 1", Cell("Select Concat(Saledocrun,' ',Taxdocrun) From Docno"))
         Assert.Equal("17 | W1=17", Stock("P1"))
         Assert.Equal("2 | W1=2", Stock("S1"))
         Assert.Equal("SN-A@W1:N SN-B@W1:Y SN-C@W1:Y", Serials("S1"))
@@ -345,7 +239,7 @@ Public Class StockTests
         Assert.Equal(1, Count("Openhead", "Docno='OP00001' And JobNo='JB1' And Personcode='EM1'"))
         Assert.Equal({"1 P1 PR", "2 S1 PR", "3 P1 WT"}, Lines("Select Item,Stcode,Openstatus From Opendetail Order By Item"))
         Assert.Equal(2, Count("Jobdetail", "Docno='JB1' And Docrefno='OP00001'"))
-        Assert.Equal("WT", Scalar("Select Currstatus From Jobhead Where Docno='JB1'"))
+        Assert.Equal("WT", Cell("Select Currstatus From Jobhead Where Docno='JB1'"))
         Assert.Equal("16 | W1=16", Stock("P1"))
         Assert.Equal("1 | W1=1", Stock("S1"))
         Assert.Equal("SN-A@W1:N SN-B@W1:Y", Serials("S1"))
@@ -357,7 +251,7 @@ Public Class StockTests
 
         Type(g, 0, "Quan", 2D)
         Confirm(f, "ToolStripSave")
-        Assert.Equal(2D, CDec(Scalar("Select Quan From Opendetail Where Item=1")))
+        Assert.Equal(2D, CDec(Cell("Select Quan From Opendetail Where Item=1")))
         Assert.Equal(2, Count("Jobdetail", "Docno='JB1'"))
         Assert.Equal("18 | W1=18", Stock("P1"))
         Assert.Equal("SN-A@W1:N SN-B@W1:Y", Serials("S1"))
@@ -423,7 +317,7 @@ Public Class StockTests
 
         Type(g, 0, "Quan", 3D)
         Confirm(f, "ToolStripSave")
-        Assert.Equal(3D, CDec(Scalar("Select Returnquan From Opendetail Where Item=1")))
+        Assert.Equal(3D, CDec(Cell("Select Returnquan From Opendetail Where Item=1")))
         Assert.Equal("17 | W1=17", Stock("P1"))
         Assert.Equal("2 | W1=2", Stock("S1"))
 
@@ -493,7 +387,7 @@ Public Class StockTests
         Assert.Equal(1, Count("Pohead", "Docno='PO00001' And Apcode='AP1'"))
         Assert.Equal({"P1 5 400", "S1 2 8000"}, Lines("Select Stcode,Quan,Sumcost From Podetail Where Docno='PO00001' Order By Item"))
         Assert.Equal(1, Count("Porefer", "Docno='PO00001' And Opendoc='OP1' And Openitem=1 And Openquan=5"))
-        Assert.Equal("PO", Scalar("Select Openstatus From Opendetail Where Docno='OP1'"))
+        Assert.Equal("PO", Cell("Select Openstatus From Opendetail Where Docno='OP1'"))
         Assert.Equal("0 | W1=0", Stock("P1"))
 
         Seek(Of Frm_seekpo)(f, f.BtnSeekcode, "Docno", "PO00001")
@@ -503,15 +397,15 @@ Public Class StockTests
 
         Type(g, 1, "Quan", 3D)
         Confirm(f, "ToolStripSave")
-        Assert.Equal(3D, CDec(Scalar("Select Quan From Podetail Where Stcode='S1'")))
+        Assert.Equal(3D, CDec(Cell("Select Quan From Podetail Where Stcode='S1'")))
         Assert.Equal(1, Count("Porefer"))
-        Assert.Equal("PO", Scalar("Select Openstatus From Opendetail Where Docno='OP1'"))
+        Assert.Equal("PO", Cell("Select Openstatus From Opendetail Where Docno='OP1'"))
 
         f.TxtDocno.Text = "PO00001"
         Leave(f.TxtDocno)
         Confirm(f, "ToolStripDel")
         Assert.Equal(0, Count("Pohead") + Count("Podetail") + Count("Porefer"))
-        Assert.Equal("WT", Scalar("Select Openstatus From Opendetail Where Docno='OP1'"))
+        Assert.Equal("WT", Cell("Select Openstatus From Opendetail Where Docno='OP1'"))
     End Sub
 
 #End Region
@@ -558,7 +452,7 @@ Public Class StockTests
         Assert.Equal(1, Count("Recvhead", "Docno='RV00001' And Apcode='AP1' And Totalall=9710"))
         Assert.Equal({"1 5000", "3 4710 CHQ-77"}, Lines("Select Paytype,Paymoney,Accnumber From Recvpay Where Docno='RV00001' Order By Item"))
         Assert.Equal({"1 P1 1 12", "2 S1 1 1", "3 S1 1 1", "4 P1 2 10"}, Lines("Select Item,Stcode,Stitem,Addquan From Recvdetail Where Docno='RV00001' Order By Item,Stcode"))
-        Assert.Equal(1, CInt(Scalar("Select Recvdocrun From Docno")))
+        Assert.Equal(1, CInt(Cell("Select Recvdocrun From Docno")))
         Assert.Equal("22 | W1=22", Stock("P1"))
         Assert.Equal("2 | W1=2", Stock("S1"))
         Assert.Equal("IMEI-001@W1:Y IMEI-002@W1:Y", Serials("S1"))
@@ -686,7 +580,7 @@ Public Class StockTests
 
         f.TxtComments.Text = "ได้รับคืนครบ"
         Confirm(f, "ToolStripSave")
-        Assert.Equal("ได้รับคืนครบ", Scalar("Select Comments From Camebackhead Where Docno='CB00001'"))
+        Assert.Equal("ได้รับคืนครบ", Cell("Select Comments From Camebackhead Where Docno='CB00001'"))
         Assert.Equal("10 | W1=10", Stock("P1"))
         Assert.Equal("SN-A@W1:Y SN-B@W1:Y", Serials("S1"))
 
@@ -779,11 +673,11 @@ Public Class StockTests
         Type(issue.GridView, 0, "Quan", 5D)
         Type(issue.GridView, 0, "Openstatus", "WT")
         Confirm(issue, "ToolStripSave")
-        Dim line = Function() CStr(Scalar("Select Concat(Openstatus,' ',Recvstatus) From Opendetail Where Docno='OP00001' And Item=1"))
+        Dim line = Function() CStr(Cell("Select Concat(Openstatus,' ',Recvstatus) From Opendetail Where Docno='OP00001' And Item=1"))
         Assert.Equal("WT -", line())
         Assert.Equal("0 | W1=0", Stock("P1"))
         Assert.Equal(0, Count("Jobdetail"))
-        Assert.Equal("WT", Scalar("Select Currstatus From Jobhead Where Docno='JB1'"))
+        Assert.Equal("WT", Cell("Select Currstatus From Jobhead Where Docno='JB1'"))
 
         Dim po = Open(Of Frm_po)("ToolsBtnPo")
         Harness.Click(po.BtnAutorun)
@@ -812,7 +706,7 @@ Public Class StockTests
         Assert.Equal("PR RE", line())
         Assert.Equal("0 | W1=0", Stock("P1"))
         Assert.Equal(1, Count("Jobdetail", "Docno='JB1' And Stcode='P1' And Quan=5 And Docrefno='OP00001'"))
-        Assert.Equal("PR", Scalar("Select Currstatus From Jobhead Where Docno='JB1'"))
+        Assert.Equal("PR", Cell("Select Currstatus From Jobhead Where Docno='JB1'"))
     End Sub
 
 #End Region
@@ -916,7 +810,7 @@ Public Class StockTests
         Exec("Update Docno Set Saledocrun=1, Tempdocrun=4")
         Confirm(f, "ToolStripSave")
         Assert.Equal(1, Count("Salehead", "Docno='SL00002' And Taxdoc='TR00005' And Taxtype='3'"))
-        Assert.Equal("2 5 0", Scalar("Select Concat(Saledocrun,' ',Tempdocrun,' ',Taxdocrun) From Docno"))
+        Assert.Equal("2 5 0", Cell("Select Concat(Saledocrun,' ',Tempdocrun,' ',Taxdocrun) From Docno"))
         f.TxtDocno.Text = "SL00002"
         Leave(f.TxtDocno)
         Assert.Equal(1, Print(f, "Rep_billtempfull", "View_sale"))
@@ -925,7 +819,7 @@ Public Class StockTests
         sell("S-9", "T-9")
         Confirm(f, "ToolStripSave")
         Assert.Equal(1, Count("Salehead", "Docno='S-9' And Taxdoc='T-9'"))
-        Assert.Equal("2 5 0", Scalar("Select Concat(Saledocrun,' ',Tempdocrun,' ',Taxdocrun) From Docno"))
+        Assert.Equal("2 5 0", Cell("Select Concat(Saledocrun,' ',Tempdocrun,' ',Taxdocrun) From Docno"))
 
         sell("S-9", "T-10")
         Harness.Clear()

@@ -12,56 +12,7 @@ Imports Xunit
 
 Public Class ToolTests
 
-    Private Const ErrorPrefix As String = "ไม่สามารถจัดการข้อมูล"
-
 #Region "Helpers"
-
-    ''' <summary>A control or tool-strip item of a form by its designer name.</summary>
-    Private Shared Function Part(ByVal owner As Object, ByVal name As String) As Object
-        Dim t = owner.GetType()
-        Do While t IsNot Nothing
-            Dim f = t.GetField(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If f IsNot Nothing Then Return f.GetValue(owner)
-            Dim p = t.GetProperty(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If p IsNot Nothing Then Return p.GetValue(owner)
-            t = t.BaseType
-        Loop
-        Throw New MissingMemberException(owner.GetType().Name, name)
-    End Function
-
-    ''' <summary>The main window's command, as the user clicks it; returns the form it opened.</summary>
-    Private Shared Function Open(Of T As Form)(ByVal command As String) As T
-        Dim main = Harness.LoggedIn()
-        Dim f = Harness.Click(Part(main, command))
-        Assert.IsType(Of T)(f)
-        Assert.True(f.MdiParent Is main)
-        Return DirectCast(f, T)
-    End Function
-
-    ''' <summary>Presses a button answering Yes to the form's question; no error may follow.</summary>
-    Private Shared Sub Confirm(ByVal f As Form, ByVal button As String)
-        Harness.Answer(DialogResult.Yes)
-        Harness.Click(Part(f, button))
-        NoError()
-    End Sub
-
-    Private Shared Sub NoError()
-        Dim errors = Harness.Messages.Where(Function(m) m.StartsWith(ErrorPrefix)).ToList()
-        Assert.True(errors.Count = 0, String.Join(" | ", errors))
-    End Sub
-
-    ''' <summary>The user leaves a text box: its Leave handler runs.</summary>
-    Private Shared Sub Leave(ByVal c As Control)
-        GetType(Control).GetMethod("OnLeave", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(c, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>A function key pressed on the form (F5 print, F6 design); returns a form it opened.</summary>
-    Private Shared Function Key(ByVal f As Form, ByVal k As Keys) As Form
-        Dim before = Application.OpenForms.Cast(Of Form)().ToList()
-        GetType(Control).GetMethod("OnKeyDown", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, {New KeyEventArgs(k)})
-        Application.DoEvents()
-        Return Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) Not before.Contains(x) AndAlso Not x.IsDisposed AndAlso x.GetType().Name <> "MessageBoxForm")
-    End Function
 
     ''' <summary>The user types into a cell of a line: the row gets the focus, the cell the value.</summary>
     Private Shared Sub Type(ByVal view As ColumnView, ByVal row As Integer, ByVal field As String, ByVal value As Object)
@@ -70,46 +21,8 @@ Public Class ToolTests
         NoError()
     End Sub
 
-    Private Shared Function Value(ByVal view As ColumnView, ByVal row As Integer, ByVal field As String) As String
-        Return CStr(view.GetRowCellValue(row, field) & "")
-    End Function
-
     Private Shared Function Num(ByVal view As ColumnView, ByVal row As Integer, ByVal field As String) As String
         Return CDec(view.GetRowCellValue(row, field)).ToString("0.##")
-    End Function
-
-    ''' <summary>Raises an event of a grid view the way its control does.</summary>
-    Private Shared Sub Raise(ByVal source As Object, ByVal eventName As String, ByVal e As EventArgs)
-        Dim t = source.GetType()
-        Do While t IsNot Nothing
-            Dim f = t.GetField(eventName & "Event", BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.DeclaredOnly)
-            If f IsNot Nothing Then
-                Dim d = TryCast(f.GetValue(source), [Delegate])
-                If d IsNot Nothing Then d.DynamicInvoke(source, e)
-                Return
-            End If
-            t = t.BaseType
-        Loop
-        Throw New MissingMemberException(source.GetType().Name, eventName)
-    End Sub
-
-    ''' <summary>
-    ''' Next lookup dialog of type T: prepare runs first (e.g. search), then the row whose column
-    ''' field holds key is double-clicked; returns the values of that column seen in its grid.
-    ''' </summary>
-    Private Shared Function Pick(Of T As Form)(ByVal field As String, ByVal key As String, Optional ByVal prepare As Action(Of T) = Nothing) As List(Of String)
-        Dim rows As New List(Of String)
-        Harness.OnDialog(Of T)(
-            Sub(d)
-                If prepare IsNot Nothing Then prepare(d)
-                Dim view = DirectCast(Part(d, "GridView"), ColumnView)
-                For i = 0 To view.RowCount - 1
-                    rows.Add(Value(view, i, field))
-                Next
-                view.FocusedRowHandle = Math.Max(0, rows.IndexOf(key))
-                Raise(view, "DoubleClick", EventArgs.Empty)
-            End Sub)
-        Return rows
     End Function
 
     ''' <summary>The form's seek button; its lookup searches with its own button (today's documents).</summary>
@@ -147,46 +60,15 @@ Public Class ToolTests
 
     ''' <summary>F6: the designer opens (modal) on the same report.</summary>
     Private Shared Sub Design(ByVal f As Form, ByVal report As String)
-        Dim caption As String = Nothing
-        Harness.OnDialog(Of Form)(Sub(d)
-                                      caption = d.Text & "|" & d.Name
-                                      d.Close()
-                                  End Sub)
-        Key(f, Keys.F6)
+        Harness.Design(f, report)
         NoError()
-        Assert.NotNull(caption)
-        Assert.StartsWith("Report Designer", caption)
-        Assert.EndsWith("|" & report, caption)
     End Sub
-
-    ''' <summary>Save with the document number empty: only the form's warning, nothing written.</summary>
-    Private Shared Sub SaveEmpty(ByVal f As Form, ByVal table As String)
-        Harness.Clear()
-        Harness.Click(Part(f, "ToolStripSave"))
-        Assert.Single(Harness.Messages)
-        Assert.Contains("โปรดตรวจสอบ", Harness.Messages(0))
-        Assert.Equal(0, Count(table))
-        Harness.Clear()
-    End Sub
-
-    Private Shared Function Scalar(ByVal sql As String, ByVal ParamArray args As Object()) As Object
-        Dim t = Harness.Rows(sql, args)
-        Return If(t.Rows.Count = 0, Nothing, t.Rows(0)(0))
-    End Function
-
-    Private Shared Sub Exec(ByVal sql As String, ByVal ParamArray args As Object())
-        Harness.Rows(sql, args)
-    End Sub
-
-    Private Shared Function Count(ByVal table As String, Optional ByVal where As String = "1=1") As Integer
-        Return CInt(Scalar("Select Count(*) From " & table & " Where " & where))
-    End Function
 
     ''' <summary>Stock of a tool: "total | place=quantity ..." from Toolcodemain and Toolcodelocation.</summary>
     Private Shared Function Stock(ByVal code As String) As String
         Dim places = Harness.Rows("Select Locationcode,Locationquan From Toolcodelocation Where Toolcode=@p0 Order By Locationcode", code).Rows.Cast(Of DataRow)().
             Select(Function(r) Trim(CStr(r(0))) & "=" & CDec(r(1)).ToString("0.##"))
-        Return CDec(Scalar("Select Toolquan From Toolcodemain Where Toolcode=@p0", code)).ToString("0.##") & " | " & String.Join(" ", places)
+        Return CDec(Cell("Select Toolquan From Toolcodemain Where Toolcode=@p0", code)).ToString("0.##") & " | " & String.Join(" ", places)
     End Function
 
     ''' <summary>Serial numbers of a tool: "SN@place:status ...".</summary>
@@ -272,7 +154,7 @@ Public Class ToolTests
 
         Assert.Equal(1, Count("Recvtoolhead", "Docno='RT00001' And Apcode='AP1' And Totalcost=12000"))
         Assert.Equal(5, Count("Recvtooldetail", "Docno='RT00001'"))
-        Assert.Equal(1, CInt(Scalar("Select Recvtooldocrun From Docno")))
+        Assert.Equal(1, CInt(Cell("Select Recvtooldocrun From Docno")))
         Assert.Equal("13 | W1=3 W2=10", Stock("T1"))
         Assert.Equal("3 | W1=3 W2=0", Stock("T2"))
         Assert.Equal("SN-A@W1:Y SN-B@W1:Y SN-C@W1:Y", Serials("T2"))
@@ -341,7 +223,7 @@ Public Class ToolTests
 
         Assert.Equal(1, Count("Opentoolhead", "Docno='OT00001' And Personcode='EM1' And Opentype='1' And Totalcost=6000"))
         Assert.Equal("1:T1 0/4 Y 2:T2 0/1 Y 3:T2 0/1 Y", Lent("OT00001"))
-        Assert.Equal(1, CInt(Scalar("Select Opentooldocrun From Docno")))
+        Assert.Equal(1, CInt(Cell("Select Opentooldocrun From Docno")))
         Assert.Equal("6 | W1=6 W2=0", Stock("T1"))
         Assert.Equal("1 | W1=1 W2=0", Stock("T2"))
         Assert.Equal("SN-A@W1:N SN-B@W1:Y SN-C@W1:N", Serials("T2"))
@@ -444,7 +326,7 @@ Public Class ToolTests
 
         Assert.Equal(1, Count("Returntoolhead", "Docno='RN00001' And Refdoc='OT00001' And Personcode='EM1' And Totalcost=3500"))
         Assert.Equal(2, Count("Returntooldetail", "Docno='RN00001'"))
-        Assert.Equal(1, CInt(Scalar("Select Returntooldocrun From Docno")))
+        Assert.Equal(1, CInt(Cell("Select Returntooldocrun From Docno")))
         Assert.Equal("1:T1 3/4 Y 2:T2 1/1 N 3:T2 0/1 Y", Lent("OT00001"))
         Assert.Equal("9 | W1=9 W2=0", Stock("T1"))
         Assert.Equal("1 | W1=1 W2=0", Stock("T2"))
@@ -552,7 +434,7 @@ Public Class ToolTests
         Assert.Equal("", shown(0) & shown(2))
         Assert.StartsWith("ข้อมูลซ้ำ", shown(1))
         Assert.Equal({"INV-77", "RT00001"}, Harness.Rows("Select Docno From Recvtoolhead Order By Docno").Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
-        Assert.Equal(1, CInt(Scalar("Select Recvtooldocrun From Docno")))
+        Assert.Equal(1, CInt(Cell("Select Recvtooldocrun From Docno")))
         Assert.Equal("2 | W1=2 W2=0", Stock("T1"))
     End Sub
 
@@ -587,7 +469,7 @@ Public Class ToolTests
         Dim g = f.GridView
         Assert.Equal("T1 3 | T2 1 SN-A", Value(g, 0, "Toolcode") & " " & Num(g, 0, "Quan") & " | " & Value(g, 1, "Toolcode") & " " & Num(g, 1, "Quan") & " " & Value(g, 1, "SN"))
         Confirm(f, "ToolStripSave")
-        Assert.Equal("RN00002", Scalar("Select Max(Docno) From Returntoolhead"))
+        Assert.Equal("RN00002", Cell("Select Max(Docno) From Returntoolhead"))
         Assert.Equal("1:T1 4/4 N 2:T2 1/1 N", Lent("OT00001"))
         Assert.Equal("10 | W1=10 W2=0", Stock("T1"))
         Assert.Equal("SN-A@W1:Y", Serials("T2"))
