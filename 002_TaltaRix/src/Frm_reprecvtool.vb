@@ -261,7 +261,7 @@ Public Class Frm_reprecvtool
         Label2.Visible = True
         Label3.Visible = True
         Label4.Visible = True
-        TxtCode1.Text = False
+        TxtCode1.Visible = False
         BtnSeek1.Visible = False
         TxtBeginday.Visible = True
         TxtEndday.Visible = True

@@ -301,7 +301,7 @@ Partial Public Class Frm_repstock
 
                 mReportID = myReportPath & "\Rep_stockbymaxquan.mrt"
                 myTable = "Select * From Stcodemain "
-                myTable += "Where  Minquan<=Stquan "
+                myTable += "Where  Maxquan<=Stquan "
                 myTable += " And  Cuttype='Y' "
                 myTable += "Order By Stcode"
                 Select Case myDatabasetype
@@ -1263,7 +1263,7 @@ Partial Public Class Frm_repstock
                                     xrow("Carrys") = mCarry
                                     xrow("Addquans") = 0.0
                                     xrow("Cutquans") = mSalequan
-                                    xrow("Checkdes") = mSalequan & " : " & mySqldr.Item("Docno")
+                                    xrow("Checkdes") = mSale & " : " & mySqldr.Item("Docno")
                                     myDs.Tables("View_sale").Rows.Add(xrow)
                                 End If
                             Else

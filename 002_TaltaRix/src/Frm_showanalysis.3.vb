@@ -321,8 +321,9 @@ Partial Public Class Frm_showanalysis
             End While
             ChartIncomeYear.Series.Item(0).SeriesPointsSorting = DevExpress.XtraCharts.SortingMode.None
             GridControlIncome.DataSource = mDataSet.Tables("Salehead")
-            ' The formatted total is appended to whatever text the label already holds.
-            LbTotalSaleyear.Text = LbTotalSaleyear.Text & ": " & Format(mTotal, "##,##0.00")
+            ' The label's caption is kept in its Tag at the first refresh; each refresh shows it with the current total.
+            If LbTotalSaleyear.Tag Is Nothing Then LbTotalSaleyear.Tag = LbTotalSaleyear.Text
+            LbTotalSaleyear.Text = LbTotalSaleyear.Tag & ": " & Format(mTotal, "##,##0.00")
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -164,6 +164,7 @@ Partial Public Class Frm_stcode
             Stpicture.Image.Dispose()
             Stpicture.Image = Nothing
         End If
+        mPathfile = ""
 
         mChkLoop = False
 

@@ -223,16 +223,7 @@ Public Class MasterDataTests
         SetCell(people, 0, p & "contactname", "มาลี")
         SetCell(people, 0, p & "contacttel", "021234567")
         ' A picture chosen in the file dialog is kept with the record.
-        Dim pic = IO.Path.Combine(IO.Path.GetTempPath(), "md-picture.png")
-        Using b As New Bitmap(8, 6)
-            b.Save(pic, Imaging.ImageFormat.Png)
-        End Using
-        Dim dialog = DirectCast(Part(f, "OpenFileDialog"), OpenFileDialog)
-        Harness.OnDialog(Of Form)(Sub(d)
-                                      dialog.FileName = pic
-                                      d.DialogResult = DialogResult.OK
-                                  End Sub)
-        Harness.Click(Part(f, "BtnOpenFile"))
+        Dim pic = ChoosePicture(f)
         Confirm(f, "ToolStripSave")
 
         box("code").Text = "X-2"
@@ -274,6 +265,21 @@ Public Class MasterDataTests
 
 #End Region
 
+    ''' <summary>The user picks a small PNG in the form's file dialog (BtnOpenFile); its path.</summary>
+    Private Shared Function ChoosePicture(ByVal f As Form) As String
+        Dim pic = IO.Path.Combine(IO.Path.GetTempPath(), "md-picture.png")
+        Using b As New Bitmap(8, 6)
+            b.Save(pic, Imaging.ImageFormat.Png)
+        End Using
+        Dim dialog = DirectCast(Part(f, "OpenFileDialog"), OpenFileDialog)
+        Harness.OnDialog(Of Form)(Sub(d)
+                                      dialog.FileName = pic
+                                      d.DialogResult = DialogResult.OK
+                                  End Sub)
+        Harness.Click(Part(f, "BtnOpenFile"))
+        Return pic
+    End Function
+
 #Region "Goods/parts and tools (J24 J31)"
 
     ''' <summary>J24: an item with two units, stock in two places, found, printed, edited, deleted.</summary>
@@ -311,6 +317,7 @@ Public Class MasterDataTests
         SeekInCell(f.BtnBox, "X", "TxtDes", "BtnSeekcode")
         SeekInCell(f.BtnChannel, "H", "TxtDes", "BtnSeekcode")
         SetCell(f.GridViewLocation, l, "Locationquan", 3D)
+        ChoosePicture(f)
         Confirm(f, "ToolStripSave")
 
         Dim item = Harness.Rows("Select * From Stcodemain Where Stcode='ST00001'")
@@ -331,6 +338,9 @@ Public Class MasterDataTests
         Leave(f.TxtStcount)
         Confirm(f, "ToolStripSave")
         Assert.Equal(2, Harness.Rows("Select * From Stcodemain").Rows.Count)
+        ' The first item's picture stays with it alone.
+        Assert.NotNull(Cell("Select Stpicture From Stcodemain Where Stcode='ST00001'"))
+        Assert.True(IsDBNull(Cell("Select Stpicture From Stcodemain Where Stcode='P-2'")))
 
         Seek(f, "BtnSeekcode", "LCD")
         Assert.Equal("ST00001", f.TxtStcode.Text)

@@ -384,6 +384,8 @@ Public Class ReportTests
         Given("Insert Into Recvtoolhead (Docno,Days,Apcode) Values ('RV-001','2011-03-01','RP301'),('RV-002','2011-03-02','RP302'),('RV-003','2011-03-05','RP301');" &
               "Insert Into Recvtooldetail (Docno,Item,Toolcode,Quan) Values ('RV-001',1,'TV-1',2),('RV-002',1,'TV-2',1),('RV-003',1,'TV-1',1)")
         Dim f = Open(Of Frm_reprecvtool)(Function(m) m.mnuReprecvtool)
+        ' By day: no code box.
+        Assert.False(f.TxtCode1.Visible)
         Days(f.TxtBeginday, f.TxtEndday, #3/1/2011#, #3/2/2011#)
         Dim s = Preview(f.ToolStripPrint)
         Assert.Equal("Rep_recvtoolbyday", s.Name)
@@ -483,6 +485,10 @@ Public Class ReportTests
         Assert.Equal(12, income.Rows.Count)
         Assert.Equal(175D, CDec(income.Rows(1)("Income")))
         Assert.EndsWith("175.00", f.LbTotalSaleyear.Text)
+        ' Refreshed again: the caption and the one total, as before.
+        Dim total = f.LbTotalSaleyear.Text
+        Harness.Click(f.BtnGenIncomeyear)
+        Assert.Equal(total, f.LbTotalSaleyear.Text)
         ' Jobs due to be finished within the dates, their codes shown as words.
         f.TxtDaybegin.DateTime = #2/10/2013#
         f.TxtDayend.DateTime = #2/11/2013#
@@ -508,7 +514,7 @@ Public Class ReportTests
 
     <Fact>
     Public Sub J62_StockByCodeAndStockCard()
-        Given("Insert Into Stcodemain (Stcode,Stdes,Cuttype,Stquan,Locationmain) Values ('RK-1','ของหนึ่ง','Y',13,'L1'),('RK-2','ของสอง','Y',4,'L1'),('RK-3','บริการ','N',0,'L1');" &
+        Given("Insert Into Stcodemain (Stcode,Stdes,Cuttype,Stquan,Minquan,Maxquan,Locationmain) Values ('RK-1','ของหนึ่ง','Y',13,5,10,'L1'),('RK-2','ของสอง','Y',4,2,100,'L1'),('RK-3','บริการ','N',0,0,0,'L1');" &
               "Insert Into Recvhead (Docno,Days,Buystatus) Values ('RKR-1','2011-02-10','1'),('RKR-2','2011-03-02','1');" &
               "Insert Into Recvdetail (Docno,Item,Stcode,Addquan,Locationmain) Values ('RKR-1',1,'RK-1',10,'L1'),('RKR-2',1,'RK-1',5,'L1');" &
               "Insert Into Salehead (Docno,Days,Salestatus) Values ('RKS-1','2011-03-03','1');" &
@@ -521,6 +527,11 @@ Public Class ReportTests
         ' Only items that keep stock (Cuttype Y).
         Assert.Equal({"RK-1", "RK-2"}, s.Column("Stcodemain", "Stcode"))
         Signed(s)
+        ' Above the maximum: RK-1 (13, maximum 10), not RK-2 (4, between its minimum and maximum).
+        Pick(f.RadioButton5)
+        s = Preview(f.ToolStripPrint)
+        Assert.Contains("RK-1", s.Column("Stcodemain", "Stcode"))
+        Assert.DoesNotContain("RK-2", s.Column("Stcodemain", "Stcode"))
         ' Stock card: what was carried from the first day, then each document's movement.
         Pick(f.RadioButton10)
         f.TxtCode1.Text = "RK-1"
@@ -533,7 +544,7 @@ Public Class ReportTests
         Assert.Equal(New Decimal() {10D, 5D, 0D}, s.Numbers("View_sale", "Addquans"))
         Assert.Equal(New Decimal() {0D, 0D, 2D}, s.Numbers("View_sale", "Cutquans"))
         Assert.EndsWith("RKR-2", s.Column("View_sale", "Checkdes")(1))
-        Assert.EndsWith("RKS-1", s.Column("View_sale", "Checkdes")(2))
+        Assert.Equal("ขายสินค้า : RKS-1", s.Column("View_sale", "Checkdes")(2))
         Assert.Equal("Rep_stockcard", Design(f.ToolStripDesign).Name)
     End Sub
 
