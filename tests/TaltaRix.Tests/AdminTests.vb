@@ -474,7 +474,7 @@ Public Class AdminTests
                                               End Sub)
             Key(f, Keys.Control Or Keys.L)
             Dim lines = IO.File.ReadAllLines(file)
-            Assert.Contains("FRM,Frm_programlog,,บันทึกการใช้งาน,,", lines)
+            Assert.Contains("FRM,Frm_programlog,,บันทึกการใช้งาน,Program Transaction Log,", lines)
             Assert.DoesNotContain(",,,,,", lines)
             f.Close()
             Dim again = Open(Of Frm_programlog)("ToolsBtnProgramlog")

@@ -313,14 +313,15 @@ Public Module Harness
 
     ''' <summary>
     ''' The main window open with ADMIN logged in through Frm_login, reached as the user reaches it;
-    ''' a window of an earlier test that is still so is reused, with its other forms closed.
+    ''' a window of an earlier test that is still so is reused, with its other forms closed. Another
+    ''' language than Thai starts the program again with that language.
     ''' </summary>
-    Public Function LoggedIn() As Frm_main
+    Public Function LoggedIn(Optional ByVal language As String = "TH") As Frm_main
         Watch()
         ' The program leaves pooled connections open (its shared myConn is replaced before it is
         ' closed); a fresh pool for each test keeps one test's leftovers from starving the next.
         MySqlConnection.ClearAllPools()
-        If mStandard AndAlso IsLoggedIn() Then
+        If mStandard AndAlso language = "TH" AndAlso IsLoggedIn() Then
             For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot mMain).ToList()
                 f.Close()
                 If Not f.IsDisposed Then f.Dispose()
@@ -329,7 +330,7 @@ Public Module Harness
         Else
             mHandlers.Clear()
             OnDialog(Of Frm_login)(Sub(f) LogIn(f))
-            Start()
+            Start(language:=language)
             WaitFor(Function() mMain.IsDisposed OrElse mMain.UserStatus.Text.Length > 0, "the login")
             If Not IsLoggedIn() Then
                 Throw New InvalidOperationException("The start did not reach a logged-in main window: " & If(mMain.IsDisposed, "closed", mMain.DataStatus.Text) &

@@ -79,10 +79,14 @@ Public Class StartupTests
     ''' Three dialogs get what their callers give them: Frm_servicecard hands Frm_calccard the
     ''' contract's months and years and Frm_personcard the card, its line and the lines
     ''' (myDsPersonTemp); the tool lookup lists the warehouses, which a tool is kept in.
+    ''' Run in Thai and again in English (ProgramOption Language=EN): a form with a language file
+    ''' then shows an English title, neither blank nor Thai.
     ''' </summary>
-    <Fact>
-    Public Sub EveryFormOpensThroughItsConstructorAndLoad()
-        Dim main = Harness.LoggedIn()
+    <Theory>
+    <InlineData("TH")>
+    <InlineData("EN")>
+    Public Sub EveryFormOpensThroughItsConstructorAndLoad(ByVal language As String)
+        Dim main = Harness.LoggedIn(language)
         Dim types = GetType(Frm_main).Assembly.GetTypes().
             Where(Function(t) GetType(Form).IsAssignableFrom(t) AndAlso Not t.IsAbstract AndAlso t IsNot GetType(Frm_main)).
             OrderBy(Function(t) t.Name).ToList()
@@ -108,6 +112,10 @@ Public Class StartupTests
                 Harness.Messages.RemoveAll(Function(m) m = NoWmi)
                 If Harness.Messages.Count > 0 OrElse Harness.Unhandled.Count > 0 Then
                     failures.Add(t.Name & ": messages [" & String.Join(" | ", Harness.Messages) & "], closed [" & String.Join(", ", Harness.Unhandled) & "]")
+                End If
+                If language = "EN" AndAlso IO.File.Exists(IO.Path.Combine(Application.StartupPath, "Language", f.Name & ".ns")) AndAlso
+                    (f.Text.Trim() = "" OrElse f.Text.Any(Function(c) c >= ChrW(&HE00) AndAlso c <= ChrW(&HE7F))) Then
+                    failures.Add(t.Name & ": title [" & f.Text & "]")
                 End If
             Catch ex As Exception
                 failures.Add(t.Name & ": " & ex.GetType().Name & " " & ex.Message)
