@@ -79,14 +79,15 @@ Public Class StartupTests
     ''' Three dialogs get what their callers give them: Frm_servicecard hands Frm_calccard the
     ''' contract's months and years and Frm_personcard the card, its line and the lines
     ''' (myDsPersonTemp); the tool lookup lists the warehouses, which a tool is kept in.
-    ''' Run in Thai and again in English (ProgramOption Language=EN): a form with a language file
-    ''' then shows an English title, neither blank nor Thai.
+    ''' Run in Thai and again in English (ProgramOption Language=EN): the main window's ribbon and a
+    ''' form with a language file then show English, neither blank nor Thai.
     ''' </summary>
     <Theory>
     <InlineData("TH")>
     <InlineData("EN")>
     Public Sub EveryFormOpensThroughItsConstructorAndLoad(ByVal language As String)
         Dim main = Harness.LoggedIn(language)
+        If language = "EN" Then Assert.Equal("Master data", main.RibbonTabItem1.Text)
         Dim types = GetType(Frm_main).Assembly.GetTypes().
             Where(Function(t) GetType(Form).IsAssignableFrom(t) AndAlso Not t.IsAbstract AndAlso t IsNot GetType(Frm_main)).
             OrderBy(Function(t) t.Name).ToList()
