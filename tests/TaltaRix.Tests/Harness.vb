@@ -139,8 +139,14 @@ Public Module Harness
         End If
     End Sub
 
-    ''' <summary>Drops the recorded messages, forms and queued answers and handlers.</summary>
+    ''' <summary>
+    ''' Drops the recorded messages, forms and queued answers and handlers. The forms open now count
+    ''' as seen, so a later tick records only forms opened after this.
+    ''' </summary>
     Public Sub Clear()
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) Not x.Modal AndAlso Not mSeen.ContainsKey(x)).ToList()
+            mSeen(f) = DateTime.MaxValue
+        Next
         Messages.Clear()
         Opened.Clear()
         Unhandled.Clear()
