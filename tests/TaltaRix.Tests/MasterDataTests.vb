@@ -61,6 +61,21 @@ Public Class MasterDataTests
         Return first
     End Function
 
+    ''' <summary>The user picks a small PNG in the form's file dialog (BtnOpenFile); its path.</summary>
+    Private Shared Function ChoosePicture(ByVal f As Form) As String
+        Dim pic = IO.Path.Combine(IO.Path.GetTempPath(), "md-picture.png")
+        Using b As New Bitmap(8, 6)
+            b.Save(pic, Imaging.ImageFormat.Png)
+        End Using
+        Dim dialog = DirectCast(Part(f, "OpenFileDialog"), OpenFileDialog)
+        Harness.OnDialog(Of Form)(Sub(d)
+                                      dialog.FileName = pic
+                                      d.DialogResult = DialogResult.OK
+                                  End Sub)
+        Harness.Click(Part(f, "BtnOpenFile"))
+        Return pic
+    End Function
+
     Private Shared Sub Fresh()
         Harness.ResetDatabase()
     End Sub
@@ -264,21 +279,6 @@ Public Class MasterDataTests
     End Sub
 
 #End Region
-
-    ''' <summary>The user picks a small PNG in the form's file dialog (BtnOpenFile); its path.</summary>
-    Private Shared Function ChoosePicture(ByVal f As Form) As String
-        Dim pic = IO.Path.Combine(IO.Path.GetTempPath(), "md-picture.png")
-        Using b As New Bitmap(8, 6)
-            b.Save(pic, Imaging.ImageFormat.Png)
-        End Using
-        Dim dialog = DirectCast(Part(f, "OpenFileDialog"), OpenFileDialog)
-        Harness.OnDialog(Of Form)(Sub(d)
-                                      dialog.FileName = pic
-                                      d.DialogResult = DialogResult.OK
-                                  End Sub)
-        Harness.Click(Part(f, "BtnOpenFile"))
-        Return pic
-    End Function
 
 #Region "Goods/parts and tools (J24 J31)"
 
