@@ -116,7 +116,7 @@ Partial Public Class Frm_adjust
         End While
         mySqldr.Close()
         If i > 0 Then
-            Dim ToID As Integer = i
+            Dim ToID As Integer = i - 1
             Dim Cuttype, Stcodei, Locationi, Layeri, Boxi, Channeli, Addquani As Object, SNtypei, SNi As String
             For i = 0 To ToID
                 strSQL = "Select   *  From View_adjust Where  Docno='" & Replace(Me.TxtDocno.Text, "'", "''") & "' "
