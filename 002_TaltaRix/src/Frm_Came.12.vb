@@ -39,7 +39,7 @@ Partial Public Class Frm_came
             End If
         Loop
         mySqldr.Close()
-        For RR = 0 To Cnt
+        For RR = 0 To Cnt - 1
             Sqlstr = "Select   *  From View_came  Where  Docno=@Docno "
             Sqlstr = Sqlstr & " And Stcode=@Stcode And Item=@Item "
             Sqlstr = Sqlstr & " Order by Stcode"
