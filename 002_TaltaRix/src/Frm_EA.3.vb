@@ -305,8 +305,8 @@ Partial Public Class Frm_EA
                 ' This method only reads the counter and never writes EAdocrun, so pressing the
                 ' button again proposes the same number.
                 TxtDocno.Text = mySqldr.Item("EAdocref") & RunDigit(mySqldr.Item("EAdocrun") + 1)
-                myConn.Close()
             End If
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close() : Exit Sub
