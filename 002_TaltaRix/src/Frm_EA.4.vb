@@ -72,6 +72,8 @@ Partial Public Class Frm_EA
                 myAdapter.Fill(myDs, "EAdetail")
                 GridControl.DataSource = myDs.Tables("EAdetail")
             End If
+            If Not mySqldr.IsClosed Then mySqldr.Close()
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
