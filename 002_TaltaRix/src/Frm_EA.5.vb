@@ -130,7 +130,7 @@ Partial Public Class Frm_EA
             GridView.MoveFirst()
             For i = 0 To GridView.RowCount - 1
                 ' Rows with an empty JobNo are skipped and are not saved.
-                If GridView.GetFocusedRowCellValue("JobNo").Length > 0 Then
+                If Convert.ToString(GridView.GetFocusedRowCellValue("JobNo")).Length > 0 Then
                     UpdateJob()
                     strSql = "Insert Into EAdetail(Docno,Machinelocationcode,JobNo,Arcode,Arname,Artel,Arfax,Armobile,Aremail,"
                     strSql = strSql & "Pdcode,Brandcode,Pdclass,Machineno,Currstatus,Comments)"
