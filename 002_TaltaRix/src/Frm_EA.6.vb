@@ -133,7 +133,7 @@ Partial Public Class Frm_EA
             GridView.MoveFirst()
             For RowIndex = 0 To GridView.RowCount - 1
                 ' Rows with an empty JobNo are not saved, so they drop out of the document.
-                If GridView.GetFocusedRowCellValue("JobNo").Length > 0 Then
+                If ("" & GridView.GetFocusedRowCellValue("JobNo")).Length > 0 Then
                     UpdateJob()
                     mySql = "Insert Into EAdetail(Docno,Machinelocationcode,JobNo,Arcode,Arname,Artel,Arfax,Armobile,Aremail,"
                     mySql = mySql & "Pdcode,Brandcode,Pdclass,Machineno,Currstatus,Comments)"
