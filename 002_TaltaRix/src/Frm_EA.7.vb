@@ -41,13 +41,13 @@ Partial Public Class Frm_EA
         mySQL += " Machinelocationcode,Machinelocationdes )"
         mySQL += " Values ('" & Docno & "',"
         mySQL += "'" & CheckDate(TxtDays.DateTime) & "',"
-        mySQL += "'" & TxtTimes.Text & "',"
+        mySQL += "'" & SqlQuote(TxtTimes.Text) & "',"
         mySQL += "'EA',"
         mySQL += "'กำหนดช่างผู้รับผิดชอบงาน',"
         mySQL += "'" & Name & "',"
-        mySQL += "'" & TxtDocno.Text & "',"
-        mySQL += "'" & TxtPersoncode.Text & "',"
-        mySQL += "'" & TxtPersonname.Text & "',"
+        mySQL += "'" & SqlQuote(TxtDocno.Text) & "',"
+        mySQL += "'" & SqlQuote(TxtPersoncode.Text) & "',"
+        mySQL += "'" & SqlQuote(TxtPersonname.Text) & "',"
         mySQL += "'" & Jobdes & "',"
         mySQL += "'" & Jobdecript & "')"
         With myCmd
@@ -60,8 +60,8 @@ Partial Public Class Frm_EA
         '-----------------------------------------------------
         mySQL = "Insert Into Jobperson(Docno,Personcode,Personname,Labor,Commition) Values ("
         mySQL += "'" & Docno & "',"
-        mySQL += "'" & TxtPersoncode.Text & "',"
-        mySQL += "'" & TxtPersonname.Text & "',"
+        mySQL += "'" & SqlQuote(TxtPersoncode.Text) & "',"
+        mySQL += "'" & SqlQuote(TxtPersonname.Text) & "',"
         mySQL += "0,0) "
         With myCmd
             .CommandType = CommandType.Text
@@ -115,7 +115,7 @@ Partial Public Class Frm_EA
 
         Dim mySQL As String
         Dim Jobstatus As String
-        mySQL = "Select   *  From View_EA Where  Docno='" & TxtDocno.Text & "' "
+        mySQL = "Select   *  From View_EA Where  Docno='" & SqlQuote(TxtDocno.Text) & "' "
         mySQL += " Order by Docno"
         With myCmd
             .CommandType = CommandType.Text
