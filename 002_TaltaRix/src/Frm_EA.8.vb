@@ -369,6 +369,7 @@ Partial Public Class Frm_EA
                 TxtPersonname.Text = mySqldr.Item("Personname")
             End If
             mySqldr.Close()
+            myConn.Close()
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
