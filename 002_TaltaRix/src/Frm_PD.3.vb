@@ -327,9 +327,9 @@ Partial Public Class Frm_PD
                 ' PDdocrun plus one. For example, a stored run of 41 passes 42 to RunDigit. The
                 ' Docno row is only read here and is not changed.
                 TxtDocno.Text = mySqldr.Item("PDdocref") & RunDigit(mySqldr.Item("PDdocrun") + 1)
-                myConn.Close()
             End If
             mySqldr.Close()
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
