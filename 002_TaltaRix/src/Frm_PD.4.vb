@@ -79,6 +79,8 @@ Partial Public Class Frm_PD
                 GridControl.DataSource = ds.Tables("PDdetail")
 
             End If
+            mySqldr.Close()
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
