@@ -134,7 +134,7 @@ Partial Public Class Frm_PD
             GridView.MoveFirst()
             For Rowrun = 0 To GridView.RowCount - 1
                 ' Rows with an empty JobNo are skipped.
-                If GridView.GetFocusedRowCellValue("JobNo").Length > 0 Then
+                If (GridView.GetFocusedRowCellValue("JobNo") & "").Length > 0 Then
                     UpdateJob()
                     ' Clearing after UpdateJob means the insert starts with an empty parameter
                     ' list.
