@@ -135,7 +135,7 @@ Partial Public Class Frm_PD
             For i = 0 To GridView.RowCount - 1
                 ' A row with an empty JobNo is dropped from the document and gets no UpdateJob
                 ' call.
-                If GridView.GetFocusedRowCellValue("JobNo").Length > 0 Then
+                If (GridView.GetFocusedRowCellValue("JobNo") & "").Length > 0 Then
                     UpdateJob()
                     strSql = "Insert Into PDdetail(Docno,Machinelocationcode,JobNo,Arcode,Arname,Artel,Arfax,Armobile,Aremail," & _
                             "Pdcode,Brandcode,Pdclass,Machineno,Currstatus,Comments)"
