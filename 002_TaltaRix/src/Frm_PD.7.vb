@@ -173,7 +173,7 @@ Partial Public Class Frm_PD
         End While
         mySqldr.Close()
 
-        For j = 0 To i
+        For j = 0 To i - 1
             Str = "Select * From Jobstatus Where Docno= " & ParamName("Docno") & "  Order By Jobday DESC ,Jobtime DESC "
 
             With myCmd
