@@ -214,9 +214,8 @@ Partial Public Class Frm_personcode
         ' The value must be a Byte array. DBNull throws InvalidCastException, and Nothing makes
         ' the MemoryStream constructor throw.
         Dim b() As Byte = CType(imageObj, Byte())
-        Using ms As New MemoryStream(b)
-            Return Image.FromStream(ms)
-        End Using
+        Dim ms As New MemoryStream(b)
+        Return Image.FromStream(ms)
     End Function
 
     Private Sub TxtPersoncode_Leave(sender As Object, e As EventArgs) Handles TxtPersoncode.Leave
