@@ -300,6 +300,7 @@ Partial Public Class Frm_RC
             End If
 
             mySqldr.Close()
+            myConn.Close()
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
