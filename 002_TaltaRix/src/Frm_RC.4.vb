@@ -79,6 +79,8 @@ Partial Public Class Frm_RC
                 ' แสดงใน DatagridView
                 GridControl.DataSource = dsDetail.Tables("RCdetail")
             End If
+            If Not mySqldr.IsClosed Then mySqldr.Close()
+            myConn.Close()
 
         Catch ex As Exception
             MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
