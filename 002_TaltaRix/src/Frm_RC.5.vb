@@ -140,7 +140,7 @@ Partial Public Class Frm_RC
             ' focus. MoveNext runs for skipped rows too, so the loop stays aligned with RowCount.
             GridView.MoveFirst()
             For mRunno1 = 0 To GridView.RowCount() - 1
-                If GridView.GetFocusedRowCellValue("JobNo").Length > 0 Then
+                If Convert.ToString(GridView.GetFocusedRowCellValue("JobNo")).Length > 0 Then
                     ' These run before the detail insert and before MoveNext, so focus is still on
                     ' this row.
                     UpdateJob()
