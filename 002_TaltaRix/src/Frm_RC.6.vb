@@ -107,7 +107,7 @@ Partial Public Class Frm_RC
                 ' above, and reads each row through GetFocusedRowCellValue. Rows with an empty
                 ' JobNo are skipped and get no RCdetail line.
                 For X = 0 To GridView.RowCount - 1
-                    If GridView.GetFocusedRowCellValue("JobNo").Length > 0 Then
+                    If Convert.ToString(GridView.GetFocusedRowCellValue("JobNo")).Length > 0 Then
                         UpdateJob()
                         UpdateJobdetail()
                         mySql = "Insert Into RCdetail(Docno,Machinelocationcode,JobNo,Arcode,Arname,Artel,Arfax,Armobile,Aremail,"
