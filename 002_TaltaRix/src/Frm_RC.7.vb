@@ -172,7 +172,7 @@ Partial Public Class Frm_RC
         mySqldr.Close()
         Dim myStatus As String
         ' Each job gets the same newest-status lookup and Jobhead update as in UpdateJob.
-        For J = 0 To I
+        For J = 0 To I - 1
             SQLString = "Select * From Jobstatus Where Docno= " & ParamMarker("Docno") & "  Order By Jobday DESC ,Jobtime DESC "
             With myCmd
                 .CommandType = CommandType.Text
