@@ -70,6 +70,7 @@ Partial Public Class Frm_adjust
 
         frmSeek.Location = New Point(129, 101)
         frmSeek.ShowDialog(Me)
+        frmSeek.Dispose()
 
         ' An empty result from the search dialog skips both the lookup and AddDataOpen.
         If myFormParameterStrA.Length > 0 Then
