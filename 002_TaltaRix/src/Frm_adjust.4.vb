@@ -162,6 +162,8 @@ Partial Public Class Frm_adjust
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
+            If mySqldr IsNot Nothing Then mySqldr.Close()
+            If myConn IsNot Nothing Then myConn.Close()
             mChkLoop = True
         End Try
     End Sub
