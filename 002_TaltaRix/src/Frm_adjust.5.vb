@@ -228,12 +228,13 @@ Partial Public Class Frm_adjust
             GridControl.DataSource = mDs.Tables("Adjustdetail")
             GridView.UpdateTotalSummary()
             TxtTotalcost.Value = Sumcost.SummaryItem.SummaryValue
-            ' This is reached only when the load succeeds. After an exception, grid edits no
-            ' longer recalculate.
+            ' This is reached only when the load succeeds. After an exception, the catch below
+            ' turns recalculation back on as well.
             mChkLoop = True
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
+            mChkLoop = True
         End Try
     End Sub
 
