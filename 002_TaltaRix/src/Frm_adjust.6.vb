@@ -35,9 +35,9 @@ Partial Public Class Frm_adjust
                 ' The proposed number is the stored prefix plus the last run number plus one,
                 ' formatted by RunDigit. The counter itself is not changed here.
                 TxtDocno.Text = mySqldr.Item("Adjustdocref") & RunDigit(mySqldr.Item("Adjustdocrun") + 1)
-                myConn.Close()
             End If
             mySqldr.Close()
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
