@@ -212,10 +212,12 @@ Partial Public Class Frm_apcode
                 End If
             End If
 
+            mySqldr.Close()
             myConn.Close()
         Catch ex As Exception
             ' mErrorMsg holds the translated prefix only if SetLanguage found an ERR line.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            If Not mySqldr Is Nothing Then mySqldr.Close()
             myConn.Close()
         End Try
 
