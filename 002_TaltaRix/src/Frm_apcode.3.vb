@@ -223,6 +223,7 @@ Partial Public Class Frm_apcode
                 ComboApgroupcode.Items.Add(mySqldr.Item("Apgroupcode") & " = " & mySqldr.Item("Apgroupdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             ' The first group is preselected only when the table returned rows. An empty table
             ' leaves the combo with no selection.
             If ComboApgroupcode.Items.Count > 0 Then ComboApgroupcode.SelectedIndex = 0
