@@ -65,34 +65,34 @@ Partial Public Class Frm_apcode
             ' "", so the group lookup runs with an empty code.
             If mySqldr.HasRows = True Then
                 Me.Text = SetMode(mFormtext, "Edit")
-                ' A NULL in any of these columns cannot convert to the control's type. It jumps to
+                ' A NULL in the numeric or coded columns cannot convert to the control's type. It jumps to
                 ' the Catch, leaving the later fields unfilled.
                 TxtApcode.Text = mySqldr.Item("Apcode")
                 If mySqldr.Item("Aptype") = "1" Then
-                    ComboApsex.SelectedIndex = 0
+                    ComboAptype.SelectedIndex = 0
                 ElseIf mySqldr.Item("Aptype") = "2" Then
-                    ComboApsex.SelectedIndex = 1
+                    ComboAptype.SelectedIndex = 1
                 ElseIf mySqldr.Item("Aptype") = "3" Then
-                    ComboApsex.SelectedIndex = 2
+                    ComboAptype.SelectedIndex = 2
                 ElseIf mySqldr.Item("Aptype") = "4" Then
-                    ComboApsex.SelectedIndex = 3
+                    ComboAptype.SelectedIndex = 3
                 ElseIf mySqldr.Item("Aptype") = "5" Then
-                    ComboApsex.SelectedIndex = 4
+                    ComboAptype.SelectedIndex = 4
                 End If
-                TxtAptitle.Text = mySqldr.Item("Aptitle")
-                TxtApname.Text = mySqldr.Item("Apname")
-                TxtApcallname.Text = mySqldr.Item("Apcallname")
+                TxtAptitle.Text = mySqldr.Item("Aptitle").ToString()
+                TxtApname.Text = mySqldr.Item("Apname").ToString()
+                TxtApcallname.Text = mySqldr.Item("Apcallname").ToString()
                 ' Aptype "1" to "5" maps to index 0 to 4, so "3" selects index 2.
                 ComboAptype.SelectedIndex = mySqldr.Item("Aptype") - 1
                 ' retAddr carries the group code into the Apgroupcode query below.
-                retAddr = mySqldr.Item("Apgroupcode")
-                TxtApaddr1.Text = mySqldr.Item("Apaddr1")
-                TxtApaddr2.Text = mySqldr.Item("Apaddr2")
-                TxtApdocaddr1.Text = mySqldr.Item("Apdocaddr1")
-                TxtApdocaddr2.Text = mySqldr.Item("Apdocaddr2")
-                TxtApemail.Text = mySqldr.Item("Apemail")
-                TxtApwebsite.Text = mySqldr.Item("Apwebsite")
-                TxtApbirthday.Text = mySqldr.Item("Apbirthday")
+                retAddr = mySqldr.Item("Apgroupcode").ToString()
+                TxtApaddr1.Text = mySqldr.Item("Apaddr1").ToString()
+                TxtApaddr2.Text = mySqldr.Item("Apaddr2").ToString()
+                TxtApdocaddr1.Text = mySqldr.Item("Apdocaddr1").ToString()
+                TxtApdocaddr2.Text = mySqldr.Item("Apdocaddr2").ToString()
+                TxtApemail.Text = mySqldr.Item("Apemail").ToString()
+                TxtApwebsite.Text = mySqldr.Item("Apwebsite").ToString()
+                TxtApbirthday.Text = mySqldr.Item("Apbirthday").ToString()
 
                 If mySqldr.Item("Apsex") = "N" Then
                     ComboApsex.SelectedIndex = 0
@@ -116,11 +116,11 @@ Partial Public Class Frm_apcode
 
                 TxtApcreditmoney.Value = mySqldr.Item("Apcreditmoney")
                 TxtApcreditday.Value = mySqldr.Item("Apcreditday")
-                TxtApcomments.Text = mySqldr.Item("Apcomments")
-                TxtLatitude.Text = mySqldr.Item("Latitude")
-                TxtLongitude.Text = mySqldr.Item("Longitude")
-                TxtAptaxid.Text = mySqldr.Item("Aptaxid")
-                TxtApbranchcode.Text = mySqldr.Item("Apbranchcode")
+                TxtApcomments.Text = mySqldr.Item("Apcomments").ToString()
+                TxtLatitude.Text = mySqldr.Item("Latitude").ToString()
+                TxtLongitude.Text = mySqldr.Item("Longitude").ToString()
+                TxtAptaxid.Text = mySqldr.Item("Aptaxid").ToString()
+                TxtApbranchcode.Text = mySqldr.Item("Apbranchcode").ToString()
 
                 ' The picture is cleared on a NULL so the previous supplier's image does not
                 ' remain.
@@ -220,7 +220,9 @@ Partial Public Class Frm_apcode
         Dim ms As New System.IO.MemoryStream(data)
 
         Using ms
-            Return System.Drawing.Image.FromStream(ms)
+            Using img As Image = System.Drawing.Image.FromStream(ms)
+                Return New System.Drawing.Bitmap(img)
+            End Using
 
         End Using
     End Function
