@@ -125,8 +125,8 @@ Partial Public Class Frm_apcode
             ElseIf ComboAplevel.SelectedIndex = 4 Then
                 Msql &= "Aplevel='E', "
             End If
-            Msql &= "Apcreditmoney=" & TxtApcreditmoney.Value & ", "
-            Msql &= "Apcreditday=" & TxtApcreditday.Value & ", "
+            Msql &= "Apcreditmoney=" & Convert.ToString(TxtApcreditmoney.Value, Globalization.CultureInfo.InvariantCulture) & ", "
+            Msql &= "Apcreditday=" & Convert.ToString(TxtApcreditday.Value, Globalization.CultureInfo.InvariantCulture) & ", "
             Msql &= "Apcomments=@Apcomments,"
             Msql &= "Latitude=@Latitude, "
             Msql &= "Longitude=@Longitude,"
