@@ -305,6 +305,7 @@ Public Class Frm_apgroupcode
             mySqldr.Read()
             If mySqldr.HasRows = False Then
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Me.Text = SetMode(mFormtext, "Add")
                 mySqldr.Close()
                 myConn.Close()
                 Exit Sub
@@ -333,7 +334,6 @@ Public Class Frm_apgroupcode
             Catch
             End Try
         Finally
-            Me.Text = SetMode(mFormtext, "Add")
             myConn.Close()
         End Try
     End Sub
