@@ -212,12 +212,12 @@ Partial Public Class Frm_arcode
             ' Twenty-four blank contact rows are offered.
             For i = 1 To 24
                 GridViewContact.AddNewRow()
-                GridViewContact.SetFocusedRowCellValue(GridView.Columns("Arcontacttitle"), "")
-                GridViewContact.SetFocusedRowCellValue(GridView.Columns("Arcontactname"), "")
-                GridViewContact.SetFocusedRowCellValue(GridView.Columns("Arcontactposition"), "")
-                GridViewContact.SetFocusedRowCellValue(GridView.Columns("Arcontactbirthday"), "")
-                GridViewContact.SetFocusedRowCellValue(GridView.Columns("Arcontacttel"), "")
-                GridViewContact.SetFocusedRowCellValue(GridView.Columns("Arcontactemail"), "")
+                GridViewContact.SetFocusedRowCellValue(GridViewContact.Columns("Arcontacttitle"), "")
+                GridViewContact.SetFocusedRowCellValue(GridViewContact.Columns("Arcontactname"), "")
+                GridViewContact.SetFocusedRowCellValue(GridViewContact.Columns("Arcontactposition"), "")
+                GridViewContact.SetFocusedRowCellValue(GridViewContact.Columns("Arcontactbirthday"), "")
+                GridViewContact.SetFocusedRowCellValue(GridViewContact.Columns("Arcontacttel"), "")
+                GridViewContact.SetFocusedRowCellValue(GridViewContact.Columns("Arcontactemail"), "")
             Next
             GridViewContact.MoveFirst()
             myConn.Close()
@@ -272,16 +272,15 @@ Partial Public Class Frm_arcode
 
     Private Sub BtnAddContact_Click(sender As Object, e As EventArgs) Handles BtnAddContact.Click
         mChkLoop = False
-        GridView.AddNewRow()
         GridViewContact.AddNewRow()
-        GridViewContact.SetFocusedRowCellValue(GridView.Columns("Arcontacttitle"), "")
-        GridViewContact.SetFocusedRowCellValue(GridView.Columns("Arcontactname"), "")
-        GridViewContact.SetFocusedRowCellValue(GridView.Columns("Arcontactposition"), "")
-        GridViewContact.SetFocusedRowCellValue(GridView.Columns("Arcontactbirthday"), "")
-        GridViewContact.SetFocusedRowCellValue(GridView.Columns("Arcontacttel"), "")
-        GridViewContact.SetFocusedRowCellValue(GridView.Columns("Arcontactemail"), "")
-        GridView.AddNewRow()
-        GridView.DeleteRow(GridView.FocusedRowHandle)
+        GridViewContact.SetFocusedRowCellValue(GridViewContact.Columns("Arcontacttitle"), "")
+        GridViewContact.SetFocusedRowCellValue(GridViewContact.Columns("Arcontactname"), "")
+        GridViewContact.SetFocusedRowCellValue(GridViewContact.Columns("Arcontactposition"), "")
+        GridViewContact.SetFocusedRowCellValue(GridViewContact.Columns("Arcontactbirthday"), "")
+        GridViewContact.SetFocusedRowCellValue(GridViewContact.Columns("Arcontacttel"), "")
+        GridViewContact.SetFocusedRowCellValue(GridViewContact.Columns("Arcontactemail"), "")
+        GridViewContact.AddNewRow()
+        GridViewContact.DeleteRow(GridViewContact.FocusedRowHandle)
         mChkLoop = True
     End Sub
 
