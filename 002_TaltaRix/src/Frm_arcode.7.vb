@@ -55,7 +55,9 @@ Partial Public Class Frm_arcode
         ' picture.
         mPathfile = Me.OpenFileDialog.FileName
         If mPathfile.Length > 0 Then
+            Dim oldImage As Drawing.Image = Me.Arpicture.Image
             Me.Arpicture.Image = Drawing.Image.FromFile(mPathfile)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
         ' Resetting FileName stops the next dialog from opening with the last chosen file.
         Me.OpenFileDialog.FileName = ""
@@ -66,7 +68,9 @@ Partial Public Class Frm_arcode
             Exit Sub
         End If
         If MessageBox.Show(mDeletePicture, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+        Dim oldImage As Drawing.Image = Me.Arpicture.Image
         Me.Arpicture.Image = Nothing
+        oldImage.Dispose()
         mPathfile = ""
     End Sub
     Private Sub BtnSeekMap_Click(sender As Object, e As System.EventArgs) Handles BtnSeekMap.Click
@@ -80,7 +84,7 @@ Partial Public Class Frm_arcode
         ' example, 13.75 and 100.5 with name "Depot" give q=13.75,100.5(Depot).
         If Trim(TxtLatitude.Text).Length > 0 And Trim(TxtLongitude.Text).Length > 0 Then
             If Trim(TxtArname.Text).Length > 0 Then
-                URLAddress = "http://maps.google.com/maps?q=" & TxtLatitude.Text & "," & TxtLongitude.Text & "(" & TxtArname.Text & ")"
+                URLAddress = "http://maps.google.com/maps?q=" & TxtLatitude.Text & "," & TxtLongitude.Text & "(" & Uri.EscapeDataString(TxtArname.Text) & ")"
             Else
                 URLAddress = "http://maps.google.com/maps?q=" & TxtLatitude.Text & "," & TxtLongitude.Text & ""
             End If
