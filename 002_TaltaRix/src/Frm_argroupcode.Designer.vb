@@ -19,6 +19,7 @@ Partial Class Frm_argroupcode
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_argroupcode))
         Me.ToolStripDel = New System.Windows.Forms.ToolStripButton
         Me.ToolStrip = New System.Windows.Forms.ToolStrip
@@ -34,11 +35,11 @@ Partial Class Frm_argroupcode
         Me.Label3 = New System.Windows.Forms.Label
         Me.TxtArgroupcode = New System.Windows.Forms.TextBox
         Me.PictureBoxBg = New System.Windows.Forms.PictureBox
-        Me.ToolTip = New System.Windows.Forms.ToolTip
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.TxtArgroupdes = New System.Windows.Forms.TextBox
         Me.TabControl = New System.Windows.Forms.TabControl
         Me.TabPage1 = New System.Windows.Forms.TabPage
-        Me.ImageList = New System.Windows.Forms.ImageList
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
         Me.ToolStrip.SuspendLayout()
         CType(Me.PictureBoxBg, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabControl.SuspendLayout()
