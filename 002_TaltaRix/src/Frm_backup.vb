@@ -95,6 +95,7 @@ Public Class Frm_backup
     Sub SQLServerConnection()
         ' Connects with the string built at load, so the list always comes from that server.
         ' Choosing an item only refreshes the list.
+        If BackupConSQLServer IsNot Nothing Then BackupConSQLServer.Close()
         BackupConSQLServer = New SqlConnection(mStrConn)
         BackupConSQLServer.Open()
         ComboDatabase.Items.Clear()
@@ -162,16 +163,21 @@ Public Class Frm_backup
             GroupBox1.Visible = True
             ProgressBarSQLServer.Visible = True
             ' The connection is on Master, so this session is not using the database being
-            ' dropped. The restore then recreates it under the same name.
-            Query("DROP DATABASE [" & ComboDatabase.Text.Replace("]", "]]") & "] ")
-            Query("RESTORE DATABASE [" & ComboDatabase.Text.Replace("]", "]]") & "] FROM disk='" & OpenFileDialog.FileName.Replace("'", "''") & "'")
+            ' restored. WITH REPLACE overwrites it under the same name without dropping it first.
+            Query("RESTORE DATABASE [" & ComboDatabase.Text.Replace("]", "]]") & "] FROM disk='" & OpenFileDialog.FileName.Replace("'", "''") & "' WITH REPLACE")
         End If
     End Sub
     Public Sub Query(ByVal que As String)
-        ' Errors from the statement are discarded, and nothing is returned to the caller.
-        On Error Resume Next
-        BackupCmdSQLServer = New SqlCommand(que, BackupConSQLServer)
-        BackupCmdSQLServer.ExecuteNonQuery()
+        ' Errors from the statement are shown and stop the progress display; nothing is returned to the caller.
+        Try
+            BackupCmdSQLServer = New SqlCommand(que, BackupConSQLServer)
+            BackupCmdSQLServer.ExecuteNonQuery()
+        Catch ex As Exception
+            TimerSQLServer.Enabled = False
+            GroupBox1.Visible = False
+            ProgressBarSQLServer.Visible = False
+            MessageBox.Show(ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
     End Sub
 
     Private Sub TimerSQLServer_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TimerSQLServer.Tick
