@@ -253,9 +253,9 @@ Public Class Frm_box
         Call SaveData()
     End Sub
     ''' <summary>
-    ''' The add or edit mode is carried in the form caption. ClearText writes it through SetMode,
-    ''' and this reads it back with ChkMode, so the caption must not be set anywhere else while the
-    ''' form is open.
+    ''' The add or edit mode is carried in the form caption. ClearText and AddData write it through
+    ''' SetMode, and this reads it back with ChkMode, so the caption must not be set anywhere else
+    ''' while the form is open.
     ''' </summary>
     Private Sub SaveData()
         If mCanadd = "N" And mCanedit = "N" Then Exit Sub
@@ -273,6 +273,7 @@ Public Class Frm_box
     Private Sub AddData()
         If mCanadd = "N" Then Exit Sub
         Dim i As Integer
+        Dim mAdded As Boolean = False
         ' The loops walk rows by moving focus. They start from the first row and call MoveNext
         ' once per row, RowCount times in total.
         GridView.MoveFirst()
@@ -323,6 +324,7 @@ Public Class Frm_box
                 If Trim(GridView.GetFocusedRowCellValue("Box")).Length > 0 Then
                     mSql = "Insert Into Box(Box)"
                     mSql &= " Values (" & ParamMark("@Box") & ") "
+                    mAdded = True
                     ' AddParameter appends to the command, so the list is cleared first and each
                     ' insert carries exactly one value.
                     myCmd.Parameters.Clear()
@@ -340,8 +342,12 @@ Public Class Frm_box
             myTr.Commit()
             myConn.Close() : GridView.MoveFirst()
             ' When the global myClearText is "Y", the grid is reloaded from the database, and the
-            ' mode then switches to edit.
-            If myClearText = "Y" Then Call ClearText()
+            ' mode then switches to edit. Otherwise the mode switches to edit once rows are written.
+            If myClearText = "Y" Then
+                Call ClearText()
+            ElseIf mAdded Then
+                MyBase.Text = myModule.SetMode(mFormtext, "Edit")
+            End If
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Try
