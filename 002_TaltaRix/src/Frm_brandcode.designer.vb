@@ -23,7 +23,8 @@ Partial Class Frm_brandcode
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_brandcode))
-        Me.ToolTip = New System.Windows.Forms.ToolTip()
+        Me.components = New System.ComponentModel.Container()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.ToolStrip = New System.Windows.Forms.ToolStrip()
         Me.ToolStripSave = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripDel = New System.Windows.Forms.ToolStripButton()
@@ -41,7 +42,7 @@ Partial Class Frm_brandcode
         Me.PictureBoxBg = New System.Windows.Forms.PictureBox()
         Me.TabControl = New System.Windows.Forms.TabControl()
         Me.TabPage1 = New System.Windows.Forms.TabPage()
-        Me.ImageList = New System.Windows.Forms.ImageList()
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
         Me.ToolStrip.SuspendLayout()
         CType(Me.PictureBoxBg, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabControl.SuspendLayout()
