@@ -19,8 +19,9 @@ Partial Class Frm_calccard
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_calccard))
-        Me.ToolTip = New System.Windows.Forms.ToolTip()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.BtnOK = New System.Windows.Forms.Button()
         Me.BtnExit = New System.Windows.Forms.Button()
         Me.TxtDay = New DevExpress.XtraEditors.CalcEdit()
@@ -39,7 +40,7 @@ Partial Class Frm_calccard
         Me.ComboBeginmonth = New System.Windows.Forms.ComboBox()
         Me.LbCondition = New System.Windows.Forms.Label()
         Me.ComboCondition = New System.Windows.Forms.ComboBox()
-        Me.ImageList = New System.Windows.Forms.ImageList()
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
         CType(Me.TxtDay.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabControl.SuspendLayout()
         Me.TabPage1.SuspendLayout()
