@@ -353,8 +353,9 @@ Partial Public Class Frm_calling
                 ' Calldocrun 41 give "CL" & RunDigit(42). Only the first Docno row is read, and
                 ' the counter is not written back here.
                 TxtDocno.Text = mySqldr.Item("Calldocref") & RunDigit(mySqldr.Item("Calldocrun") + 1)
-                myConn.Close()
             End If
+            mySqldr.Close()
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
