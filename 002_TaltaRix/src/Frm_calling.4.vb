@@ -69,6 +69,8 @@ Partial Public Class Frm_calling
                 myAdapter.Fill(mDataSet, "Callingdetail")
                 GridControl.DataSource = mDataSet.Tables("Callingdetail")
             End If
+            mySqldr.Close()
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
