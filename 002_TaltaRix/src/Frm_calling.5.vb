@@ -156,7 +156,7 @@ Partial Public Class Frm_calling
 
             For i = 0 To GridView.RowCount - 1
                 ' Rows with an empty job number are skipped and get no detail row.
-                If GridView.GetFocusedRowCellValue("JobNo").Length > 0 Then
+                If Convert.ToString(GridView.GetFocusedRowCellValue("JobNo")).Length > 0 Then
                     Call UpdateJob()
 
 
