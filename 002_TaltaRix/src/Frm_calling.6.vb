@@ -114,7 +114,7 @@ Partial Public Class Frm_calling
 
             For i As Integer = 0 To GridView.RowCount - 1
                 ' Rows with a blank JobNo get no detail line and no UpdateJob call.
-                If GridView.GetFocusedRowCellValue("JobNo").Length > 0 Then
+                If ("" & GridView.GetFocusedRowCellValue("JobNo")).Length > 0 Then
 
                     Call UpdateJob()
                     'Insert Callingdetail
