@@ -222,7 +222,7 @@ Partial Public Class Frm_calling
 
 
         Dim Jobstatus As String
-        For i = 0 To No1
+        For i = 0 To No1 - 1
             myCmdstr = "Select * From Jobstatus Where Docno= " & JobParamMark("Docno") & " " & _
                      " Order By Jobday DESC ,Jobtime DESC "
             With myCmd
