@@ -19,6 +19,7 @@ Partial Public Class Frm_calling
         frmSeek.TxtChkFrm.Text = Me.Name
         ' The dialog is modal, so ShowJob runs only after it closes.
         frmSeek.ShowDialog(Me)
+        frmSeek.Dispose()
         Call ShowJob(myFormParameterStrA)
     End Sub
 
