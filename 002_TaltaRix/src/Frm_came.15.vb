@@ -140,6 +140,7 @@ Partial Public Class Frm_came
         f.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
         f.Location = New System.Drawing.Point(129, 101)
         f.ShowDialog(Me)
+        f.Dispose()
         ' Only a non-blank result starts a lookup. The untrimmed value is what gets passed on.
         If Trim(myFormParameterStrA).Length > 0 Then ShowStSN(myFormParameterStrA)
     End Sub
@@ -241,6 +242,7 @@ Partial Public Class Frm_came
         Dim f As New Frm_seekjob
         f.Location = New System.Drawing.Point(129, 101)
         f.ShowDialog(Me)
+        f.Dispose()
         ' The job number is written even when the dialog leaves the value blank, unlike the serial
         ' picker.
         GridView.SetFocusedRowCellValue(GridView.Columns("JobNo"), myFormParameterStrA)
