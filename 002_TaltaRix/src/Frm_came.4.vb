@@ -195,7 +195,7 @@ Partial Public Class Frm_came
                 ' appended after a hyphen.
                 Do While mySqldr.Read()
                     ' *** 電話 ***
-                    If mySqldr("Apphonetype") <> ("1" Or "4") Then
+                    If mySqldr("Apphonetype") <> "1" AndAlso mySqldr("Apphonetype") <> "4" Then
                         intTel += 1
                         If intTel < 3 Then
                             strPhone = strPhone & ("," + mySqldr("Apphoneno"))
