@@ -12,6 +12,7 @@ Partial Public Class Frm_came
         frm.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
         frm.Location = New System.Drawing.Point(129, 101)
         frm.ShowDialog(Me)
+        frm.Dispose()
 
         If myFormParameterStrA.Length > 0 Then
             ShowStcount(myFormParameterStrA)
@@ -114,9 +115,10 @@ Partial Public Class Frm_came
                 Else
 
                 End If
-                ' The reader is closed first because CalculateCost replaces myConn, myCmd and
-                ' mySqldr with its own objects.
+                ' The reader and connection are closed first because CalculateCost replaces myConn,
+                ' myCmd and mySqldr with its own objects.
                 mySqldr.Close()
+                myConn.Close()
 
                 'คำนวณต้นทุน
                 CalculateCost()
