@@ -50,7 +50,7 @@ Partial Public Class Frm_cameback
         mySqldr.Close()
         If Countmycam > 0 Then
 
-            For i = 0 To Countmycam
+            For i = 0 To Countmycam - 1
                 Str = "Select   *  From View_cameback Where  Docno=@Docno "
                 Str = Str & " And Stcode=@Stcode And Item=@Item "
                 Str = Str & " Order by Stcode"
