@@ -119,7 +119,7 @@ Partial Public Class Frm_cameback
                         mAmount = mySqldr.Item("Locationquans")
                     End If
                     mySqldr.Close()
-                    mySQL = "Update Stcodemain Set Stquan=" & mAmount & " Where Stcode=" & ParamName("Stcode")
+                    mySQL = "Update Stcodemain Set Stquan=" & mAmount.ToString(System.Globalization.CultureInfo.InvariantCulture) & " Where Stcode=" & ParamName("Stcode")
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = mySQL
@@ -323,6 +323,7 @@ Partial Public Class Frm_cameback
         Dim obj As New Frm_seekjob
         obj.Location = New Point(129, 101)
         obj.ShowDialog(Me)
+        obj.Dispose()
         ' Frm_seekjob passes its result back through myFormParameterStrA. That value is written to
         ' the focused row's JobNo however the dialog was closed.
         GridView.SetFocusedRowCellValue(GridView.Columns("JobNo"), myFormParameterStrA)
