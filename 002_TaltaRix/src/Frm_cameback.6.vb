@@ -94,6 +94,7 @@ Partial Public Class Frm_cameback
                 mDataSet = New DataSet
                 myAdapter.Fill(mDataSet, "Camebackdetail")
                 GridControl.DataSource = mDataSet.Tables("Camebackdetail")
+                myConn.Close()
                 Exit Sub
             End If
 
@@ -195,6 +196,9 @@ Partial Public Class Frm_cameback
                 End If
                 ' Focus returns to the first row after the copy loop.
                 GridView.MoveFirst()
+                myConn.Close()
+            Else
+                mySqldr.Close()
                 myConn.Close()
             End If
 
