@@ -147,6 +147,7 @@ Partial Public Class Frm_cameback
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             mChkLoop = True
+            If myConn IsNot Nothing AndAlso myConn.State = ConnectionState.Open Then myConn.Close()
         End Try
     End Sub
     Private Sub Cal()
