@@ -85,8 +85,8 @@ Partial Public Class Frm_cameback
                             MessageBox.Show(mChkStock, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             Exit Sub
                         End If
-                        ' An item marked SNtype "Y" must carry a serial number.
-                        If GridView.GetFocusedRowCellValue("SNtype") = "Y" Then
+                        ' An item whose SNtype starts with "Y" must carry a serial number.
+                        If Mid("" & GridView.GetFocusedRowCellValue("SNtype"), 1, 1) = "Y" Then
                             If GridView.GetFocusedRowCellValue("SN").ToString.Length = 0 Then
                                 MessageBox.Show(mChkSNnumber, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                 Exit Sub
@@ -135,7 +135,7 @@ Partial Public Class Frm_cameback
             ' Clear any parameters left from earlier commands so that names restart at @p0 and no
             ' stale values are sent with this query.
             myCmd.Parameters.Clear()
-            iStr = "Select * From Camehead  Where Docno=" & AddParam(TxtDocno.Text)
+            iStr = "Select * From Camebackhead  Where Docno=" & AddParam(TxtDocno.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = iStr
