@@ -86,8 +86,8 @@ Partial Public Class Frm_cameback
                             MessageBox.Show(mChkStock, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                             Exit Sub
                         End If
-                        ' When a line has SNtype "Y", its SN cell must not be empty.
-                        If GridView.GetFocusedRowCellValue("SNtype") = "Y" Then
+                        ' When a line's SNtype starts with "Y", its SN cell must not be empty.
+                        If Mid("" & GridView.GetFocusedRowCellValue("SNtype"), 1, 1) = "Y" Then
                             If GridView.GetFocusedRowCellValue("SN").ToString.Length = 0 Then
                                 MessageBox.Show(mChkSNnumber, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                                 Exit Sub
