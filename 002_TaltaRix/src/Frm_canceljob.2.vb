@@ -199,9 +199,10 @@ Partial Public Class Frm_canceljob
                 ' The form name is handed over in a shared variable that must be set before the
                 ' dialog opens.
                 myFormParameterStrA = Me.Name
-                Dim Frm As New Frm_language
-                Frm.Location = New Point(129, 101)
-                Frm.ShowDialog()
+                Using Frm As New Frm_language
+                    Frm.Location = New Point(129, 101)
+                    Frm.ShowDialog()
+                End Using
             End If
         End If
     End Sub
