@@ -87,11 +87,13 @@ Partial Public Class Frm_canceljob
                 Dim mTel, mFax, mMobile As String
                 Dim imb As Integer
                 Dim ifx As Integer
+                Dim imo As Integer
                 mTel = ""
                 mFax = ""
                 mMobile = ""
                 imb = 0
                 ifx = 0
+                imo = 0
                 While mySqldr.Read
                     ' Rows whose type is neither 1 nor 4 count as telephone numbers. Only the
                     ' first two are kept, each followed by "-" and its extension when one exists.
@@ -117,8 +119,8 @@ Partial Public Class Frm_canceljob
 
                     ' Type 1 rows are mobile numbers and never take an extension.
                     If mySqldr.Item("Arphonetype") = "1" Then
-                        ifx = ifx + 1
-                        If ifx < 3 Then
+                        imo = imo + 1
+                        If imo < 3 Then
                             mMobile = mMobile & "," + mySqldr.Item("Arphoneno")
                         End If
                     End If
@@ -127,7 +129,10 @@ Partial Public Class Frm_canceljob
                 End While
                 ' Each number was added with a leading comma, so Mid from position 2 drops only
                 ' the first one. For example ",0211,0222" becomes "0211,0222". A field is left
-                ' unchanged when no number of that kind was found.
+                ' empty when no number of that kind was found.
+                TxtArtel.Text = ""
+                TxtArfax.Text = ""
+                TxtArmobile.Text = ""
                 If mTel.ToString.Length > 0 Then
                     TxtArtel.Text = Mid(mTel, 2, mTel.ToString.Length)
                 End If
@@ -142,6 +147,8 @@ Partial Public Class Frm_canceljob
                     myConn.Close()
                 End If
             End If
+            mySqldr.Close()
+            myConn.Close()
 
         Catch ex As Exception
 
@@ -302,6 +309,7 @@ Partial Public Class Frm_canceljob
 
             End If
             mySqldr.Close()
+            myConn.Close()
 
 
         Catch ex As Exception
