@@ -396,6 +396,7 @@ Public Class Frm_carcode
                 mySqldr.Read()
                 If mySqldr.HasRows = False Then
                     MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Text = SetMode(mFormtext, "Add")
                     mySqldr.Close()
                     myConn.Close()
                     Exit Sub
@@ -436,7 +437,6 @@ Public Class Frm_carcode
             Catch
             End Try
         Finally
-            Text = SetMode(mFormtext, "Add")
             myConn.Close()
         End Try
     End Sub
