@@ -201,9 +201,9 @@ Public Class Frm_datalogin
         OpenFileDialog.Filter = "Access data files (*.mdb)|*.mdb|All files (*.*)|*.*"
         OpenFileDialog.FilterIndex = 1
         OpenFileDialog.InitialDirectory = Application.StartupPath & "\Data\"
-        OpenFileDialog.ShowDialog()
-
-        TxtAccData.Text = OpenFileDialog.FileName
+        If OpenFileDialog.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            TxtAccData.Text = OpenFileDialog.FileName
+        End If
     End Sub
     '==================================================================
 
@@ -447,6 +447,7 @@ Public Class Frm_datalogin
         Catch
             MessageBox.Show(mIPErrorMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
+            ping.Dispose()
             System.Windows.Forms.Cursor.Current = Cursors.Default
         End Try
     End Sub
