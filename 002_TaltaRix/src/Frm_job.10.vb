@@ -72,9 +72,11 @@ Partial Public Class Frm_job
         CalTaxPaytype()
     End Sub
     Private Sub TxtReducepercent_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtReducepercent.Leave
-        ' Unlike CalTaxPaytype, this runs even at 0%, so leaving the percent box at 0 wipes a
-        ' typed discount.
-        TxtTotalreduce.Value = TxtTotalamount.Value * TxtReducepercent.Value / 100
+        ' As in CalTaxPaytype, the discount is recomputed only when a percentage is set, so
+        ' leaving the percent box at 0 keeps a typed discount.
+        If TxtReducepercent.Value > 0 Then
+            TxtTotalreduce.Value = TxtTotalamount.Value * TxtReducepercent.Value / 100
+        End If
         CalTaxPaytype()
     End Sub
 
@@ -114,6 +116,7 @@ Partial Public Class Frm_job
             GridView.UpdateTotalSummary()
 
         Catch ex As Exception
+            mChkLoop = True
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myModule.myConn.Close()
         End Try
@@ -121,8 +124,8 @@ Partial Public Class Frm_job
     ''' <summary>
     ''' Recomputes the bill totals for the selected payment type. The first character of the
     ''' tax-type text picks the mode: "1" means tax is included, "2" means it is added, and "3"
-    ''' means exempt. Any other pay-type index leaves the totals unchanged. Errors are swallowed,
-    ''' and the focus is then not restored.
+    ''' means exempt. Any other pay-type index leaves the totals unchanged. An error is shown, and
+    ''' the focus is then not restored.
     ''' </summary>
     Private Sub CalTaxPaytype()
         Try
@@ -263,7 +266,8 @@ Partial Public Class Frm_job
                 End If
             End If
             GridView.FocusedRowHandle = tempRow
-        Catch
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
