@@ -105,6 +105,8 @@ Partial Public Class Frm_job
 
                 ' The flag is set back on before the recalculations, so calls they cause are
                 ' handled normally again.
+                mySqldr.Close()
+                myConn.Close()
                 mChkLoop = True
                 CheckDup()
                 CalTempall()
