@@ -30,10 +30,11 @@ Partial Public Class Frm_job
     End Function
 
     ''' <summary>
-    ''' Used for numeric cells. CDec turns Nothing into 0 but throws on DBNull or non-numeric text.
-    ''' Inside AddData that exception goes to the Catch and rolls back the whole save.
+    ''' Used for numeric cells. An empty cell (Nothing, DBNull or blank text) gives 0; CDec throws on
+    ''' non-numeric text, and inside AddData that exception rolls back the whole save.
     ''' </summary>
     Private Function SqlNumber(ByVal value As Object) As String
+        If Convert.ToString(value).Trim.Length = 0 Then Return "0"
         Return CStr(CDec(value))
     End Function
 
@@ -396,10 +397,12 @@ Partial Public Class Frm_job
             ' When any status row holds a Jobstatus, xStatus becomes "Y" and the user's status
             ' rows are saved as entered. When xStatus is "N", the status grid is rebuilt from
             ' Currstatus.
+            GridViewStatus.MoveFirst()
             For I = 0 To GridViewStatus.RowCount - 1
                 If GridViewStatus.GetFocusedRowCellValue("Jobstatus").ToString().Length > 0 Then
                     xStatus = "Y"
                 End If
+                GridViewStatus.MoveNext()
             Next
             If xStatus = "N" Then
                 For I = 0 To GridViewStatus.RowCount - 1
