@@ -30,8 +30,8 @@ Partial Public Class Frm_job
         Layer = GridView.GetFocusedRowCellValue("Layer")
         Box = GridView.GetFocusedRowCellValue("Box")
         Channel = GridView.GetFocusedRowCellValue("Channel")
-        SNtype = GridView.GetFocusedRowCellValue("SNtype")
-        SN = GridView.GetFocusedRowCellValue("SN")
+        SNtype = GridView.GetFocusedRowCellValue("SNtype") & ""
+        SN = GridView.GetFocusedRowCellValue("SN") & ""
         Cutquan = GridView.GetFocusedRowCellValue("Cutquan")
 
         If Cuttype <> "Y" Then
