@@ -32,6 +32,10 @@ Partial Public Class Frm_job
             ' Rows whose trimmed Stcode is "-" are skipped, so they never return anything to a
             ' location.
             If Not Trim(mySqldr.Item("Stcode")) = "-" Then
+                If i > UBound(Stcode) Then
+                    ReDim Preserve Stcode(i * 2)
+                    ReDim Preserve Item(i * 2)
+                End If
                 Stcode(i) = mySqldr.Item("Stcode")
                 Item(i) = mySqldr.Item("Item")
                 i = i + 1
@@ -40,7 +44,7 @@ Partial Public Class Frm_job
         ' The reader is closed before any more commands run, because a MySQL connection allows
         ' only one open reader and myCmd and myConn are reused for every step.
         mySqldr.Close()
-        For X = 0 To i
+        For X = 0 To i - 1
             SQL = "Select   *  From View_job Where  Docno=@Docno "
             SQL = SQL + " And Stcode=@Stcode And Item=@Item "
             SQL = SQL + " Order by Stcode"
