@@ -15,7 +15,7 @@ Partial Public Class Frm_job
         ' The column is matched by its Name, so renaming the Personcode column silently stops this
         ' lookup.
         If e.Column.Name = "Personcode" Then
-            DataValue = e.Value
+            DataValue = Convert.ToString(e.Value)
             ShowPerson(DataValue)
         End If
     End Sub
@@ -124,13 +124,12 @@ Partial Public Class Frm_job
             ' further rows are ignored.
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                ' A NULL column value makes an assignment throw. The Catch then shows the message,
-                ' and the boxes already filled keep their new values.
-                TxtErrorcode.Text = mySqldr("Errorcode")
-                TxtErrdes1.Text = mySqldr("Errdes1")
-                TxtErrdes2.Text = mySqldr("Errdes2")
-                TxtErrdes3.Text = mySqldr("Errdes3")
-                TxtErrdes4.Text = mySqldr("Errdes4")
+                ' A NULL column value is shown as an empty box.
+                TxtErrorcode.Text = Convert.ToString(mySqldr("Errorcode"))
+                TxtErrdes1.Text = Convert.ToString(mySqldr("Errdes1"))
+                TxtErrdes2.Text = Convert.ToString(mySqldr("Errdes2"))
+                TxtErrdes3.Text = Convert.ToString(mySqldr("Errdes3"))
+                TxtErrdes4.Text = Convert.ToString(mySqldr("Errdes4"))
             Else
                 ' The typed code is cleared as well, so an unknown code does not stay on the form.
                 TxtErrorcode.Text = ""
@@ -410,18 +409,18 @@ Partial Public Class Frm_job
         End If
 
         If e.Column.Name = "Jobpersoncode" Then
-            DataValue = e.Value
+            DataValue = Convert.ToString(e.Value)
             ShowJobperson(DataValue)
         End If
         If e.Column.Name = "Jobstatus" Then
-            DataStaus = e.Value
+            DataStaus = Convert.ToString(e.Value)
             ' Trim turns Nothing into an empty string, so a cleared status cell ends in the early
             ' exit. Trim also strips spaces, so "BJ " still matches BJ.
             ShowJobstatus(Trim(DataStaus))
         End If
         If e.Column.Name = "Machinelocationcode" Then
             Dim DataLocationcode As String
-            DataLocationcode = e.Value
+            DataLocationcode = Convert.ToString(e.Value)
             ShowMachinelocation(DataLocationcode)
         End If
 
