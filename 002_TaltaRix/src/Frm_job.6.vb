@@ -257,6 +257,7 @@ Partial Public Class Frm_job
         Dim From As New Frm_seekjob
         From.Location = New Point(129, 101)
         From.ShowDialog(Me)
+        From.Dispose()
         ' ShowDoc runs whenever the dialog closes, whatever its result, using the value
         ' myFormParameterStrA holds at that moment.
         ShowDoc(myFormParameterStrA)
