@@ -133,14 +133,19 @@ Partial Public Class Frm_job
                 mySqldr = CreateDocnoCommand(mySql, SeekCode).ExecuteReader
 
                 mySqldr.Read()
-                ' A job with no memo row leaves the memo boxes holding whatever they showed
-                ' before.
+                ' A job with no memo row clears the memo boxes.
                 If mySqldr.HasRows = True Then
                     TxtJobmemo1.Text = mySqldr.Item("Jobmemo1")
                     TxtJobmemo2.Text = mySqldr.Item("Jobmemo2")
                     TxtJobmemo3.Text = mySqldr.Item("Jobmemo3")
                     TxtJobmemo4.Text = mySqldr.Item("Jobmemo4")
                     TxtJobmemo5.Text = mySqldr.Item("Jobmemo5")
+                Else
+                    TxtJobmemo1.Text = ""
+                    TxtJobmemo2.Text = ""
+                    TxtJobmemo3.Text = ""
+                    TxtJobmemo4.Text = ""
+                    TxtJobmemo5.Text = ""
                 End If
                 mySqldr.Close()
 
@@ -248,6 +253,9 @@ Partial Public Class Frm_job
                 ' tax type and figures.
                 CalTaxPaytype()
 
+                myConn.Close()
+            Else
+                mySqldr.Close()
                 myConn.Close()
             End If
 
