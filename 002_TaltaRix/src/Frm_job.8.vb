@@ -66,16 +66,16 @@ Partial Public Class Frm_job
             ' Only the first matching row is used. With no match, every field keeps its current
             ' text.
             If mySqldr.HasRows = True Then
-                TxtArcode.Text = mySqldr.Item("Arcode")
-                TxtArtitle.Text = mySqldr.Item("Artitle")
-                TxtArname.Text = mySqldr.Item("Arname")
-                TxtAraddr1.Text = mySqldr.Item("Araddr1")
-                TxtAraddr2.Text = mySqldr.Item("Araddr2")
-                TxtAremail.Text = mySqldr.Item("Aremail")
-                TxtArwebsite.Text = mySqldr.Item("Arwebsite")
-                TxtArtaxid.Text = mySqldr.Item("Artaxid")
-                TxtArbranchcode.Text = mySqldr.Item("Arbranchcode")
-                ComboArpricetype.Text = mySqldr.Item("Arpricetype")
+                TxtArcode.Text = mySqldr.Item("Arcode").ToString
+                TxtArtitle.Text = mySqldr.Item("Artitle").ToString
+                TxtArname.Text = mySqldr.Item("Arname").ToString
+                TxtAraddr1.Text = mySqldr.Item("Araddr1").ToString
+                TxtAraddr2.Text = mySqldr.Item("Araddr2").ToString
+                TxtAremail.Text = mySqldr.Item("Aremail").ToString
+                TxtArwebsite.Text = mySqldr.Item("Arwebsite").ToString
+                TxtArtaxid.Text = mySqldr.Item("Artaxid").ToString
+                TxtArbranchcode.Text = mySqldr.Item("Arbranchcode").ToString
+                ComboArpricetype.Text = mySqldr.Item("Arpricetype").ToString
                 ' The reader must be closed before the same connection runs the next command.
                 mySqldr.Close()
                 ' The command keeps the parameter added for the first query, so this query is
@@ -124,8 +124,11 @@ Partial Public Class Frm_job
 
                     End If
                 Loop
-                ' A box is set only when a number of that kind was found. Otherwise it keeps its
-                ' earlier text.
+                ' A box is set only when a number of that kind was found. Otherwise it is left
+                ' empty.
+                TxtArtel.Text = ""
+                TxtArfax.Text = ""
+                TxtArmobile.Text = ""
                 If myartel.ToString.Length > 0 Then
                     ' Each entry was stored with a leading comma, which Mid from position 2 drops,
                     ' so ",021234567-12,0812345678" becomes "021234567-12,0812345678".
@@ -140,6 +143,8 @@ Partial Public Class Frm_job
                     myConn.Close()
                 End If
             End If
+            mySqldr.Close()
+            myConn.Close()
         Catch ex As Exception
             ' Errors are shown as a warning, prefixed by mErrorMsg, instead of being rethrown.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
