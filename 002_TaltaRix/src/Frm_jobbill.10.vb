@@ -64,6 +64,8 @@ Partial Public Class Frm_jobbill
                         If MessageBox.Show("ชนิดสินค้าไม่ใช่บริการ ต้องการเพิ่มข้อมูลนี้หรือไม่ ?", "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                             GridView.SetFocusedRowCellValue(GridView.Columns("Stcode"), "-")
                             myFormParameterStrA = "-"
+                            mySqldr.Close()
+                            myConn.Close()
                             Exit Sub
                         End If
                     End If
