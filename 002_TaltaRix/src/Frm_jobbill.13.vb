@@ -23,6 +23,17 @@ Partial Public Class Frm_jobbill
     End Function
 
     ''' <summary>
+    ''' Gives a grid value as SQL number text. An empty cell gives 0.
+    ''' </summary>
+    Private Function SqlNumber(ByVal value As Object) As String
+        Dim s As String = Convert.ToString(value)
+        If s.Trim.Length = 0 Then
+            Return "0"
+        End If
+        Return s
+    End Function
+
+    ''' <summary>
     ''' Saves the bill on screen over the stored bill with the same Docno. It does nothing when
     ''' mCanedit is "N". The checks, and then the Yes/No question, come before any connection is
     ''' opened, so those exits change nothing and skip the Finally block below.
@@ -125,6 +136,7 @@ Partial Public Class Frm_jobbill
             End If
 
             mySqldr.Close()
+            myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
             'เอาสถานะงานเก่าออก
             sql = "Delete From Jobstatus Where  Docno='" & SqlText(mjobno) & "' And Reftype='" & Me.Name & "' And Refdoc='" & SqlText(TxtDocno.Text) & "'"
             With myCmd
@@ -145,8 +157,6 @@ Partial Public Class Frm_jobbill
             jobSumcost = Sumcost.SummaryItem.SummaryValue
             Jobtotalreduceitem = Reduceitem.SummaryItem.SummaryValue
             Jobtotalprice = Price.SummaryItem.SummaryValue
-
-            myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
 
             sql = "Update  Jobbillhead Set "
             sql = sql & "Days='" & CheckDate(TxtDays.DateTime) & "',"
@@ -285,10 +295,10 @@ Partial Public Class Frm_jobbill
                     sql = sql & "" & i + 1 & ","
                     sql = sql & "" & "'" & SqlText(GridView.GetFocusedRowCellValue("Stcode")) & "'," & ""
                     sql = sql & "" & "'" & SqlText(GridView.GetFocusedRowCellValue("Stdes")) & "'," & ""
-                    sql = sql & "" & "" & GridView.GetFocusedRowCellValue("Stitem") & "," & ""
+                    sql = sql & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stitem")) & "," & ""
                     sql = sql & "" & "'" & SqlText(GridView.GetFocusedRowCellValue("Stcount")) & "'," & ""
                     sql = sql & "" & "'" & SqlText(GridView.GetFocusedRowCellValue("Locationmain")) & "'," & ""
-                    sql = sql & "" & "" & GridView.GetFocusedRowCellValue("Stcut") & "," & ""
+                    sql = sql & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stcut")) & "," & ""
                     sql = sql & "" & "'" & SqlText(GridView.GetFocusedRowCellValue("Layer")) & "'," & ""
                     sql = sql & "" & "'" & SqlText(GridView.GetFocusedRowCellValue("Box")) & "'," & ""
                     sql = sql & "" & "'" & SqlText(GridView.GetFocusedRowCellValue("Channel")) & "'," & ""
@@ -298,15 +308,15 @@ Partial Public Class Frm_jobbill
                     sql = sql & "" & "'" & Mid(GridView.GetFocusedRowCellValue("Costtype"), 1, 1) & "'," & ""
                     sql = sql & "" & "'" & Mid(GridView.GetFocusedRowCellValue("SNtype"), 1, 1) & "'," & ""
                     sql = sql & "" & "'" & SqlText(GridView.GetFocusedRowCellValue("SN")) & "'," & ""
-                    sql = sql & "" & "" & GridView.GetFocusedRowCellValue("Quan") & "," & ""
-                    sql = sql & "" & "" & GridView.GetFocusedRowCellValue("Cutquan") & "," & ""
-                    sql = sql & "" & "" & GridView.GetFocusedRowCellValue("Cost") & "," & ""
-                    sql = sql & "" & "" & GridView.GetFocusedRowCellValue("Price") & "," & ""
-                    sql = sql & "" & "" & GridView.GetFocusedRowCellValue("Sumcost") & "," & ""
-                    sql = sql & "" & "" & GridView.GetFocusedRowCellValue("Sumprice") & "," & ""
-                    sql = sql & "" & "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & "," & ""
-                    sql = sql & "" & "" & GridView.GetFocusedRowCellValue("Reduceitem") & "," & ""
-                    sql = sql & "" & "" & GridView.GetFocusedRowCellValue("Amount") & "," & ""
+                    sql = sql & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Quan")) & "," & ""
+                    sql = sql & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cutquan")) & "," & ""
+                    sql = sql & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & "," & ""
+                    sql = sql & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Price")) & "," & ""
+                    sql = sql & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumcost")) & "," & ""
+                    sql = sql & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumprice")) & "," & ""
+                    sql = sql & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitempercent")) & "," & ""
+                    sql = sql & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitem")) & "," & ""
+                    sql = sql & "" & "" & SqlNumber(GridView.GetFocusedRowCellValue("Amount")) & "," & ""
                     sql = sql & "" & "'" & SqlText(GridView.GetFocusedRowCellValue("Sttype")) & "')"
 
 
