@@ -227,8 +227,8 @@ Partial Public Class Frm_jobbill
                 Else
                     TxtServicetaxdoc.Text = mySqldr.Item("Servicetaxdocref") & RunDigit(mySqldr.Item("Servicetaxdocrun") + 1)
                 End If
-                myConn.Close()
             End If
+            myConn.Close()
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
