@@ -50,8 +50,9 @@ Partial Public Class Frm_jobbill
                 ' The result is the prefix followed by the stored run value plus one, formatted by
                 ' RunDigit.
                 TxtDocno.Text = mySqldr.Item("Servicedocref") & RunDigit(mySqldr.Item("Servicedocrun") + 1)
-                myConn.Close()
             End If
+            mySqldr.Close()
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
@@ -70,6 +71,7 @@ Partial Public Class Frm_jobbill
         Dim myFrm As New Frm_seekjobbill
         myFrm.Location = New Point(129, 101)
         myFrm.ShowDialog(Me)
+        myFrm.Dispose()
 
 
         ' Runs whatever the dialog result was, using the current value of myFormParameterStrA.
