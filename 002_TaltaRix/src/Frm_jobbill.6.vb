@@ -142,7 +142,10 @@ Partial Public Class Frm_jobbill
                 myDataSet = New DataSet
                 myAdapter.Fill(myDataSet, "Jobbillpay")
                 GridControlPay.DataSource = myDataSet.Tables("Jobbillpay")
-                ' The connection is closed here only when the bill was found.
+                ' The connection is closed here when the bill was found.
+                myConn.Close()
+            Else
+                mySqldr.Close()
                 myConn.Close()
             End If
         Catch ex As Exception
