@@ -99,6 +99,7 @@ Partial Public Class Frm_jobbill
                 Dim myPhoneMobile As String = ""
                 Dim myPhoneTelQty As Integer = 0
                 Dim myPhoneFaxQty As Integer = 0
+                Dim myPhoneMobileQty As Integer = 0
                 ' Arphonetype "1" is a mobile, "4" is a fax, and any other value counts as a
                 ' telephone. Only the first two telephones and the first two faxes are joined.
                 Do While mySqldr.Read
@@ -124,15 +125,18 @@ Partial Public Class Frm_jobbill
                         End If                      'For mobiles
                     End If
                     If mySqldr("Arphonetype") = "1" Then
-                        myPhoneFaxQty += 1
-                        If myPhoneFaxQty < (3) Then
+                        myPhoneMobileQty += 1
+                        If myPhoneMobileQty < (3) Then
                             myPhoneMobile = myPhoneMobile & "," + mySqldr("Arphoneno")
                         End If
                     End If
                 Loop
+                TxtArtel.Text = ""
+                TxtArfax.Text = ""
+                TxtArmobile.Text = ""
                 If myPhoneTel1.ToString.Length > 0 Then
                     ' Mid from position 2 drops the leading comma and gives
-                    ' "021234567-12,029876543". If there is no telephone, the box is not cleared.
+                    ' "021234567-12,029876543". If there is no telephone, the box stays empty.
                     TxtArtel.Text = Mid(myPhoneTel1, 2, myPhoneTel1.ToString.Length)
                 End If
 
@@ -146,6 +150,8 @@ Partial Public Class Frm_jobbill
                     myConn.Close()
                 End If
             End If
+            mySqldr.Close()
+            myConn.Close()
         Catch myExcp As Exception
             MessageBox.Show(mErrorMsg & myExcp.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
