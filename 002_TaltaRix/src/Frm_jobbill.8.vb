@@ -81,6 +81,8 @@ Partial Public Class Frm_jobbill
                 If mySqldr.Item("Sttype") = "1" Then
                     If MessageBox.Show("ชนิดสินค้าไม่ใช่บริการ ต้องการเพิ่มข้อมูลนี้หรือไม่ ?", "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
                         GridView.SetFocusedRowCellValue(GridView.Columns("Stcode"), "-")
+                        mySqldr.Close()
+                        myConn.Close()
                         Exit Sub
                     End If
                 End If
@@ -198,7 +200,7 @@ Partial Public Class Frm_jobbill
 
         If mChkLoop = False Then Exit Sub
         If e.Column.Name = "Stcode" Then
-            mySeekCode = e.Value
+            mySeekCode = Convert.ToString(e.Value)
             ' "-" marks a code the user declined, so no lookup runs for it.
             If Trim(mySeekCode) <> "-" Then
                 ShowSeekStcode(mySeekCode)
@@ -260,9 +262,11 @@ Partial Public Class Frm_jobbill
         CalTaxPaytype()
     End Sub
     Private Sub TxtReducepercent_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtReducepercent.Leave
-        ' The bill discount is computed only when this box loses focus. For example, a total of
-        ' 2000 at 5 percent gives 100. A later change to the total does not update it.
-        TxtTotalreduce.Value = (TxtTotalamount.Value * TxtReducepercent.Value) / 100
+        ' The bill discount is computed when this box loses focus with a percentage set, so 0
+        ' keeps a typed discount. For example, a total of 2000 at 5 percent gives 100.
+        If TxtReducepercent.Value > 0 Then
+            TxtTotalreduce.Value = (TxtTotalamount.Value * TxtReducepercent.Value) / 100
+        End If
 
         CalTaxPaytype()
     End Sub
