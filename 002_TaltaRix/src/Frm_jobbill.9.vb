@@ -235,8 +235,8 @@ Partial Public Class Frm_jobbill
 
             End If
 
-        Catch
-
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
     ''' <summary>
@@ -416,6 +416,7 @@ Partial Public Class Frm_jobbill
         ' ShowDialog blocks until the picker closes, so the myFormParameterStr values are read
         ' after the selection has been made.
         myForm_strA.ShowDialog(Me)
+        myForm_strA.Dispose()
         ShowStcode(myFormParameterStrA, myFormParameterStrB, myFormParameterStrC)
 
         ' If the picker returns an empty code, the line keeps its current Stcode.
