@@ -193,6 +193,7 @@ Public Class Frm_language
 
         ' CreateText replaces the whole file, so after a save it holds exactly the rows written
         ' below.
+        Try
         Using mywriterfile As System.IO.StreamWriter = System.IO.File.CreateText(myfile)
             Dim strObjtype As String = ""
             Dim strobjname As String = ""
@@ -222,6 +223,9 @@ Public Class Frm_language
                 Next
             End With
         End Using
+        Catch ex As Exception
+            MessageBox.Show("Error ! " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        End Try
     End Sub
 
     Private Sub ToolStripExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripExit.Click
