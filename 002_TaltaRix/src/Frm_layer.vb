@@ -240,6 +240,7 @@ Public Class Frm_layer
     End Sub
     Private Sub AddData()
         If mCanadd = "N" Then Exit Sub
+        Dim mAdded As Boolean = False
         GridView.MoveFirst()
         If GridView.RowCount = 0 Then
             MessageBox.Show(mWarningMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -304,13 +305,15 @@ Public Class Frm_layer
                         AddParam("Layer", GridView.GetFocusedRowCellValue("Layer"))
                         .ExecuteNonQuery()
                     End With
+                    mAdded = True
                 End If
                 GridView.MoveNext()
             Next
             myTr.Commit() : myConn.Close()
             GridView.MoveFirst()
-            ' When myClearText is "Y", the saved list is reloaded from the table.
-            If myClearText = "Y" Then ClearText()
+            ' When myClearText is "Y", the saved list is reloaded from the table. Otherwise the form
+            ' moves to Edit mode once rows are written, so a later save replaces the stored list.
+            If myClearText = "Y" Then ClearText() Else If mAdded Then Me.Text = SetMode(mFormtext, "Edit")
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Try
