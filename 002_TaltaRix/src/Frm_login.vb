@@ -112,12 +112,15 @@ Public Class Frm_login
                 ComboUserName.SelectedIndex = 0
             End If
             mySqldr.Close()
+            myConn.Close()
 
             SetLanguage()
             GetCPU()
             LabelShowID.Text = "[ " & mySID & " : " & LabelShowID.Text & " ]"
         Catch ex As Exception
             myConn.Close()
+            SetLanguage()
+            MessageBox.Show(mErrorMSG & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
 
 
