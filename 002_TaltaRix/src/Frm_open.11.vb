@@ -232,7 +232,7 @@ Partial Public Class Frm_open
                         myNo = myNo + 1
                         If myNo < 3 Then
                             mTel = mTel & "," + mySqldr.Item("Arphoneno")
-                            If mySqldr.Item("Arphoneext").Length <> 0 Then
+                            If Not IsDBNull(mySqldr.Item("Arphoneext")) AndAlso mySqldr.Item("Arphoneext").Length <> 0 Then
                                 mTel = mTel & "-" & mySqldr.Item("Arphoneext")
                             End If
                         End If
