@@ -136,6 +136,7 @@ Partial Public Class Frm_open
             ' Any failure leaves the row cells as far as they were already set before the error.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
+            myConn.Close()
             mChkLoop = True
         End Try
     End Sub
