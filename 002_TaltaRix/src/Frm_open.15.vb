@@ -38,6 +38,7 @@ Partial Public Class Frm_open
         Dim mySelect As String
 
         If SeekCode.Length = 0 Then
+            mChkLoop = True
             Exit Sub
         End If
 
