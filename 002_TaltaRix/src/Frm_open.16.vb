@@ -72,6 +72,7 @@ Partial Public Class Frm_open
         Dim SEEKFORM As New Frm_seekjob
         SEEKFORM.Location = New Point(129, 101)
         SEEKFORM.ShowDialog(Me)
+        SEEKFORM.Dispose()
         If myFormParameterStrA.Length > 0 Then
             ShowJobNo(myFormParameterStrA)
         End If
@@ -126,8 +127,8 @@ Partial Public Class Frm_open
             If mySqldr.HasRows = True Then
                 TxtJobNo.Text = mySqldr.Item("Docno")
                 TxtArcode.Text = mySqldr.Item("Arcode")
-                TxtArname.Text = mySqldr.Item("Arname")
-                TxtArtel.Text = mySqldr.Item("Artel")
+                TxtArname.Text = mySqldr.Item("Arname").ToString()
+                TxtArtel.Text = mySqldr.Item("Artel").ToString()
                 ' Setting these indexes raises the SelectedIndexChanged handlers below, which can
                 ' clear TxtJobNo or change ComboKeeptype, depending on the first character of the
                 ' selected item's text.
