@@ -15,8 +15,8 @@ Partial Public Class Frm_open
         Layer = GridView.GetFocusedRowCellValue("Layer")
         Box = GridView.GetFocusedRowCellValue("Box")
         Channel = GridView.GetFocusedRowCellValue("Channel")
-        SNtype = GridView.GetFocusedRowCellValue("SNtype")
-        SN = GridView.GetFocusedRowCellValue("SN")
+        SNtype = Convert.ToString(GridView.GetFocusedRowCellValue("SNtype"))
+        SN = Convert.ToString(GridView.GetFocusedRowCellValue("SN"))
 
         Cutquan = GridView.GetFocusedRowCellValue("Cutquan")
         ' Update Stcodelocation
