@@ -16,7 +16,7 @@ Partial Public Class Frm_opentool
         If mChkLoop = False Then Exit Sub
 
         If e.Column.Name = "Toolcode" Then
-            mToolcode = e.Value
+            mToolcode = If(e.Value Is Nothing OrElse IsDBNull(e.Value), "", CStr(e.Value))
             ' A code of "-" leaves the row as it is, with no lookup.
             If Trim(mToolcode) = "-" Then
                 Exit Sub
@@ -39,8 +39,8 @@ Partial Public Class Frm_opentool
         End If
 
         If e.Column.Name = "Quan" Then
-            ' A serial-numbered tool is issued one piece per row, so Quan is forced back to 1 and
-            ' the cut quantity is not recalculated.
+            ' A serial-numbered tool is issued one piece per row, so a larger Quan is forced back
+            ' to 1, which recalculates the cut quantity from 1.
             If GridView.GetFocusedRowCellValue("Toolsntype") = "Y" Then
                 If CDec(GridView.GetFocusedRowCellValue("Quan")) > 1 Then
                     MessageBox.Show(mChkSNQuan, "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
@@ -48,16 +48,15 @@ Partial Public Class Frm_opentool
                     Me.KeyPreview = False
                     Exit Sub
                 End If
-            Else
-                mToolcut = GridView.GetFocusedRowCellValue("Toolcut")
-                mQuan = GridView.GetFocusedRowCellValue("Quan")
-
-                ' For example, Quan 3 and Toolcut 2.5 give Cutquan 7.5.
-                mCutquan = mQuan * mToolcut
-
-                GridView.SetFocusedRowCellValue(GridView.Columns("Cutquan"), mCutquan)
-                Call CalTempall()
             End If
+            mToolcut = GridView.GetFocusedRowCellValue("Toolcut")
+            mQuan = GridView.GetFocusedRowCellValue("Quan")
+
+            ' For example, Quan 3 and Toolcut 2.5 give Cutquan 7.5.
+            mCutquan = mQuan * mToolcut
+
+            GridView.SetFocusedRowCellValue(GridView.Columns("Cutquan"), mCutquan)
+            Call CalTempall()
         End If
 
         If e.Column.Name = "Cost" Then
