@@ -155,6 +155,17 @@ Partial Public Class Frm_opentool
                                 .Connection = myConn
                                 .Transaction = myTr
                                 .ExecuteNonQuery()
+                                .CommandText = "Select Count(*) From Opentoolhead  Where Docno=@Docno"
+                                .Parameters.Clear()
+                                AddParam("@Docno", TxtDocno.Text)
+                                If CInt(.ExecuteScalar()) > 0 Then
+                                    .Parameters.Clear()
+                                    myTr.Rollback()
+                                    MessageBox.Show(mDupMsg, _
+                                                 "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                    Exit Sub
+                                End If
+                                .Parameters.Clear()
                             End With
                         End If
                         mySqldr.Close()
