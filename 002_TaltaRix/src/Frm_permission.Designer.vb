@@ -19,6 +19,7 @@ Partial Class Frm_permission
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_permission))
         Me.RepositoryItemButtonEdit1 = New DevExpress.XtraEditors.Repository.RepositoryItemButtonEdit()
         Me.RepositoryItemComboBox1 = New DevExpress.XtraEditors.Repository.RepositoryItemComboBox()
@@ -36,7 +37,7 @@ Partial Class Frm_permission
         Me.BtnSeek = New System.Windows.Forms.Button()
         Me.LbUsercode = New System.Windows.Forms.Label()
         Me.TxtUsercode = New System.Windows.Forms.TextBox()
-        Me.ToolTip = New System.Windows.Forms.ToolTip()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.BtnAddItem = New System.Windows.Forms.Button()
         Me.BtnRemoveItem = New System.Windows.Forms.Button()
         Me.xx = New DevExpress.XtraGrid.Columns.GridColumn()
@@ -60,7 +61,7 @@ Partial Class Frm_permission
         Me.ChkEditall = New System.Windows.Forms.CheckBox()
         Me.ChkAddall = New System.Windows.Forms.CheckBox()
         Me.ChkOpenall = New System.Windows.Forms.CheckBox()
-        Me.ImageList = New System.Windows.Forms.ImageList()
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
         CType(Me.RepositoryItemButtonEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RepositoryItemComboBox1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RepositoryItemComboBox2, System.ComponentModel.ISupportInitialize).BeginInit()
