@@ -4,7 +4,7 @@ Public Class Frm_permission
     Dim mCanopen As String = "Y"
     Dim mCanadd As String = "Y"
     Dim mChkLoop As Boolean = False
-    Dim mErrorMsg As String = mErrorMsg
+    Dim mErrorMsg As String = "ไม่สามารถจัดการข้อมูล เนื่องจาก "
     Dim mAddMsg As String = "ต้องการบันทึกข้อมูลนี้หรือไม่ ? "
     Dim mWarningMsg As String = "ไม่มีการป้อนรหัสผู้ใช้โปรดตรวจสอบ !"
     Private Sub Frm_premission_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -522,6 +522,8 @@ Public Class Frm_permission
                     Call mySqldr.Read()
                     If mySqldr.HasRows = True Then
                         TxtUsercode.Text = mySqldr.Item("Personcode")
+                        mySqldr.Close()
+                        myConn.Close()
                         SetTemp()
                     End If
                     myConn.Close()
