@@ -19,8 +19,9 @@ Partial Class Frm_personcard
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_personcard))
-        Me.ToolTip = New System.Windows.Forms.ToolTip()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.BtnOK = New System.Windows.Forms.Button()
         Me.BtnExit = New System.Windows.Forms.Button()
         Me.TabControl = New System.Windows.Forms.TabControl()
@@ -42,7 +43,7 @@ Partial Class Frm_personcard
         Me.LbNo = New System.Windows.Forms.Label()
         Me.LbCondition = New System.Windows.Forms.Label()
         Me.ComboCondition = New System.Windows.Forms.ComboBox()
-        Me.ImageList = New System.Windows.Forms.ImageList()
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
         Me.TabControl.SuspendLayout()
         Me.TabPage1.SuspendLayout()
         CType(Me.GridControlPerson, System.ComponentModel.ISupportInitialize).BeginInit()
