@@ -116,10 +116,9 @@ Public Class Frm_personcard
 
             GridControlPerson.DataSource = (oDsDetail.Tables("Servicecardperson"))
             myConn.Close()
-            ' mLoop is set back to True only on success. After a failed load, Personcode edits are
-            ' not looked up until a later call succeeds.
             mLoop = True
         Catch ex As Exception
+            mLoop = True
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
         End Try
@@ -318,6 +317,7 @@ Public Class Frm_personcard
             mLoop = True
             myConn.Close()
         Catch ex As Exception
+            mLoop = True
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
         End Try
