@@ -224,7 +224,9 @@ Partial Public Class Frm_personcode
         mPathfile = OpenFileDialog.FileName
         If mPathfile.Length > 0 Then
             ' Image.FromFile keeps the file locked while the image is in use.
+            Dim mOldImage As Image = Picture.Image
             Picture.Image = Image.FromFile(mPathfile)
+            If mOldImage IsNot Nothing Then mOldImage.Dispose()
         End If
     End Sub
     'Run doc
