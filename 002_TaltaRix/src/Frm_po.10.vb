@@ -83,6 +83,7 @@ Partial Public Class Frm_po
             ' The reader is closed before the recalculations, which run only after every cell has
             ' been set.
             mySqldr.Close()
+            myConn.Close()
             CalculateCost()
             Caldataitem()
             CalTax()
@@ -165,6 +166,7 @@ Partial Public Class Frm_po
                 GridView.SetFocusedRowCellValue(GridView.Columns("Addquan"), mySqldr.Item("Stcut") * Quan)
             End If
             mySqldr.Close()
+            myConn.Close()
             ' Only cost and row data are recalculated here; tax is not.
             CalculateCost()
             Caldataitem()
