@@ -128,6 +128,8 @@ Partial Public Class Frm_po
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         Finally
+            If mySqldr IsNot Nothing AndAlso Not mySqldr.IsClosed Then mySqldr.Close()
+            If myConn IsNot Nothing Then myConn.Close()
             mChkLoop = True
         End Try
     End Sub
