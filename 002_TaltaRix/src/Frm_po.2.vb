@@ -168,9 +168,10 @@ Partial Public Class Frm_po
         ' Frm_language gets the target form's name through this shared value, so it must be set
         ' before ShowDialog.
         myFormParameterStrA = Me.Name
-        Dim f As New Frm_language
-        f.Location = New Point(129, 101)
-        f.ShowDialog()
+        Using f As New Frm_language
+          f.Location = New Point(129, 101)
+          f.ShowDialog()
+        End Using
       End If
       Exit Sub
     End If
