@@ -131,7 +131,7 @@ Partial Public Class Frm_po
             Next
             GridView.MoveFirst()
             For I = 0 To GridView.RowCount - 1
-                If GridView.GetFocusedRowCellValue("Stcode").Length > 0 Then
+                If (GridView.GetFocusedRowCellValue("Stcode") & "").Length > 0 Then
                     mSqlStr = "Insert Into Podetail(Docno,Item,Stcode,Stdes,Stitem,Stcount,Locationmain,Stcut,Layer,Box,"
                     mSqlStr = mSqlStr & "Channel,Cuttype,Costtype,SNtype,SN,Quan,Addquan,Cost,Sumcost ,Reduceitempercent,Reduceitem,Amount)"
                     mSqlStr = mSqlStr & " Values ('" & Replace(TxtDocno.Text, "'", "''") & "',"
