@@ -149,9 +149,10 @@ Partial Public Class Frm_presale
                 TxtErrdes2.Text = mySqldr.Item("Errdes2")
                 TxtErrdes3.Text = mySqldr.Item("Errdes3")
                 TxtErrdes4.Text = mySqldr.Item("Errdes4")
-                mySqldr.Close()
             End If
+            mySqldr.Close()
 
+            myConn.Close()
         Catch myEx
             MessageBox.Show(mErrorMsg & myEx.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
