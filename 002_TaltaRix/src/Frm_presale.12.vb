@@ -10,6 +10,7 @@ Partial Public Class Frm_presale
         Fpdg.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
         Fpdg.Location = New Point(129, 101)
         Fpdg.ShowDialog(Me)
+        Fpdg.Dispose()
         ' The variant code is read from the shared parameter after the dialog closes.
         Call ShowStcount(myFormParameterStrA)
     End Sub
@@ -117,6 +118,7 @@ Partial Public Class Frm_presale
         Dim FpS As New Frm_seekpersoncode
         FpS.Location = New Point(129, 101)
         FpS.ShowDialog(Me)
+        FpS.Dispose()
         TxtSalecode.Text = myFormParameterStrA
     End Sub
 
@@ -129,6 +131,7 @@ Partial Public Class Frm_presale
         Dim Ff As New Frm_seekjob
         Ff.Location = New Point(129, 101)
         Ff.ShowDialog(Me)
+        Ff.Dispose()
         Call ShowJob(myFormParameterStrA)
     End Sub
 
