@@ -329,6 +329,7 @@ Partial Public Class Frm_presale
                     End If
                 End If
             End If
+            mySqldr.Close()
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
