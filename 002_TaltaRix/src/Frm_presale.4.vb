@@ -118,6 +118,8 @@ Partial Public Class Frm_presale
                 TxtDocno.Text = mySqldr.Item("Presaledocref") & RunDigit(mySqldr.Item("Presaledocrun") + 1)
                 myConn.Close()
             End If
+            mySqldr.Close()
+            myConn.Close()
         Catch ex
             ' mErrorMsg is shown in front of the exception text. The connection is closed before
             ' returning.
@@ -136,6 +138,7 @@ Partial Public Class Frm_presale
         Dim Frm As New Frm_seekpresale
         Frm.Location = New Point(129, 101)
         Frm.ShowDialog(Me)
+        Frm.Dispose()
         ' This runs after the dialog closes, whatever its result, with whatever value is then in
         ' myFormParameterStrA.
         ShowPresalehead(myFormParameterStrA)
