@@ -119,6 +119,8 @@ Partial Public Class Frm_presale
                 myAdapter.Fill(MyDs, "Presaledetail")
                 ' Each load binds the grid to a new DataSet, replacing the rows shown before.
                 GridControl.DataSource = MyDs.Tables("Presaledetail")
+            Else
+                mySqldr.Close()
             End If
         Catch ex As Exception
             ' Any exception from the query or from converting a column lands here. Fields already
