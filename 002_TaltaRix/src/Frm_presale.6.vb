@@ -198,7 +198,7 @@ Partial Public Class Frm_presale
             ' Reads each row through the focused row, so focus must start at the first row and
             ' move on once per pass. Rows with an empty Stcode are skipped.
             For mRow As Integer = 0 To GridView.RowCount - 1
-                If GridView.GetFocusedRowCellValue("Stcode").Length > 0 Then
+                If CellText(GridView.GetFocusedRowCellValue("Stcode")).Length > 0 Then
                     ' Clears the previous row's parameters so numbering restarts at @p0 and the
                     ' placeholders line up with this row's values.
                     myCmd.Parameters.Clear()
