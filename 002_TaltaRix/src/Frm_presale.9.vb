@@ -239,7 +239,6 @@ Partial Public Class Frm_presale
                         mArfax = TxtArfax.Text
                     Next
                 End If
-            End If
             Dim mLength As Integer
             ' This strips the one trailing comma left by the loop, so "111,333," becomes
             ' "111,333".
@@ -247,6 +246,7 @@ Partial Public Class Frm_presale
             If mLength > 0 Then TxtArtel.Text = Mid(TxtArtel.Text, 1, mLength - 1)
             mLength = Trim(TxtArfax.Text).Length
             If mLength > 0 Then TxtArfax.Text = Mid(TxtArfax.Text, 1, mLength - 1)
+            End If
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
