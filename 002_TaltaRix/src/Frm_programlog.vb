@@ -351,6 +351,7 @@ Public Class Frm_programlog
             End With
 
             myTr.Commit()
+            myConn.Close()
             ' This reloads the event list, so events with no rows left drop out, and the combo
             ' changes re-query the grid.
             Call ClearText()
