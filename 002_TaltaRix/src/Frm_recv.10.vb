@@ -271,7 +271,7 @@ Partial Public Class Frm_recv
                                 dRows("Remainstatus") = "1"
                             End If
                             dRows.EndEdit()
-                            oItem = oItem - oORecvquan
+                            oItem = oItem - CDec(dRows("Recvquan"))
                         End If
                     End If
                 Next nn
