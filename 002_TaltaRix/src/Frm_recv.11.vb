@@ -40,7 +40,7 @@ Partial Public Class Frm_recv
         mySqldr.Close()
         If Cnt > 0 Then
 
-            For I As Integer = 0 To Cnt
+            For I As Integer = 0 To Cnt - 1
                 strsql = "Select   *  From View_recv Where  Docno=@Docno "
                 strsql = strsql & " And Stcode=@Stcode And Item=" & mycstockitem(I) & " "
                 strsql = strsql & " Order by Stcode"
