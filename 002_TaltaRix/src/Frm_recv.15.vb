@@ -86,10 +86,9 @@ Partial Public Class Frm_recv
             ' Totals the open quantity for each run of consecutive equal codes. Codes A, A, B, A
             ' with 36, 4, 10, 2 give A=40, B=10, A=2, and crStcode ends at 2.
             Dim crStcode As Integer = 0
-            ' The arrays hold indexes 0 to 100, so at most 101 runs. One more throws and ends up
-            ' in the Catch below.
-            Dim crBefore(100) As String
-            Dim crQuan(100) As Decimal
+            ' The arrays hold one slot per open line, which is the most runs there can be.
+            Dim crBefore(dtRecvrefer.Rows.Count - 1) As String
+            Dim crQuan(dtRecvrefer.Rows.Count - 1) As Decimal
             ' With no open lines, Rows(0) throws, and no grid line is added.
             Dim strStcode As String = dtRecvrefer.Rows(0)("Openstcode")
             Dim dblQuan As Decimal = dtRecvrefer.Rows(0)("Openquan")
