@@ -267,6 +267,7 @@ Partial Public Class Frm_recv
 
                     ' Modal. Key handling here waits until the dialog closes.
                     frm.ShowDialog()
+                    frm.Dispose()
                 End If
             End If
         End If
@@ -311,6 +312,7 @@ Partial Public Class Frm_recv
                     frm.Location = New Point(129, 101)
 
                     frm.ShowDialog()
+                    frm.Dispose()
                 End If
             End If
         End If
