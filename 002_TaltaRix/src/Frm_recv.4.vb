@@ -158,8 +158,9 @@ Partial Public Class Frm_recv
                 ' one. For a counter of 41, RunDigit receives 42. The counter in Docno is not
                 ' changed here.
                 TxtDocno.Text = mySqldr("Recvdocref") & RunDigit(mySqldr("Recvdocrun") + 1)
-                myConn.Close()
             End If
+            mySqldr.Close()
+            myConn.Close()
 
         Catch myerr
             MessageBox.Show(mErrorMsg & myerr.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
