@@ -113,14 +113,18 @@ Partial Public Class Frm_recv
                 Loop
 
                 ' Mid from position 2 drops the leading comma, for example ",111-5,222" becomes
-                ' "111-5,222". If there are no phone rows, TxtAptel keeps its previous text.
+                ' "111-5,222". If there are no phone rows, TxtAptel is cleared.
                 If Apphone.ToString.Length > 0 Then
                     TxtAptel.Text = Mid(Apphone, 2, Apphone.ToString.Length)
+                Else
+                    TxtAptel.Text = ""
                 End If
 
                 If Apfax.ToString.Length > 0 Then
                     TxtApfax.Text = Mid(Apfax, 2, Apfax.ToString.Length)
                     myConn.Close()
+                Else
+                    TxtApfax.Text = ""
                 End If
                 mySqldr.Close()
             End If
@@ -145,7 +149,7 @@ Partial Public Class Frm_recv
         ' re-run these checks.
         If mChkLoop = False Then Exit Sub
         If e.Column.Name = "Stcode" Then
-            TmpCode = e.Value
+            TmpCode = If(e.Value Is Nothing OrElse IsDBNull(e.Value), "", CStr(e.Value))
             ' A code of "-" (after trimming) skips the lookup and the recalculation.
             If Trim(TmpCode) <> "-" Then
                 ' ShowStcode runs before the recalculations. In every branch CalTax runs last,
