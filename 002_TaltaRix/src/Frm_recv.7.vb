@@ -162,6 +162,7 @@ Partial Public Class Frm_recv
             MessageBox.Show(mErrorMsg + ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             mChkLoop = True
+            If myConn IsNot Nothing Then myConn.Close()
 
 
         End Try
