@@ -128,7 +128,7 @@ Partial Public Class Frm_recv
                 End If
             End If
             SqlC = "Select * From Recvhead " _
-            & " Where Docno='" & TxtDocno.Text & "'"
+            & " Where Docno='" & SqlText(TxtDocno.Text) & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = SqlC
@@ -147,24 +147,24 @@ Partial Public Class Frm_recv
                 SqlC = "Insert Into Recvhead(Docno,Refdoc,Podoc,Days,Times,Apcode,Aptitle,Apname,Apaddr1,Apaddr2,Aptel,Apfax," _
                 & "Buytype,Aptaxid,Apbranchcode,Dateline,Taxtype,Taxdoc,Taxrate,Totalcost,TotalReduceitem,Totalamount,Reducepercent,Totalreduce," _
                 & "Totalall,Totaltrade,Totaltax,Comments,Buystatus,Usercode)" _
-                & " Values ('" & TxtDocno.Text & "',"
-                SqlC = SqlC & "'" & TxtRefdoc.Text & "',"
-                SqlC = SqlC & "'" & TxtPodoc.Text & "',"
+                & " Values ('" & SqlText(TxtDocno.Text) & "',"
+                SqlC = SqlC & "'" & SqlText(TxtRefdoc.Text) & "',"
+                SqlC = SqlC & "'" & SqlText(TxtPodoc.Text) & "',"
                 SqlC = SqlC & "'" & CheckDate(TxtDays.DateTime) & "',"
-                SqlC = SqlC & "'" & TxtTimes.Text & "',"
-                SqlC = SqlC & "'" & TxtApcode.Text & "',"
-                SqlC = SqlC & "'" & TxtAptitle.Text & "',"
-                SqlC = SqlC & "'" & TxtApname.Text & "',"
-                SqlC = SqlC & "'" & TxtApaddr1.Text & "',"
-                SqlC = SqlC & "'" & TxtApaddr2.Text & "',"
-                SqlC = SqlC & "'" & TxtAptel.Text & "',"
-                SqlC = SqlC & "'" & TxtApfax.Text & "',"
+                SqlC = SqlC & "'" & SqlText(TxtTimes.Text) & "',"
+                SqlC = SqlC & "'" & SqlText(TxtApcode.Text) & "',"
+                SqlC = SqlC & "'" & SqlText(TxtAptitle.Text) & "',"
+                SqlC = SqlC & "'" & SqlText(TxtApname.Text) & "',"
+                SqlC = SqlC & "'" & SqlText(TxtApaddr1.Text) & "',"
+                SqlC = SqlC & "'" & SqlText(TxtApaddr2.Text) & "',"
+                SqlC = SqlC & "'" & SqlText(TxtAptel.Text) & "',"
+                SqlC = SqlC & "'" & SqlText(TxtApfax.Text) & "',"
                 SqlC = SqlC & "'" & Mid(ComboBuytype.Text, 1, 1) & "',"
-                SqlC = SqlC & "'" & TxtAptaxid.Text & "',"
-                SqlC = SqlC & "'" & TxtApbranchcode.Text & "',"
+                SqlC = SqlC & "'" & SqlText(TxtAptaxid.Text) & "',"
+                SqlC = SqlC & "'" & SqlText(TxtApbranchcode.Text) & "',"
                 SqlC = SqlC & "'" & CheckDate(TxtDateline.DateTime) & "',"
                 SqlC = SqlC & "'" & Mid(ComboTaxtype.Text, 1, 1) & "',"
-                SqlC = SqlC & "'" & TxtTaxdoc.Text & "',"
+                SqlC = SqlC & "'" & SqlText(TxtTaxdoc.Text) & "',"
                 SqlC = SqlC & "" & TxtTaxrate.Value & ","
                 SqlC = SqlC & "" & VQQRecvquan & ","
                 SqlC = SqlC & "" & VQQPaymoney & ","
@@ -174,7 +174,7 @@ Partial Public Class Frm_recv
                 SqlC = SqlC & "" & TxtTotalall.Value & ","
                 SqlC = SqlC & "" & TxtTotaltrade.Value & ","
                 SqlC = SqlC & "" & TxtTotaltax.Value & ","
-                SqlC = SqlC & "'" & TxtComments.Text & "',"
+                SqlC = SqlC & "'" & SqlText(TxtComments.Text) & "',"
                 SqlC = SqlC & "'" & Mid(ComboBuystatus.Text, 1, 1) & "',"
                 SqlC = SqlC & "'" & myUserCode & "')"
                 With myCmd
@@ -193,26 +193,26 @@ Partial Public Class Frm_recv
                         End If
                         SqlC = "Insert Into Recvdetail(Docno,Item,Stcode,Stdes,Stitem,Stcount,Locationmain,Layer,Box,Channel,Stcut,Cuttype,Costtype," _
                         & "SNtype,SN,Quan,Addquan,Cost,Sumcost,Reduceitempercent,Reduceitem,Amount )" _
-                        & " Values ('" & TxtDocno.Text & "',"
+                        & " Values ('" & SqlText(TxtDocno.Text) & "',"
                         SqlC = SqlC & "" & GridView.GetFocusedRowCellValue("Item") & ","
-                        SqlC = SqlC & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
-                        SqlC = SqlC & "'" & GridView.GetFocusedRowCellValue("Stdes") & "',"
+                        SqlC = SqlC & "'" & SqlText(GridView.GetFocusedRowCellValue("Stcode")) & "',"
+                        SqlC = SqlC & "'" & SqlText(GridView.GetFocusedRowCellValue("Stdes")) & "',"
                         SqlC = SqlC & "" & GridView.GetFocusedRowCellValue("Stitem") & ","
-                        SqlC = SqlC & "'" & GridView.GetFocusedRowCellValue("Stcount") & "',"
-                        SqlC = SqlC & "'" & GridView.GetFocusedRowCellValue("Locationmain") & "',"
-                        SqlC = SqlC & "'" & GridView.GetFocusedRowCellValue("Layer") & "',"
-                        SqlC = SqlC & "'" & GridView.GetFocusedRowCellValue("Box") & "',"
-                        SqlC = SqlC & "'" & GridView.GetFocusedRowCellValue("Channel") & "',"
+                        SqlC = SqlC & "'" & SqlText(GridView.GetFocusedRowCellValue("Stcount")) & "',"
+                        SqlC = SqlC & "'" & SqlText(GridView.GetFocusedRowCellValue("Locationmain")) & "',"
+                        SqlC = SqlC & "'" & SqlText(GridView.GetFocusedRowCellValue("Layer")) & "',"
+                        SqlC = SqlC & "'" & SqlText(GridView.GetFocusedRowCellValue("Box")) & "',"
+                        SqlC = SqlC & "'" & SqlText(GridView.GetFocusedRowCellValue("Channel")) & "',"
                         SqlC = SqlC & "" & GridView.GetFocusedRowCellValue("Stcut") & ","
                         SqlC = SqlC & "'" & Mid(GridView.GetFocusedRowCellValue("Cuttype"), 1, 1) & "',"
                         SqlC = SqlC & "'" & Mid(GridView.GetFocusedRowCellValue("Costtype"), 1, 1) & "',"
                         SqlC = SqlC & "'" & Mid(GridView.GetFocusedRowCellValue("SNtype"), 1, 1) & "',"
-                        SqlC = SqlC & "'" & GridView.GetFocusedRowCellValue("SN") & "',"
+                        SqlC = SqlC & "'" & SqlText(GridView.GetFocusedRowCellValue("SN")) & "',"
                         SqlC = SqlC & "" & GridView.GetFocusedRowCellValue("Quan") & ","
                         SqlC = SqlC & "" & GridView.GetFocusedRowCellValue("Addquan") & ","
                         SqlC = SqlC & "" & GridView.GetFocusedRowCellValue("Cost") & ","
                         SqlC = SqlC & "" & GridView.GetFocusedRowCellValue("Sumcost") & ","
-                        SqlC = SqlC & "'" & GridView.GetFocusedRowCellValue("Reduceitempercent") & "',"
+                        SqlC = SqlC & "'" & SqlText(GridView.GetFocusedRowCellValue("Reduceitempercent")) & "',"
                         SqlC = SqlC & "" & GridView.GetFocusedRowCellValue("Reduceitem") & ","
                         SqlC = SqlC & "" & GridView.GetFocusedRowCellValue("Amount") & ")"
                         With myCmd
@@ -243,7 +243,7 @@ Partial Public Class Frm_recv
                                     dr("Remainstatus") = "1"
                                 End If
                                 dr.EndEdit()
-                                VRecvquan = VRecvquan - VOpenquan
+                                VRecvquan = VRecvquan - CDec(dr("Recvquan"))
                             End If
                         End If
                     Next j
@@ -255,12 +255,12 @@ Partial Public Class Frm_recv
                     If GridViewRecvpay.GetFocusedRowCellValue("Paymoney") <> 0 Then
                         SqlC = "Insert Into Recvpay(Docno,Item,Paytype,Part,Accnumber," _
                         & "Accdays,Paymoney)" _
-                        & " Values ('" & TxtDocno.Text & "',"
+                        & " Values ('" & SqlText(TxtDocno.Text) & "',"
                         SqlC = SqlC & "" & GridViewRecvpay.GetFocusedRowCellValue("Item") & ","
                         SqlC = SqlC & "'" & Mid(GridViewRecvpay.GetFocusedRowCellValue("Paytype"), 1, 1) & "',"
-                        SqlC = SqlC & "'" & GridViewRecvpay.GetFocusedRowCellValue("Part") & "',"
-                        SqlC = SqlC & "'" & GridViewRecvpay.GetFocusedRowCellValue("Accnumber") & "',"
-                        SqlC = SqlC & "'" & GridViewRecvpay.GetFocusedRowCellValue("Accdays") & "',"
+                        SqlC = SqlC & "'" & SqlText(GridViewRecvpay.GetFocusedRowCellValue("Part")) & "',"
+                        SqlC = SqlC & "'" & SqlText(GridViewRecvpay.GetFocusedRowCellValue("Accnumber")) & "',"
+                        SqlC = SqlC & "'" & SqlText(GridViewRecvpay.GetFocusedRowCellValue("Accdays")) & "',"
                         SqlC = SqlC & "" & GridViewRecvpay.GetFocusedRowCellValue("Paymoney") & ")"
                         With myCmd
                             .CommandType = CommandType.Text
@@ -278,7 +278,7 @@ Partial Public Class Frm_recv
                     For i = 0 To dsRecvrefer.Tables("Recvrefer").Rows.Count - 1
                         If dsRecvrefer.Tables("Recvrefer").Rows(i).Item("Recvitem") < 9000 Then
                             SqlC = "Insert Into Recvrefer(Docno,Recvitem,Podoc,Poitem,Opendoc,Jobno,Openitem,Openstcode,Openquan,Recvquan,Remainstatus) "
-                            SqlC = SqlC & " Values ('" & TxtDocno.Text & "',"
+                            SqlC = SqlC & " Values ('" & SqlText(TxtDocno.Text) & "',"
                             SqlC = SqlC & "" & dsRecvrefer.Tables("Recvrefer").Rows(i).Item("RecvItem") & ","
                             SqlC = SqlC & "'" & dsRecvrefer.Tables("Recvrefer").Rows(i).Item("Podoc") & "',"
                             SqlC = SqlC & "" & dsRecvrefer.Tables("Recvrefer").Rows(i).Item("Poitem") & ","
