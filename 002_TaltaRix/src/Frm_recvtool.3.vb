@@ -35,6 +35,7 @@ Partial Public Class Frm_recvtool
                 Dim myFrm As New Frm_language
                 myFrm.Location = New Point(129, 101)
                 myFrm.ShowDialog()
+                myFrm.Dispose()
             End If
         End If
     End Sub
@@ -233,6 +234,9 @@ Partial Public Class Frm_recvtool
                 ds = New DataSet
                 myAdapter.Fill(ds, "Recvtooldetail")
                 GridControl.DataSource = ds.Tables("Recvtooldetail")
+                myConn.Close()
+            Else
+                mySqldr.Close()
                 myConn.Close()
             End If
         Catch ex As Exception
