@@ -75,9 +75,9 @@ Partial Public Class Frm_recvtool
                 Dim mTelCount As Integer = 0
                 Dim mFaxCount As Integer = 0
                 While (mySqldr.Read())
-                    ' Types other than 4 are gathered as telephone numbers. Type 4 is handled
-                    ' below as fax.
-                    If mySqldr.Item("Apphonetype") <> (CLng("1") Or CLng("4")) Then
+                    ' Types other than 1 (mobile) and 4 are gathered as telephone numbers. Type 4
+                    ' is handled below as fax.
+                    If mySqldr.Item("Apphonetype") <> "1" And mySqldr.Item("Apphonetype") <> "4" Then
                         mTelCount = mTelCount + 1
                         ' Only the first two numbers of each kind are shown. Later rows still
                         ' raise the count but add nothing.
@@ -102,14 +102,18 @@ Partial Public Class Frm_recvtool
                     ' Each number is added with a leading comma, so the text starts at character
                     ' 2. Example: ",A-1,B" shows as "A-1,B".
                     TxtAptel.Text = Mid(mStrTelNo, 2, mStrTelNo.ToString.Length)
+                Else
+                    TxtAptel.Text = ""
                 End If
 
                 If mStrFaxNo.ToString.Length > 0 Then
                     TxtApfax.Text = Mid(mStrFaxNo, 2, mStrFaxNo.ToString.Length)
-                    myConn.Close()
+                Else
+                    TxtApfax.Text = ""
                 End If
             End If
             mySqldr.Close()
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
@@ -123,7 +127,7 @@ Partial Public Class Frm_recvtool
         'e.Column - information about the column where the cell value has changed, e.Value - the new cell value.
         If mChkLoop = False Then Exit Sub
         If e.Column.Name = "Toolcode" Then
-            Dim mToolcode As String = e.Value
+            Dim mToolcode As String = If(e.Value Is Nothing OrElse IsDBNull(e.Value), "", CStr(e.Value))
             ' A code of "-" is not looked up.
             If Not Trim(mToolcode) = "-" Then
                 ShowToolcode(mToolcode)
