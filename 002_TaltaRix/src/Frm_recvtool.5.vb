@@ -29,8 +29,8 @@ Partial Public Class Frm_recvtool
     ''' </summary>
     Private Sub ShowToolcode(ByVal SeekCode As String)
 
-        mChkLoop = False
         If SeekCode.Length = 0 Then Return
+        mChkLoop = False
 
         ' 0 selects OleDb, 1 SqlClient and 2 MySQL Connector/NET. The SQL text and the parameters
         ' below follow this choice.
@@ -136,6 +136,7 @@ Partial Public Class Frm_recvtool
         dlg.TxtToolcode.Text = GridView.GetFocusedRowCellValue("Toolcode")
         dlg.TxtTooldes.Text = GridView.GetFocusedRowCellValue("Tooldes")
         dlg.ShowDialog(Me)
+        dlg.Dispose()
 
         If myFormParameterStrA.Length > 0 Then
             ShowToolcount(myFormParameterStrA)
