@@ -91,7 +91,7 @@ Partial Public Class Frm_recvtool
             For J = 0 To GridView.RowCount - 1
                 ' A serial-numbered line stands for a single unit, so a quantity above 1 is
                 ' refused.
-                If GridView.GetFocusedRowCellValue("SNtype") = "Y" Then
+                If GridView.GetFocusedRowCellValue("Toolsntype") = "Y" Then
                     If GridView.GetFocusedRowCellValue("Quan") > 1 Then
                         MessageBox.Show(mChkSNCount, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit Sub
