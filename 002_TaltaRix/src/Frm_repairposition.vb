@@ -316,9 +316,11 @@ Public Class Frm_repairposition
             mySqldr.Read()
             If mySqldr.HasRows = False Then
                 mySqldr.Close()
+                myConn.Close()
                 AddData()
             Else
                 mySqldr.Close()
+                myConn.Close()
                 EditData()
             End If
 
@@ -531,6 +533,7 @@ Public Class Frm_repairposition
                 .ExecuteNonQuery()
             End With
             myTr.Commit()
+            myConn.Close()
             ' Reloads the now-empty table into the grid.
             ClearText()
 
