@@ -791,14 +791,13 @@ Public Class Frm_repanalysis
                         mTotalday = DateDiff(DateInterval.Day, mJobdatebegin, mJobdateend)
                         mTotalhour = CInt(Mid(mJobtimeend, 1, 2)) - CInt(Mid(mJobtimebegin, 1, 2))
                         mTotalminute = CInt(Mid(mJobtimeend, 4, 2)) - CInt(Mid(mJobtimebegin, 4, 2))
-                        If mTotalhour < 0 Or mTotalminute < 0 Then
-                            mTotalday = mTotalday - 1
+                        If mTotalminute < 0 Then
+                            mTotalminute = 60 + mTotalminute
+                            mTotalhour = mTotalhour - 1
                         End If
                         If mTotalhour < 0 Then
                             mTotalhour = 24 + mTotalhour
-                        End If
-                        If mTotalminute < 0 Then
-                            mTotalminute = 60 + mTotalminute
+                            mTotalday = mTotalday - 1
                         End If
 
                         mObjRow = myDs.Tables("View_jobstatus").NewRow
