@@ -248,6 +248,7 @@ Partial Public Class Frm_repapcode
                 ComboApgroupcode2.Items.Add(mySqldr.Item("Apgroupcode") & " = " & mySqldr.Item("Apgroupdes"))
             Loop
             mySqldr.Close()
+            myConn.Close()
             If ComboApgroupcode1.Items.Count > 0 Then ComboApgroupcode1.SelectedIndex = 0
             If ComboApgroupcode.Items.Count > 0 Then ComboApgroupcode.SelectedIndex = 0
             If ComboApgroupcode2.Items.Count > 0 Then ComboApgroupcode2.SelectedIndex = 0
