@@ -713,6 +713,7 @@ Partial Public Class Frm_reparcode
                         .ScriptLanguage = Stimulsoft.Report.StiReportLanguageType.VB
                         .Load(mRepFile) '...Report name
                         .Compile()
+                        .Item("Showcondition") = LbArgroupcode2.Text & ": " & TxtCodebegin2.Text
                         .Item("Companyname") = myCompanyName
                         .Item("Companytel") = myCompanyTel
                         .Item("Printname") = myUserName
@@ -770,6 +771,7 @@ Partial Public Class Frm_reparcode
                         .ScriptLanguage = Stimulsoft.Report.StiReportLanguageType.VB
                         .Load(mRepFile) '...Report name
                         .Compile()
+                        .Item("Showcondition") = LbArlevel2.Text & ": " & ComboArlevel2.Text
                         .Item("Companyname") = myCompanyName
                         .Item("Companytel") = myCompanyTel
                         .Item("Printname") = myUserName
