@@ -75,6 +75,7 @@ Partial Public Class Frm_reparcode
                 End If
             End While
             mySqldr.Close()
+            myConn.Close()
             ' With no rows the string stays empty, myArtel is never assigned, and the function
             ' returns Nothing.
             If myArphoneno.Length > 0 Then
