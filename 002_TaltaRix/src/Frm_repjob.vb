@@ -462,7 +462,7 @@ Public Class Frm_repjob
             If RadioButton3.Checked = True Then
                 mReportPath = myReportPath + "\Rep_jobbyservicetype.mrt"
                 mShowCondition = LbBeginday.Text + " : " + TxtBeginday.Text + " " + LbEndday.Text + " : " + TxtEndday.Text _
-                         + " " + LbServicetype.Text + " : " + ComboServicetype.Text
+                         + " " + LbPaytype.Text + " : " + ComboServicetype.Text
                 str = "Select * From Jobhead "
                 str &= " Where Servicetype = @Servicetype "
                 str &= "And Days Between " & SeekDate(TxtBeginday.DateTime)
@@ -626,7 +626,7 @@ Public Class Frm_repjob
             If RadioButton6.Checked = True Then
                 mReportPath = myReportPath + "\Rep_jobbypaytype.mrt"
                 mShowCondition = LbBeginday.Text + " : " + TxtBeginday.Text + " " + LbEndday.Text + " : " + TxtEndday.Text _
-                        + " " + LbPaytype.Text + " : " + ComboPaytype.Text
+                        + " " + LbServicetype.Text + " : " + ComboPaytype.Text
                 str = "Select *From Jobhead "
                 str &= " Where Paytype = @Paytype "
                 str &= "And Days Between " & SeekDate(TxtBeginday.DateTime)
@@ -917,8 +917,8 @@ Public Class Frm_repjob
             C = C + 1
             ' Only the first four Arphone rows are used; any further rows are read but dropped.
             If C < 5 Then
-                mTemp &= "," + mySqldr.Item("Arphoneno")
-                If mySqldr.Item("Arphoneext").Length <> 0 Then
+                mTemp &= "," & mySqldr.Item("Arphoneno").ToString
+                If mySqldr.Item("Arphoneext").ToString.Length <> 0 Then
                     mTemp &= "-" & mySqldr.Item("Arphoneext")
                 End If
             End If
