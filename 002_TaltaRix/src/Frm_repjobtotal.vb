@@ -1031,8 +1031,8 @@ Public Class Frm_repjobtotal
             mPos = mPos + 1
             ' mPos counts every row read, so the fifth and later rows are still read but skipped.
             If mPos < 5 Then
-                mPhone = mPhone & ("," + mySqldr.Item("Arphoneno"))
-                If mySqldr.Item("Arphoneext").Length <> 0 Then
+                mPhone = mPhone & "," & mySqldr.Item("Arphoneno").ToString
+                If mySqldr.Item("Arphoneext").ToString.Length <> 0 Then
                     mPhone = mPhone & "-" & mySqldr.Item("Arphoneext")
                 End If
             End If
