@@ -474,6 +474,7 @@ Partial Public Class Frm_reppo
     End Sub
 
     Public Function ShowAptel(ByVal ChkApcode As String) As String
+        Dim mCallerConn = myConn
         Select Case myDatabasetype
             Case 0
                 myConn = New OleDb.OleDbConnection
@@ -518,6 +519,9 @@ Partial Public Class Frm_reppo
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
+        Finally
+            myConn.Close()
+            myConn = mCallerConn
         End Try
         Return mTel
     End Function
