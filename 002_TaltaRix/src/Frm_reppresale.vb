@@ -536,6 +536,16 @@ Public Class Frm_reppresale
                         Exit Sub
                     End If
                 End If
+                Artel = ""
+                For i = 0 To t.Rows.Count - 1
+                    r = t.Rows(i)
+                    Arcode = r.Item("Arcode")
+                    Artel = ShowArtel(Arcode)
+                    r = t.Rows(i)
+                    r.BeginEdit()
+                    r.Item("Artel") = Artel
+                    r.EndEdit()
+                Next
                 Report.ScriptLanguage = StiReportLanguageType.VB
                 Report.Load(xFile)
                 Report.Compile()
@@ -652,8 +662,8 @@ Public Class Frm_reppresale
             ' Rows after the fourth are still read but dropped. The query has no ORDER BY, so the
             ' database order decides which four appear.
             If i < 5 Then
-                ShowTel = ShowTel & "," + mySqldr.Item("Arphoneno")
-                If mySqldr.Item("Arphoneext").Length <> 0 Then
+                ShowTel = ShowTel & "," & mySqldr.Item("Arphoneno").ToString
+                If mySqldr.Item("Arphoneext").ToString.Length <> 0 Then
                     ShowTel = ShowTel & "-" & mySqldr.Item("Arphoneext")
                 End If
             End If
