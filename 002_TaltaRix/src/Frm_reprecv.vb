@@ -318,6 +318,7 @@ Public Class Frm_reprecv
 
                 ' The phone column is filled only after Fill. ShowAptel swaps the shared
                 ' connection, so the query must already be done.
+                myConn.Close()
                 Key1 = ""
                 'หาเบอร์โทรศัพท์--------------------------
                 For i = 0 To ds.Tables("Recvhead").Rows.Count - 1
@@ -383,6 +384,7 @@ Public Class Frm_reprecv
                 End If
 
 
+                myConn.Close()
                 Key2 = ""
                 'หาเบอร์โทรศัพท์--------------------------
                 For k = 0 To ds.Tables("Recvhead").Rows.Count - 1
@@ -442,6 +444,7 @@ Public Class Frm_reprecv
                 End If
 
 
+                myConn.Close()
                 Key3 = ""
                 'หาเบอร์โทรศัพท์--------------------------
                 For l = 0 To ds.Tables("Recvhead").Rows.Count - 1
@@ -640,6 +643,7 @@ Public Class Frm_reprecv
                 End If
             Loop
             mySqldr.Close()
+            myConn.Close()
             If myapptel.Length > 0 Then
                 apptel = Mid(myapptel, 2, myapptel.Length)
             End If
