@@ -203,7 +203,7 @@ Partial Public Class Frm_repservicecard
         Me.TxtMultiend2.Text = ""
         Me.TxtMultibegin2.Visible = False
         Me.TxtMultiend2.Visible = False
-        Me.TxtMultibegin2.Location = New Point(584, 160)
+        Me.TxtMultibegin2.Location = New Point(584, 106)
         Me.TxtMultiend2.Location = New Point(584, 132)
 
         Me.ComboServicepaytype2.Visible = False
@@ -508,12 +508,14 @@ Partial Public Class Frm_repservicecard
             ' The same fixed position is used for both lookup dialogs.
             frm.Location = New Point(129, 101)
             frm.ShowDialog(Me)
+            frm.Dispose()
         End If
 
         If Me.RadioButton205.Checked = True Then
             Dim frm As New Frm_seekpersoncode()
             frm.Location = New Point(129, 101)
             frm.ShowDialog(Me)
+            frm.Dispose()
         End If
 
 
