@@ -571,6 +571,7 @@ Partial Public Class Frm_repstock
                     MyRow = myDs.Tables("View_stcount").Rows(mItem)
                     mStcode = MyRow.Item("Stcode")
                     mCostcode = MyRow.Item("Costtype")
+                    mPrice = 0.0
                     ' This multiplier is used when the item has no Stcodecount row.
                     mStquan = 1
                     ' Reads the item's Stcodecount rows in Stitem order. Only the first row is
@@ -595,7 +596,7 @@ Partial Public Class Frm_repstock
                         mStquan = mySqldr.Item("Stcut")
 
                         ' ComboPricetype indexes 0 to 4 pick PriceA to PriceE. Any other index
-                        ' leaves mPrice untouched.
+                        ' leaves mPrice at 0.
                         If ComboPricetype.SelectedIndex = 0 Then
                             mPrice = mySqldr.Item("PriceA")
                         ElseIf ComboPricetype.SelectedIndex = 1 Then
@@ -814,7 +815,7 @@ Partial Public Class Frm_repstock
                             myTable = "Select Sum(Addquan) As Addquans  From View_adjust Where Stcode='" & SqlLiteral(mStcode) & "' "
                             myTable += " And Days Between " & SeekDate(TxtFristday.DateTime) & " "
                             myTable += " And " & SeekDate(DateAdd(DateInterval.Day, -1, mDateb)) & " "
-                            myTable += " And Refdoc='' "
+                            myTable += " And JobNo='' "
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = myTable
