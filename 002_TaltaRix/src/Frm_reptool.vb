@@ -345,6 +345,7 @@ Public Class Frm_reptool
                 ' Every row costs one extra query through ShowStremain, which also replaces the
                 ' shared connection and adapter. That is why the report data is already filled
                 ' into myDataSet before this loop starts.
+                myConn.Close()
                 For intI As Integer = 0 To myDataSet.Tables("Toolcodemain").Rows.Count - 1
                     myInvorecord = myDataSet.Tables("Toolcodemain").Rows(intI)
                     myToolcode = CStr(myInvorecord("Toolcode"))
@@ -551,7 +552,7 @@ Public Class Frm_reptool
                     Else
                         ' An exact division means nothing is left for the smaller units, so
                         ' myremain goes to zero and later rows add nothing.
-                        myStcut = CDec(mySignremain & myremain / myStremainDatasetGrid.Tables("Toolcodecount").Rows(intI).Item("Toolcut"))
+                        myStcut = CDec(mySignremain & Math.Abs(myremain) / myStremainDatasetGrid.Tables("Toolcodecount").Rows(intI).Item("Toolcut"))
                         myremain = 0D
                     End If
                     ' Units that come out as zero are skipped, so "0 <unit>" never appears. A
@@ -577,6 +578,7 @@ Public Class Frm_reptool
                 mystqty = myremain & " " & myStremainDatasetGrid.Tables("Toolcodecount").Rows(0).Item("Usecount")
             End If
             If mystqty.Length > 0 Then mystremain = mystqty
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
