@@ -119,7 +119,7 @@ Partial Public Class Frm_returntool
                     mySqldr.Close()
                     ' Toolquan is replaced by the location total, not adjusted by the returned
                     ' amount. For example, locations holding 3 and 5 give Toolquan = 8.
-                    mysql = "Update Toolcodemain Set Toolquan=" & mlockqty & " Where Toolcode=@Toolcode"
+                    mysql = "Update Toolcodemain Set Toolquan=" & mlockqty.ToString(System.Globalization.CultureInfo.InvariantCulture) & " Where Toolcode=@Toolcode"
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = mysql
