@@ -244,7 +244,7 @@ Partial Public Class Frm_returntool
         Dim aCost As Decimal
         Dim aAddquan As Decimal
         If e.Column.Name = "Toolcode" Then
-            aItemcode = e.Value
+            aItemcode = If(e.Value Is Nothing OrElse IsDBNull(e.Value), "", CStr(e.Value))
             ' A "-" tool code means no tool, so no lookup is made.
             If Trim(aItemcode) = "-" Then
             Else
@@ -270,16 +270,15 @@ Partial Public Class Frm_returntool
                     KeyPreview = False
                     Exit Sub
                 End If
-            Else
-                aCost = GridView.GetFocusedRowCellValue("Toolcut")
-                aQty = GridView.GetFocusedRowCellValue("Quan")
-                ' The line amount is quantity times Toolcut; 3 × 12.50 gives 37.50. CalTempall and
-                ' CalcalateCost then recompute from the updated line.
-                aAddquan = aQty * aCost
-                GridView.SetFocusedRowCellValue(GridView.Columns("Addquan"), aAddquan)
-                Call CalTempall()
-                Call CalcalateCost()
             End If
+            aCost = GridView.GetFocusedRowCellValue("Toolcut")
+            aQty = GridView.GetFocusedRowCellValue("Quan")
+            ' The line amount is quantity times Toolcut; 3 × 12.50 gives 37.50. CalTempall and
+            ' CalcalateCost then recompute from the updated line.
+            aAddquan = aQty * aCost
+            GridView.SetFocusedRowCellValue(GridView.Columns("Addquan"), aAddquan)
+            Call CalTempall()
+            Call CalcalateCost()
         End If
 
         ' Editing Cost directly skips the quantity rule and only refreshes the totals.
