@@ -106,7 +106,9 @@ Partial Public Class Frm_returntool
         GridView.SetFocusedRowCellValue(GridView.Columns("Cost"), 0)
         GridView.SetFocusedRowCellValue(GridView.Columns("Sumcost"), 0)
 
-        ' Leaving here skips CalTempall and CalcalateCost for a code that was not found.
+        ' A code that was not found still recalculates the totals before leaving here.
+        CalTempall()
+        CalcalateCost()
         Exit Sub
 
       End If
