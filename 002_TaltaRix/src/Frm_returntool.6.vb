@@ -68,6 +68,7 @@ Partial Public Class Frm_returntool
                 GridView.SetFocusedRowCellValue(GridView.Columns("SN"), mSN)
                 GridView.SetFocusedRowCellValue(GridView.Columns("Cost"), mySqldr.Item("Cost"))
                 GridView.SetFocusedRowCellValue(GridView.Columns("Sumcost"), mySqldr.Item("Cost"))
+                CalcalateCost()
             Else
 
                 mySqldr.close()
@@ -145,8 +146,8 @@ Partial Public Class Frm_returntool
         End Try
     End Sub
     Private Sub ShowToolcount(ByVal SeekCode As String)
-        mChkLoop = False
         If SeekCode.Length = 0 Then Exit Sub
+        mChkLoop = False
         Dim da As DataSet
         Dim strsql1, Code As String
         Dim dr As OleDbDataReader
