@@ -7,8 +7,8 @@ Partial Public Class Frm_sale
     Private Sub RecallStock()
         Dim dsp As DataSet
         Dim i As Integer
-        ' Fixed arrays hold at most 1001 lines; a document with more non-"-" lines throws
-        ' IndexOutOfRangeException.
+        ' Arrays start with room for 1001 lines and grow when a document has more non-"-"
+        ' lines.
         Dim pStcode(1000) As String
         Dim pItem(1000) As Integer
         Dim pLayer As Object
@@ -35,13 +35,17 @@ Partial Public Class Frm_sale
         Do While mySqldr.Read
             ' Lines whose Stcode is "-" are skipped and restore no stock.
             If Trim(mySqldr.Item("Stcode")) <> "-" Then
+                If i > UBound(pStcode) Then
+                    ReDim Preserve pStcode(i * 2)
+                    ReDim Preserve pItem(i * 2)
+                End If
                 pStcode(i) = mySqldr.Item("Stcode")
                 pItem(i) = mySqldr.Item("Item")
                 i += 1
             End If
         Loop
         mySqldr.Close()
-        For k = 0 To i
+        For k = 0 To i - 1
             Sqls = "Select   *  From View_sale Where  Docno='" & SqlQuote(TxtDocno.Text) & "' "
             Sqls = Sqls & " And Stcode='" & SqlQuote(pStcode(k)) & "' And Item=" & pItem(k) & " "
             Sqls = Sqls & " Order by Stcode"
