@@ -385,6 +385,7 @@ Public Class Frm_argroupcode
                 ' a silent update of zero rows.
                 If mySqldr.HasRows = False Then
                     MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                    Me.Text = SetMode(mFormtext, "Add")
                     mySqldr.Close()
                     myConn.Close()
                     Exit Sub
@@ -420,10 +421,7 @@ Public Class Frm_argroupcode
             End Try
 
         Finally
-            ' Whenever the Try block is entered, the form returns to Add mode, whether the update
-            ' succeeds, fails, or finds no row. The code and description stay on screen unless
-            ' ClearText runs.
-            Me.Text = SetMode(mFormtext, "Add")
+            ' Not-found (above) and ClearText set Add mode; otherwise the form stays in Edit mode.
             myConn.Close()
         End Try
     End Sub

@@ -406,6 +406,7 @@ Public Class Frm_brandcode
             ' not-found message and nothing is updated.
             If mySqldr.HasRows = False Then
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Me.Text = SetMode(mFormtext, "Add")
                 mySqldr.Close()
                 myConn.Close()
                 Exit Sub
@@ -439,9 +440,7 @@ Public Class Frm_brandcode
             Catch
             End Try
         Finally
-            ' The form goes back to Add mode whatever happened. Pressing Save again with the same
-            ' code goes to AddData and reports a duplicate.
-            Me.Text = SetMode(mFormtext, "Add")
+            ' Not-found (above) and ClearText set Add mode; otherwise the form stays in Edit mode.
             myConn.Close()
         End Try
     End Sub

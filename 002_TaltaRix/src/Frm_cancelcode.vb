@@ -426,6 +426,7 @@ Public Class Frm_cancelcode
             mySqldr.Read()
             If mySqldr.HasRows = False Then
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Me.Text = SetMode(mFormtext, "Add")
                 mySqldr.Close()
                 myConn.Close()
                 Exit Sub
@@ -466,9 +467,7 @@ Public Class Frm_cancelcode
             End Try
             Exit Sub
         Finally
-            ' Finally runs on every exit inside the Try, including not found and errors, so the
-            ' title returns to Add mode each time. Exits above the Try leave it in Edit mode.
-            Me.Text = SetMode(mFormtext, "Add")
+            ' Not-found (above) and ClearText set Add mode; otherwise the form stays in Edit mode.
             myConn.Close()
         End Try
     End Sub

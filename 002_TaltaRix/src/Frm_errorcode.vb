@@ -367,6 +367,7 @@ Public Class Frm_errorcode
             ' the not-found message.
             If mySqldr.HasRows = False Then
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Me.Text = SetMode(mFormtext, "Add")
                 mySqldr.Close() : myConn.Close() : Exit Sub
             End If
             mySqldr.Close()
@@ -419,9 +420,7 @@ Public Class Frm_errorcode
             Catch
             End Try
         Finally
-            ' Every path that reaches the Try returns the form to Add mode, including not-found,
-            ' failure and success. The checks before the Try leave the mode as it was.
-            Me.Text = SetMode(mFormtext, "Add")
+            ' Not-found (above) and ClearText set Add mode; otherwise the form stays in Edit mode.
             myConn.Close()
         End Try
     End Sub

@@ -364,6 +364,7 @@ Public Class Frm_locationcode
             mySqldr.Read()
             If mySqldr.HasRows = False Then
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Me.Text = myModule.SetMode(mFormtext, "Add")
                 mySqldr.Close()
                 myConn.Close()
                 Exit Sub
@@ -398,10 +399,7 @@ Public Class Frm_locationcode
 
             End Try
         Finally
-            ' This Finally also runs on the not-found exit and on failure. After any edit attempt
-            ' that reaches the database, the form is back in Add mode, while the fields keep their
-            ' text unless myClearText is "Y".
-            Me.Text = myModule.SetMode(mFormtext, "Add")
+            ' Not-found (above) and ClearText set Add mode; otherwise the form stays in Edit mode.
             myConn.Close()
         End Try
 

@@ -340,6 +340,7 @@ Public Class Frm_machinelocationcode
                 .Read()
                 If .HasRows = False Then
                     MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                    Me.Text = SetMode(mFormtext, "Add")
                     mySqldr.Close()
                     myConn.Close()
                     Exit Sub
@@ -372,7 +373,6 @@ Public Class Frm_machinelocationcode
             Catch
             End Try
         Finally
-            Me.Text = SetMode(mFormtext, "Add")
             myConn.Close()
         End Try
 

@@ -332,6 +332,7 @@ Public Class Frm_pdcode
             mySqldr.Read()
             If mySqldr.HasRows = False Then
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Me.Text = SetMode(mFormtext, "Add")
                 mySqldr.Close()
                 myConn.Close()
                 Exit Sub
@@ -365,9 +366,7 @@ Public Class Frm_pdcode
 
             End Try
         Finally
-            ' After any confirmed edit, whether it succeeds, is not found or fails, the mode
-            ' returns to Add. A later save then inserts unless the code is looked up again.
-            Me.Text = SetMode(mFormtext, "Add")
+            ' Not-found (above) and ClearText set Add mode; otherwise the form stays in Edit mode.
             myConn.Close()
         End Try
     End Sub

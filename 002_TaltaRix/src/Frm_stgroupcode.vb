@@ -370,6 +370,7 @@ Public Class Frm_stgroupcode
             ' code.
             If mySqldr.HasRows = False Then
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                Me.Text = SetMode(mFormtext, "Add")
                 mySqldr.Close()
                 myConn.Close()
                 Exit Sub
@@ -399,9 +400,7 @@ Public Class Frm_stgroupcode
             Catch
             End Try
         Finally
-            ' The form returns to Add mode whatever the outcome. Pressing F2 again without
-            ' reloading the code runs AddData and hits the duplicate check.
-            Me.Text = SetMode(mFormtext, "Add")
+            ' Not-found (above) and ClearText set Add mode; otherwise the form stays in Edit mode.
             myConn.Close()
         End Try
     End Sub

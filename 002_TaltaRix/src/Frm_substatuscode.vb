@@ -427,6 +427,7 @@ Public Class Frm_substatuscode
 
             If mySqldr.HasRows = False Then
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Me.Text = SetMode(mFormtext, "Add")
 
                 mySqldr.Close()
                 myConn.Close()
@@ -461,9 +462,7 @@ Public Class Frm_substatuscode
             Catch
             End Try
         Finally
-            ' Finally also runs on the not-found exit and after errors, so every edit attempt past
-            ' the confirmation returns the screen to Add mode.
-            Me.Text = SetMode(mFormtext, "Add")
+            ' Not-found (above) and ClearText set Add mode; otherwise the form stays in Edit mode.
             myConn.Close()
         End Try
 
