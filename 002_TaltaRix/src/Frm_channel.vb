@@ -314,6 +314,7 @@ Public Class Frm_channel
         If mCanadd = "N" Then
             Exit Sub
         End If
+        Dim mAdded As Boolean = False
         GridView.MoveFirst()
         If GridView.RowCount = 0 Then
             MessageBox.Show(mWarningMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -380,6 +381,7 @@ Public Class Frm_channel
                         .Parameters.AddWithValue("@Channel", GridView.GetFocusedRowCellValue("Channel"))
                         .ExecuteNonQuery()
                     End With
+                    mAdded = True
                 End If
                 GridView.MoveNext()
             Next
@@ -388,6 +390,8 @@ Public Class Frm_channel
             GridView.MoveFirst()
             If myClearText = "Y" Then
                 Call ClearText()
+            ElseIf mAdded Then
+                Me.Text = SetMode(mFormtext, "Edit")
             End If
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
