@@ -168,6 +168,7 @@ Public Class Frm_calccard
                 f = New Frm_language
                 f.Location = New System.Drawing.Point(129, 101)
                 f.ShowDialog()
+                f.Dispose()
             End If
         End If
 

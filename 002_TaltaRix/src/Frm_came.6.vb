@@ -158,6 +158,7 @@ Partial Public Class Frm_came
       Dim mFrm As New Frm_seekstsale
       mFrm.Location = New System.Drawing.Point(129, 101)
       mFrm.ShowDialog(Me)
+      mFrm.Dispose()
       ' An empty myFormParameterStrA means nothing was picked, and the row is left unchanged.
       If myFormParameterStrA.Length > 0 Then
          ShowStcode(myFormParameterStrA, myFormParameterStrB, myFormParameterStrC, myFormParameterStrD, myFormParameterStrE, myFormParameterStrF)
@@ -178,6 +179,7 @@ Partial Public Class Frm_came
       mFrm.mSNtype = GridView.GetFocusedRowCellValue("SNtype")
       mFrm.Location = New System.Drawing.Point(129, 101)
       mFrm.ShowDialog(Me)
+      mFrm.Dispose()
       ' This runs after every close of the dialog. Whatever the four parameters hold is passed on
       ' unchecked.
       ShowLocationcode(myFormParameterStrA, myFormParameterStrB, myFormParameterStrC, myFormParameterStrD)

@@ -129,6 +129,7 @@ Partial Public Class Frm_canceljob
         Dim FormSeekID As New Frm_seekcanceljob
         FormSeekID.Location = New Point(129, 101)
         FormSeekID.ShowDialog(Me)
+        FormSeekID.Dispose()
         ShowCanceljob(myFormParameterStrA)
     End Sub
 

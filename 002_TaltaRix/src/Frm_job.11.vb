@@ -207,6 +207,7 @@ Partial Public Class Frm_job
         '===============================================================================================
         mFrmchoice.Location = New Point(129, 101)
         mFrmchoice.ShowDialog(Me)
+        mFrmchoice.Dispose()
         ShowStcode(myFormParameterStrA, myFormParameterStrB, myFormParameterStrC)
 
         ' The row is changed only when the dialog returned a non-empty code, and mChkLoop is False

@@ -315,6 +315,7 @@ Partial Public Class Frm_job
                 Dim ObjLang As New Frm_language()
                 ObjLang.Location = New System.Drawing.Point(129, 101)
                 ObjLang.ShowDialog()
+                ObjLang.Dispose()
             End If
         End If
     End Sub

@@ -269,6 +269,7 @@ Partial Public Class Frm_jobbill
                 Dim obj As New Frm_language
                 obj.Location = New Point(129, 101)
                 obj.ShowDialog()
+                obj.Dispose()
             End If
         End If
     End Sub

@@ -179,6 +179,7 @@ Partial Public Class Frm_jobbill
                 Dim myFrom As New Frm_language
                 myFrom.Location = New System.Drawing.Point(129, 101)
                 myFrom.ShowDialog()
+                myFrom.Dispose()
             End If
         End If
     End Sub
@@ -208,6 +209,7 @@ Partial Public Class Frm_jobbill
                 Dim myFrom As New Frm_language
                 myFrom.Location = New System.Drawing.Point(129, 101)
                 myFrom.ShowDialog()
+                myFrom.Dispose()
             End If
         End If
     End Sub

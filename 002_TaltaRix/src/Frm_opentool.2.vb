@@ -145,6 +145,7 @@ Partial Public Class Frm_opentool
                 Dim FLanguage As New Frm_language
                 FLanguage.Location = New Point(129, 101)
                 FLanguage.ShowDialog()
+                FLanguage.Dispose()
             End If
         End If
     End Sub
@@ -365,6 +366,7 @@ Partial Public Class Frm_opentool
                 Dim FLanguage As New Frm_language
                 FLanguage.Location = New Point(129, 101)
                 FLanguage.ShowDialog()
+                FLanguage.Dispose()
             End If
         End If
     End Sub

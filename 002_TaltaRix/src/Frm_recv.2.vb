@@ -157,6 +157,7 @@ Partial Public Class Frm_recv
                     myFormParameterStrA = Me.Name
                     Dim frm As New Frm_language With {.Location = New System.Drawing.Point(129, 101)}
                     frm.ShowDialog()
+                    frm.Dispose()
                 End If
             End If
         End If

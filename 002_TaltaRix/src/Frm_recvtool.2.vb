@@ -221,6 +221,7 @@ Partial Public Class Frm_recvtool
                 Dim frmlang As New Frm_language
                 frmlang.Location = New Point(129, 101)
                 frmlang.ShowDialog()
+                frmlang.Dispose()
             End If
         End If
 

@@ -18,6 +18,7 @@ Partial Public Class Frm_repservicecard
             Dim vFrmseekarcode As New Frm_seekarcode
             vFrmseekarcode.Location = New System.Drawing.Point(129, 101)
             vFrmseekarcode.ShowDialog(Me)
+            vFrmseekarcode.Dispose()
         End If
         ' A separate If, not ElseIf, so a button listed in both branches would open both dialogs
         ' in turn.
@@ -25,6 +26,7 @@ Partial Public Class Frm_repservicecard
             Dim vFrmseekpersoncode As New Frm_seekpersoncode
             vFrmseekpersoncode.Location = New System.Drawing.Point(129, 101)
             vFrmseekpersoncode.ShowDialog(Me)
+            vFrmseekpersoncode.Dispose()
         End If
         ' The copy runs whether or not a dialog opened above, so whatever myFormParameterStrA
         ' holds at this point lands in the box. A blank or whitespace-only value leaves the box as
@@ -43,11 +45,13 @@ Partial Public Class Frm_repservicecard
             Dim vFrmseekarcode As New Frm_seekarcode
             vFrmseekarcode.Location = New System.Drawing.Point(129, 101)
             vFrmseekarcode.ShowDialog(Me)
+            vFrmseekarcode.Dispose()
         End If
         If RadioButton009.Checked Or RadioButton011.Checked Or RadioButton017.Checked Then
             Dim vFrmseekpersoncode As New Frm_seekpersoncode
             vFrmseekpersoncode.Location = New System.Drawing.Point(129, 101)
             vFrmseekpersoncode.ShowDialog(Me)
+            vFrmseekpersoncode.Dispose()
         End If
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtMultiend.Text = myFormParameterStrA
@@ -63,6 +67,7 @@ Partial Public Class Frm_repservicecard
             Dim vFrmseekarcode As New Frm_seekarcode
             vFrmseekarcode.Location = New System.Drawing.Point(129, 101)
             vFrmseekarcode.ShowDialog(Me)
+            vFrmseekarcode.Dispose()
         End If
         ' Same copy rule as in BtnSeekBegin_Click: it runs even when RadioButton104 is not checked
         ' and no dialog opened.
@@ -76,6 +81,7 @@ Partial Public Class Frm_repservicecard
             Dim vFrmseekarcode As New Frm_seekarcode
             vFrmseekarcode.Location = New System.Drawing.Point(129, 101)
             vFrmseekarcode.ShowDialog(Me)
+            vFrmseekarcode.Dispose()
         End If
         If Trim(myFormParameterStrA).Length > 0 Then
             TxtMultiend2.Text = myFormParameterStrA

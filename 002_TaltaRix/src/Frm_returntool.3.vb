@@ -135,6 +135,7 @@ Partial Public Class Frm_returntool
                     .Location = New Point(129, 101)
                     frm.ShowDialog()
                 End With
+                frm.Dispose()
             End If
         End If
     End Sub
@@ -353,6 +354,7 @@ Partial Public Class Frm_returntool
                     .Location = New Point(129, 101)
                     frm.ShowDialog()
                 End With
+                frm.Dispose()
             End If
         End If
     End Sub
