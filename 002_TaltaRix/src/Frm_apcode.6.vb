@@ -174,8 +174,8 @@ Partial Public Class Frm_apcode
             End If
 
             ' Credit amount and days are written unquoted as numbers.
-            mySql = mySql & "" & TxtApcreditmoney.Value & ", "
-            mySql = mySql & "" & TxtApcreditday.Value & ", "
+            mySql = mySql & "" & Convert.ToString(TxtApcreditmoney.Value, Globalization.CultureInfo.InvariantCulture) & ", "
+            mySql = mySql & "" & Convert.ToString(TxtApcreditday.Value, Globalization.CultureInfo.InvariantCulture) & ", "
             mySql = mySql & "'" & QuoteSql(TxtApcomments.Text) & "',"
             mySql = mySql & "'" & QuoteSql(TxtLatitude.Text) & "',"
             mySql = mySql & "'" & QuoteSql(TxtLongitude.Text) & "',"

@@ -69,7 +69,7 @@ Partial Public Class Frm_opentool
                 If xCuttype = "Y" Then
                     ' Adds the line's cut quantity back at its main location. For example,
                     ' Locationquan 7 with Cutquan 3 becomes 10.
-                    xsql = "Update Toolcodelocation Set Locationquan=(Locationquan + " & xcutquanmin & ")"
+                    xsql = "Update Toolcodelocation Set Locationquan=(Locationquan + " & CDec(xcutquanmin).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                     xsql = xsql & " Where Toolcode=@Toolcode "
                     xsql = xsql & " AND Locationcode=@Locationcode "
                     myCmd.CommandType = CommandType.Text
@@ -101,7 +101,7 @@ Partial Public Class Frm_opentool
                             xlocationquan1 = mySqldr("Locationquans")
                         End If
                         mySqldr.Close()
-                        xsql = "Update Toolcodemain Set Toolquan=" & xlocationquan1 & ""
+                        xsql = "Update Toolcodemain Set Toolquan=" & xlocationquan1.ToString(System.Globalization.CultureInfo.InvariantCulture) & ""
                         xsql = xsql & " Where Toolcode=@Toolcode "
                         myCmd.CommandType = CommandType.Text
                         myCmd.CommandText = xsql

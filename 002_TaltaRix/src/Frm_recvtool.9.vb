@@ -107,7 +107,7 @@ Partial Public Class Frm_recvtool
                     ' Toolquan becomes the sum over all of the tool's locations. For example,
                     ' locations holding 3 and 5 give 8, and a tool with no location rows gets NULL
                     ' from Sum and is set to 0.
-                    mySqlStr = "Update Toolcodemain Set Toolquan=" & mLocationquan & " Where Toolcode=" & SqlParam("Toolcode")
+                    mySqlStr = "Update Toolcodemain Set Toolquan=" & mLocationquan.ToString(System.Globalization.CultureInfo.InvariantCulture) & " Where Toolcode=" & SqlParam("Toolcode")
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = mySqlStr

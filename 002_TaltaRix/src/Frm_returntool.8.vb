@@ -75,7 +75,7 @@ Partial Public Class Frm_returntool
                     If Cuttype = "Y" Then '---Update Stock Main/Location
                         ' Takes Addquan out of the line's location. Example: Locationquan 10 and
                         ' Addquan 3 gives 7.
-                        Str = "Update Toolcodelocation Set Locationquan=(Locationquan - " & Addquan & ") Where Toolcode=@Toolcode "
+                        Str = "Update Toolcodelocation Set Locationquan=(Locationquan - " & CDec(Addquan).ToString(System.Globalization.CultureInfo.InvariantCulture) & ") Where Toolcode=@Toolcode "
                         Str = Str & " AND Locationcode=@Locationcode "
                         With myCmd
                             .CommandType = CommandType.Text
@@ -108,7 +108,7 @@ Partial Public Class Frm_returntool
                             End If
                             mySqldr.Close()
 
-                            Str = "Update Toolcodemain Set Toolquan=" & Locationquans & " Where Toolcode=@Toolcode "
+                            Str = "Update Toolcodemain Set Toolquan=" & Locationquans.ToString(System.Globalization.CultureInfo.InvariantCulture) & " Where Toolcode=@Toolcode "
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = Str
@@ -137,7 +137,7 @@ Partial Public Class Frm_returntool
                         End If
                         ' Quan lowers Returnquan and Addquan lowers Addquan. Example: Returnquan
                         ' 5, Addquan 4 with Quan 2 and Addquan 1 gives 3 and 3.
-                        Str = "Update Opentooldetail Set Returnquan=Returnquan-" & Cutquan & ", Addquan=Addquan-" & Addquan & " Where "
+                        Str = "Update Opentooldetail Set Returnquan=Returnquan-" & CDec(Cutquan).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", Addquan=Addquan-" & CDec(Addquan).ToString(System.Globalization.CultureInfo.InvariantCulture) & " Where "
                         Str = Str & "Toolcode=@Toolcode And Docno=@Docno And Item=" & Item & " "
                         With myCmd
                             .CommandType = CommandType.Text
