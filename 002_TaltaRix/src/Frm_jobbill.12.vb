@@ -370,12 +370,12 @@ Partial Public Class Frm_jobbill
 
                     mySql = mySql & "'" & SqlQuote(GridView.GetFocusedRowCellValue("Stcode")) & "',"
                     mySql = mySql & "'" & SqlQuote(GridView.GetFocusedRowCellValue("Stdes")) & "',"
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Stitem") & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stitem")) & ","
 
                     mySql = mySql & "'" & SqlQuote(GridView.GetFocusedRowCellValue("Stcount")) & "',"
                     mySql = mySql & "'" & SqlQuote(GridView.GetFocusedRowCellValue("Locationmain")) & "',"
 
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Stcut") & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Stcut")) & ","
                     mySql = mySql & "'" & SqlQuote(GridView.GetFocusedRowCellValue("Layer")) & "',"
                     mySql = mySql & "'" & SqlQuote(GridView.GetFocusedRowCellValue("Box")) & "',"
 
@@ -386,15 +386,15 @@ Partial Public Class Frm_jobbill
                     mySql = mySql & "'" & Mid(GridView.GetFocusedRowCellValue("SNtype"), 1, 1) & "',"
                     mySql = mySql & "'" & SqlQuote(GridView.GetFocusedRowCellValue("SN")) & "',"
 
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Quan") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Cutquan") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Price") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Sumcost") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Sumprice") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Reduceitem") & ","
-                    mySql = mySql & "" & GridView.GetFocusedRowCellValue("Amount") & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Quan")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cutquan")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Cost")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Price")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumcost")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Sumprice")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitempercent")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Reduceitem")) & ","
+                    mySql = mySql & "" & SqlNumber(GridView.GetFocusedRowCellValue("Amount")) & ","
 
                     mySql = mySql & "'" & SqlQuote(GridView.GetFocusedRowCellValue("Sttype")) & "')"
 
