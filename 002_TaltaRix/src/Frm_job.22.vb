@@ -129,7 +129,7 @@ Partial Public Class Frm_job
         ' from starting itself again when it writes Substatuscode.
         If mChkLoop = False Then Exit Sub
         If e.Column.Name = "Substatuscode" Then
-            mycod = e.Value
+            mycod = Convert.ToString(e.Value)
             ShowSubstatuscode(mycod)
         End If
     End Sub

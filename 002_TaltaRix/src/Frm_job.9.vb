@@ -184,7 +184,7 @@ Partial Public Class Frm_job
         If mChkLoop = True Then
 
             If e.Column.Name = "Stcode" Then
-                STR_searchtext = CStr(e.Value)
+                STR_searchtext = Convert.ToString(e.Value)
                 ' A code of "-" (spaces ignored) is not looked up.
                 If Trim(STR_searchtext) <> "-" Then
                     ShowSeekStcode(STR_searchtext)
