@@ -155,26 +155,26 @@ Partial Public Class Frm_jobbill
             '************************* Start Save log ************************
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
             ' The log is written only once the report has been shown or designed without an
-            ' exception. The entry is keyed by TxtArcode and uses "P" for print and "S" for
+            ' exception. The entry is keyed by TxtDocno and uses "P" for print and "S" for
             ' design.
             Select Case myDatabasetype
                 Case 0
                     If mChkprintdata = "P" Then
-                        SaveLogAccess(Text, Me.Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogAccess(Text, Me.Name, TxtDocno.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogAccess(Text, Me.Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogAccess(Text, Me.Name, TxtDocno.Text, "S", "", myConn, myCmd, myTr)
                     End If
                 Case 1
                     If mChkprintdata = "P" Then
-                        SaveLogSQLServer(Text, Me.Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogSQLServer(Text, Me.Name, TxtDocno.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogSQLServer(Text, Me.Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogSQLServer(Text, Me.Name, TxtDocno.Text, "S", "", myConn, myCmd, myTr)
                     End If
                 Case 2
                     If mChkprintdata = "P" Then
-                        SaveLogMySQL(Text, Me.Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogMySQL(Text, Me.Name, TxtDocno.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogMySQL(Text, Me.Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogMySQL(Text, Me.Name, TxtDocno.Text, "S", "", myConn, myCmd, myTr)
                     End If
             End Select
             ' If any log call throws, this commit is skipped and the catch below reports the
@@ -351,21 +351,21 @@ Partial Public Class Frm_jobbill
             Select Case myDatabasetype
                 Case 0
                     If mChkprintdata = "P" Then
-                        SaveLogAccess(Text, Me.Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogAccess(Text, Me.Name, TxtDocno.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogAccess(Text, Me.Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogAccess(Text, Me.Name, TxtDocno.Text, "S", "", myConn, myCmd, myTr)
                     End If
                 Case 1
                     If mChkprintdata = "P" Then
-                        SaveLogSQLServer(Text, Me.Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogSQLServer(Text, Me.Name, TxtDocno.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogSQLServer(Text, Me.Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogSQLServer(Text, Me.Name, TxtDocno.Text, "S", "", myConn, myCmd, myTr)
                     End If
                 Case 2
                     If mChkprintdata = "P" Then
-                        SaveLogMySQL(Text, Me.Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogMySQL(Text, Me.Name, TxtDocno.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogMySQL(Text, Me.Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogMySQL(Text, Me.Name, TxtDocno.Text, "S", "", myConn, myCmd, myTr)
                     End If
             End Select
             myTr.Commit()

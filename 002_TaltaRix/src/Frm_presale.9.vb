@@ -109,21 +109,21 @@ Partial Public Class Frm_presale
             Select Case myDatabasetype
                 Case 0
                     If mChkprintdata = "P" Then
-                        SaveLogAccess(Me.Text, Me.Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogAccess(Me.Text, Me.Name, TxtDocno.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogAccess(Me.Text, Me.Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogAccess(Me.Text, Me.Name, TxtDocno.Text, "S", "", myConn, myCmd, myTr)
                     End If
                 Case 1
                     If mChkprintdata = "P" Then
-                        SaveLogSQLServer(Me.Text, Me.Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogSQLServer(Me.Text, Me.Name, TxtDocno.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogSQLServer(Me.Text, Me.Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogSQLServer(Me.Text, Me.Name, TxtDocno.Text, "S", "", myConn, myCmd, myTr)
                     End If
                 Case 2
                     If mChkprintdata = "P" Then
-                        SaveLogMySQL(Me.Text, Me.Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogMySQL(Me.Text, Me.Name, TxtDocno.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogMySQL(Me.Text, Me.Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogMySQL(Me.Text, Me.Name, TxtDocno.Text, "S", "", myConn, myCmd, myTr)
                     End If
             End Select
             myTr.Commit()

@@ -174,25 +174,25 @@ Partial Public Class Frm_sale
 
                     If mChkprintdata = "P" Then
                         ' "P" records a print and "S" records a design. The logged key is the
-                        ' customer code, not the document number.
-                        SaveLogAccess(Me.Text, Me.Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        ' sale number, as in the add, edit and delete logs.
+                        SaveLogAccess(Me.Text, Me.Name, TxtSalecode.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogAccess(Me.Text, Me.Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogAccess(Me.Text, Me.Name, TxtSalecode.Text, "S", "", myConn, myCmd, myTr)
                     End If
 
                 Case 1
 
                     If mChkprintdata = "P" Then
-                        SaveLogSQLServer(Me.Text, Me.Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogSQLServer(Me.Text, Me.Name, TxtSalecode.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogSQLServer(Me.Text, Me.Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogSQLServer(Me.Text, Me.Name, TxtSalecode.Text, "S", "", myConn, myCmd, myTr)
                     End If
                 Case 2
 
                     If mChkprintdata = "P" Then
-                        SaveLogMySQL(Me.Text, Me.Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogMySQL(Me.Text, Me.Name, TxtSalecode.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogMySQL(Me.Text, Me.Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogMySQL(Me.Text, Me.Name, TxtSalecode.Text, "S", "", myConn, myCmd, myTr)
                     End If
             End Select
             ' If logging throws, Commit is skipped and closing the connection in Finally rolls the
@@ -403,23 +403,23 @@ Partial Public Class Frm_sale
                 Case 0
 
                     If mChkprintdata = "P" Then
-                        SaveLogAccess(Me.Text, Me.Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogAccess(Me.Text, Me.Name, TxtSalecode.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogAccess(Me.Text, Me.Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogAccess(Me.Text, Me.Name, TxtSalecode.Text, "S", "", myConn, myCmd, myTr)
                     End If
                 Case 1
 
                     If mChkprintdata = "P" Then
-                        SaveLogSQLServer(Me.Text, Me.Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogSQLServer(Me.Text, Me.Name, TxtSalecode.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogSQLServer(Me.Text, Me.Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogSQLServer(Me.Text, Me.Name, TxtSalecode.Text, "S", "", myConn, myCmd, myTr)
                     End If
                 Case 2
 
                     If mChkprintdata = "P" Then
-                        SaveLogMySQL(Me.Text, Me.Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogMySQL(Me.Text, Me.Name, TxtSalecode.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogMySQL(Me.Text, Me.Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogMySQL(Me.Text, Me.Name, TxtSalecode.Text, "S", "", myConn, myCmd, myTr)
                     End If
             End Select
             myTr.Commit()

@@ -342,21 +342,21 @@ Partial Public Class Frm_servicecard
                 Case ClassDatabaseType.Ms_access
                     If mChkprintdata = "P" Then
                         ' A preview is logged as "P" and a design session as "S".
-                        SaveLogAccess(Text, Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogAccess(Text, Name, TxtCardno.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogAccess(Text, Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogAccess(Text, Name, TxtCardno.Text, "S", "", myConn, myCmd, myTr)
                     End If
                 Case ClassDatabaseType.Sql_server
                     If mChkprintdata = "P" Then
-                        SaveLogSQLServer(Text, Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogSQLServer(Text, Name, TxtCardno.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogSQLServer(Text, Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogSQLServer(Text, Name, TxtCardno.Text, "S", "", myConn, myCmd, myTr)
                     End If
                 Case ClassDatabaseType.MySQL
                     If mChkprintdata = "P" Then
-                        SaveLogMySQL(Text, Name, TxtArcode.Text, "P", "", myConn, myCmd, myTr)
+                        SaveLogMySQL(Text, Name, TxtCardno.Text, "P", "", myConn, myCmd, myTr)
                     Else
-                        SaveLogMySQL(Text, Name, TxtArcode.Text, "S", "", myConn, myCmd, myTr)
+                        SaveLogMySQL(Text, Name, TxtCardno.Text, "S", "", myConn, myCmd, myTr)
                     End If
             End Select
 
