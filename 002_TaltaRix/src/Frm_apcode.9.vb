@@ -281,7 +281,9 @@ Partial Public Class Frm_apcode
         ' into Appicture when the supplier is saved.
         mPathfile = Me.OpenFileDialog.FileName
         If mPathfile.Length > 0 Then
+            Dim oldImage As Drawing.Image = Me.Picture.Image
             Me.Picture.Image = Drawing.Image.FromFile(mPathfile)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
         Me.OpenFileDialog.FileName = ""
     End Sub
@@ -309,7 +311,7 @@ Partial Public Class Frm_apcode
         Dim URLAddress As String = ""
         If Trim(TxtLatitude.Text).Length > 0 And Trim(TxtLongitude.Text).Length > 0 Then
             If Trim(TxtApname.Text).Length > 0 Then
-                URLAddress = "http://maps.google.com/maps?q=" & TxtLatitude.Text & "," & TxtLongitude.Text & "(" & TxtApname.Text & ")"
+                URLAddress = "http://maps.google.com/maps?q=" & TxtLatitude.Text & "," & TxtLongitude.Text & "(" & Uri.EscapeDataString(TxtApname.Text) & ")"
             Else
                 URLAddress = "http://maps.google.com/maps?q=" & TxtLatitude.Text & "," & TxtLongitude.Text & ""
             End If

@@ -69,20 +69,20 @@ Partial Public Class Frm_arcode
                 ' instead of AddData for this record.
                 Text = SetMode(mFormtext, "Edit")
                 TxtArcode.Text = mySqldr.Item("Arcode")
-                TxtArtitle.Text = mySqldr.Item("Artitle")
-                TxtArname.Text = mySqldr.Item("Arname")
-                TxtArcallname.Text = mySqldr.Item("Arcallname")
+                TxtArtitle.Text = mySqldr.Item("Artitle").ToString()
+                TxtArname.Text = mySqldr.Item("Arname").ToString()
+                TxtArcallname.Text = mySqldr.Item("Arcallname").ToString()
                 ' Artype is stored starting at 1 and the combo index starts at 0, so Artype 1
                 ' selects index 0 and Artype 3 selects index 2.
                 ComboArtype.SelectedIndex = CInt(mySqldr.Item("Artype")) - 1
-                vArgroupcode = mySqldr.Item("Argroupcode")
-                TxtAraddr1.Text = mySqldr.Item("Araddr1")
-                TxtAraddr2.Text = mySqldr.Item("Araddr2")
-                TxtArdocaddr1.Text = mySqldr.Item("Ardocaddr1")
-                TxtArdocaddr2.Text = mySqldr.Item("Ardocaddr2")
-                TxtAremail.Text = mySqldr.Item("Aremail")
-                TxtArwebsite.Text = mySqldr.Item("Arwebsite")
-                TxtArbirthday.Text = mySqldr.Item("Arbirthday")
+                vArgroupcode = mySqldr.Item("Argroupcode").ToString()
+                TxtAraddr1.Text = mySqldr.Item("Araddr1").ToString()
+                TxtAraddr2.Text = mySqldr.Item("Araddr2").ToString()
+                TxtArdocaddr1.Text = mySqldr.Item("Ardocaddr1").ToString()
+                TxtArdocaddr2.Text = mySqldr.Item("Ardocaddr2").ToString()
+                TxtAremail.Text = mySqldr.Item("Aremail").ToString()
+                TxtArwebsite.Text = mySqldr.Item("Arwebsite").ToString()
+                TxtArbirthday.Text = mySqldr.Item("Arbirthday").ToString()
                 ' Arsex values other than N, M or F leave the combo's previous selection in place,
                 ' and the same holds for unmatched Arlevel values below.
                 If mySqldr.Item("Arsex") = "N" Then
@@ -107,11 +107,11 @@ Partial Public Class Frm_arcode
                 ComboArpricetype.Text = mySqldr.Item("Arpricetype")
                 TxtArcreditmoney.Value = mySqldr.Item("Arcreditmoney")
                 TxtArcreditday.Value = mySqldr.Item("Arcreditday")
-                TxtArcomments.Text = mySqldr.Item("Arcomments")
-                TxtArtaxid.Text = mySqldr.Item("Artaxid")
-                TxtArbranchcode.Text = mySqldr.Item("Arbranchcode")
-                TxtLatitude.Text = mySqldr.Item("Latitude")
-                TxtLongitude.Text = mySqldr.Item("Longitude")
+                TxtArcomments.Text = mySqldr.Item("Arcomments").ToString()
+                TxtArtaxid.Text = mySqldr.Item("Artaxid").ToString()
+                TxtArbranchcode.Text = mySqldr.Item("Arbranchcode").ToString()
+                TxtLatitude.Text = mySqldr.Item("Latitude").ToString()
+                TxtLongitude.Text = mySqldr.Item("Longitude").ToString()
                 If Not IsDBNull(mySqldr.Item("Arpicture")) Then
                     mImmages = mySqldr.Item("Arpicture")
                     ' The raw bytes are kept in mBitConvert beside the image built from them.
@@ -199,7 +199,9 @@ Partial Public Class Frm_arcode
         Dim MS As New System.IO.MemoryStream(byteArr)
 
         Using (MS)
-            Return System.Drawing.Image.FromStream(MS)
+            Using img As System.Drawing.Image = System.Drawing.Image.FromStream(MS)
+                Return New System.Drawing.Bitmap(img)
+            End Using
         End Using
     End Function
     Private Sub ToolStripSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripSave.Click

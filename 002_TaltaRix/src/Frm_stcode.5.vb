@@ -303,9 +303,7 @@ Partial Public Class Frm_stcode
         ' throw InvalidCastException.
         Dim mydata As Byte() = DirectCast(imageObj, Byte())
         Dim imageStream As MemoryStream = New MemoryStream(mydata)
-        Using imageStream
-            Return Image.FromStream(imageStream)
-        End Using
+        Return Image.FromStream(imageStream)
     End Function
 
     Private Sub BtnAutorun_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnAutorun.Click

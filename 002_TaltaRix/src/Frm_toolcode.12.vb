@@ -75,9 +75,7 @@ Partial Public Class Frm_toolcode
         Dim outputImage As Image
         ' imageObj must be a Byte array. Any other type makes CType throw.
         Dim imageData As Byte() = CType(imageObj, Byte())
-        Using stream As MemoryStream = New MemoryStream(imageData)
-            outputImage = Image.FromStream(stream)
-        End Using
+        outputImage = Image.FromStream(New MemoryStream(imageData))
         Return outputImage
     End Function
 
