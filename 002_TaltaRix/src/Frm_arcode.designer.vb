@@ -6,6 +6,7 @@ Partial Class Frm_arcode
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_arcode))
         Me.TabControl = New System.Windows.Forms.TabControl()
         Me.TabPage1 = New System.Windows.Forms.TabPage()
@@ -94,11 +95,11 @@ Partial Class Frm_arcode
         Me.LbLatitude = New System.Windows.Forms.Label()
         Me.TxtLongitude = New System.Windows.Forms.TextBox()
         Me.TxtLatitude = New System.Windows.Forms.TextBox()
-        Me.ImageList = New System.Windows.Forms.ImageList()
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
         Me.OpenFileDialog = New System.Windows.Forms.OpenFileDialog()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
-        Me.ToolTip = New System.Windows.Forms.ToolTip()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.ToolStrip = New System.Windows.Forms.ToolStrip()
         Me.ToolStripSave = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripDel = New System.Windows.Forms.ToolStripButton()

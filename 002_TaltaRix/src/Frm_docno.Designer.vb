@@ -6,6 +6,7 @@ Partial Class Frm_docno
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_docno))
         Me.TabControl = New System.Windows.Forms.TabControl()
         Me.TabPage1 = New System.Windows.Forms.TabPage()
@@ -96,11 +97,11 @@ Partial Class Frm_docno
         Me.TxtServicetempdocref = New System.Windows.Forms.TextBox()
         Me.TxtServicedocrun = New DevExpress.XtraEditors.CalcEdit()
         Me.Label16 = New System.Windows.Forms.Label()
-        Me.ToolTip = New System.Windows.Forms.ToolTip()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.ToolStripSave = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripExit = New System.Windows.Forms.ToolStripButton()
         Me.ToolStrip = New System.Windows.Forms.ToolStrip()
-        Me.ImageList = New System.Windows.Forms.ImageList()
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
         Me.TabControl.SuspendLayout()
         Me.TabPage1.SuspendLayout()
         CType(Me.TxtCardnorun.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
