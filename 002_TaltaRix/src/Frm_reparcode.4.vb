@@ -69,7 +69,7 @@ Partial Public Class Frm_reparcode
                     myArphoneno = myArphoneno & "," + mySqldr.Item("Arphoneno")
                     ' An extension is added with a hyphen only when it is not empty, so a number
                     ' without one gets no trailing "-".
-                    If mySqldr.Item("Arphoneext").Length <> 0 Then
+                    If mySqldr.Item("Arphoneext").ToString.Length <> 0 Then
                         myArphoneno = myArphoneno & ("-" & mySqldr.Item("Arphoneext"))
                     End If
                 End If

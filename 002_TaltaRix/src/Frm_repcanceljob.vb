@@ -501,8 +501,8 @@ Public Class Frm_repcanceljob
         Do While mySqldr.Read
             mcount += 1
             If mcount < 5 Then
-                mGetData = mGetData & "," + mySqldr.Item("Arphoneno")
-                If mySqldr.Item("Arphoneext").Length <> 0 Then
+                mGetData = mGetData & "," & mySqldr.Item("Arphoneno").ToString
+                If mySqldr.Item("Arphoneext").ToString.Length <> 0 Then
                     mGetData = mGetData & "-" & mySqldr.Item("Arphoneext")
                 End If
             End If

@@ -100,7 +100,7 @@ Partial Public Class Frm_sale
                         numPhone = numPhone + 1
                         If numPhone < 3 Then
                             myPhone = myPhone & "," + mySqldr.Item("Arphoneno")
-                            If mySqldr.Item("Arphoneext").Length <> 0 Then
+                            If mySqldr.Item("Arphoneext").ToString.Length <> 0 Then
                                 myPhone = myPhone & "-" & mySqldr.Item("Arphoneext")
                             End If
                         End If
@@ -109,7 +109,7 @@ Partial Public Class Frm_sale
                         numFax = numFax + 1
                         If numFax < 3 Then
                             myFax = myFax & "," + mySqldr.Item("Arphoneno")
-                            If mySqldr.Item("Arphoneext").Length <> 0 Then
+                            If mySqldr.Item("Arphoneext").ToString.Length <> 0 Then
                                 myFax = myFax & "-" & mySqldr.Item("Arphoneext")
                             End If
                         End If
