@@ -103,9 +103,9 @@ Partial Public Class Frm_recvtool
 
             GridView.MoveFirst()
             For mCount = 0 To GridView.RowCount - 1
-                ' A row with SNtype "Y" may hold at most one unit. For example, Quan 2 stops the
-                ' save.
-                If GridView.GetFocusedRowCellValue("SNtype") = "Y" Then
+                ' A row with Toolsntype "Y" may hold at most one unit. For example, Quan 2 stops
+                ' the save.
+                If GridView.GetFocusedRowCellValue("Toolsntype") = "Y" Then
                     If GridView.GetFocusedRowCellValue("Quan") > 1 Then
                         MessageBox.Show(mChkSNCount, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                         Exit Sub
@@ -117,7 +117,7 @@ Partial Public Class Frm_recvtool
             GridView.MoveFirst()
             CheckSeries()
             ' The typed Docno is replaced only when both flags are "Y". The duplicate check above
-            ' ran on the typed number.
+            ' ran on the typed number, so the generated one is checked again below.
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
                     mStr = "Select * From Docno"
@@ -147,6 +147,16 @@ Partial Public Class Frm_recvtool
                             .Connection = myConn
                             .Transaction = myTr
                             .ExecuteNonQuery()
+                            .CommandText = "Select Count(*) From Recvtoolhead Where Docno=@Docno"
+                            .Parameters.Clear()
+                            .Parameters.AddWithValue("@Docno", TxtDocno.Text)
+                            If CInt(.ExecuteScalar()) > 0 Then
+                                .Parameters.Clear()
+                                myTr.Rollback()
+                                MessageBox.Show(mDupMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                                Exit Sub
+                            End If
+                            .Parameters.Clear()
                         End With
                     End If
                     ' This also closes the reader when Docno has no row.
