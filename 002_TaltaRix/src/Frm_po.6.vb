@@ -154,7 +154,7 @@ Partial Public Class Frm_po
 
             GridView.MoveFirst()
             For i = 0 To GridView.RowCount - 1
-                If GridView.GetFocusedRowCellValue("Stcode").Length > 0 Then
+                If (GridView.GetFocusedRowCellValue("Stcode") & "").Length > 0 Then
                     If Not (Trim(GridView.GetFocusedRowCellValue("Stcode")) = "") Then
                         strSql = "Insert Into Podetail(Docno,Item,Stcode,Stdes,Stitem,Stcount,Locationmain,Stcut,Layer,Box,"
                         strSql = strSql & "Channel,Cuttype,Costtype,SNtype,SN,Quan,Addquan,Cost,Sumcost,"

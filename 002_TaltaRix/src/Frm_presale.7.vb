@@ -169,7 +169,7 @@ Partial Public Class Frm_presale
             'เพิ่มตาราง
             GridView.MoveFirst()
             For myRow = 0 To GridView.RowCount - 1
-                If GridView.GetFocusedRowCellValue("Stcode").Length > 0 Then
+                If CellText(GridView.GetFocusedRowCellValue("Stcode")).Length > 0 Then
                     strSql = "Insert Into Presaledetail(Docno,Item,Stcode,Stdes,Stitem,Stcount,Locationmain,Stcut,Layer,Box,"
                     strSql = strSql & "Channel,Cuttype,Costtype,SNtype,SN,Quan,Cutquan,Cost,Price,Sumcost,Sumprice,"
                     strSql = strSql & "Reduceitempercent,Reduceitem,Amount,Sttype)"
