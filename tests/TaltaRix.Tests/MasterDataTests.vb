@@ -163,6 +163,37 @@ Public Class MasterDataTests
         Assert.Equal("", box(table).Text)
     End Sub
 
+    ''' <summary>
+    ''' With the clear-after-save setting off, an edited code stays on screen in edit mode: saving
+    ''' it again updates the same row.
+    ''' </summary>
+    <Theory>
+    <InlineData("mnuCarcode", "Carcode", "Carbrand")>
+    <InlineData("mnuBrandcode", "Brandcode", "Branddes")>
+    <InlineData("mnuMachinelocationcode", "Machinelocationcode", "Machinelocationdes")>
+    <InlineData("mnuLocationcode", "Locationcode", "Locationdes")>
+    <InlineData("mnuErrorcode", "Errorcode", "Errdes1")>
+    Public Sub EditedCodeSavesAgainWithoutClear(ByVal command As String, ByVal table As String, ByVal field As String)
+        Fresh()
+        Exec("Insert Into " & table & " (" & table & "," & field & ") Values ('K1','Alpha')")
+        Dim f = Open(Of Form)(command)
+        Dim keep = myClearText
+        myClearText = "N"
+        Harness.Clear()
+        Try
+            Seek(f, "BtnSeek", "Alpha")
+            For Each word In {"Bravo", "Charlie"}
+                DirectCast(Part(f, "Txt" & field), TextBox).Text = word
+                Harness.Clear()
+                Confirm(f, "ToolStripSave")
+                Assert.Single(Harness.Messages)
+                Assert.Equal(word, Cell("Select " & field & " From " & table & " Where " & table & "='K1'"))
+            Next
+        Finally
+            myClearText = keep
+        End Try
+    End Sub
+
 #End Region
 
 #Region "Lists edited in a grid (J18 J19 J20 J27)"
@@ -204,6 +235,29 @@ Public Class MasterDataTests
 
         Confirm(f, "ToolStripDel")
         Assert.Empty(list())
+    End Sub
+
+    ''' <summary>With the clear-after-save setting off, a list saved once is replaced by the next save.</summary>
+    <Theory>
+    <InlineData("mnuLayer", "Layer")>
+    <InlineData("mnuBox", "Box")>
+    <InlineData("mnuChannel", "Channel")>
+    Public Sub GridListSavesAgainWithoutClear(ByVal command As String, ByVal table As String)
+        Fresh()
+        Dim f = Open(Of Form)(command)
+        Dim view = DirectCast(Part(f, "GridView"), ColumnView)
+        Dim keep = myClearText
+        myClearText = "N"
+        Try
+            If view.RowCount = 0 OrElse CStr(view.GetRowCellValue(view.RowCount - 1, table) & "") <> "" Then Harness.Click(Part(f, "BtnAddItem"))
+            SetCell(view, view.RowCount - 1, table, "A-1")
+            Confirm(f, "ToolStripSave")
+            SetCell(view, 0, table, "A-9")
+            Confirm(f, "ToolStripSave")
+            Assert.Equal({"A-9"}, Harness.Rows("Select * From " & table).Rows.Cast(Of DataRow)().Select(Function(r) CStr(r(0))).ToArray())
+        Finally
+            myClearText = keep
+        End Try
     End Sub
 
 #End Region
@@ -276,6 +330,37 @@ Public Class MasterDataTests
         Assert.Equal(0, Harness.Rows("Select * From " & p & "code Where " & p & "code=@p0", code1).Rows.Count)
         Assert.Equal(0, Harness.Rows("Select * From " & p & "phone Where " & p & "code=@p0", code1).Rows.Count)
         Assert.Equal(0, Harness.Rows("Select * From " & p & "contact Where " & p & "code=@p0", code1).Rows.Count)
+    End Sub
+
+    ''' <summary>
+    ''' Where the decimal separator is a comma, a customer (supplier) with a credit amount that has
+    ''' a fraction is added, found and edited; the table holds each amount.
+    ''' </summary>
+    <Theory>
+    <InlineData("mnuArcode", "Ar", "BtnSeekcode")>
+    <InlineData("mnuApcode", "Ap", "BtnSeek")>
+    Public Sub CreditWithAFractionSavesWhereTheDecimalSeparatorIsAComma(ByVal command As String, ByVal p As String, ByVal seekButton As String)
+        Fresh()
+        Dim saved = Threading.Thread.CurrentThread.CurrentCulture
+        Dim comma = DirectCast(saved.Clone(), Globalization.CultureInfo)
+        comma.NumberFormat.NumberDecimalSeparator = ","
+        Try
+            Threading.Thread.CurrentThread.CurrentCulture = comma
+            Dim f = Open(Of Form)(command)
+            Dim credit = DirectCast(Part(f, "Txt" & p & "creditmoney"), DevExpress.XtraEditors.CalcEdit)
+            Dim stored = Function() CDec(Cell("Select " & p & "creditmoney From " & p & "code Where " & p & "code='CR-1'"))
+            DirectCast(Part(f, "Txt" & p & "code"), TextBox).Text = "CR-1"
+            DirectCast(Part(f, "Txt" & p & "name"), TextBox).Text = "Credit Trading"
+            credit.Value = 1500.5D
+            Confirm(f, "ToolStripSave")
+            Assert.Equal(1500.5D, stored())
+            Seek(f, seekButton, "Credit")
+            credit.Value = 2500.75D
+            Confirm(f, "ToolStripSave")
+            Assert.Equal(2500.75D, stored())
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = saved
+        End Try
     End Sub
 
 #End Region

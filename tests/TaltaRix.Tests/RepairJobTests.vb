@@ -307,6 +307,18 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
+    Public Sub J32_StatusRowsTypedAtIntakeAreSavedWhereverTheFocusIs()
+        Fresh()
+        Dim f = Open(Of Frm_job)("ToolsBtnJob")
+        Harness.Click(f.BtnAutorun)
+        f.TxtArname.Text = "Customer A"
+        SetCell(f.GridViewStatus, 0, "Jobstatus", "QT")
+        f.GridViewStatus.FocusedRowHandle = 1
+        Confirm(f, "ToolStripSave")
+        Assert.Equal({"QT"}, Harness.Rows("Select Jobstatus From Jobstatus").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub J33_AssignmentSetsTechniciansAndStatusEA()
         Dim jobs = Chain("BJ")
         Dim f = Open(Of Frm_EA)("mnuEA")
@@ -332,6 +344,16 @@ Public Class RepairJobTests
         Assert.Equal(0, Count("Jobperson"))
         Assert.Equal({"BJ", "BJ"}, jobs.Select(AddressOf Status).ToArray())
         SaveEmpty(f, "EAhead")
+    End Sub
+
+    ''' <summary>A technician whose name has an apostrophe is assigned like any other.</summary>
+    <Fact>
+    Public Sub J33_AssignmentTakesATechnicianWithAnApostropheInTheName()
+        Dim jobs = Chain("BJ")
+        Exec("Insert Into Personcode(Personcode,Personname,Prguser) Values ('T03',@p0,'N')", "Ann O'Neil")
+        Work(Open(Of Frm_EA)("mnuEA"), "09:01", "T03", jobs(0))
+        Assert.Equal("EA", Status(jobs(0)))
+        Assert.Equal("Ann O'Neil", Cell("Select Personname From Jobperson Where Docno=@p0", jobs(0)))
     End Sub
 
     <Fact>
@@ -435,6 +457,19 @@ Public Class RepairJobTests
         SaveEmpty(f, "Presalehead")
     End Sub
 
+    ''' <summary>A customer code that matches no customer leaves the shown customer's phone and fax as they are.</summary>
+    <Fact>
+    Public Sub J37_UnknownCustomerCodeKeepsThePhoneAndFax()
+        Fresh()
+        Exec("Insert Into Arcode(Arcode,Arname) Values ('C01','Customer C')")
+        Exec("Insert Into Arphone(Arcode,Arphonetype,Arphoneno) Values ('C01','1','02-1111111'),('C01','4','02-2222222')")
+        Dim f = Open(Of Frm_presale)("ToolsBtnPresale")
+        Type(f, "TxtArcode", "C01")
+        Type(f, "TxtArcode", "C99")
+        Assert.Equal({"02-1111111", "02-2222222"}, {f.TxtArtel.Text, f.TxtArfax.Text})
+        Assert.Empty(Harness.Messages)
+    End Sub
+
     <Fact>
     Public Sub J38_BillClosesTheJob()
         Dim jobs = Chain("QT")
@@ -461,6 +496,18 @@ Public Class RepairJobTests
         Assert.Equal(0, Count("Jobbillpay", "Docno=@p0", sv))
         Assert.Equal({"QT", "DC"}, jobs.Select(AddressOf Status).ToArray())
         SaveEmpty(f, "Jobbillhead")
+    End Sub
+
+    <Fact>
+    Public Sub J38_BillWithAnEmptiedCostCellIsSaved()
+        Dim jobs = Chain("QT")
+        Dim f = Open(Of Frm_jobbill)("ToolsBtnJobbill")
+        Dim sv = Bill(f, jobs(0))
+        Seek(f, "BtnSeekcode", sv)
+        SetCell(f.GridView, 0, "Cost", DBNull.Value)
+        Confirm(f, "ToolStripSave")
+        Assert.Equal(0D, CDec(Cell("Select Cost From Jobbilldetail Where Docno=@p0 And Item=1", sv)))
+        Assert.Equal(2, Count("Jobbilldetail", "Docno=@p0", sv))
     End Sub
 
     <Fact>
@@ -658,6 +705,21 @@ Public Class RepairJobTests
         Assert.Equal({"270.00", "30.00", "270.00", "18.90", "288.90", "1", "2"},
                      {Money(head(0)), Money(head(1)), Money(head(2)), Money(head(3)), Money(head(4)), CStr(head(5)), CStr(head(6))})
         Assert.Equal(270D, CDec(Cell("Select Amount From Jobdetail Where Stcode='P001'")))
+    End Sub
+
+    <Fact>
+    Public Sub Money_TypedJobDiscountStaysAtZeroPercent()
+        Fresh()
+        Dim f = Open(Of Frm_job)("ToolsBtnJob")
+        Harness.Click(f.BtnAutorun)
+        f.TxtArname.Text = "Customer A"
+        SetCell(f.GridView, 0, "Stcode", "P001")
+        SetCell(f.GridView, 0, "Quan", 2D)
+        f.TxtTotalreduce.Value = 50
+        Leave(f.TxtTotalreduce)
+        Leave(f.TxtReducepercent)
+        Confirm(f, "ToolStripSave")
+        Assert.Equal({"50.00", "250.00"}, Harness.Rows("Select Totalreduce,Totalall From Jobhead").Rows(0).ItemArray.Select(AddressOf Money).ToArray())
     End Sub
 
 #End Region

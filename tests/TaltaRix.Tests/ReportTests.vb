@@ -548,6 +548,28 @@ Public Class ReportTests
         Assert.Equal("Rep_stockcard", Design(f.ToolStripDesign).Name)
     End Sub
 
+    ''' <summary>Stock card: goods brought back from an issue count in the carry and on their day.</summary>
+    <Fact>
+    Public Sub J62_StockCardCountsGoodsBroughtBack()
+        Given("Insert Into Stcodemain (Stcode,Stdes,Cuttype,Stquan,Locationmain) Values ('RK-4','ของสี่','Y',9,'L1');" &
+              "Insert Into Recvhead (Docno,Days,Buystatus) Values ('RKR-4','2011-02-10','1');" &
+              "Insert Into Recvdetail (Docno,Item,Stcode,Addquan,Locationmain) Values ('RKR-4',1,'RK-4',10,'L1');" &
+              "Insert Into Openhead (Docno,Days,JobNo) Values ('RKO-4','2011-02-15','');" &
+              "Insert Into Opendetail (Docno,Item,Stcode,Cutquan,Locationmain) Values ('RKO-4',1,'RK-4',4,'L1');" &
+              "Insert Into Adjusthead (Docno,Days) Values ('RKA-4','2011-02-20'),('RKA-5','2011-03-02');" &
+              "Insert Into Adjustdetail (Docno,Item,Refdoc,RefID,JobNo,Stcode,Addquan,Locationmain) Values ('RKA-4',1,'RKO-4',1,'','RK-4',1,'L1'),('RKA-5',1,'RKO-4',1,'','RK-4',2,'L1')")
+        Dim f = Open(Of Frm_repstock)(Function(m) m.mnuRepstock)
+        Pick(f.RadioButton10)
+        f.TxtCode1.Text = "RK-4"
+        f.TxtCode2.Text = ""
+        f.TxtFristday.DateTime = #1/1/2011#
+        Days(f.TxtBeginday, f.TxtEndday, #3/1/2011#, #3/5/2011#)
+        Dim s = Preview(f.ToolStripPrint)
+        Assert.Equal(New Decimal() {7D, 9D}, s.Numbers("View_sale", "Carrys"))
+        Assert.Equal(New Decimal() {11D, 2D}, s.Numbers("View_sale", "Addquans"))
+        Assert.EndsWith("RKA-5", s.Column("View_sale", "Checkdes")(1))
+    End Sub
+
     <Fact>
     Public Sub J72_ToolStockByCodeAndUnits()
         Given("Insert Into Toolcodemain (Toolcode,Tooldes,Cuttype,Toolquan) Values ('TK-1','ไขควง','Y',30),('TK-2','คีม','Y',5),('TK-3','เลิกใช้','N',1);" &
@@ -568,6 +590,18 @@ Public Class ReportTests
         Assert.Equal("2 โหล 6 อัน", units(0))
         Assert.Equal({"5", "อัน"}, {Val(units(1)).ToString(), units(1).Split(" "c).Last()})
         Assert.Equal("Rep_toolbyitem", Design(f.ToolStripDesign).Name)
+    End Sub
+
+    <Fact>
+    Public Sub ToolStockBelowZeroInWholeLargeUnits()
+        Given("Insert Into Toolcodemain (Toolcode,Tooldes,Cuttype,Toolquan) Values ('TK-7','ไขควง','Y',-24);" &
+              "Insert Into Toolcodecount (Toolcode,Toolitem,Usecount,Toolcut) Values ('TK-7',1,'อัน',1),('TK-7',2,'โหล',12)")
+        Dim f = Open(Of Frm_reptool)(Function(m) m.mnuReptool)
+        Pick(f.RadioButton2)
+        f.TxtCode1.Text = "TK-7"
+        f.TxtCode2.Text = "TK-7"
+        ' -24 is two dozen short, with one minus sign.
+        Assert.Equal({"-2 โหล"}, Preview(f.ToolStripPrint).Column("Toolcodemain", "Toolremain"))
     End Sub
 
     <Fact>
@@ -677,6 +711,20 @@ Public Class ReportTests
         ' Only a job that reached both statuses; an hour that goes back borrows a day.
         Assert.Equal({"JM-001"}, s.Column("View_jobstatus", "Docno"))
         Assert.Equal({"1 วัน 23 ชั่วโมง 15 นาที"}, s.Column("View_jobstatus", "Totaldatetime"))
+    End Sub
+
+    <Fact>
+    Public Sub JobTimeWithinOneDayBorrowsAnHour()
+        Given("Insert Into Jobhead (Docno,Days,Arcode,Arname) Values ('JM-011','2011-10-01','RA801','ลูกค้า');" &
+              "Insert Into Jobstatus (Docno,Jobday,Jobtime,Jobstatus) Values ('JM-011','2011-10-01','10:50:00','BJ'),('JM-011','2011-10-01','12:10:00','DC')")
+        Dim f = Open(Of Frm_repanalysis)(Function(m) m.ToolsBtnRepanalysis)
+        Pick(f.RadioButton6)
+        f.TxtCodeBegin.Text = "JM-011"
+        f.TxtCodeEnd.Text = "JM-011"
+        f.ComboBeginstatus.SelectedIndex = f.ComboBeginstatus.FindString("BJ")
+        f.ComboEndstatus.SelectedIndex = f.ComboEndstatus.FindString("DC")
+        ' A minute that goes back borrows an hour, not a day.
+        Assert.Equal({"0 วัน 1 ชั่วโมง 20 นาที"}, Preview(f.ToolStripPrint).Column("View_jobstatus", "Totaldatetime"))
     End Sub
 
     <Fact>

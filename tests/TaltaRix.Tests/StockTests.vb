@@ -265,6 +265,22 @@ Public Class StockTests
         Assert.Equal("SN-A@W1:Y SN-B@W1:Y", Serials("S1"))
     End Sub
 
+    ''' <summary>
+    ''' A serial number typed into a battery line and cleared again leaves the line working: the
+    ''' quantity typed next still sets the amount cut from stock.
+    ''' </summary>
+    <Fact>
+    Public Sub IssueLineTakesItsQuantityAfterItsSerialIsCleared()
+        Fresh(20)
+        Dim f = Open(Of Frm_open)("ToolsBtnOpen")
+        Dim g = f.GridView
+        Type(g, 0, "Stcode", "P1")
+        Type(g, 0, "SN", "SN-X")
+        Type(g, 0, "SN", "")
+        Type(g, 0, "Quan", 4D)
+        Assert.Equal(4D, CDec(g.GetRowCellValue(0, "Cutquan")))
+    End Sub
+
 #End Region
 
 #Region "J43 return of issued goods"
@@ -479,6 +495,27 @@ Public Class StockTests
         Assert.Equal("", Serials("S1"))
     End Sub
 
+    ''' <summary>
+    ''' A receipt whose supplier is changed to one without phone or fax numbers is saved without the
+    ''' first supplier's numbers.
+    ''' </summary>
+    <Fact>
+    Public Sub ReceiptKeepsOnlyItsOwnSuppliersNumbers()
+        Fresh(0)
+        Exec("Insert Into Apcode (Apcode,Aptitle,Apname,Apaddr1) Values ('AP2','ร้าน','อะไหล่ดี','2 ถนนสุขุมวิท')")
+        Exec("Insert Into Apphone (Apcode,Apphonetype,Apphoneno,Apphoneext) Values ('AP2','3','02-1111111',''),('AP2','4','02-2222222','')")
+        Dim f = Open(Of Frm_recv)("ToolsBtnRecv")
+        Harness.Click(f.BtnAutorun)
+        f.TxtApcode.Text = "AP2"
+        Leave(f.TxtApcode)
+        Assert.Equal("02-1111111 02-2222222", f.TxtAptel.Text & " " & f.TxtApfax.Text)
+        f.TxtApcode.Text = "AP1"
+        Leave(f.TxtApcode)
+        Type(f.GridView, 0, "Stcode", "P1")
+        Confirm(f, "ToolStripSave")
+        Assert.Equal(1, Count("Recvhead", "Docno='RV00001' And Apcode='AP1' And Aptel='' And Apfax=''"))
+    End Sub
+
 #End Region
 
 #Region "J46 claim sent"
@@ -530,6 +567,18 @@ Public Class StockTests
         Assert.Equal("10 | W1=10", Stock("P1"))
         Assert.Equal("2 | W1=2", Stock("S1"))
         Assert.Equal("SN-A@W1:Y SN-B@W1:Y", Serials("S1"))
+    End Sub
+
+    ''' <summary>The claim shows the supplier's phone in its phone box and the fax in the fax box only.</summary>
+    <Fact>
+    Public Sub J46_ClaimShowsTheSupplierFaxOnlyAsFax()
+        Fresh(10)
+        Exec("Insert Into Apphone (Apcode,Apphonetype,Apphoneno,Apphoneext) Values ('AP1','3','02-111','12'),('AP1','4','02-222','')")
+        Dim f = Open(Of Frm_came)("ToolsBtnCame")
+        f.TxtApcode.Text = "AP1"
+        Leave(f.TxtApcode)
+        Assert.Equal("02-111-12", f.TxtAptel.Text)
+        Assert.Equal("02-222", f.TxtApfax.Text)
     End Sub
 
 #End Region
@@ -592,6 +641,33 @@ Public Class StockTests
         Assert.Equal("8 | W1=8", Stock("P1"))
         Assert.Equal("1 | W1=1", Stock("S1"))
         Assert.Equal("SN-A@W1:Y SN-B@W1:N", Serials("S1"))
+    End Sub
+
+    ''' <summary>
+    ''' A return saved under the number of a return already saved (typed, Save pressed on the
+    ''' toolbar) is refused as a duplicate: the first return keeps its number alone.
+    ''' </summary>
+    <Fact>
+    Public Sub ClaimReturnUnderAUsedNumberIsRefused()
+        ClaimSent()
+        Exec("Insert Into Camehead (Docno,Days,Times,Apcode,Apname,Dateline,Personcode,Personname,Usercode) Values ('CM2',CurDate(),'09:00','AP1','ส่งของ จำกัด',CurDate(),'EM1','ช่างหนึ่ง','ADMIN')")
+        Exec("Insert Into Camedetail (Docno,Item,Stcode,Stdes,Stitem,Stcount,Locationmain,Stcut,Cuttype,Costtype,SNtype,SN,Quan,Cutquan,Camestatus) Values " &
+             "('CM2',1,'P1','แบตเตอรี่',1,'ก้อน','W1',1,'Y','1','N','',1,1,'1')")
+        Dim f = Open(Of Frm_cameback)("ToolsBtnCameback")
+        Harness.Click(f.BtnAutorun)
+        f.TxtRefdoc.Text = "CM1"
+        Leave(f.TxtRefdoc)
+        Confirm(f, "ToolStripSave")
+
+        Harness.Click(f.ToolStripClear)
+        f.TxtDocno.Text = "CB00001"
+        f.TxtRefdoc.Text = "CM2"
+        Leave(f.TxtRefdoc)
+        Harness.Clear()
+        Confirm(f, "ToolStripSave")
+        Assert.Equal(2, Harness.Messages.Count)
+        Assert.Equal(1, Count("Camebackhead", "Docno='CB00001'"))
+        Assert.Equal("10 | W1=10", Stock("P1"))
     End Sub
 
 #End Region
@@ -707,6 +783,39 @@ Public Class StockTests
         Assert.Equal("0 | W1=0", Stock("P1"))
         Assert.Equal(1, Count("Jobdetail", "Docno='JB1' And Stcode='P1' And Quan=5 And Docrefno='OP00001'"))
         Assert.Equal("PR", Cell("Select Currstatus From Jobhead Where Docno='JB1'"))
+    End Sub
+
+    ''' <summary>
+    ''' A receipt that takes fewer parts than the three waiting lines it pulled in fills them one
+    ''' after another: one in full, the next with what is left, the last with nothing (never less);
+    ''' saved again after an edit, the same.
+    ''' </summary>
+    <Fact>
+    Public Sub ShortReceiptFillsTheWaitingLinesInOrder()
+        WaitingForBatteries()
+        Exec("Insert Into Opendetail (Docno,Item,Stcode,Stdes,Stitem,Stcount,Locationmain,Stcut,Cuttype,Costtype,SNtype,Quan,Cutquan,Openstatus,Recvstatus,Stockstatus) Values " &
+             "('OP1',2,'P1','แบตเตอรี่',1,'ก้อน','W1',1,'Y','1','N',5,5,'WT','-','J'),('OP1',3,'P1','แบตเตอรี่',1,'ก้อน','W1',1,'Y','1','N',5,5,'WT','-','J')")
+        Dim recv = Open(Of Frm_recv)("ToolsBtnRecv")
+        Harness.Click(recv.BtnAutorun)
+        recv.TxtApcode.Text = "AP1"
+        Leave(recv.TxtApcode)
+        Harness.OnDialog(Of Frm_seekopenstatus)(
+            Sub(d)
+                Harness.Click(d.BtnSeek)
+                Harness.Click(d.BtnSelectAll)
+                Harness.Click(d.ToolStripAdd)
+            End Sub)
+        Harness.Click(recv.BtnLinkopen)
+        NoError()
+        Assert.Equal("P1 15", Value(recv.GridView, 0, "Stcode") & " " & CDec(recv.GridView.GetRowCellValue(0, "Quan")).ToString("0"))
+        Type(recv.GridView, 0, "Quan", 8D)
+        Confirm(recv, "ToolStripSave")
+        Dim filled = {"0 1", "3 1", "5 0"}
+        Assert.Equal(filled, Lines("Select Recvquan,Remainstatus From Recvrefer Where Docno='RV00001' Order By Recvquan"))
+
+        Seek(Of Frm_seekrecv)(recv, recv.BtnSeekcode, "Docno", "RV00001")
+        Confirm(recv, "ToolStripSave")
+        Assert.Equal(filled, Lines("Select Recvquan,Remainstatus From Recvrefer Where Docno='RV00001' Order By Recvquan"))
     End Sub
 
 #End Region

@@ -184,6 +184,25 @@ Public Class ToolTests
         Assert.Equal("APSED", Logged("Frm_recvtool"))
     End Sub
 
+    ''' <summary>
+    ''' A tool code typed, erased and typed again on a receipt line is looked up again, and the
+    ''' quantity then typed is what the receipt adds to stock.
+    ''' </summary>
+    <Fact>
+    Public Sub ReceiptLineTakesItsCodeAgainAfterTheCodeWasErased()
+        Fresh(0)
+        Dim f = Open(Of Frm_recvtool)("mnuRecvtool")
+        Harness.Click(f.BtnAutorun)
+        Dim g = f.GridView
+        Type(g, 0, "Toolcode", "T2")
+        Type(g, 0, "Toolcode", "")
+        Type(g, 0, "Toolcode", "T1")
+        Type(g, 0, "Quan", 3D)
+        Assert.Equal("สว่านไฟฟ้า 3", Value(g, 0, "Tooldes") & " " & Num(g, 0, "Addquan"))
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("3 | W1=3 W2=0", Stock("T1"))
+    End Sub
+
 #End Region
 
 #Region "J49 lending tools"
