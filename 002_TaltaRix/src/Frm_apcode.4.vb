@@ -65,20 +65,9 @@ Partial Public Class Frm_apcode
             ' "", so the group lookup runs with an empty code.
             If mySqldr.HasRows = True Then
                 Me.Text = SetMode(mFormtext, "Edit")
-                ' A NULL in the numeric or coded columns cannot convert to the control's type. It jumps to
-                ' the Catch, leaving the later fields unfilled.
+                ' A NULL in the numeric or coded columns cannot convert to the control's type. It
+                ' jumps to the Catch, leaving the later fields unfilled.
                 TxtApcode.Text = mySqldr.Item("Apcode")
-                If mySqldr.Item("Aptype") = "1" Then
-                    ComboAptype.SelectedIndex = 0
-                ElseIf mySqldr.Item("Aptype") = "2" Then
-                    ComboAptype.SelectedIndex = 1
-                ElseIf mySqldr.Item("Aptype") = "3" Then
-                    ComboAptype.SelectedIndex = 2
-                ElseIf mySqldr.Item("Aptype") = "4" Then
-                    ComboAptype.SelectedIndex = 3
-                ElseIf mySqldr.Item("Aptype") = "5" Then
-                    ComboAptype.SelectedIndex = 4
-                End If
                 TxtAptitle.Text = mySqldr.Item("Aptitle").ToString()
                 TxtApname.Text = mySqldr.Item("Apname").ToString()
                 TxtApcallname.Text = mySqldr.Item("Apcallname").ToString()
