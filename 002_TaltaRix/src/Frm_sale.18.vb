@@ -234,6 +234,7 @@ Partial Public Class Frm_sale
                 GridView.SetFocusedRowCellValue(GridView.Columns("SN"), "")
             End If
 
+            mySqldr.Close()
 
             myConn.Close()
 
