@@ -196,8 +196,10 @@ Partial Public Class Frm_sale
         If e.KeyCode = Keys.Return Then
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
             SaveData()
@@ -236,8 +238,10 @@ Partial Public Class Frm_sale
         If e.KeyCode = Keys.Return Then
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
             SaveData()
