@@ -119,11 +119,13 @@ Partial Public Class Frm_sale
 
                 ' Mid from position 2 drops the leading comma. For example, ",1234-56,7890"
                 ' becomes "1234-56,7890".
-                If myPhone.Length > 0 Then TxtArtel.Text = Mid(myPhone, 2, myPhone.Length)
+                If myPhone.Length > 0 Then TxtArtel.Text = Mid(myPhone, 2, myPhone.Length) Else TxtArtel.Text = ""
                 If myFax.Length > 0 Then
                     TxtArfax.Text = Mid(myFax, 2, myFax.Length)
 
                     myConn.Close()
+                Else
+                    TxtArfax.Text = ""
                 End If
                 TxtArtitle.Focus()
             End If
