@@ -208,6 +208,7 @@ Partial Public Class Frm_sale
             End If
             ' Runs after either lookup, once the price and quantity cells are set, because these
             ' totals are worked out from them.
+            myConn.Close()
             CalculateCost()
             CalcalateReduce()
             CalTax()
