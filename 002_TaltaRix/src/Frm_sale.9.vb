@@ -176,6 +176,8 @@ Partial Public Class Frm_sale
 
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
+            If myConn IsNot Nothing Then myConn.Close()
+
         Finally
 
             ' mChkLoop is false while the grid is being written. It is set back to True here even
