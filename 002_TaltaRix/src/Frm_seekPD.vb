@@ -256,6 +256,7 @@ Public Class Frm_seekPD
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            myConn.Close()
         End Try
     End Sub
 
