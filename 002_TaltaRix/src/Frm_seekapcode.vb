@@ -156,6 +156,7 @@ Public Class Frm_seekapcode
                 ComboApgroupcode.Items.Add(mySqldr.Item("Apgroupcode") & " = " & mySqldr.Item("Apgroupdes"))
             End While
             mySqldr.Close()
+            myConn.Close()
             '---------------------------
             If ComboApgroupcode.Items.Count > 0 Then ComboApgroupcode.SelectedIndex = 0
             '------------------
