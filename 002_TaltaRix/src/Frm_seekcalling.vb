@@ -257,6 +257,8 @@ Public Class Frm_seekcalling
         Catch ex As Exception
             ' When the query fails, the grid keeps the rows from the previous search.
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+        Finally
+            If myConn.State = ConnectionState.Open Then myConn.Close()
         End Try
 
     End Sub
