@@ -252,6 +252,9 @@ Public Class Frm_seekcame
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show(Err.Description, "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            If myConn IsNot Nothing AndAlso myConn.State <> ConnectionState.Closed Then
+                myConn.Close()
+            End If
         End Try
     End Sub
 
