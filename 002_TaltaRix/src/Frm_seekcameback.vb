@@ -238,14 +238,15 @@ Public Class Frm_seekcameback
             GridControl.DataSource = ds.Tables("Camebackhead")
             myConn.Close()
         Catch ex As Exception
+            If myConn IsNot Nothing Then myConn.Close()
             MessageBox.Show(Err.Description, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End Try
     End Sub
 
     Private Sub GridView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridView.DoubleClick
         ' The chosen document number goes back to the caller through this shared field. Load
-        ' clears it, so closing without a double-click leaves it empty, unless Ctrl+L has put the
-        ' form name there.
+        ' clears it, and so does the language form that Ctrl+L opens, so closing without a
+        ' double-click leaves it empty.
         myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
         Me.Close()
     End Sub
