@@ -259,6 +259,8 @@ Public Class Frm_seekcanceljob
         Catch ex As Exception
             ' On failure the grid keeps whatever it showed before.
             MessageBox.Show(Err.Description, "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Finally
+            If myConn IsNot Nothing Then myConn.Close()
         End Try
     End Sub
 
