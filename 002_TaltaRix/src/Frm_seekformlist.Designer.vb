@@ -35,8 +35,9 @@ Partial Class Frm_seekformlist
         Me.GroupBox = New System.Windows.Forms.GroupBox
         Me.TxtSeek = New System.Windows.Forms.TextBox
         Me.BtnSeek = New System.Windows.Forms.Button
-        Me.ToolTip = New System.Windows.Forms.ToolTip
-        Me.ImageList = New System.Windows.Forms.ImageList
+        Me.components = New System.ComponentModel.Container
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
         Me.TabControl = New System.Windows.Forms.TabControl
         Me.TabPage1 = New System.Windows.Forms.TabPage
         CType(Me.GridControl, System.ComponentModel.ISupportInitialize).BeginInit()
