@@ -187,7 +187,8 @@ Public Class Frm_seekformlist
     End Sub
 
     Private Sub GridView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridView.DoubleClick
-        myFormParameterStrA = GridView.GetFocusedRowCellValue("Formname").ToString
+        Dim mFormname As Object = GridView.GetFocusedRowCellValue("Formname")
+        If mFormname IsNot Nothing Then myFormParameterStrA = mFormname.ToString
         Close()
     End Sub
 #End Region
