@@ -207,6 +207,7 @@ Public Class Frm_seekjobbill
             myConn.Close()
         Catch
             MessageBox.Show(Err.Description, "Error", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            myConn.Close()
         End Try
     End Sub
 
