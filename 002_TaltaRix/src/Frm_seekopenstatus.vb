@@ -248,7 +248,7 @@ Public Class Frm_seekopenstatus
                 ' below reads fields by that position, so moving, hiding or adding a grid column
                 ' changes which value lands in each field.
                 mstr = mstr & GridView.GetRowCellDisplayText(nRowHandle, GridView.VisibleColumns(colIndex))
-                If colIndex <> GridView.VisibleColumns.Count - 1 Then mstr = mstr & ","
+                If colIndex <> GridView.VisibleColumns.Count - 1 Then mstr = mstr & ChrW(31)
             Next colIndex
             If Trim(mstr).Length > 0 Then
                 ListBox.Items.Add(mstr)
@@ -296,7 +296,7 @@ Public Class Frm_seekopenstatus
                 Dim mparts() As String
                 For i As Integer = 0 To ListBox.Items.Count - 1
                     Dset = ListBox.Items(i).ToString
-                    mparts = Split(Dset, ",")
+                    mparts = Split(Dset, ChrW(31))
                     nl = dt1.NewRow
                     ' Display text is parsed back with CDate and CDec under the current culture,
                     ' so the grid's display format must be one these accept.
@@ -319,6 +319,7 @@ Public Class Frm_seekopenstatus
                 ' two tables of one name, so the unsorted table is removed first.
                 myDataset.Tables.Clear()
                 myDataset.Tables.Add(dv.ToTable)
+                myConn.Close()
 
 
             Catch ex As Exception
