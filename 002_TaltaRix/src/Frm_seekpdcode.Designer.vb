@@ -38,8 +38,9 @@ Partial Class Frm_seekpdcode
         Me.BtnSeek = New System.Windows.Forms.Button
         Me.TabControl = New System.Windows.Forms.TabControl
         Me.TabPage1 = New System.Windows.Forms.TabPage
-        Me.ImageList = New System.Windows.Forms.ImageList
-        Me.ToolTip = New System.Windows.Forms.ToolTip
+        Me.components = New System.ComponentModel.Container
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.ToolStrip.SuspendLayout()
         CType(Me.GridControl, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GridView, System.ComponentModel.ISupportInitialize).BeginInit()
