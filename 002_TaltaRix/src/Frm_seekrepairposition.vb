@@ -143,7 +143,7 @@ Public Class Frm_seekrepairposition
             GridControl.DataSource = mDs.Tables("Repairposition")
             myConn.Close()
         Catch ex As Exception
-            MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
         End Try
 
@@ -204,7 +204,7 @@ Public Class Frm_seekrepairposition
 
             myConn.Close()
         Catch ex As Exception
-            MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
         End Try
 
