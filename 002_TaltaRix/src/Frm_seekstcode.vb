@@ -350,10 +350,10 @@ Public Class Frm_seekstcode
                 End If
             ElseIf Mid(ComboCond.Text, 1, 1) = "2" Then
                 If RadioButton1.Checked = True Then
-                    ' In name mode every pattern here has a trailing "%" only.
-                    mSql = "Select * From View_stlocation Where Stname Like " & AddParam(mParams, TxtSeek.Text & "%") & " "
-                    mSql = mSql + " And Stgroupcode Like " & AddParam(mParams, Stgroupcode & "%") & " "
-                    mSql = mSql + " And Locationcode Like " & AddParam(mParams, Locationcode & "%") & " "
+                    ' In name mode every pattern here has a leading and a trailing "%".
+                    mSql = "Select * From View_stlocation Where Stname Like " & AddParam(mParams, "%" & TxtSeek.Text & "%") & " "
+                    mSql = mSql + " And Stgroupcode Like " & AddParam(mParams, "%" & Stgroupcode & "%") & " "
+                    mSql = mSql + " And Locationcode Like " & AddParam(mParams, "%" & Locationcode & "%") & " "
                     mSql = mSql + "Order By Stcode"
                 End If
                 If RadioButton2.Checked = True Then
@@ -481,28 +481,35 @@ Public Class Frm_seekstcode
         mStcode = GridView.GetFocusedRowCellValue("Stcode")
         mSql = "Select * From View_stlocation  Where Stcode=" & AddParam(mParams, mStcode) & " "
         mSql = mSql + "Order By Locationcode"
-        If myConn.State = ConnectionState.Open Then myConn.Close()
-        myConn.ConnectionString = myStrConn
-        myConn.Open()
+        Try
+            If myConn.State = ConnectionState.Open Then myConn.Close()
+            myConn.ConnectionString = myStrConn
+            myConn.Open()
 
 
-        Select Case myDatabasetype
-            Case 0
-                myAdapter = New OleDbDataAdapter
-                myAdapter.SelectCommand = New OleDbCommand(mSql, myConn)
+            Select Case myDatabasetype
+                Case 0
+                    myAdapter = New OleDbDataAdapter
+                    myAdapter.SelectCommand = New OleDbCommand(mSql, myConn)
 
-            Case 1
-                myAdapter = New SqlClient.SqlDataAdapter
-                myAdapter.SelectCommand = New SqlClient.SqlCommand(mSql, myConn)
-            Case 2
-                myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
-                myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(mSql, myConn)
-        End Select
-        SetParams(myAdapter.SelectCommand, mParams)
-        ds = New DataSet
-        myAdapter.Fill(ds, "View_stlocation")
+                Case 1
+                    myAdapter = New SqlClient.SqlDataAdapter
+                    myAdapter.SelectCommand = New SqlClient.SqlCommand(mSql, myConn)
+                Case 2
+                    myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
+                    myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(mSql, myConn)
+            End Select
+            SetParams(myAdapter.SelectCommand, mParams)
+            ds = New DataSet
+            myAdapter.Fill(ds, "View_stlocation")
 
-        GridControl1.DataSource = ds.Tables("View_stlocation")
+            GridControl1.DataSource = ds.Tables("View_stlocation")
+
+            myConn.Close()
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg + ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            myConn.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -530,28 +537,35 @@ Public Class Frm_seekstcode
 
         mStcode = GridView1.GetFocusedRowCellValue("Stcode")
         mSql = "Select * From Stcodemain  Where Stcode=" & AddParam(mParams, mStcode) & " "
-        If myConn.State = ConnectionState.Open Then myConn.Close()
-        myConn.ConnectionString = myStrConn
-        myConn.Open()
+        Try
+            If myConn.State = ConnectionState.Open Then myConn.Close()
+            myConn.ConnectionString = myStrConn
+            myConn.Open()
 
 
-        Select Case myDatabasetype
-            Case 0
-                myAdapter = New OleDbDataAdapter
-                myAdapter.SelectCommand = New OleDbCommand(mSql, myConn)
+            Select Case myDatabasetype
+                Case 0
+                    myAdapter = New OleDbDataAdapter
+                    myAdapter.SelectCommand = New OleDbCommand(mSql, myConn)
 
-            Case 1
-                myAdapter = New SqlClient.SqlDataAdapter
-                myAdapter.SelectCommand = New SqlClient.SqlCommand(mSql, myConn)
-            Case 2
-                myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
-                myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(mSql, myConn)
-        End Select
-        SetParams(myAdapter.SelectCommand, mParams)
-        ds = New DataSet
-        myAdapter.Fill(ds, "Stcodemain")
+                Case 1
+                    myAdapter = New SqlClient.SqlDataAdapter
+                    myAdapter.SelectCommand = New SqlClient.SqlCommand(mSql, myConn)
+                Case 2
+                    myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
+                    myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(mSql, myConn)
+            End Select
+            SetParams(myAdapter.SelectCommand, mParams)
+            ds = New DataSet
+            myAdapter.Fill(ds, "Stcodemain")
 
-        GridControl.DataSource = ds.Tables("Stcodemain")
+            GridControl.DataSource = ds.Tables("Stcodemain")
+
+            myConn.Close()
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg + ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            myConn.Close()
+        End Try
     End Sub
 
     Private Sub GridView1_DoubleClick(sender As System.Object, e As System.EventArgs) Handles GridView1.DoubleClick
