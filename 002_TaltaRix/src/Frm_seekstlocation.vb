@@ -194,9 +194,9 @@ Public Class Frm_seekstlocation
         ' stay set.
         Try
             myFormParameterStrA = GridView.GetFocusedRowCellValue("Locationcode")
-            myFormParameterStrB = GridView.GetFocusedRowCellValue("StLayer")
-            myFormParameterStrC = GridView.GetFocusedRowCellValue("StBox")
-            myFormParameterStrD = GridView.GetFocusedRowCellValue("StChannel")
+            myFormParameterStrB = Convert.ToString(GridView.GetFocusedRowCellValue("StLayer"))
+            myFormParameterStrC = Convert.ToString(GridView.GetFocusedRowCellValue("StBox"))
+            myFormParameterStrD = Convert.ToString(GridView.GetFocusedRowCellValue("StChannel"))
             Me.Close()
         Catch ex As Exception
             Me.Close()
