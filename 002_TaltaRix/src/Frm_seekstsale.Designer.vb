@@ -19,6 +19,7 @@ Partial Class Frm_seekstsale
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_seekstsale))
         Me.GridView = New DevExpress.XtraGrid.Views.Grid.GridView()
         Me.Stcode = New DevExpress.XtraGrid.Columns.GridColumn()
@@ -67,8 +68,8 @@ Partial Class Frm_seekstsale
         Me.ToolStripExit = New System.Windows.Forms.ToolStripButton()
         Me.TabControl = New System.Windows.Forms.TabControl()
         Me.TabPage1 = New System.Windows.Forms.TabPage()
-        Me.ToolTip = New System.Windows.Forms.ToolTip()
-        Me.ImageList = New System.Windows.Forms.ImageList()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
         CType(Me.GridView, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GridControl, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupBox.SuspendLayout()
