@@ -230,6 +230,8 @@ Public Class Frm_seekstsale
                 While mySqldr.Read
                     ComboStgroupcode.Items.Add(mySqldr.Item("Stgroupcode") & "=" & mySqldr.Item("Stgroupdes"))   'แสดงชื่อประเภทใน ComboStgroupcode ของประเภท 
                 End While
+                mySqldr.Close()
+                myConn.Close()
                 ' Setting SelectedIndex raises SelectedIndexChanged, which runs SeekData when
                 ' mySeekauto is "Y". This happens before ComboStlocation has been refilled.
                 ComboStgroupcode.SelectedIndex = 0
@@ -256,6 +258,8 @@ Public Class Frm_seekstsale
                 While mySqldr.Read
                     ComboStlocation.Items.Add(mySqldr.Item("Locationcode") & "=" & mySqldr.Item("Locationdes"))   'แสดงชื่อประเภทใน ComboStlocation ของประเภท 
                 End While
+                mySqldr.Close()
+                myConn.Close()
                 ComboStlocation.SelectedIndex = 0
             End If
             myConn.Close()
@@ -341,13 +345,13 @@ Public Class Frm_seekstsale
             If RadioButton4.Checked = True Then
                 ' One serial search can hit many serials of the same product. Grouping collapses
                 ' them to one row per product.
-                myStr = "Select  Stcode,Stdes,Stname,Stquan,Stcount,Locationmain From View_stsn "
+                myStr = "Select  Stcode,Stdes,Stname,Stquan,Stcount,Locationmain,SNtype From View_stsn "
                 myStr = myStr & " Where "
                 myStr = myStr & " Stgroupcode Like '%" & mStgroupcode & "%' "
                 myStr = myStr & " And Locationmain Like '%" & mLocationcode & "%' "
                 ' In serial mode the typed text may appear anywhere in SN for the product grid.
                 myStr = myStr & " And SN Like '%" & SqlText(TxtSeek.Text) & "%' "
-                myStr = myStr & " Group by Stcode,Stdes,Stname,Stquan,Stcount,Locationmain "
+                myStr = myStr & " Group by Stcode,Stdes,Stname,Stquan,Stcount,Locationmain,SNtype "
                 myStr = myStr & " Order By Stcode"
             End If
             ' Code search matches Stcode or Stbarcode only; the group and warehouse combos are not
@@ -638,6 +642,8 @@ Public Class Frm_seekstsale
                 myFormParameterStrF = ""
             End If
         End If
+        mySqldr.Close()
+        myConn.Close()
         ' Closing ends the pick; the caller reads myFormParameterStrA to F.
         Close()
     End Sub
@@ -736,6 +742,7 @@ Public Class Frm_seekstsale
         myAdapter.Fill(MyDataSet, "View_stsn")
 
         GridControlSN.DataSource = MyDataSet.Tables("View_stsn")
+        myConn.Close()
     End Sub
 
     Private Sub GridView1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridViewLocation.Click
@@ -789,6 +796,7 @@ Public Class Frm_seekstsale
         myAdapter.Fill(MyDataSet, "View_stsn")
 
         GridControlSN.DataSource = MyDataSet.Tables("View_stsn")
+        myConn.Close()
     End Sub
 
     Private Sub GridView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridViewLocation.DoubleClick
@@ -858,6 +866,8 @@ Public Class Frm_seekstsale
                 myFormParameterStrE = ""
                 myFormParameterStrF = ""
             End If
+            mySqldr.Close()
+            myConn.Close()
         End If
         Me.Close()
 
@@ -925,6 +935,8 @@ Public Class Frm_seekstsale
                 myFormParameterStrE = ""
                 myFormParameterStrF = ""
             End If
+            mySqldr.Close()
+            myConn.Close()
         End If
         Me.Close()
     End Sub
