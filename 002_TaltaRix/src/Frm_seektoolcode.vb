@@ -276,8 +276,8 @@ Public Class Frm_seektoolcode
                 End If
             ElseIf Mid(ComboCond.Text, 1, 1) = "2" Then
                 If RadioButton1.Checked Then
-                    sql = "Select * From View_toollocation Where Toolname Like '" & SqlText(TxtSeek.Text) & "%' "
-                    sql = sql & " And Locationcode Like '" & lcode & "%' "
+                    sql = "Select * From View_toollocation Where Toolname Like '%" & SqlText(TxtSeek.Text) & "%' "
+                    sql = sql & " And Locationcode Like '%" & lcode & "%' "
                     sql = sql & "Order By Toolcode"
                 End If
                 If RadioButton2.Checked Then
@@ -390,6 +390,7 @@ Public Class Frm_seektoolcode
             myDs = New DataSet
             myAdapter.Fill(myDs, "View_toollocation")
             GridControl1.DataSource = myDs.Tables("View_toollocation")
+            myConn.Close()
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
@@ -436,6 +437,7 @@ Public Class Frm_seektoolcode
             myDs = New DataSet
             myAdapter.Fill(myDs, "Toolcodemain")
             GridControl.DataSource = myDs.Tables("Toolcodemain")
+            myConn.Close()
 
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
