@@ -260,14 +260,6 @@ Public Class Frm_seektooldata
             T_select &= " Where (Toolcode Like '%" & SqlText(TxtSeek.Text) & "%' ) "
             T_select &= " Order By Toolcode"
         End If
-        ' This open is not covered by the Catch below, so a connection failure here goes to the
-        ' caller instead of showing mErrorMsg.
-        With myConn
-            If .State = ConnectionState.Open Then .Close()
-            .ConnectionString = myStrConn
-            .Open()
-        End With
-
         Try
             With myConn
                 If .State = ConnectionState.Open Then .Close()
@@ -485,6 +477,8 @@ Public Class Frm_seektooldata
                     myFormParameterStrB = ""
                     myFormParameterStrC = ""
                 End If
+                mySqldr.Close()
+                myConn.Close()
             End If
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -566,6 +560,7 @@ Public Class Frm_seektooldata
             DTemp = New DataSet
             myAdapter.Fill(DTemp, "View_toolsn")
             GridControl2.DataSource = DTemp.Tables("View_toolsn")
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
@@ -614,6 +609,7 @@ Public Class Frm_seektooldata
             DTemp = New DataSet
             myAdapter.Fill(DTemp, "View_toolsn")
             GridControl2.DataSource = DTemp.Tables("View_toolsn")
+            myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
@@ -665,6 +661,8 @@ Public Class Frm_seektooldata
                     myFormParameterStrB = ""
                     myFormParameterStrC = ""
                 End If
+                mySqldr.Close()
+                myConn.Close()
             End If
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -720,6 +718,8 @@ Public Class Frm_seektooldata
                     myFormParameterStrB = ""
                     myFormParameterStrC = ""
                 End If
+                mySqldr.Close()
+                myConn.Close()
             End If
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
