@@ -121,9 +121,9 @@ Public Class Frm_seektoollocation
             ' for SQL Server and MySQL.
             If myDatabasetype = DatabaseType.MicrosoftAccess Then myParamName = "?"
             If TxtChkForm.Text = "Frm_recvtool" Then
-                ' Quantities are divided by mToolcut here without a zero check. For example,
+                ' Quantities are divided by mToolcut here when it is not zero. For example,
                 ' Locationquan 24 with mToolcut 12 shows as 2.00 in the n2 column.
-                sqlstr = "Select Locationcode,Locationdes,' ' as SN, (Locationquan/" & mToolcut & ") as Locationquans   From View_toollocation "
+                sqlstr = "Select Locationcode,Locationdes,' ' as SN, " & If(mToolcut <> 0, "(Locationquan/" & mToolcut & ")", "(Locationquan)") & " as Locationquans   From View_toollocation "
                 sqlstr = sqlstr & "Where Toolcode=" & myParamName & " "
                 sqlstr = sqlstr & "Order by Locationcode"
             Else
