@@ -34,8 +34,9 @@ Partial Class Frm_seekusercode
         Me.RadioButton2 = New System.Windows.Forms.RadioButton
         Me.RadioButton1 = New System.Windows.Forms.RadioButton
         Me.BtnSeek = New System.Windows.Forms.Button
-        Me.ToolTip = New System.Windows.Forms.ToolTip
-        Me.ImageList = New System.Windows.Forms.ImageList
+        Me.components = New System.ComponentModel.Container
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
         Me.TabControl = New System.Windows.Forms.TabControl
         Me.TabPage1 = New System.Windows.Forms.TabPage
         CType(Me.GridControl, System.ComponentModel.ISupportInitialize).BeginInit()
