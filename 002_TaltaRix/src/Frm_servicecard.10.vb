@@ -63,9 +63,9 @@ Partial Public Class Frm_servicecard
             myDsPersonTemp = New DataSet
             myAdapter.Fill(myDsPersonTemp, "Servicecardperson")
 
-            ' The focused row's Items value is used as a 1-based row position later. For example,
-            ' Items 3 gives row handle 2, so Items must match the row order.
-            ii = Me.GridView.GetFocusedRowCellValue("Items")
+            ' The focused row's handle is kept as a 1-based row position for later. For example,
+            ' row handle 2 gives ii 3.
+            ii = Me.GridView.FocusedRowHandle + 1
             Me.GridView.MoveFirst()
             ' Walking the rows moves the grid focus. Rows whose Items is null are not copied.
             For jj = 0 To GridView.RowCount - 1
