@@ -207,6 +207,8 @@ Partial Public Class Frm_servicecard
                 TxtCardno.Text = mySqldr.Item("Cardnoref") & RunDigit(mySqldr.Item("Cardnorun") + 1)
                 myConn.Close()
             End If
+            mySqldr.Close()
+            myConn.Close()
             '
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -222,10 +224,13 @@ Partial Public Class Frm_servicecard
     Private Sub BtnSeekcode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSeekCardno.Click
         Dim mFrmseek As New Frm_seekservicecard
         mFrmseek.Location = New Point(129, 101)
+        myFormParameterStrA = ""
         mFrmseek.ShowDialog(Me)
-        ' This runs after the dialog closes however it was closed, using whatever value
-        ' myFormParameterStrA holds at that point.
-        ShowServicecardhead(myFormParameterStrA)
+        ' This runs after the dialog closes only when a card number was chosen, so a dialog
+        ' closed without a choice leaves the current card as it is.
+        If myFormParameterStrA.Length > 0 Then
+            ShowServicecardhead(myFormParameterStrA)
+        End If
     End Sub
 
 End Class
