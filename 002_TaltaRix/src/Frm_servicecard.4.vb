@@ -130,6 +130,8 @@ Partial Public Class Frm_servicecard
                 myAdapter.Fill(myDs, "Servicecardperson")
                 myAdapter.Fill(myDsPerson, "Servicecardperson")
 
+            Else
+                Text = SetMode(mFormtext, "Add")
             End If
             ' Closes the reader when no row was found. When a row was found, it was already closed
             ' above.
