@@ -208,7 +208,7 @@ Partial Public Class Frm_servicecard
                        & AddCardParam(GridView.GetFocusedRowCellValue("Description")) & ","
 
                     mySQL = mySQL _
-                           & AddCardParam(GridView.GetFocusedRowCellValue("Moneytype")) & ","
+                           & AddCardParam(Mid(GridView.GetFocusedRowCellValue("Moneytype"), 1, 1)) & ","
                     mySQL = mySQL _
                            & AddCardParam(GridView.GetFocusedRowCellValue("Refsaleno")) & ","
 
@@ -217,7 +217,7 @@ Partial Public Class Frm_servicecard
 
 
                     mySQL = mySQL _
-                     & AddCardParam(GridView.GetFocusedRowCellValue("Status")) & ")"
+                     & AddCardParam(Mid(GridView.GetFocusedRowCellValue("Status"), 1, 1)) & ")"
 
                     With myCmd
                         .CommandType = CommandType.Text
