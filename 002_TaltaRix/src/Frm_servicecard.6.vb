@@ -178,10 +178,10 @@ Partial Public Class Frm_servicecard
             .Parameters.AddWithValue("@Items", GridView.GetFocusedRowCellValue("Items"))
             .Parameters.AddWithValue("@Dayappoint", CheckDate(GridView.GetFocusedRowCellValue("Dayappoint")))
             .Parameters.AddWithValue("@Description", Convert.ToString(GridView.GetFocusedRowCellValue("Description")))
-            .Parameters.AddWithValue("@Moneytype", Convert.ToString(GridView.GetFocusedRowCellValue("Moneytype")))
+            .Parameters.AddWithValue("@Moneytype", Mid(Convert.ToString(GridView.GetFocusedRowCellValue("Moneytype")), 1, 1))
             .Parameters.AddWithValue("@Refsaleno", Convert.ToString(GridView.GetFocusedRowCellValue("Refsaleno")))
             .Parameters.AddWithValue("@Servicemoney", GridView.GetFocusedRowCellValue("Servicemoney"))
-            .Parameters.AddWithValue("@Status", Convert.ToString(GridView.GetFocusedRowCellValue("Status")))
+            .Parameters.AddWithValue("@Status", Mid(Convert.ToString(GridView.GetFocusedRowCellValue("Status")), 1, 1))
             .ExecuteNonQuery()
           End With
         Else
