@@ -108,23 +108,23 @@ Partial Public Class Frm_servicecard
                     Next
                 End If
 
-            End If
-            ' This drops the last character, which is the trailing comma from the loop, so
-            ' "081,082," becomes "081,082".
-            Dim my As Integer
-            my = Trim(TxtArmobile.Text).Length
-            If my > 0 Then
-                TxtArmobile.Text = Mid(TxtArmobile.Text, 1, my - 1)
-            End If
+                ' This drops the last character, which is the trailing comma from the loop, so
+                ' "081,082," becomes "081,082".
+                Dim my As Integer
+                my = Trim(TxtArmobile.Text).Length
+                If my > 0 Then
+                    TxtArmobile.Text = Mid(TxtArmobile.Text, 1, my - 1)
+                End If
 
-            my = Trim(TxtArtel.Text).Length
-            If my > 0 Then
-                TxtArtel.Text = Mid(TxtArtel.Text, 1, my - 1)
-            End If
+                my = Trim(TxtArtel.Text).Length
+                If my > 0 Then
+                    TxtArtel.Text = Mid(TxtArtel.Text, 1, my - 1)
+                End If
 
-            my = Trim(TxtArfax.Text).Length
-            If my > 0 Then
-                TxtArfax.Text = Mid(TxtArfax.Text, 1, my - 1)
+                my = Trim(TxtArfax.Text).Length
+                If my > 0 Then
+                    TxtArfax.Text = Mid(TxtArfax.Text, 1, my - 1)
+                End If
             End If
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
@@ -178,7 +178,11 @@ Partial Public Class Frm_servicecard
             ' calculated. Answering No leaves the existing rows as they are.
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                If MessageBox.Show(mWarningMsg2, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+                If MessageBox.Show(mWarningMsg2, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then
+                    mySqldr.Close()
+                    myConn.Close()
+                    Exit Sub
+                End If
             End If
             mySqldr.Close()
 
