@@ -47,6 +47,7 @@ Partial Public Class Frm_servicecard
             ' No schedule type chosen, so nothing is built.
             If TxtCondition.Text = "" Then
                 MessageBox.Show(mWarningMsg1, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+                myConn.Close()
                 Exit Sub
             End If
 
@@ -212,6 +213,7 @@ Partial Public Class Frm_servicecard
                         Else
                             mCount = CDate(CStr(mDay) & "/" & CStr(Month(mCount)) & "/" & CStr(Year(mCount)))
                         End If
+                        If mCount > mDate_Endmonth Then Exit Do
 
                         mTot = mTot + 1
 
@@ -278,10 +280,10 @@ Partial Public Class Frm_servicecard
                         mItems = DateAdd(DateInterval.Day, mSpan, mItems)
                         mCount = DateAdd(DateInterval.Day, 7, mItems)
 
-                        ' A begin month later than the next weekly date moves the start to the 1st
-                        ' of that month.
+                        ' A begin month later than the next weekly date moves the start to the
+                        ' chosen weekday on or after the 1st of that month.
                         If mBegDate > mCount Then
-                            mCount = mBegDate
+                            mCount = DateAdd(DateInterval.Day, (mDay - Weekday(mBegDate, FirstDayOfWeek.Monday) + 7) Mod 7, mBegDate)
                         End If
 
                         mStr_Endmonth = DateTime.DaysInMonth(Year(mEndDate), Month(mEndDate)) & "/" & CStr(Month(mEndDate)) & "/" &
@@ -385,6 +387,7 @@ Partial Public Class Frm_servicecard
                             Else
                                 mCount = CDate(CStr(mDay) & "/" & CStr(Month(mCount)) & "/" & CStr(Year(mCount)))
                             End If
+                            If mCount > mDate_Endmonth Then Exit While
 
                             mTotn = mTotn + 1
                             GridView.AddNewRow()
