@@ -56,8 +56,7 @@ Partial Public Class Frm_showanalysis
                 End If
                 mDs.Tables("Jobhead").Rows(mC).Item("Warrantytype") = ComboWarrantytype.Text
                 ' Codes BJ to CL pick ComboBeginstatus items 0 to 13 in this order. A code not
-                ' listed keeps the combo's current selection, and that selection's text is written
-                ' into the row.
+                ' listed clears the combo's selection, and the row keeps its code.
                 If mDs.Tables("Jobhead").Rows(mC).Item("Currstatus") = "BJ" Then
                     ComboBeginstatus.SelectedIndex = 0
                 ElseIf mDs.Tables("Jobhead").Rows(mC).Item("Currstatus") = "EA" Then
@@ -86,8 +85,10 @@ Partial Public Class Frm_showanalysis
                     ComboBeginstatus.SelectedIndex = 12
                 ElseIf mDs.Tables("Jobhead").Rows(mC).Item("Currstatus") = "CL" Then
                     ComboBeginstatus.SelectedIndex = 13
+                Else
+                    ComboBeginstatus.SelectedIndex = -1
                 End If
-                mDs.Tables("Jobhead").Rows(mC).Item("Currstatus") = ComboBeginstatus.Text
+                If ComboBeginstatus.SelectedIndex >= 0 Then mDs.Tables("Jobhead").Rows(mC).Item("Currstatus") = ComboBeginstatus.Text
             Next
 
             ' The grid is bound only after every row holds labels, so it never shows the raw
