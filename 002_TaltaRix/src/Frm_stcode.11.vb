@@ -231,7 +231,7 @@ Partial Public Class Frm_stcode
             GridView.MoveFirst()
             For k As Integer = 0 To GridView.RowCount - 1
                 ' Rows with an empty Usecount are skipped and so are not saved.
-                If GridView.GetFocusedRowCellValue("Usecount").Length > 0 Then
+                If Convert.ToString(GridView.GetFocusedRowCellValue("Usecount")).Length > 0 Then
 
                     myCmd.Parameters.Clear()
                     mySQLStr = "Insert Into Stcodecount(Stcode,Stitem,Usecount,Stcut,PriceA,PriceB,PriceC,PriceD,PriceE)"
@@ -282,7 +282,7 @@ Partial Public Class Frm_stcode
 
             GridViewLocation.MoveFirst()
             For k As Integer = 0 To GridViewLocation.RowCount - 1
-                If GridViewLocation.GetFocusedRowCellValue("Locationcode").Length > 0 Then
+                If Convert.ToString(GridViewLocation.GetFocusedRowCellValue("Locationcode")).Length > 0 Then
 
                     myCmd.Parameters.Clear()
                     mySQLStr = "Insert Into Stcodelocation(Stcode,Locationcode,StLayer,StBox,StChannel,Locationquan)"
@@ -329,7 +329,7 @@ Partial Public Class Frm_stcode
                 GridViewSN.MoveFirst()
                 For k As Integer = 0 To GridViewSN.RowCount - 1
 
-                    If GridViewSN.GetFocusedRowCellValue("SN").Length > 0 Then
+                    If Convert.ToString(GridViewSN.GetFocusedRowCellValue("SN")).Length > 0 Then
 
                         myCmd.Parameters.Clear()
                         mySQLStr = "Insert Into StcodeSN(Stcode,Locationcode,SNLayer,SNBox,SNChannel,SN,SNstatus)"
@@ -390,6 +390,14 @@ Partial Public Class Frm_stcode
                     Dim kCountdata(100) As Decimal
                     i = 0
                     Do While mySqldr.Read
+                        If i > UBound(kStcode) Then
+                            ReDim Preserve kStcode(i * 2)
+                            ReDim Preserve kLocationcode(i * 2)
+                            ReDim Preserve kSNLayer(i * 2)
+                            ReDim Preserve kSNBox(i * 2)
+                            ReDim Preserve kSNChannel(i * 2)
+                            ReDim Preserve kCountdata(i * 2)
+                        End If
                         kStcode(i) = mySqldr.Item("Stcode")
                         kLocationcode(i) = mySqldr.Item("Locationcode")
                         kSNLayer(i) = mySqldr.Item("SNLayer")
