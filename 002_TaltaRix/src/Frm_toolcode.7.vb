@@ -95,7 +95,7 @@ Partial Public Class Frm_toolcode
             End If
             mySqldr.Close()
             ' Auto-numbering runs only when both flags are "Y". It runs after the duplicate check,
-            ' so that check covers the code as it was typed.
+            ' and the generated code is checked for duplicates again below.
             If myRunDoc = "Y" Then
                 If mChkrundoc = "Y" Then
                     myquerry = "Select * From Docno"
@@ -126,6 +126,25 @@ Partial Public Class Frm_toolcode
                             .Transaction = myTr
                             .ExecuteNonQuery()
                         End With
+                        myquerry = "Select * From Toolcodemain  Where Toolcode=@Toolcode"
+                        With myCmd
+                            .CommandType = CommandType.Text
+                            .CommandText = myquerry
+                            .Connection = myConn
+                            .Transaction = myTr
+                            .Parameters.Clear()
+                            .Parameters.AddWithValue("@Toolcode", TxtToolcode.Text)
+                            mySqldr = .ExecuteReader
+                        End With
+                        mySqldr.Read()
+                        If mySqldr.HasRows = True Then
+                            MessageBox.Show(mDupMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                            mySqldr.Close()
+                            myTr.Rollback()
+                            myConn.Close()
+                            Exit Sub
+                        End If
+                        mySqldr.Close()
                     End If
                     mySqldr.Close()
                 End If
@@ -246,7 +265,7 @@ Partial Public Class Frm_toolcode
             ' Each pass reads the focused row and then moves to the next one. Rows with an empty
             ' Usecount are skipped.
             For sItem As Integer = 0 To GridView.RowCount - 1
-                If GridView.GetFocusedRowCellValue("Usecount").Length > 0 Then
+                If CStr("" & GridView.GetFocusedRowCellValue("Usecount")).Length > 0 Then
                     myquerry = "Insert Into Toolcodecount(Toolcode,Toolitem,Usecount,Toolcut,Cost)"
                     myquerry = myquerry & " Values (@Toolcode,@Toolitem,@Usecount,@Toolcut,@Cost)"
                     With myCmd
@@ -276,7 +295,7 @@ Partial Public Class Frm_toolcode
             GridViewLocation.MoveFirst()
             For sItem As Integer = 0 To GridViewLocation.RowCount - 1
                 ' Location rows with an empty location code are not saved.
-                If GridViewLocation.GetFocusedRowCellValue("Locationcode").Length > 0 Then
+                If CStr("" & GridViewLocation.GetFocusedRowCellValue("Locationcode")).Length > 0 Then
                     myquerry = "Insert Into Toolcodelocation(Toolcode,Locationcode,Locationquan)"
                     myquerry = myquerry & " Values (@Toolcode,@Locationcode,@Locationquan)"
                     With myCmd
@@ -300,7 +319,7 @@ Partial Public Class Frm_toolcode
                 Dim vcntsn As Integer = 0
                 GridViewSN.MoveFirst()
                 For sItem As Integer = 0 To GridViewSN.RowCount - 1
-                    If GridViewSN.GetFocusedRowCellValue("SN").Length > 0 Then
+                    If CStr("" & GridViewSN.GetFocusedRowCellValue("SN")).Length > 0 Then
                         myquerry = "Insert Into ToolcodeSN(Toolcode,Locationcode,SN,SNstatus)"
                         myquerry = myquerry & " Values (@Toolcode,@Locationcode,@SN,@SNstatus)"
                         With myCmd
