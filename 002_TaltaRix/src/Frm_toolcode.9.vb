@@ -238,7 +238,7 @@ Partial Public Class Frm_toolcode
             GridView.MoveFirst()
             For i = 0 To GridView.RowCount - 1
                 ' Rows with an empty Usecount are skipped and not saved.
-                If GridView.GetFocusedRowCellValue("Usecount").Length > 0 Then
+                If CStr("" & GridView.GetFocusedRowCellValue("Usecount")).Length > 0 Then
                     mysql = "Insert Into Toolcodecount(Toolcode,Toolitem,Usecount,Toolcut,Cost)"
                     mysql &= " Values (" & ParamMark("Toolcode") & ","
                     mysql &= ParamMark("Toolitem") & ","
@@ -284,7 +284,7 @@ Partial Public Class Frm_toolcode
 
             GridViewLocation.MoveFirst()
             For i = 0 To GridViewLocation.RowCount - 1
-                If GridViewLocation.GetFocusedRowCellValue("Locationcode").Length > 0 Then
+                If CStr("" & GridViewLocation.GetFocusedRowCellValue("Locationcode")).Length > 0 Then
                     mysql = "Insert Into Toolcodelocation(Toolcode,Locationcode,Locationquan)"
                     mysql &= " Values (" & ParamMark("Toolcode") & ","
                     mysql &= ParamMark("Locationcode") & ","
@@ -325,7 +325,7 @@ Partial Public Class Frm_toolcode
                 count = 0
                 GridViewSN.MoveFirst()
                 For i = 0 To GridViewSN.RowCount - 1
-                    If GridViewSN.GetFocusedRowCellValue("SN").Length > 0 Then
+                    If CStr("" & GridViewSN.GetFocusedRowCellValue("SN")).Length > 0 Then
 
                         mysql = "Insert Into ToolcodeSN(Toolcode,Locationcode,SN,SNstatus)"
                         mysql &= " Values (" & ParamMark("Toolcode") & ","
