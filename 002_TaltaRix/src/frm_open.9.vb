@@ -44,7 +44,7 @@ Partial Public Class Frm_open
             End If
         Loop
         mySqldr.Close()
-        For i As Integer = 0 To k
+        For i As Integer = 0 To k - 1
             mySql = "Select   *  From View_open Where  Docno=@Docno "
             mySql = mySql & " And Stcode=@Stcode And Item=@Item "
             '--ค้นหาข้อมูลอะไหล่ที่ 1 ไปถึงอะไหล่สุดท้าย
