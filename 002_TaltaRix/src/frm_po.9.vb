@@ -91,7 +91,7 @@ Partial Public Class Frm_po
                 ti = 0
                 mi = 0
                 Do While mySqldr.Read
-                    If mySqldr.Item("Apphonetype") <> ("1" Or "4") Then
+                    If mySqldr.Item("Apphonetype") <> "1" AndAlso mySqldr.Item("Apphonetype") <> "4" Then
                         ti += 1
                         ' Only the first two phone numbers are kept, but ti still counts every
                         ' row.
@@ -121,6 +121,9 @@ Partial Public Class Frm_po
 
                 myConn.Close()
 
+            Else
+                mySqldr.Close()
+                myConn.Close()
             End If
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
