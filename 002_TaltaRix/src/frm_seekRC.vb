@@ -262,6 +262,7 @@ Public Class Frm_seekRC
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            myConn.Close()
         End Try
     End Sub
 
