@@ -223,11 +223,12 @@ Partial Public Class Frm_servicecard
                                 myAdapter.Fill(myDs, "Servicecardperson")
 
                                 For mIPe As Integer = 0 To myModule.myDsPerson.Tables("Servicecardperson").Rows.Count - 1
-                                    ' Copies every assignment except those of mChkItem into the
-                                    ' scratch set. With mChkItem = 3 and rows for items 1, 3, 3
-                                    ' and 5, only the rows for 1 and 5 are kept, and the two rows
-                                    ' for 3 are replaced by template rows below.
-                                    If mChkItem <> myModule.myDsPerson.Tables("Servicecardperson").Rows(mIPe).Item("Items") Then
+                                    ' Copies every assignment into the scratch set, except those
+                                    ' of mChkItem when it is the focused item. With mChkItem = 3
+                                    ' focused and rows for items 1, 3, 3 and 5, only the rows for
+                                    ' 1 and 5 are kept, and the two rows for 3 are replaced by
+                                    ' template rows below.
+                                    If mChkItem <> GridView.GetFocusedRowCellValue("Items") OrElse mChkItem <> myModule.myDsPerson.Tables("Servicecardperson").Rows(mIPe).Item("Items") Then
                                         myRow = myDs.Tables("Servicecardperson").NewRow
                                         myRow("Items") = myModule.myDsPerson.Tables("Servicecardperson").Rows(mIPe).Item("Items")
                                         myRow("Personcode") = myModule.myDsPerson.Tables("Servicecardperson").Rows(mIPe).Item("Personcode")
@@ -239,9 +240,9 @@ Partial Public Class Frm_servicecard
                                     End If
                                 Next
 
-                                ' For any other focused item, the rows of mChkItem were still
-                                ' dropped above. Find then returns -1 when that item's own grid
-                                ' row comes up later, and it gets the template there.
+                                ' For any other focused item, the rows of mChkItem are kept
+                                ' above. They are replaced when that item's own grid row comes
+                                ' up later with Status "N".
                                 If mChkItem = GridView.GetFocusedRowCellValue("Items") Then
                                     For mIP As Integer = 0 To myModule.myDsPersonTemp.Tables("Servicecardperson").Rows.Count - 1
                                         myRow = myDs.Tables("Servicecardperson").NewRow
