@@ -125,8 +125,10 @@ Partial Public Class Frm_PD
         If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         Else
             If e.KeyCode = Keys.F2 Then Call SaveData()

@@ -140,8 +140,10 @@ Partial Public Class Frm_RC
         If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
         ElseIf (e.KeyCode = Keys.Down) Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         ElseIf (e.KeyCode = Keys.Up) Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}") ' Go Back ctr"Down"
         ElseIf e.KeyCode = Keys.F2 Then
             SaveData()
@@ -175,8 +177,10 @@ Partial Public Class Frm_RC
         If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
         ElseIf (e.KeyCode = Keys.Down) Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         ElseIf (e.KeyCode = Keys.Up) Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}") ' Go Back ctr"Down"
         ElseIf e.KeyCode = Keys.F2 Then
             SaveData()

@@ -139,8 +139,10 @@ Partial Public Class Frm_adjust
             Case Keys.Enter
                 Call SendKeys.SendWait("{Tab}")
             Case Keys.Down
+                e.Handled = True
                 Call SendKeys.SendWait("{Tab}")
             Case Keys.Up
+                e.Handled = True
                 Call SendKeys.SendWait("+{Tab}")
             Case Keys.F2
                 Call SaveData()

@@ -337,8 +337,10 @@ Partial Public Class Frm_arcode
         If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         End If
         ' F2 saves, F3 deletes, F4 clears, F5 prints, F6 designs, F9 closes and F12 switches mode.

@@ -11,8 +11,10 @@ Partial Public Class Frm_arcode
             ' Shift+Tab to move back.
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Windows.Forms.Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Windows.Forms.Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Windows.Forms.Keys.F2 Then
             SaveData()

@@ -662,8 +662,10 @@ Public Class Frm_box
         If e.KeyCode = Keys.Enter Then
             Windows.Forms.SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Down Then
+            e.Handled = True
             Windows.Forms.SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Up Then
+            e.Handled = True
             Windows.Forms.SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
             Call SaveData()

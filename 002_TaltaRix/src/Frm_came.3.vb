@@ -110,8 +110,10 @@ Partial Public Class Frm_came
         If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = 113 Then     'F2
             SaveData()

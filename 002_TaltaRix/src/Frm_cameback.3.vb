@@ -101,8 +101,10 @@ Partial Public Class Frm_cameback
         If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
             SaveData()

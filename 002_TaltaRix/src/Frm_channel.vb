@@ -741,8 +741,10 @@ Public Class Frm_channel
         If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
             Call SaveData()

@@ -156,9 +156,11 @@ Partial Public Class Frm_jobbill
             SendKeys.SendWait("{Tab}")
         End If
         If e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         End If
         If e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         End If
         ' F2 saves, F3 deletes, F4 clears, F5 prints with "P", F6 prints with "D", F9 closes the
@@ -191,9 +193,11 @@ Partial Public Class Frm_jobbill
             SendKeys.SendWait("{Tab}")
         End If
         If e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         End If
         If e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         End If
         If e.KeyCode = Keys.F2 Then SaveData()

@@ -22,9 +22,11 @@ Partial Public Class Frm_open
             SendKeys.SendWait("{Tab}")
         Else
             If e.KeyCode = Keys.Down Then
+                e.Handled = True
                 SendKeys.SendWait("{Tab}")
             Else
                 If e.KeyCode = Keys.Up Then
+                    e.Handled = True
                     SendKeys.SendWait("+{Tab}")
                 Else
                     If e.KeyCode = Keys.F2 Then

@@ -348,9 +348,11 @@ Partial Public Class Frm_opentool
             SendKeys.SendWait("{Tab}")
         End If
         If e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         End If
         If e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         End If
         If e.KeyCode = Keys.F2 Then Call SaveData()

@@ -164,8 +164,10 @@ Partial Public Class Frm_po
         If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         End If
         ' The function keys run the same actions as the toolbar: F2 saves, F3 deletes, F4 clears,

@@ -170,9 +170,11 @@ Partial Public Class Frm_presale
             SendKeys.SendWait("{Tab}")
         End If
         If e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         End If
         If e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         End If
 

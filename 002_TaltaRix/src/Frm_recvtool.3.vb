@@ -10,8 +10,10 @@ Partial Public Class Frm_recvtool
             ' Shift+Tab.
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
             SaveData()

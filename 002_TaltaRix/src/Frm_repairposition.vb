@@ -689,9 +689,11 @@ Public Class Frm_repairposition
             SendKeys.SendWait("{Tab}")
 
         ElseIf e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
 
         ElseIf e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
 
         ElseIf e.KeyCode = Keys.F2 Then

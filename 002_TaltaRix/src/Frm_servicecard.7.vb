@@ -146,8 +146,10 @@ Partial Public Class Frm_servicecard
         If e.KeyCode = System.Windows.Forms.Keys.Enter Then
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then
             SaveData()

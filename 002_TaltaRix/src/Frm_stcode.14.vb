@@ -350,8 +350,10 @@ Partial Public Class Frm_stcode
             ' Enter and Down move to the next cell, and Up (Shift+Tab) moves back.
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
         Else
             If e.KeyCode = Keys.F2 Then SaveData()

@@ -121,10 +121,12 @@ Partial Public Class Frm_toolcode
             Exit Sub
         End If
         If e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
             Exit Sub
         End If
         If e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
             Exit Sub
         End If
@@ -156,10 +158,12 @@ Partial Public Class Frm_toolcode
             Exit Sub
         End If
         If e.KeyCode = Keys.Down Then
+            e.Handled = True
             SendKeys.SendWait("{Tab}")
             Exit Sub
         End If
         If e.KeyCode = Keys.Up Then
+            e.Handled = True
             SendKeys.SendWait("+{Tab}")
             Exit Sub
         End If

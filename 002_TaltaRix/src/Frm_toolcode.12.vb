@@ -15,8 +15,10 @@ Partial Public Class Frm_toolcode
         If e.KeyCode = Keys.Enter Then
             System.Windows.Forms.SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Down Then
+            e.Handled = True
             System.Windows.Forms.SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Up Then
+            e.Handled = True
             System.Windows.Forms.SendKeys.SendWait("+{Tab}")
         ElseIf e.KeyCode = Keys.F2 Then    'บันทักข้อมูล
             SaveData()
