@@ -284,7 +284,7 @@ Public Class Frm_seekEA
 
     Private Sub GridView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridView.DoubleClick
         ' Hands the focused document number back to the caller, then closes.
-        myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
+        If GridView.RowCount > 0 Then myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
         Me.Close()
     End Sub
 

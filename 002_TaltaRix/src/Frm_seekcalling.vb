@@ -264,7 +264,7 @@ Public Class Frm_seekcalling
     End Sub
 
     Private Sub GridView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridView.DoubleClick
-        myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
+        If GridView.RowCount > 0 Then myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
         Me.Close()
     End Sub
 

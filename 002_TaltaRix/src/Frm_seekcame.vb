@@ -261,7 +261,7 @@ Public Class Frm_seekcame
     Private Sub GridView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridView.DoubleClick
         ' Passes the chosen document number back through the shared parameter. Load cleared it, so
         ' closing without a double-click leaves it empty.
-        myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
+        If GridView.RowCount > 0 Then myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
         Me.Close()
     End Sub
 

@@ -247,7 +247,7 @@ Public Class Frm_seekcameback
         ' The chosen document number goes back to the caller through this shared field. Load
         ' clears it, and so does the language form that Ctrl+L opens, so closing without a
         ' double-click leaves it empty.
-        myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
+        If GridView.RowCount > 0 Then myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
         Me.Close()
     End Sub
 End Class

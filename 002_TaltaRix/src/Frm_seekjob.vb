@@ -339,7 +339,7 @@ Public Class Frm_seekjob
     Private Sub GridView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridView.DoubleClick
         ' The document number goes back through the shared variable the calling screen reads after
         ' this form closes.
-        myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
+        If GridView.RowCount > 0 Then myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
         Me.Close()
     End Sub
 

@@ -214,7 +214,7 @@ Public Class Frm_seekjobbill
     Private Sub GridView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridView.DoubleClick
         ' This is the value the calling screen reads. Load sets it to "", so closing without a
         ' double-click returns an empty string.
-        myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
+        If GridView.RowCount > 0 Then myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
         Me.Close()
     End Sub
 

@@ -215,7 +215,7 @@ Public Class Frm_seekpresale
     Private Sub GridView_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GridView.DoubleClick
         ' The calling screen reads the chosen document number from myFormParameterStrA after this
         ' form closes.
-        myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
+        If GridView.RowCount > 0 Then myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
         Close()
     End Sub
 

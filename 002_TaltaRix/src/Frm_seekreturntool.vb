@@ -167,7 +167,7 @@ Public Class Frm_seekreturntool
     End Sub
     Private Sub GridView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridView.DoubleClick
         ' Hands the document number back to the caller through the shared parameter.
-        myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
+        If GridView.RowCount > 0 Then myFormParameterStrA = GridView.GetFocusedRowCellValue("Docno")
         Close()
     End Sub
 

@@ -246,7 +246,7 @@ Public Class Frm_seekservicecard
     End Sub
 
     Private Sub GridView_DoubleClick(sender As Object, e As EventArgs) Handles GridView.DoubleClick
-        myFormParameterStrA = GridView.GetFocusedRowCellValue("Cardno")
+        If GridView.RowCount > 0 Then myFormParameterStrA = GridView.GetFocusedRowCellValue("Cardno")
         Me.Close()
     End Sub
 
