@@ -83,7 +83,7 @@ Partial Public Class Frm_RC
             myConn.Close()
 
         Catch ex As Exception
-            MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
         End Try
     End Sub

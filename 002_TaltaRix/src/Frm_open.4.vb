@@ -106,7 +106,7 @@ Partial Public Class Frm_open
 
             myConn.Close()
         Catch ex As Exception
-            MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
 
         Finally

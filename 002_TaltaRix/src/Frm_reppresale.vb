@@ -618,7 +618,7 @@ Public Class Frm_reppresale
                 myConn.Close()
             End If
         Catch ex As Exception
-            MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Finally
             System.Windows.Forms.Cursor.Current = Cursors.Default
             myConn.Close()

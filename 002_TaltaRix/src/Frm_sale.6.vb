@@ -208,7 +208,7 @@ Partial Public Class Frm_sale
             myConn.Close()
 
         Catch ex As Exception
-            MessageBox.Show("ไม่สามารถจัดการข้อมูล เนื่องจาก " & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
             myConn.Close()
             Exit Sub
         Finally
