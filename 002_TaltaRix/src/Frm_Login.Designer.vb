@@ -19,6 +19,7 @@ Partial Class Frm_login
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_login))
         Me.Btnlogin = New System.Windows.Forms.Button()
         Me.PictureBox = New System.Windows.Forms.PictureBox()
@@ -34,7 +35,7 @@ Partial Class Frm_login
         Me.LabelShowSN = New System.Windows.Forms.Label()
         Me.LabelSN = New System.Windows.Forms.Label()
         Me.PictureBoxAddress = New System.Windows.Forms.PictureBox()
-        Me.ToolTip = New System.Windows.Forms.ToolTip()
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.PictureBoxLogin = New System.Windows.Forms.PictureBox()
         CType(Me.PictureBox, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GroupBox.SuspendLayout()

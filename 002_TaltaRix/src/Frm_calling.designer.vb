@@ -6,13 +6,14 @@ Partial Class Frm_calling
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_calling))
         Me.Apphonetype = New DevExpress.XtraGrid.Columns.GridColumn
         Me.Apphoneno = New DevExpress.XtraGrid.Columns.GridColumn
         Me.Apphoneext = New DevExpress.XtraGrid.Columns.GridColumn
         Me.GridView1 = New DevExpress.XtraGrid.Views.Grid.GridView
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator
-        Me.ToolTip = New System.Windows.Forms.ToolTip
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.GridView2 = New DevExpress.XtraGrid.Views.Grid.GridView
         Me.ToolStripDel = New System.Windows.Forms.ToolStripButton
         Me.ToolStripDesign = New System.Windows.Forms.ToolStripButton
@@ -58,7 +59,7 @@ Partial Class Frm_calling
         Me.TxtDays = New DevExpress.XtraEditors.DateEdit
         Me.TabControl = New System.Windows.Forms.TabControl
         Me.TabPage1 = New System.Windows.Forms.TabPage
-        Me.ImageList = New System.Windows.Forms.ImageList
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
         CType(Me.GridView1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GridView2, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ToolStrip.SuspendLayout()

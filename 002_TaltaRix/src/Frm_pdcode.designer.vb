@@ -22,6 +22,7 @@ Partial Class Frm_pdcode
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_pdcode))
         Me.ToolStrip = New System.Windows.Forms.ToolStrip
         Me.ToolStripSave = New System.Windows.Forms.ToolStripButton
@@ -32,7 +33,7 @@ Partial Class Frm_pdcode
         Me.ToolStripDesign = New System.Windows.Forms.ToolStripButton
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator
         Me.ToolStripExit = New System.Windows.Forms.ToolStripButton
-        Me.ToolTip = New System.Windows.Forms.ToolTip
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.PictureBoxBg = New System.Windows.Forms.PictureBox
         Me.BtnSeek = New System.Windows.Forms.Button
         Me.Label1 = New System.Windows.Forms.Label
@@ -41,7 +42,7 @@ Partial Class Frm_pdcode
         Me.TxtPddes = New System.Windows.Forms.TextBox
         Me.TabControl = New System.Windows.Forms.TabControl
         Me.TabPage1 = New System.Windows.Forms.TabPage
-        Me.ImageList = New System.Windows.Forms.ImageList
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
         Me.ToolStrip.SuspendLayout()
         CType(Me.PictureBoxBg, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.TabControl.SuspendLayout()

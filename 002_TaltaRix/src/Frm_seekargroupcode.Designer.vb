@@ -19,6 +19,7 @@ Partial Class Frm_seekargroupcode
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_seekargroupcode))
         Me.RadioButton2 = New System.Windows.Forms.RadioButton
         Me.RadioButton1 = New System.Windows.Forms.RadioButton
@@ -35,8 +36,8 @@ Partial Class Frm_seekargroupcode
         Me.BtnSeek = New System.Windows.Forms.Button
         Me.TabPage1 = New System.Windows.Forms.TabPage
         Me.TabControl = New System.Windows.Forms.TabControl
-        Me.ImageList = New System.Windows.Forms.ImageList
-        Me.ToolTip = New System.Windows.Forms.ToolTip
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         CType(Me.GridControl, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GridView, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ToolStrip.SuspendLayout()

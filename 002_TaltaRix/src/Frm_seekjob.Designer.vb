@@ -19,6 +19,7 @@ Partial Class Frm_seekjob
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Frm_seekjob))
         Me.RadioButton6 = New System.Windows.Forms.RadioButton
         Me.RadioButton4 = New System.Windows.Forms.RadioButton
@@ -51,8 +52,8 @@ Partial Class Frm_seekjob
         Me.TabPage1 = New System.Windows.Forms.TabPage
         Me.TxtChkFrm = New System.Windows.Forms.TextBox
         Me.TxtPerson = New System.Windows.Forms.TextBox
-        Me.ImageList = New System.Windows.Forms.ImageList
-        Me.ToolTip = New System.Windows.Forms.ToolTip
+        Me.ImageList = New System.Windows.Forms.ImageList(Me.components)
+        Me.ToolTip = New System.Windows.Forms.ToolTip(Me.components)
         Me.GroupBox.SuspendLayout()
         CType(Me.TxtBeginday.Properties.VistaTimeProperties, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.TxtBeginday.Properties, System.ComponentModel.ISupportInitialize).BeginInit()
