@@ -218,12 +218,14 @@ Partial Public Class Frm_came
                 Loop
                 mySqldr.Close()
                 ' Each number is added with a leading comma, and Mid drops the first one. For
-                ' example, ",123,456-7" becomes "123,456-7". With no matching rows, the box keeps
-                ' its previous text.
-                If strPhone.Length > 0 Then TxtAptel.Text = Mid(strPhone, 2, strPhone.Length)
+                ' example, ",123,456-7" becomes "123,456-7". With no matching rows, the box is
+                ' emptied.
+                If strPhone.Length > 0 Then TxtAptel.Text = Mid(strPhone, 2, strPhone.Length) Else TxtAptel.Text = ""
                 If strFax.Length > 0 Then
                     TxtApfax.Text = Mid(strFax, 2, strFax.Length)
                     myConn.Close()
+                Else
+                    TxtApfax.Text = ""
                 End If
 
                 ' Focus goes to the title box only after a customer has been found.

@@ -216,8 +216,8 @@ Partial Public Class Frm_cameback
                     End If
                 Loop
                 mySqldr.Close()
-                ' If no phone rows match, the box keeps its earlier text and is not cleared.
-                If mAptel.Length > 0 Then TxtAptel.Text = Mid(mAptel, 2, mAptel.Length)
+                ' If no phone rows match, the box is emptied.
+                If mAptel.Length > 0 Then TxtAptel.Text = Mid(mAptel, 2, mAptel.Length) Else TxtAptel.Text = ""
 
                 If mApfax.Length > 0 Then
                     TxtApfax.Text = Mid(mApfax, 2, mApfax.Length)
@@ -225,6 +225,8 @@ Partial Public Class Frm_cameback
                     ' Close is called again below. Closing an already closed connection does not
                     ' raise an error.
                     myConn.Close()
+                Else
+                    TxtApfax.Text = ""
                 End If
                 ' Focus moves to the title only after a contact was found.
                 TxtAptitle.Focus()

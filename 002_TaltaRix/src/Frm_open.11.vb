@@ -240,9 +240,11 @@ Partial Public Class Frm_open
                 Loop
                 mySqldr.Close()
                 ' Mid from position 2 drops the leading comma. For example, ",111-9,222" becomes
-                ' "111-9,222". If no phone qualifies, TxtArtel keeps whatever text it had before.
+                ' "111-9,222". If no phone qualifies, TxtArtel is emptied.
                 If mTel.Length > 0 Then
                     TxtArtel.Text = Mid(mTel, 2, mTel.Length)
+                Else
+                    TxtArtel.Text = ""
                 End If
                 TxtArname.Focus()
                 '----------------- end showdetail

@@ -114,10 +114,10 @@ Partial Public Class Frm_po
                 Loop
                 mySqldr.Close()
 
-                ' Mid from position 2 drops the leading comma. The boxes are left untouched when
-                ' no numbers were found.
-                If tt.ToString.Length > 0 Then TxtAptel.Text = Mid(tt, 2, tt.ToString.Length)
-                If ft.ToString.Length > 0 Then TxtApfax.Text = Mid(ft, 2, ft.ToString.Length)
+                ' Mid from position 2 drops the leading comma. A box is emptied when no numbers
+                ' were found.
+                If tt.ToString.Length > 0 Then TxtAptel.Text = Mid(tt, 2, tt.ToString.Length) Else TxtAptel.Text = ""
+                If ft.ToString.Length > 0 Then TxtApfax.Text = Mid(ft, 2, ft.ToString.Length) Else TxtApfax.Text = ""
 
                 myConn.Close()
 
