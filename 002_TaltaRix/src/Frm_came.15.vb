@@ -198,6 +198,7 @@ Partial Public Class Frm_came
             End If
             mySqldr.Close()
             ' Cost and tax are recalculated whether or not the serial was found.
+            myConn.Close()
             CalculateCost()
             CalTax()
             myConn.Close()

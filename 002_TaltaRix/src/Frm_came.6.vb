@@ -140,6 +140,7 @@ Partial Public Class Frm_came
          End If
          mySqldr.Close()
          ' Cost and tax are recalculated only after every cell of the row has been written.
+         myConn.Close()
          CalculateCost()
          CalTax()
 

@@ -169,6 +169,7 @@ Partial Public Class Frm_open
                 GridView.SetFocusedRowCellValue(GridView.Columns("Locationmain"), mLocationCode)
                 GridView.SetFocusedRowCellValue(GridView.Columns("SN"), mSN)
                 mySqldr.Close()
+                myConn.Close()
                 CalculateCost()
             End If
             mySqldr.Close()

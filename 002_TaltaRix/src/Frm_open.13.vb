@@ -225,6 +225,7 @@ Partial Public Class Frm_open
             mySqldr.Close()
             ' CalculateCost runs only after every cell is filled, so Quan, Price and Cutquan are
             ' final when totals are worked out.
+            myConn.Close()
             CalculateCost()
 
             myConn.Close()

@@ -107,6 +107,7 @@ Partial Public Class Frm_open
             mySqldr.Close()
 
             '----------------------------
+            myConn.Close()
             CalculateCost()
 
             myConn.Close()

@@ -108,6 +108,7 @@ Partial Public Class Frm_sale
             mySqldr.Close()
             ' The recalculation runs whether or not a serial matched, in this order: cost, then
             ' reduction, then tax.
+            myConn.Close()
             CalculateCost()
             CalcalateReduce()
             CalTax()

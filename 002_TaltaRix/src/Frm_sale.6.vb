@@ -202,6 +202,7 @@ Partial Public Class Frm_sale
             mySqldr.Close()
             ' These run on both the found and not-found paths, after the reader is closed, so
             ' totals always follow the values just written.
+            myConn.Close()
             Call CalculateCost()
             Call CalcalateReduce()
             Call CalTax()
