@@ -120,6 +120,7 @@ Partial Public Class Frm_came
                 End With
             End If
 
+            mySqldr.Close()
             myConn.Close()
 
         Catch ex As Exception

@@ -104,6 +104,7 @@ Partial Public Class Frm_open
             End If
 
 
+            Mydr.Close()
             myConn.Close()
         Catch ex As Exception
             MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
