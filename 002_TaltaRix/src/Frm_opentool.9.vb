@@ -37,7 +37,7 @@ Partial Public Class Frm_opentool
         End While
         mySqldr.Close()
 
-        For i = 0 To intTmp
+        For i = 0 To intTmp - 1
 
             xsql = "Select   *  From View_opentool Where  Docno=@Docno "
             ' Item comes from an Integer array and is placed in the SQL text as a number;
