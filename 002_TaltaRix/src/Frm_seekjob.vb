@@ -332,6 +332,7 @@ Public Class Frm_seekjob
             GridControl.DataSource = objds.Tables("Jobhead")
             myConn.Close()
         Catch ex As Exception
+            If myConn IsNot Nothing Then myConn.Close()
             MessageBox.Show(Err.Description, "Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         End Try
     End Sub
