@@ -824,9 +824,9 @@ Public Class Frm_seekstsale
         If mSNtype <> "Y" Then
             myFormParameterStrB = GridViewLocation.GetFocusedRowCellValue("Locationcode")   'รหัสคลังสิคนคา
             myFormParameterStrC = ""
-            myFormParameterStrD = GridViewLocation.GetFocusedRowCellValue("StLayer")     'ชั้น
-            myFormParameterStrE = GridViewLocation.GetFocusedRowCellValue("StBox")       'กล่อง
-            myFormParameterStrF = GridViewLocation.GetFocusedRowCellValue("StChannel")   'ช่อง
+            myFormParameterStrD = Convert.ToString(GridViewLocation.GetFocusedRowCellValue("StLayer"))     'ชั้น
+            myFormParameterStrE = Convert.ToString(GridViewLocation.GetFocusedRowCellValue("StBox"))       'กล่อง
+            myFormParameterStrF = Convert.ToString(GridViewLocation.GetFocusedRowCellValue("StChannel"))   'ช่อง
         Else
             With myConn
                 If .State = ConnectionState.Open Then
@@ -856,9 +856,9 @@ Public Class Frm_seekstsale
             If mySqldr.HasRows = True Then
                 myFormParameterStrB = mySqldr.Item("Locationcode")   'รหัสคลัง
                 myFormParameterStrC = mySqldr.Item("SN")       'Serial Number
-                myFormParameterStrD = GridViewLocation.GetFocusedRowCellValue("StLayer")     'ชั้น
-                myFormParameterStrE = GridViewLocation.GetFocusedRowCellValue("StBox")     'กล่อง
-                myFormParameterStrF = GridViewLocation.GetFocusedRowCellValue("StChannel")     'ช่อง
+                myFormParameterStrD = Convert.ToString(GridViewLocation.GetFocusedRowCellValue("StLayer"))     'ชั้น
+                myFormParameterStrE = Convert.ToString(GridViewLocation.GetFocusedRowCellValue("StBox"))     'กล่อง
+                myFormParameterStrF = Convert.ToString(GridViewLocation.GetFocusedRowCellValue("StChannel"))     'ช่อง
             Else
                 myFormParameterStrB = ""
                 myFormParameterStrC = ""
