@@ -245,11 +245,11 @@ Public Class Frm_seektooldata
         End If
         If RadioButton4.Checked Then
             'ค้นจาก Series Number 
-            T_select = "Select  Toolcode,Tooldes,Toolname,Toolquan,Toolcount,Locationmain From View_toolsn "
+            T_select = "Select  Toolcode,Tooldes,Toolname,Toolquan,Toolcount,Locationmain,Toolsntype From View_toolsn "
             T_select &= " Where "
             T_select &= " Locationmain Like '" & lLocationcode & "%' "
             T_select &= " And SN Like '%" & SqlText(TxtSeek.Text) & "%' "
-            T_select &= " Group by Toolcode,Tooldes,Toolname,Toolquan,Toolcount,Locationmain "
+            T_select &= " Group by Toolcode,Tooldes,Toolname,Toolquan,Toolcount,Locationmain,Toolsntype "
             T_select &= " Order By Toolcode"
         End If
         If RadioButton5.Checked Then
