@@ -65,7 +65,8 @@ Partial Public Class Frm_stcode
                     ' and the log commit or roll back together.
                     myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
 
-                    ' The duplicate check runs on the code as typed, before any auto-numbering.
+                    ' The duplicate check runs on the code as typed; a generated code is checked again
+                    ' after auto-numbering.
                     strSQL = "Select * From Stcodemain  Where Stcode=@p0"
                     SetParameters(TxtStcode.Text)
                     With myCmd
@@ -129,6 +130,22 @@ Partial Public Class Frm_stcode
                                     .Transaction = myTr
                                     .ExecuteNonQuery()
                                 End With
+                                strSQL = "Select * From Stcodemain  Where Stcode=@p0"
+                                SetParameters(TxtStcode.Text)
+                                With myCmd
+                                    .CommandType = CommandType.Text
+                                    .CommandText = strSQL
+                                    .Connection = myConn
+                                    .Transaction = myTr
+                                    mySqldr = .ExecuteReader
+                                End With
+                                mySqldr.Read()
+                                If mySqldr.HasRows = True Then
+                                    MessageBox.Show(mDupMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                                    mySqldr.Close()
+                                    myTr.Rollback()
+                                    Exit Sub
+                                End If
                             End If
                             ' This also covers the no-row path; closing an already closed reader
                             ' has no effect.
@@ -259,7 +276,7 @@ Partial Public Class Frm_stcode
                     ' focus. MoveNext has to run on every pass, including skipped rows with an
                     ' empty Usecount.
                     For c As Integer = 0 To GridView.RowCount - 1
-                        If GridView.GetFocusedRowCellValue("Usecount").Length > 0 Then
+                        If Convert.ToString(GridView.GetFocusedRowCellValue("Usecount")).Length > 0 Then
                             strSQL = "Insert Into Stcodecount(Stcode,Stitem,Usecount,Stcut,PriceA,PriceB,PriceC,PriceD,PriceE)"
                             strSQL = strSQL & " Values (@p0,@p1,@p2,@p3,@p4,@p5,@p6,@p7,@p8)"
                             ' Stitem 1 is the main unit. Its count is taken from TxtStcount and
@@ -293,7 +310,7 @@ Partial Public Class Frm_stcode
 
                     For c As Integer = 0 To GridViewLocation.RowCount - 1
                         ' Rows with an empty Locationcode are skipped.
-                        If GridViewLocation.GetFocusedRowCellValue("Locationcode").Length > 0 Then
+                        If Convert.ToString(GridViewLocation.GetFocusedRowCellValue("Locationcode")).Length > 0 Then
                             strSQL = "Insert Into Stcodelocation(Stcode,Locationcode,StLayer,StBox,StChannel,Locationquan)"
                             strSQL = strSQL & " Values (@p0,@p1,@p2,@p3,@p4,@p5)"
                             SetParameters(TxtStcode.Text, GridViewLocation.GetFocusedRowCellValue("Locationcode"), _
@@ -319,7 +336,7 @@ Partial Public Class Frm_stcode
                         ' "Y".
                         GridViewSN.MoveFirst()
                         For c As Integer = 0 To GridViewSN.RowCount - 1
-                            If GridViewSN.GetFocusedRowCellValue("SN").Length > 0 Then
+                            If Convert.ToString(GridViewSN.GetFocusedRowCellValue("SN")).Length > 0 Then
 
                                 strSQL = "Insert Into StcodeSN(Stcode,Locationcode,SNLayer,SNBox,SNChannel,SN,SNstatus)"
                                 strSQL = strSQL & " Values (@p0,@p1,@p2,@p3,@p4,@p5,@p6)"
@@ -366,9 +383,8 @@ Partial Public Class Frm_stcode
                                 mySqldr = .ExecuteReader
                             End With
 
-                            ' Each array holds 101 groups, indexes 0 to 100. A 102nd location
-                            ' group raises IndexOutOfRangeException, which lands in the Catch and
-                            ' rolls back the whole save.
+                            ' Each array starts with 101 groups, indexes 0 to 100, and grows when
+                            ' more location groups are read.
                             Dim m_Stcode() As String = New String(100) {}
                             Dim m_Locationcode() As String = New String(100) {}
                             Dim m_SNLayer() As String = New String(100) {}
@@ -380,6 +396,14 @@ Partial Public Class Frm_stcode
                             Dim n As Integer = 0
 
                             While (mySqldr.Read())
+                                If n > UBound(m_Stcode) Then
+                                    ReDim Preserve m_Stcode(n * 2)
+                                    ReDim Preserve m_Locationcode(n * 2)
+                                    ReDim Preserve m_SNLayer(n * 2)
+                                    ReDim Preserve m_SNBox(n * 2)
+                                    ReDim Preserve m_SNChannel(n * 2)
+                                    ReDim Preserve m_Countdata(n * 2)
+                                End If
                                 m_Stcode(n) = mySqldr.Item("Stcode")
                                 m_Locationcode(n) = mySqldr.Item("Locationcode")
                                 m_SNLayer(n) = mySqldr.Item("SNLayer")
