@@ -281,8 +281,8 @@ Partial Public Class Frm_stcode
         If mystr = 1 Then
         Else
             GridView.DeleteRow(GridView.FocusedRowHandle)
-            mChkLoop = True
         End If
+        mChkLoop = True
     End Sub
 
     Private Sub BtnSortItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnSortItem.Click
