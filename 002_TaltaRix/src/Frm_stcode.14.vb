@@ -477,7 +477,9 @@ Partial Public Class Frm_stcode
         ' what makes this check work.
         If mPathfile.Length > 0 Then
             ' Image.FromFile keeps the file open while the image is in use.
+            Dim oldImage As Image = Stpicture.Image
             Stpicture.Image = Image.FromFile(mPathfile)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
         OpenFileDialog.FileName = ""
     End Sub
@@ -488,7 +490,9 @@ Partial Public Class Frm_stcode
             If MessageBox.Show(mDeletePicture, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
                 Exit Sub
             Else
+                Dim oldImage As Image = Stpicture.Image
                 Stpicture.Image = Nothing
+                oldImage.Dispose()
                 ' The path is cleared with the image so both agree no picture is chosen.
                 mPathfile = ""
             End If

@@ -57,7 +57,9 @@ Partial Public Class Frm_toolcode
         mPathfile = OpenFileDialog.FileName
         If mPathfile.Length > 0 Then
             ' Image.FromFile keeps the file locked until the image is disposed.
+            Dim oldImage As Image = ToolPicture.Image
             ToolPicture.Image = Image.FromFile(mPathfile)
+            If oldImage IsNot Nothing Then oldImage.Dispose()
         End If
         OpenFileDialog.FileName = ""
     End Sub
@@ -68,7 +70,9 @@ Partial Public Class Frm_toolcode
             Exit Sub
         Else
             ' The path is emptied together with the image so the two stay in step.
+            Dim oldImage As Image = ToolPicture.Image
             ToolPicture.Image = Nothing
+            oldImage.Dispose()
             mPathfile = ""
         End If
     End Sub
