@@ -567,4 +567,24 @@ Public Class AdminTests
 
 #End Region
 
+    ''' <summary>
+    ''' J04: in Frm_permission's form lookup (Frm_seekformlist), a double-click on the grid after a
+    ''' search that found nothing closes the lookup and hands back no screen name.
+    ''' </summary>
+    <Fact>
+    Public Sub J04_FormLookupDoubleClickOnEmptyGrid()
+        Dim f = Open(Of Frm_permission)("ToolsBtnPermit")
+        Harness.OnDialog(Of Frm_seekformlist)(Sub(d)
+                                                   d.RadioButton1.Checked = True
+                                                   d.TxtSeek.Text = "zzz"
+                                                   Harness.Click(d.BtnSeek)
+                                                   Assert.Equal(0, d.GridView.RowCount)
+                                                   Harness.Raise(d.GridView, "DoubleClick", EventArgs.Empty)
+                                               End Sub)
+        PressCellButton(f.RpFormseek, f.GridControl)
+        Harness.WaitFor(Function() Not Application.OpenForms.OfType(Of Frm_seekformlist)().Any(), "the lookup to close")
+        Assert.Empty(Harness.Unhandled)
+        Assert.Equal("", myFormParameterStrA)
+    End Sub
+
 End Class

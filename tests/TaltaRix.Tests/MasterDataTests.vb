@@ -660,6 +660,51 @@ Public Class MasterDataTests
         Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(x) TypeOf x Is Frm_brandcode)
     End Sub
 
+    ''' <summary>
+    ''' Remove on the base unit row keeps that row, and the places' quantities still make the
+    ''' item's stock.
+    ''' </summary>
+    <Fact>
+    Public Sub StockFollowsThePlacesAfterTheBaseUnitIsKept()
+        Fresh()
+        Exec("Insert Into Locationcode Values ('W1','คลังหนึ่ง')")
+        Dim f = Open(Of Frm_stcode)("mnuStcode")
+        f.TxtStcode.Text = "P-1"
+        f.TxtStdes.Text = "สายไฟ"
+        f.TxtStcount.Text = "เส้น"
+        Leave(f.TxtStcount)
+        Harness.Click(f.BtnRemoveItem)
+        Assert.Equal(1, f.GridView.RowCount)
+        SetCell(f.GridViewLocation, 0, "Locationquan", 5D)
+        Confirm(f, "ToolStripSave")
+        Assert.Equal(5D, CDec(Cell("Select Stquan From Stcodemain Where Stcode='P-1'")))
+    End Sub
+
+    ''' <summary>An item whose serials lie in more than a hundred places is edited and saved.</summary>
+    <Fact>
+    Public Sub AnItemWithSerialsInManyPlacesIsEdited()
+        Fresh()
+        Exec("Insert Into Locationcode Values ('W1','คลังหนึ่ง')")
+        Dim f = Open(Of Frm_stcode)("mnuStcode")
+        f.TxtStcode.Text = "SN-ITEM"
+        f.TxtStdes.Text = "มือถือ"
+        f.TxtStcount.Text = "เครื่อง"
+        Leave(f.TxtStcount)
+        f.ComboSNtype.SelectedIndex = f.ComboSNtype.FindStringExact("Y")
+        SetCell(f.GridViewSN, f.GridViewSN.RowCount - 1, "Locationcode", "W1")
+        SetCell(f.GridViewSN, f.GridViewSN.RowCount - 1, "SN", "A0")
+        Confirm(f, "ToolStripSave")
+        ' 101 more serials, each on its own layer of the store.
+        Exec("Insert Into StcodeSN (Stcode,Locationcode,SNLayer,SNBox,SNChannel,SN,SNstatus) " &
+             String.Join(" Union All ", Enumerable.Range(1, 101).Select(Function(i) "Select 'SN-ITEM','W1','L" & i & "','','','A" & i & "','Y'")))
+        Seek(f, "BtnSeekcode", "มือถือ")
+        Assert.Equal(102, f.GridViewSN.RowCount)
+        f.TxtStdes.Text = "มือถือ แก้ไข"
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("มือถือ แก้ไข", Cell("Select Stdes From Stcodemain Where Stcode='SN-ITEM'"))
+        Assert.Equal(102D, CDec(Cell("Select Stquan From Stcodemain Where Stcode='SN-ITEM'")))
+    End Sub
+
 #End Region
 
 End Class

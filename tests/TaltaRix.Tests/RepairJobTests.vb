@@ -597,6 +597,126 @@ Public Class RepairJobTests
         End Try
     End Sub
 
+    ''' <summary>Runs a service-card case in the user's Thai regional settings (Buddhist years), as J40.</summary>
+    Private Shared Sub InThai(ByVal test As Action)
+        Dim culture = Thread.CurrentThread.CurrentCulture
+        Thread.CurrentThread.CurrentCulture = New CultureInfo("th-TH")
+        Try
+            test()
+        Finally
+            Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    ''' <summary>A new card of Customer A from 1 Jan 2027 to endDate, its visits worked out in Frm_calccard.</summary>
+    Private Shared Function Card(ByVal endDate As Date, ByVal schedule As Action(Of Frm_calccard)) As Frm_servicecard
+        Fresh()
+        Dim f = Open(Of Frm_servicecard)("ToolsBtnServicecard")
+        Harness.Click(f.BtnAutorun)
+        f.TxtArname.Text = "Customer A"
+        f.TxtBegincontract.DateTime = New Date(2027, 1, 1)
+        f.TxtEndcontract.DateTime = endDate
+        Calc(f.BtnCalc, schedule)
+        Return f
+    End Function
+
+    ''' <summary>Presses the card's calculate (or continue) button and fills in Frm_calccard.</summary>
+    Private Shared Sub Calc(ByVal button As Button, ByVal schedule As Action(Of Frm_calccard))
+        Harness.OnDialog(Of Frm_calccard)(Sub(d)
+                                              schedule(d)
+                                              Harness.Click(d.BtnOK)
+                                          End Sub)
+        Harness.Click(button)
+    End Sub
+
+    Private Shared Function Visits(ByVal f As Frm_servicecard) As String()
+        Return Enumerable.Range(0, f.GridView.RowCount).Select(Function(i) CDate(f.GridView.GetRowCellValue(i, "Dayappoint")).ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)).ToArray()
+    End Function
+
+    ''' <summary>A technician for the visit in row, Frm_personcard left as it opens (that line, pending visits only).</summary>
+    Private Shared Sub Technician(ByVal f As Frm_servicecard, ByVal row As Integer, ByVal code As String)
+        f.GridView.FocusedRowHandle = row
+        Harness.OnDialog(Of Frm_personcard)(Sub(d)
+                                                Harness.Click(d.BtnAddItem)
+                                                SetCell(d.GridViewPerson, 0, "Personcode", code)
+                                                Harness.Click(d.BtnOK)
+                                            End Sub)
+        Harness.Click(f.BtnPerson)
+    End Sub
+
+    <Fact>
+    Public Sub J40_ServiceCardVisitsOnDay31StopAtTheContractEnd()
+        InThai(Sub()
+                   Dim f = Card(New Date(2027, 3, 30), Sub(d)
+                                                           d.ComboCondition.SelectedIndex = 1
+                                                           d.TxtDay.Value = 31
+                                                       End Sub)
+                   Assert.Equal({"2027-01-31", "2027-02-28"}, Visits(f))
+                   ' Continued from the last visit: 31 March is past the end there too.
+                   Calc(f.BtnEdit, Sub(d)
+                                       d.ComboCondition.SelectedIndex = 1
+                                       d.TxtDay.Value = 31
+                                   End Sub)
+                   Assert.Equal({"2027-01-31", "2027-02-28"}, Visits(f))
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J40_ServiceCardWeeklyVisitsContinuedFromALaterMonthKeepTheirWeekday()
+        InThai(Sub()
+                   ' Tuesdays of January, then continued from March.
+                   Dim f = Card(New Date(2027, 3, 31), Sub(d)
+                                                           d.ComboCondition.SelectedIndex = 0
+                                                           d.ComboWeek.SelectedIndex = 1
+                                                           d.ComboEndmonth.SelectedIndex = 0
+                                                       End Sub)
+                   Assert.Equal({"2027-01-05", "2027-01-12", "2027-01-19", "2027-01-26"}, Visits(f))
+                   Calc(f.BtnEdit, Sub(d)
+                                       d.ComboCondition.SelectedIndex = 0
+                                       d.ComboWeek.SelectedIndex = 1
+                                       d.ComboBeginmonth.SelectedIndex = 2
+                                   End Sub)
+                   Assert.Equal({"2027-03-02", "2027-03-09", "2027-03-16", "2027-03-23", "2027-03-30"}, Visits(f).Skip(4).ToArray())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J40_ServiceCardSeekClosedWithoutAChoiceKeepsTheCard()
+        InThai(Sub()
+                   Dim f = Card(New Date(2027, 3, 31), Sub(d)
+                                                           d.ComboCondition.SelectedIndex = 1
+                                                           d.TxtDay.Value = 15
+                                                       End Sub)
+                   Dim cardno = f.TxtCardno.Text
+                   Confirm(f, "ToolStripSave")
+                   Seek(f, "BtnSeekCardno", cardno, "Cardno", Sub(d) DirectCast(Part(d, "TxtSeek"), TextBox).Text = "Customer")
+                   Harness.OnDialog(Of Frm_seekservicecard)(Sub(d) d.Close())
+                   Harness.Click(f.BtnSeekCardno)
+                   Assert.Equal(3, f.GridView.RowCount)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub J40_ServiceCardTechniciansStayWithTheirVisit()
+        InThai(Sub()
+                   Dim f = Card(New Date(2027, 3, 31), Sub(d)
+                                                           d.ComboCondition.SelectedIndex = 1
+                                                           d.TxtDay.Value = 15
+                                                       End Sub)
+                   ' Visit 2 removed, so visit 3 is the second row.
+                   f.GridView.FocusedRowHandle = 1
+                   Harness.Click(f.BtnRemoveItem)
+                   Technician(f, 1, "T01")
+                   Technician(f, 0, "T02")
+                   ' Visit 1 done: chosen again, it keeps its technician.
+                   SetCell(f.GridView, 0, "Status", "Y")
+                   Technician(f, 0, "T01")
+                   Dim cardno = f.TxtCardno.Text
+                   Confirm(f, "ToolStripSave")
+                   Assert.Equal({"1 Wichai Chang", "3 Somsak Chang"}, Harness.Rows("Select Items,Personname From Servicecardperson Where Cardno=@p0 Order By Items", cardno).Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)).ToArray())
+               End Sub)
+    End Sub
+
 #End Region
 
 #Region "Rules the jobs rest on"

@@ -197,6 +197,22 @@ Public Class StockTests
         Assert.Equal("SN-A@W1:Y SN-B@W1:Y SN-C@W1:Y", Serials("S1"))
     End Sub
 
+    ''' <summary>A sale whose customer is changed to one without phone or fax numbers keeps none of the first one's.</summary>
+    <Fact>
+    Public Sub SaleKeepsOnlyItsOwnCustomersNumbers()
+        Fresh(10)
+        Exec("Insert Into Arphone (Arcode,Arphonetype,Arphoneno,Arphoneext) Values ('AR1','3','02-1111111',''),('AR1','4','02-2222222','')")
+        Exec("Insert Into Arcode (Arcode,Artitle,Arname,Araddr1,Arpricetype) Values ('AR2','คุณ','สมชาย ใจดี','9 ซอยสุข','A')")
+        Dim f = Open(Of Frm_sale)("ToolsBtnSale")
+        f.TxtArcode.Text = "AR1"
+        Leave(f.TxtArcode)
+        Assert.Equal("02-1111111 02-2222222", f.TxtArtel.Text & " " & f.TxtArfax.Text)
+        f.TxtArcode.Text = "AR2"
+        Leave(f.TxtArcode)
+        Assert.Equal("สมชาย ใจดี", f.TxtArname.Text)
+        Assert.Equal("", f.TxtArtel.Text & f.TxtArfax.Text)
+    End Sub
+
 #End Region
 
 #Region "J42 issue"
@@ -422,6 +438,18 @@ Public Class StockTests
         Confirm(f, "ToolStripDel")
         Assert.Equal(0, Count("Pohead") + Count("Podetail") + Count("Porefer"))
         Assert.Equal("WT", Cell("Select Openstatus From Opendetail Where Docno='OP1'"))
+    End Sub
+
+    ''' <summary>The PO shows the supplier's phone in its phone box and the fax in the fax box only.</summary>
+    <Fact>
+    Public Sub J44_PurchaseOrderShowsTheSupplierFaxOnlyAsFax()
+        Fresh(0)
+        Exec("Insert Into Apphone (Apcode,Apphonetype,Apphoneno,Apphoneext) Values ('AP1','3','02-111','12'),('AP1','4','02-222','')")
+        Dim f = Open(Of Frm_po)("ToolsBtnPo")
+        f.TxtApcode.Text = "AP1"
+        Leave(f.TxtApcode)
+        Assert.Equal("02-111-12", f.TxtAptel.Text)
+        Assert.Equal("02-222", f.TxtApfax.Text)
     End Sub
 
 #End Region
@@ -971,5 +999,29 @@ Public Class StockTests
     End Sub
 
 #End Region
+
+    ''' <summary>A waiting issue line whose description holds a comma comes through Frm_seekopenstatus whole.</summary>
+    <Fact>
+    Public Sub LinkedLineWithACommaInItsDescription()
+        WaitingForBatteries()
+        Exec("Update Opendetail Set Stdes='แบตเตอรี่, 12V'")
+        Dim f = Open(Of Frm_po)("ToolsBtnPo")
+        LinkWaitingLines(f)
+        Assert.Equal("P1 5", Value(f.GridView, 0, "Stcode") & " " & CDec(f.GridView.GetRowCellValue(0, "Quan")).ToString("0"))
+    End Sub
+
+    ''' <summary>A phone found by its serial number (serial search in Frm_seekstsale) comes with a serial number.</summary>
+    <Fact>
+    Public Sub SaleLineFoundBySerialNumberTakesASerial()
+        Fresh(25, "SN-A", "SN-B")
+        Dim f = Open(Of Frm_sale)("ToolsBtnSale")
+        PickInLookup(Of Frm_seekstsale)(f.GridView, 0, "Stcode", "Stcode", "S1",
+            prepare:=Sub(d)
+                         d.RadioButton4.Checked = True
+                         d.TxtSeek.Text = "SN-B"
+                         Harness.Click(d.BtnSeek)
+                     End Sub)
+        Assert.Equal("S1 SN-A", Value(f.GridView, 0, "Stcode") & " " & Value(f.GridView, 0, "SN"))
+    End Sub
 
 End Class

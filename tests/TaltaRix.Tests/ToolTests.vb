@@ -501,4 +501,19 @@ Public Class ToolTests
 
 #End Region
 
+    ''' <summary>A meter found by its serial number (serial search in Frm_seektooldata) is lent with a serial number.</summary>
+    <Fact>
+    Public Sub LendingLineFoundBySerialNumberTakesASerial()
+        Fresh(0, "SN-A", "SN-B")
+        Dim f = Open(Of Frm_opentool)("mnuOpentool")
+        Pick(Of Frm_seektooldata)("Toolcode", "T2",
+            Sub(d)
+                d.RadioButton4.Checked = True
+                d.TxtSeek.Text = "SN-B"
+                Harness.Click(d.BtnSeek)
+            End Sub)
+        CellButton(f.GridView, 0, "Toolcode")
+        Assert.Equal("T2 W1 SN-A", Value(f.GridView, 0, "Toolcode") & " " & Value(f.GridView, 0, "Locationmain") & " " & Value(f.GridView, 0, "SN"))
+    End Sub
+
 End Class
