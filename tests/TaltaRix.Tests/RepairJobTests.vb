@@ -546,58 +546,40 @@ Public Class RepairJobTests
     <Fact>
     Public Sub J40_ServiceCardSchedulesVisitsAndTechnicians()
         ' The visit schedule is worked out in the user's Thai regional settings (Buddhist years).
-        Dim culture = Thread.CurrentThread.CurrentCulture
-        Thread.CurrentThread.CurrentCulture = New CultureInfo("th-TH")
-        Try
-            Fresh()
-            Dim f = Open(Of Frm_servicecard)("ToolsBtnServicecard")
-            Harness.Click(f.BtnAutorun)
-            f.TxtArname.Text = "Customer A"
-            f.TxtBegincontract.DateTime = New Date(2027, 1, 1)
-            f.TxtEndcontract.DateTime = New Date(2027, 3, 31)
-            Harness.OnDialog(Of Frm_calccard)(Sub(d)
-                                                  d.ComboCondition.SelectedIndex = 1
-                                                  d.TxtDay.Value = 15
-                                                  Harness.Click(d.BtnOK)
-                                              End Sub)
-            Harness.Click(f.BtnCalc)
-            Assert.Equal(3, f.GridView.RowCount)
-            f.GridView.FocusedRowHandle = 0
-            Harness.OnDialog(Of Frm_personcard)(Sub(d)
-                                                    Harness.Click(d.BtnAddItem)
-                                                    SetCell(d.GridViewPerson, 0, "Personcode", "T01")
-                                                    Harness.Click(d.BtnOK)
-                                                End Sub)
-            Harness.Click(f.BtnPerson)
-            Dim card = f.TxtCardno.Text
-            Confirm(f, "ToolStripSave")
-            Assert.Equal("Customer A", Cell("Select Arname From Servicecardhead Where Cardno=@p0", card))
-            Assert.Equal({"2027-01-15", "2027-02-15", "2027-03-15"}, Harness.Rows("Select Dayappoint From Servicecarddetail Where Cardno=@p0 Order By Items", card).Rows.Cast(Of DataRow).Select(Function(r) CDate(r(0)).ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)).ToArray())
-            Assert.Equal("Somsak Chang", Cell("Select Personname From Servicecardperson Where Cardno=@p0 And Items=1", card))
+        InThai(Sub()
+                   Dim f = Card(New Date(2027, 3, 31), Sub(d)
+                                                           d.ComboCondition.SelectedIndex = 1
+                                                           d.TxtDay.Value = 15
+                                                       End Sub)
+                   Assert.Equal(3, f.GridView.RowCount)
+                   Technician(f, 0, "T01")
+                   Dim cardno = f.TxtCardno.Text
+                   Confirm(f, "ToolStripSave")
+                   Assert.Equal("Customer A", Cell("Select Arname From Servicecardhead Where Cardno=@p0", cardno))
+                   Assert.Equal({"2027-01-15", "2027-02-15", "2027-03-15"}, Harness.Rows("Select Dayappoint From Servicecarddetail Where Cardno=@p0 Order By Items", cardno).Rows.Cast(Of DataRow).Select(Function(r) CDate(r(0)).ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)).ToArray())
+                   Assert.Equal("Somsak Chang", Cell("Select Personname From Servicecardperson Where Cardno=@p0 And Items=1", cardno))
 
-            Seek(f, "BtnSeekCardno", card, "Cardno", Sub(d)
-                                                          DirectCast(Part(d, "RadioButton1"), RadioButton).Checked = True
-                                                          DirectCast(Part(d, "TxtSeek"), TextBox).Text = "Customer"
-                                                      End Sub)
-            Assert.Equal("Customer A", f.TxtArname.Text)
-            f.TxtComments.Text = "Quarterly check"
-            Confirm(f, "ToolStripSave")
-            Assert.Equal("Quarterly check", Cell("Select Comments From Servicecardhead Where Cardno=@p0", card))
+                   Seek(f, "BtnSeekCardno", cardno, "Cardno", Sub(d)
+                                                                 DirectCast(Part(d, "RadioButton1"), RadioButton).Checked = True
+                                                                 DirectCast(Part(d, "TxtSeek"), TextBox).Text = "Customer"
+                                                             End Sub)
+                   Assert.Equal("Customer A", f.TxtArname.Text)
+                   f.TxtComments.Text = "Quarterly check"
+                   Confirm(f, "ToolStripSave")
+                   Assert.Equal("Quarterly check", Cell("Select Comments From Servicecardhead Where Cardno=@p0", cardno))
 
-            Seek(f, "BtnSeekCardno", card, "Cardno", Sub(d) DirectCast(Part(d, "TxtSeek"), TextBox).Text = "Customer")
-            Assert.Equal(3, Print(f, "Servicecarddetail").Rows.Count)
-            Design(f)
-            ' Deleting a card cancels it (status C); its visits stay on record.
-            Confirm(f, "ToolStripDel")
-            Assert.Equal("C", Cell("Select Cardstatus From Servicecardhead Where Cardno=@p0", card))
-            Assert.Equal(3, Count("Servicecarddetail"))
-            SaveEmpty(f, "Servicecardhead")
-        Finally
-            Thread.CurrentThread.CurrentCulture = culture
-        End Try
+                   Seek(f, "BtnSeekCardno", cardno, "Cardno", Sub(d) DirectCast(Part(d, "TxtSeek"), TextBox).Text = "Customer")
+                   Assert.Equal(3, Print(f, "Servicecarddetail").Rows.Count)
+                   Design(f)
+                   ' Deleting a card cancels it (status C); its visits stay on record.
+                   Confirm(f, "ToolStripDel")
+                   Assert.Equal("C", Cell("Select Cardstatus From Servicecardhead Where Cardno=@p0", cardno))
+                   Assert.Equal(3, Count("Servicecarddetail"))
+                   SaveEmpty(f, "Servicecardhead")
+               End Sub)
     End Sub
 
-    ''' <summary>Runs a service-card case in the user's Thai regional settings (Buddhist years), as J40.</summary>
+    ''' <summary>Runs a service-card case in the user's Thai regional settings (Buddhist years).</summary>
     Private Shared Sub InThai(ByVal test As Action)
         Dim culture = Thread.CurrentThread.CurrentCulture
         Thread.CurrentThread.CurrentCulture = New CultureInfo("th-TH")
