@@ -17,11 +17,11 @@ Partial Public Class Frm_po
 
         Showsql = ""
         Select Case myModule.myDatabasetype
-            Case clsConnectionType.clsConnectionOleDb
+            Case DatabaseType.Access
                 myModule.myConn = New OleDb.OleDbConnection
-            Case clsConnectionType.clsConnectionSqlClient
+            Case DatabaseType.SqlServer
                 myModule.myConn = New SqlClient.SqlConnection
-            Case clsConnectionType.clsConnectionMysql
+            Case DatabaseType.MySql
                 myModule.myConn = New MySql.Data.MySqlClient.MySqlConnection
         End Select
         ' Loads only the Porefer columns needed for the new rows; rows are added to this table,
@@ -36,13 +36,13 @@ Partial Public Class Frm_po
                 .Open()
             End With
             Select Case myModule.myDatabasetype
-                Case clsConnectionType.clsConnectionOleDb
+                Case DatabaseType.Access
                     myAdapter = New OleDb.OleDbDataAdapter
                     myAdapter.SelectCommand = New OleDb.OleDbCommand(Showsql, myConn)
-                Case clsConnectionType.clsConnectionSqlClient
+                Case DatabaseType.SqlServer
                     myAdapter = New SqlClient.SqlDataAdapter
                     myAdapter.SelectCommand = New SqlClient.SqlCommand(Showsql, myConn)
-                Case clsConnectionType.clsConnectionMysql
+                Case DatabaseType.MySql
                     myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
                     myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(Showsql, myConn)
             End Select

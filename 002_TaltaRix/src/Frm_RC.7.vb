@@ -7,7 +7,7 @@ Partial Public Class Frm_RC
     Inherits System.Windows.Forms.Form
 
     Private Function ParamMarker(ByVal name As String) As String
-        If myDatabasetype = DatabaseName.Access Then
+        If myDatabasetype = DatabaseType.Access Then
             Return "?"
         End If
         Return "@" & name
@@ -30,11 +30,11 @@ Partial Public Class Frm_RC
     ''' </summary>
     Private Sub UpdateJob()
         Select Case myDatabasetype
-            Case DatabaseName.Access
+            Case DatabaseType.Access
                 myCmd = New OleDbCommand
-            Case DatabaseName.SQL
+            Case DatabaseType.SqlServer
                 myCmd = New SqlCommand
-            Case DatabaseName.MySQL
+            Case DatabaseType.MySql
                 myCmd = New MySqlCommand
         End Select
 
@@ -139,11 +139,11 @@ Partial Public Class Frm_RC
     ''' </summary>
     Private Sub ReUpdateJob()
         Select Case myDatabasetype
-            Case DatabaseName.Access
+            Case DatabaseType.Access
                 myCmd = New OleDbCommand
-            Case DatabaseName.SQL
+            Case DatabaseType.SqlServer
                 myCmd = New SqlCommand
-            Case DatabaseName.MySQL
+            Case DatabaseType.MySql
                 myCmd = New MySqlCommand
         End Select
         Dim SQLString As String

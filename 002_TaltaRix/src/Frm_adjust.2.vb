@@ -89,13 +89,13 @@ Partial Public Class Frm_adjust
     End Sub
     Private Sub CleckPermission()
         Select Case myDatabasetype
-            Case DATABASETYPE.OLEDB
+            Case DatabaseType.Access
                 myConn = New OleDb.OleDbConnection
                 myCmd = New OleDb.OleDbCommand
-            Case DATABASETYPE.MSSQL
+            Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-            Case DATABASETYPE.MYSQL
+            Case DatabaseType.MySql
                 myConn = New MySql.Data.MySqlClient.MySqlConnection
                 myCmd = New MySql.Data.MySqlClient.MySqlCommand
         End Select
@@ -113,7 +113,7 @@ Partial Public Class Frm_adjust
             Dim strFormParam As String = "@Formname"
             ' OleDb binds by position, so prmUser must stay added before prmForm to match the two
             ' placeholders.
-            If myDatabasetype = DATABASETYPE.OLEDB Then strUserParam = "?" : strFormParam = "?"
+            If myDatabasetype = DatabaseType.Access Then strUserParam = "?" : strFormParam = "?"
             strSQL = "Select * From Permission Where Usercode=" & strUserParam & " "
             strSQL += "And Formname=" & strFormParam
 

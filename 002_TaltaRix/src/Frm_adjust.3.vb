@@ -21,13 +21,13 @@ Partial Public Class Frm_adjust
         mChkLoop = False
         '-------mySet Connectionstring-----
         Select Case myDatabasetype
-            Case DataSourceType.Access
+            Case DatabaseType.Access
                 myConn = New OleDbConnection
                 myCmd = New OleDbCommand
-            Case DataSourceType.SQServer
+            Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-            Case DataSourceType.MySQL
+            Case DatabaseType.MySql
                 myConn = New MySqlClient.MySqlConnection
                 myCmd = New MySqlClient.MySqlCommand
         End Select
@@ -44,13 +44,13 @@ Partial Public Class Frm_adjust
                 .Open()
             End With
             Select myDatabasetype
-                Case DataSourceType.Access
+                Case DatabaseType.Access
                     myAdapter = New OleDbDataAdapter
                     myAdapter.SelectCommand = New OleDbCommand(mySq, myConn)
-                Case DataSourceType.SQServer
+                Case DatabaseType.SqlServer
                     myAdapter = New SqlClient.SqlDataAdapter
                     myAdapter.SelectCommand = New SqlClient.SqlCommand(mySq, myConn)
-                Case DataSourceType.MySQL
+                Case DatabaseType.MySql
                     myAdapter = New MySqlClient.MySqlDataAdapter
                     myAdapter.SelectCommand = New MySqlClient.MySqlCommand(mySq, myConn)
             End Select
@@ -63,15 +63,15 @@ Partial Public Class Frm_adjust
             mySq = mySq & " And Stockstatus='Y' And Personcode=@Personcode "
             '------------------------------------------------------
             Select myDatabasetype
-                Case DataSourceType.Access
+                Case DatabaseType.Access
                     myAdapter = New OleDbDataAdapter
                     myAdapter.SelectCommand = New OleDbCommand(mySq, myConn)
                     myAdapter.SelectCommand.Parameters.AddWithValue("@Personcode", TxtPersoncode.Text)
-                Case DataSourceType.SQServer
+                Case DatabaseType.SqlServer
                     myAdapter = New SqlClient.SqlDataAdapter
                     myAdapter.SelectCommand = New SqlClient.SqlCommand(mySq, myConn)
                     myAdapter.SelectCommand.Parameters.AddWithValue("@Personcode", TxtPersoncode.Text)
-                Case DataSourceType.MySQL
+                Case DatabaseType.MySql
                     myAdapter = New MySqlClient.MySqlDataAdapter
                     myAdapter.SelectCommand = New MySqlClient.MySqlCommand(mySq, myConn)
                     myAdapter.SelectCommand.Parameters.AddWithValue("@Personcode", TxtPersoncode.Text)

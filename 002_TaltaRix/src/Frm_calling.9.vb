@@ -29,13 +29,13 @@ Partial Public Class Frm_calling
     ''' </summary>
     Private Sub ShowJob(SeekCode As String)
         Select Case myDatabasetype
-            Case MyDatabaseTypeEnum.Access
+            Case DatabaseType.Access
                 myConn = New OleDb.OleDbConnection
                 myCmd = New OleDb.OleDbCommand
-            Case MyDatabaseTypeEnum.SQL
+            Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-            Case MyDatabaseTypeEnum.MySQL
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
@@ -60,7 +60,7 @@ Partial Public Class Frm_calling
                 .Open()
             End With
 
-            If myDatabasetype = MyDatabaseTypeEnum.Access Then
+            If myDatabasetype = DatabaseType.Access Then
                 strParam = "?"
             Else
                 strParam = "@Docno"

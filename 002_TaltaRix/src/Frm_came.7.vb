@@ -33,10 +33,10 @@ Partial Public Class Frm_came
 
             '---------------- เปิด Connection -------------------
             Select Case myDatabasetype
-                Case DatabaseType.Microsoft_Access
+                Case DatabaseType.Access
                     myConn = New OleDbConnection
                     myCmd = New OleDbCommand
-                Case DatabaseType.Microsoft_SQL_Server
+                Case DatabaseType.SqlServer
                     myConn = New SqlConnection
                     myCmd = New SqlCommand
                 Case DatabaseType.MySql
@@ -140,10 +140,10 @@ Partial Public Class Frm_came
     Private Sub CalculateCost()
         mChkLoop = False
         Select Case myDatabasetype
-            Case DatabaseType.Microsoft_Access
+            Case DatabaseType.Access
                 myConn = New OleDbConnection
                 myCmd = New OleDbCommand
-            Case DatabaseType.Microsoft_SQL_Server
+            Case DatabaseType.SqlServer
                 myConn = New SqlConnection
                 myCmd = New SqlCommand
             Case DatabaseType.MySql

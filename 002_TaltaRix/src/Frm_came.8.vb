@@ -22,13 +22,13 @@ Partial Public Class Frm_came
         Dim mStcount As String
         Dim mStcut As Decimal
         Select Case myDatabasetype
-          Case databasetype.Access
+          Case DatabaseType.Access
             myConn = New OleDb.OleDbConnection
             myCmd = New OleDb.OleDbCommand
-          Case databasetype.SqlServer
+          Case DatabaseType.SqlServer
             myConn = New SqlClient.SqlConnection
             myCmd = New SqlClient.SqlCommand
-          Case databasetype.MySql
+          Case DatabaseType.MySql
             myConn = New MySql.Data.MySqlClient.MySqlConnection
             myCmd = New MySql.Data.MySqlClient.MySqlCommand
         End Select

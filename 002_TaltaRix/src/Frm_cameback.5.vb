@@ -16,10 +16,10 @@ Partial Public Class Frm_cameback
         ' The shared connection and command are rebuilt on every call, using the provider that
         ' matches the configured database type.
         Select Case myDatabasetype
-            Case DatabaseType.Microsoft_Access
+            Case DatabaseType.Access
                 myConn = New OleDb.OleDbConnection
                 myCmd = New OleDb.OleDbCommand
-            Case DatabaseType.Microsoft_SQL_Server
+            Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
             Case DatabaseType.MySql

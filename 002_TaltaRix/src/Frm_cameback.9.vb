@@ -22,15 +22,15 @@ Partial Public Class Frm_cameback
             Exit Sub
         End If
         Select Case myDatabasetype
-            Case DBPROVIDER.OLEDB
+            Case DatabaseType.Access
                 myConn = New OleDb.OleDbConnection
                 myCmd = New OleDb.OleDbCommand
                 myDbType = New OleDb.OleDbType
-            Case DBPROVIDER.SQLSERVER
+            Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
                 myDbType = New SqlDbType
-            Case DBPROVIDER.MYSQL
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
                 myDbType = New MySqlDbType
@@ -225,11 +225,11 @@ Partial Public Class Frm_cameback
                 GridView.MoveNext()
             Next
             Select Case myDatabasetype
-                Case DBPROVIDER.OLEDB
+                Case DatabaseType.Access
                     Call SaveLogAccess(Me.Text, Me.Name, TxtDocno.Text, "E", "", myConn, myCmd, myTr)
-                Case DBPROVIDER.SQLSERVER
+                Case DatabaseType.SqlServer
                     Call SaveLogSQLServer(Me.Text, Me.Name, TxtDocno.Text, "E", "", myConn, myCmd, myTr)
-                Case DBPROVIDER.MYSQL
+                Case DatabaseType.MySql
                     Call SaveLogMySQL(Me.Text, Me.Name, TxtDocno.Text, "E", "", myConn, myCmd, myTr)
             End Select
             ' The log call is handed myTr and runs before Commit, so its entry belongs to the same

@@ -10,13 +10,13 @@ Partial Public Class Frm_docno
     ''' </summary>
     Private Sub ShowDocno()
         Select Case myDatabasetype
-            Case databasetype.OleDB_Database
+            Case DatabaseType.Access
                 myConn = New OleDbConnection
                 myCmd = New OleDbCommand
-            Case databasetype.Sql_Databasetype
+            Case DatabaseType.SqlServer
                 myConn = New SqlConnection
                 myCmd = New SqlCommand
-            Case databasetype.MySql_Databasetype
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select

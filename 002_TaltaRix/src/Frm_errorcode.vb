@@ -91,7 +91,7 @@ Public Class Frm_errorcode
             Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-            Case DatabaseType.My_SQL
+            Case DatabaseType.MySql
                 myConn = New MySql.Data.MySqlClient.MySqlConnection
                 myCmd = New MySql.Data.MySqlClient.MySqlCommand
         End Select
@@ -236,7 +236,7 @@ Public Class Frm_errorcode
             Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-            Case DatabaseType.My_SQL
+            Case DatabaseType.MySql
                 myConn = New MySql.Data.MySqlClient.MySqlConnection
                 myCmd = New MySql.Data.MySqlClient.MySqlCommand
         End Select
@@ -341,7 +341,7 @@ Public Class Frm_errorcode
             Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-            Case DatabaseType.My_SQL
+            Case DatabaseType.MySql
                 myConn = New MySql.Data.MySqlClient.MySqlConnection
                 myCmd = New MySql.Data.MySqlClient.MySqlCommand
         End Select
@@ -455,7 +455,7 @@ Public Class Frm_errorcode
             Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-            Case DatabaseType.My_SQL
+            Case DatabaseType.MySql
                 myConn = New MySql.Data.MySqlClient.MySqlConnection
                 myCmd = New MySql.Data.MySqlClient.MySqlCommand
         End Select
@@ -514,7 +514,7 @@ Public Class Frm_errorcode
             Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-            Case DatabaseType.My_SQL
+            Case DatabaseType.MySql
                 myConn = New MySql.Data.MySqlClient.MySqlConnection
                 myCmd = New MySql.Data.MySqlClient.MySqlCommand
         End Select
@@ -558,7 +558,7 @@ Public Class Frm_errorcode
             Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-            Case DatabaseType.My_SQL
+            Case DatabaseType.MySql
                 myConn = New MySql.Data.MySqlClient.MySqlConnection
                 myCmd = New MySql.Data.MySqlClient.MySqlCommand
         End Select
@@ -610,7 +610,7 @@ Public Class Frm_errorcode
             Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-            Case DatabaseType.My_SQL
+            Case DatabaseType.MySql
                 myConn = New MySql.Data.MySqlClient.MySqlConnection
                 myCmd = New MySql.Data.MySqlClient.MySqlCommand
         End Select
@@ -666,7 +666,7 @@ Public Class Frm_errorcode
                 myConn = New OleDb.OleDbConnection
             Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
-            Case DatabaseType.My_SQL
+            Case DatabaseType.MySql
                 myConn = New MySql.Data.MySqlClient.MySqlConnection
         End Select
         Dim mCls As New Stimulsoft.Report.StiReport
@@ -689,7 +689,7 @@ Public Class Frm_errorcode
                 Case DatabaseType.SqlServer
                     myAdapter = New SqlClient.SqlDataAdapter
                     myAdapter.SelectCommand = New SqlClient.SqlCommand(mSql, myConn)
-                Case DatabaseType.My_SQL
+                Case DatabaseType.MySql
                     myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
                     myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(mSql, myConn)
             End Select

@@ -23,13 +23,13 @@ Partial Public Class Frm_job
         End If
         ' A type outside these three leaves myConn and myCmd as they were.
         Select Case myDatabasetype
-            Case DatabaseType.ac2000
+            Case DatabaseType.Access
                 myConn = New OleDbConnection
                 myCmd = New OleDbCommand
-            Case DatabaseType.mssql2000
+            Case DatabaseType.SqlServer
                 myConn = New SqlConnection
                 myCmd = New SqlCommand
-            Case DatabaseType.mysql5
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
@@ -38,7 +38,7 @@ Partial Public Class Frm_job
         Dim myparamname As String = "@Arcode"
         ' OleDb for Access takes positional "?" placeholders, while SQL Server and MySQL take the
         ' named @Arcode.
-        If myDatabasetype = DatabaseType.ac2000 Then myparamname = "?"
+        If myDatabasetype = DatabaseType.Access Then myparamname = "?"
         Dim myqueryds As DataSet
         Try
             If SeekCode.Length = 0 Then

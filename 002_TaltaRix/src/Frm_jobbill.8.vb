@@ -22,11 +22,11 @@ Partial Public Class Frm_jobbill
         ' the customer's tier price and a free serial number, then recalculates totals. The
         ' command object must match the connection type chosen here.
         Select Case myDatabasetype
-            Case enuDatabase.OleDb
+            Case DatabaseType.Access
                 myCmd = New OleDbCommand
-            Case enuDatabase.Msssql_Native
+            Case DatabaseType.SqlServer
                 myCmd = New SqlCommand
-            Case enuDatabase.MySql
+            Case DatabaseType.MySql
                 myCmd = New MySqlCommand
         End Select
 
@@ -59,7 +59,7 @@ Partial Public Class Frm_jobbill
 
             ' OleDb binds "?" placeholders by position and ignores the parameter name. The other
             ' providers bind by the name @Stcode.
-            If myDatabasetype = enuDatabase.OleDb Then xParamName = "?" Else xParamName = "@Stcode"
+            If myDatabasetype = DatabaseType.Access Then xParamName = "?" Else xParamName = "@Stcode"
             mySqlStr = "Select * From View_stlocationcount Where Stcode=" & xParamName
             mySqlStr &= " And  Stitem=1"
             With myCmd

@@ -14,13 +14,13 @@ Partial Public Class Frm_open
         ' A new connection and command of the configured database type are created on every call,
         ' so myStrConn must suit that type.
         Select Case myDatabasetype
-            Case Is = Databasetype.AccessDatabase  '//--- database connection
+            Case Is = DatabaseType.Access  '//--- database connection
                 myConn = New OleDb.OleDbConnection
                 myCmd = New OleDb.OleDbCommand
-            Case Is = Databasetype.SqlServerDatabase  '//--- database connection 
+            Case Is = DatabaseType.SqlServer  '//--- database connection 
                 myConn = New SqlConnection
                 myCmd = New SqlCommand
-            Case Is = Databasetype.MysqlDatabase  '//--- database connection 
+            Case Is = DatabaseType.MySql  '//--- database connection 
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
@@ -39,13 +39,13 @@ Partial Public Class Frm_open
             End With
             Sqlcommand = "Select * From Openhead Where Docno=@Docno"
             Select Case myDatabasetype
-                Case Is = Databasetype.AccessDatabase
+                Case Is = DatabaseType.Access
                     myAdapter = New OleDb.OleDbDataAdapter
                     myAdapter.SelectCommand = New OleDb.OleDbCommand(Sqlcommand, myConn)
-                Case Is = Databasetype.SqlServerDatabase
+                Case Is = DatabaseType.SqlServer
                     myAdapter = New SqlDataAdapter
                     myAdapter.SelectCommand = New SqlCommand(Sqlcommand, myConn)
-                Case Is = Databasetype.MysqlDatabase
+                Case Is = DatabaseType.MySql
                     myAdapter = New MySqlDataAdapter
                     myAdapter.SelectCommand = New MySqlCommand(Sqlcommand, myConn)
             End Select
@@ -62,13 +62,13 @@ Partial Public Class Frm_open
             '--- detail
             Sqlcommand = "Select * From Opendetail Where Docno=@Docno  "
             Select Case myDatabasetype
-                Case Is = Databasetype.AccessDatabase
+                Case Is = DatabaseType.Access
                     myAdapter = New OleDb.OleDbDataAdapter
                     myAdapter.SelectCommand = New OleDb.OleDbCommand(Sqlcommand, myConn)
-                Case Is = Databasetype.SqlServerDatabase
+                Case Is = DatabaseType.SqlServer
                     myAdapter = New SqlDataAdapter
                     myAdapter.SelectCommand = New SqlCommand(Sqlcommand, myConn)
-                Case Is = Databasetype.MysqlDatabase
+                Case Is = DatabaseType.MySql
                     myAdapter = New MySqlDataAdapter
                     myAdapter.SelectCommand = New MySqlCommand(Sqlcommand, myConn)
             End Select
@@ -115,20 +115,20 @@ Partial Public Class Frm_open
             ' records a print and "S" records a design session.
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
             Select Case myDatabasetype
-                Case Is = Databasetype.AccessDatabase
+                Case Is = DatabaseType.Access
                     If mChkprintdata = "P" Then
                         SaveLogAccess(Me.Text, Me.Name, TxtDocno.Text, "P", "", myConn, myCmd, myTr)
                     Else
                         SaveLogAccess(Me.Text, Me.Name, TxtDocno.Text, "S", "", myConn, myCmd, myTr)
                     End If
-                Case Is = Databasetype.SqlServerDatabase
+                Case Is = DatabaseType.SqlServer
                     If mChkprintdata = "P" Then
                         SaveLogSQLServer(Me.Text, Me.Name, TxtDocno.Text, "P", "", myConn, myCmd, myTr)
                     Else
                         SaveLogSQLServer(Me.Text, Me.Name, TxtDocno.Text, "S", "", myConn, myCmd, myTr)
                     End If
 
-                Case Is = Databasetype.MysqlDatabase
+                Case Is = DatabaseType.MySql
                     If mChkprintdata = "P" Then
                         SaveLogMySQL(Me.Text, Me.Name, TxtDocno.Text, "P", "", myConn, myCmd, myTr)
                     Else
@@ -174,13 +174,13 @@ Partial Public Class Frm_open
         Dim myDs As DataSet
         If SeekCode.Length = 0 Then Exit Sub
         Select Case myDatabasetype
-            Case Is = Databasetype.AccessDatabase
+            Case Is = DatabaseType.Access
                 myConn = New OleDb.OleDbConnection
                 myCmd = New OleDb.OleDbCommand
-            Case Is = Databasetype.SqlServerDatabase
+            Case Is = DatabaseType.SqlServer
                 myConn = New SqlConnection
                 myCmd = New SqlCommand
-            Case Is = Databasetype.MysqlDatabase
+            Case Is = DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
@@ -283,13 +283,13 @@ Partial Public Class Frm_open
         Dim myDs As DataSet
         If SeekCode.Length = 0 Then Exit Sub
         Select Case myDatabasetype
-            Case Is = Databasetype.AccessDatabase
+            Case Is = DatabaseType.Access
                 myConn = New OleDb.OleDbConnection
                 myCmd = New OleDb.OleDbCommand
-            Case Is = Databasetype.SqlServerDatabase
+            Case Is = DatabaseType.SqlServer
                 myConn = New SqlConnection
                 myCmd = New SqlCommand
-            Case Is = Databasetype.MysqlDatabase
+            Case Is = DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select

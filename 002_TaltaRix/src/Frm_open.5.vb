@@ -12,13 +12,13 @@ Partial Public Class Frm_open
         End If
 
         Select Case myDatabasetype
-            Case enumDB.MSACCESS
+            Case DatabaseType.Access
                 myConn = New OleDbConnection
                 myCmd = New OleDbCommand
-            Case enumDB.MSSQL
+            Case DatabaseType.SqlServer
                 myConn = New SqlConnection
                 myCmd = New SqlCommand
-            Case enumDB.MYSQL
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
@@ -34,7 +34,7 @@ Partial Public Class Frm_open
             BtnAdjust.Visible = False
             ' Access OleDb binds parameters by position through "?" and ignores the name, so the
             ' same "@Docno" AddWithValue call serves all three providers.
-            Dim paramName As String = If(myDatabasetype = enumDB.MSACCESS, "?", "@Docno")
+            Dim paramName As String = If(myDatabasetype = DatabaseType.Access, "?", "@Docno")
             mySql = "Select * From Openhead Where Docno=" & paramName
             With myCmd
                 .CommandType = CommandType.Text
@@ -73,13 +73,13 @@ Partial Public Class Frm_open
 
                 mySql = "Select * From Opendetail Where Docno=" & paramName & " "
                 Select Case myDatabasetype
-                    Case enumDB.MSACCESS
+                    Case DatabaseType.Access
                         myAdapter = New OleDbDataAdapter
                         myAdapter.SelectCommand = New OleDbCommand(mySql, CType(myConn, OleDbConnection))
-                    Case enumDB.MSSQL
+                    Case DatabaseType.SqlServer
                         myAdapter = New SqlDataAdapter
                         myAdapter.SelectCommand = New SqlCommand(mySql, CType(myConn, SqlConnection))
-                    Case enumDB.MYSQL
+                    Case DatabaseType.MySql
                         myAdapter = New MySqlDataAdapter
                         myAdapter.SelectCommand = New MySqlCommand(mySql, CType(myConn, MySqlConnection))
                 End Select

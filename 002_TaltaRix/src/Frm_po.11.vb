@@ -20,15 +20,15 @@ Partial Public Class Frm_po
         Dim loSql As String = ""
         mChkLoop = False
         Select Case myDatabasetype
-            Case enuDatabasetype.OleDB
+            Case DatabaseType.Access
                 myConn = New OleDbConnection
                 myCmd = New OleDbCommand
 
-            Case enuDatabasetype.SQLServer
+            Case DatabaseType.SqlServer
                 myConn = New SqlConnection
                 myCmd = New SqlCommand
 
-            Case enuDatabasetype.MySQL
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
@@ -45,7 +45,7 @@ Partial Public Class Frm_po
             Dim lcStatitem As Integer
             ' OleDb binds "?" markers by position and ignores the name; SQL Server and MySQL bind
             ' by the name @Stcode. There is only one parameter, so both styles get the same value.
-            Dim loParam As String = If(myDatabasetype = enuDatabasetype.OleDB, "?", "@Stcode")
+            Dim loParam As String = If(myDatabasetype = DatabaseType.Access, "?", "@Stcode")
             ' Calculate sum cost
             lcQuan = GridView.GetFocusedRowCellValue("Quan")
             lcStcut = GridView.GetFocusedRowCellValue("Stcut")
@@ -253,15 +253,15 @@ Partial Public Class Frm_po
         Dim loSql As String
         Dim ldTa As DataSet
         Select Case myDatabasetype
-            Case enuDatabasetype.OleDB
+            Case DatabaseType.Access
                 myConn = New OleDbConnection
                 myCmd = New OleDbCommand
 
-            Case enuDatabasetype.SQLServer
+            Case DatabaseType.SqlServer
                 myConn = New SqlConnection
                 myCmd = New SqlCommand
 
-            Case enuDatabasetype.MySQL
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
@@ -276,13 +276,13 @@ Partial Public Class Frm_po
             ' is 'Blank'.
             loSql = "Select * From Podetail Where Docno='Blank'"
             Select Case myDatabasetype
-                Case enuDatabasetype.OleDB
+                Case DatabaseType.Access
                     myAdapter = New OleDbDataAdapter
                     myAdapter.SelectCommand = New OleDbCommand(loSql, myConn)
-                Case enuDatabasetype.SQLServer
+                Case DatabaseType.SqlServer
                     myAdapter = New SqlDataAdapter
                     myAdapter.SelectCommand = New SqlCommand(loSql, myConn)
-                Case enuDatabasetype.MySQL
+                Case DatabaseType.MySql
                     myAdapter = New MySqlDataAdapter
                     myAdapter.SelectCommand = New MySqlCommand(loSql, myConn)
             End Select

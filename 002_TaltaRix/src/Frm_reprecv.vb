@@ -138,13 +138,13 @@ Public Class Frm_reprecv
 
     Private Sub CleckPermission()
         Select Case myDatabasetype
-            Case ConnType.Access
+            Case DatabaseType.Access
                 myConn = New OleDb.OleDbConnection
                 myCmd = New OleDb.OleDbCommand
-            Case ConnType.SQL
+            Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-            Case ConnType.MySql
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
@@ -253,9 +253,9 @@ Public Class Frm_reprecv
         End If
 
         Select Case myDatabasetype
-            Case ConnType.Access : myConn = New OleDb.OleDbConnection
-            Case ConnType.SQL : myConn = New SqlClient.SqlConnection
-            Case ConnType.MySql : myConn = New MySqlConnection
+            Case DatabaseType.Access : myConn = New OleDb.OleDbConnection
+            Case DatabaseType.SqlServer : myConn = New SqlClient.SqlConnection
+            Case DatabaseType.MySql : myConn = New MySqlConnection
         End Select
 
         Dim stireport As New Stimulsoft.Report.StiReport
@@ -293,13 +293,13 @@ Public Class Frm_reprecv
                 mysql = mysql & " Where Days Between " & SeekDate(Me.TxtBeginday.DateTime) & "And " & SeekDate(Me.TxtEndday.DateTime) & " "
                 mysql = mysql & "Order By Days,Docno"
                 Select Case myDatabasetype
-                    Case ConnType.Access
+                    Case DatabaseType.Access
                         myAdapter = New OleDb.OleDbDataAdapter
                         myAdapter.SelectCommand = New OleDb.OleDbCommand(mysql, myConn)
-                    Case ConnType.SQL
+                    Case DatabaseType.SqlServer
                         myAdapter = New SqlClient.SqlDataAdapter
                         myAdapter.SelectCommand = New SqlClient.SqlCommand(mysql, myConn)
-                    Case ConnType.MySql
+                    Case DatabaseType.MySql
                         myAdapter = New MySqlDataAdapter
                         myAdapter.SelectCommand = New MySqlCommand(mysql, myConn)
                 End Select
@@ -362,13 +362,13 @@ Public Class Frm_reprecv
                 mysql = mysql & "And Days Between " & SeekDate(Me.TxtBeginday.DateTime) & "And " & SeekDate(Me.TxtEndday.DateTime) & " "
                 mysql = mysql & "Order By Days,Docno"
                 Select Case myDatabasetype
-                    Case ConnType.Access
+                    Case DatabaseType.Access
                         myAdapter = New OleDb.OleDbDataAdapter
                         myAdapter.SelectCommand = New OleDb.OleDbCommand(mysql, myConn)
-                    Case ConnType.SQL
+                    Case DatabaseType.SqlServer
                         myAdapter = New SqlClient.SqlDataAdapter
                         myAdapter.SelectCommand = New SqlClient.SqlCommand(mysql, myConn)
-                    Case ConnType.MySql
+                    Case DatabaseType.MySql
                         myAdapter = New MySqlDataAdapter
                         myAdapter.SelectCommand = New MySqlCommand(mysql, myConn)
                 End Select
@@ -422,13 +422,13 @@ Public Class Frm_reprecv
                 mysql = mysql & "And Days Between " & SeekDate(Me.TxtBeginday.DateTime) & "And " & SeekDate(Me.TxtEndday.DateTime) & " "
                 mysql = mysql & "Order By Days,Docno"
                 Select Case myDatabasetype
-                    Case ConnType.Access
+                    Case DatabaseType.Access
                         myAdapter = New OleDb.OleDbDataAdapter
                         myAdapter.SelectCommand = New OleDb.OleDbCommand(mysql, myConn)
-                    Case ConnType.SQL
+                    Case DatabaseType.SqlServer
                         myAdapter = New SqlClient.SqlDataAdapter
                         myAdapter.SelectCommand = New SqlClient.SqlCommand(mysql, myConn)
-                    Case ConnType.MySql
+                    Case DatabaseType.MySql
                         myAdapter = New MySqlDataAdapter
                         myAdapter.SelectCommand = New MySqlCommand(mysql, myConn)
                 End Select
@@ -484,13 +484,13 @@ Public Class Frm_reprecv
                 End If
                 mysql = mysql & "Order By Days,Docno"
                 Select Case myDatabasetype
-                    Case ConnType.Access
+                    Case DatabaseType.Access
                         myAdapter = New OleDb.OleDbDataAdapter
                         myAdapter.SelectCommand = New OleDb.OleDbCommand(mysql, myConn)
-                    Case ConnType.SQL
+                    Case DatabaseType.SqlServer
                         myAdapter = New SqlClient.SqlDataAdapter
                         myAdapter.SelectCommand = New SqlClient.SqlCommand(mysql, myConn)
-                    Case ConnType.MySql
+                    Case DatabaseType.MySql
                         myAdapter = New MySqlDataAdapter
                         myAdapter.SelectCommand = New MySqlCommand(mysql, myConn)
                 End Select
@@ -536,13 +536,13 @@ Public Class Frm_reprecv
                 End If
                 mysql = mysql & "Order By Days,Docno"
                 Select Case myDatabasetype
-                    Case ConnType.Access
+                    Case DatabaseType.Access
                         myAdapter = New OleDb.OleDbDataAdapter
                         myAdapter.SelectCommand = New OleDb.OleDbCommand(mysql, myConn)
-                    Case ConnType.SQL
+                    Case DatabaseType.SqlServer
                         myAdapter = New SqlClient.SqlDataAdapter
                         myAdapter.SelectCommand = New SqlClient.SqlCommand(mysql, myConn)
-                    Case ConnType.MySql
+                    Case DatabaseType.MySql
                         myAdapter = New MySqlDataAdapter
                         myAdapter.SelectCommand = New MySqlCommand(mysql, myConn)
                 End Select
@@ -593,13 +593,13 @@ Public Class Frm_reprecv
         ' This replaces the shared myConn and myCmd. PrintData fills its data set before calling
         ' this, so the swap does not touch rows already loaded.
         Select Case myDatabasetype
-            Case ConnType.Access
+            Case DatabaseType.Access
                 myConn = New OleDb.OleDbConnection
                 myCmd = New OleDb.OleDbCommand
-            Case ConnType.SQL
+            Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-            Case ConnType.MySql
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select

@@ -12,13 +12,13 @@ Partial Public Class Frm_sale
     Private Sub Rundoc()
         ' Declare variable and constant.
         Select Case myDatabasetype
-            Case EnumConnectionType.Access
+            Case DatabaseType.Access
                 myConn = New OleDbConnection
                 myCmd = New OleDbCommand
-            Case EnumConnectionType.SqlServer
+            Case DatabaseType.SqlServer
                 myConn = New SqlConnection
                 myCmd = New SqlCommand
-            Case EnumConnectionType.MySql
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
@@ -106,13 +106,13 @@ Partial Public Class Frm_sale
             Return
         End If
         Select Case myDatabasetype
-            Case EnumConnectionType.Access
+            Case DatabaseType.Access
                 myConn = New OleDbConnection
                 myCmd = New OleDbCommand
-            Case EnumConnectionType.SqlServer
+            Case DatabaseType.SqlServer
                 myConn = New SqlConnection
                 myCmd = New SqlCommand
-            Case EnumConnectionType.MySql
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
@@ -193,13 +193,13 @@ Partial Public Class Frm_sale
                 'Query database
                 mySQL = "Select * From Saledetail Where Docno=@Docno Order By Item"
                 Select Case myDatabasetype
-                    Case EnumConnectionType.Access
+                    Case DatabaseType.Access
                         myAdapter = New OleDbDataAdapter
                         myAdapter.SelectCommand = New OleDbCommand(mySQL, myConn)
-                    Case EnumConnectionType.SqlServer
+                    Case DatabaseType.SqlServer
                         myAdapter = New SqlDataAdapter
                         myAdapter.SelectCommand = New SqlCommand(mySQL, myConn)
-                    Case EnumConnectionType.MySql
+                    Case DatabaseType.MySql
                         myAdapter = New MySqlDataAdapter
                         myAdapter.SelectCommand = New MySqlCommand(mySQL, myConn)
                 End Select
@@ -215,13 +215,13 @@ Partial Public Class Frm_sale
                 'Query database
                 mySQL = "Select * From Salepay Where Docno=@Docno Order By Item"
                 Select Case myDatabasetype
-                    Case EnumConnectionType.Access
+                    Case DatabaseType.Access
                         myAdapter = New OleDbDataAdapter
                         myAdapter.SelectCommand = New OleDbCommand(mySQL, myConn)
-                    Case EnumConnectionType.SqlServer
+                    Case DatabaseType.SqlServer
                         myAdapter = New SqlDataAdapter
                         myAdapter.SelectCommand = New SqlCommand(mySQL, myConn)
-                    Case EnumConnectionType.MySql
+                    Case DatabaseType.MySql
                         myAdapter = New MySqlDataAdapter
                         myAdapter.SelectCommand = New MySqlCommand(mySQL, myConn)
                 End Select

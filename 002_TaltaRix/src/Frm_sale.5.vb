@@ -25,19 +25,19 @@ Partial Public Class Frm_sale
         '檢查連線資料庫的所需元件
         '選擇資料庫
         'db ACCESS 2003
-        If myDatabasetype = enumDatabaseType.ACCESS2003 Then
+        If myDatabasetype = DatabaseType.Access Then
             myConn = New OleDbConnection
             myCmd = New OleDbCommand
         End If
 
         'db MSSQL2005
-        If myDatabasetype = enumDatabaseType.MSSQL2005 Then
+        If myDatabasetype = DatabaseType.SqlServer Then
             myConn = New SqlConnection
             myCmd = New SqlCommand
         End If
 
         'db MySQL5
-        If myDatabasetype = enumDatabaseType.MySQL5 Then
+        If myDatabasetype = DatabaseType.MySql Then
             myConn = New MySqlConnection
             myCmd = New MySqlCommand
         End If

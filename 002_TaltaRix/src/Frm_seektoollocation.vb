@@ -97,13 +97,13 @@ Public Class Frm_seektoollocation
 
     Private Sub ShowSeekToollocation(ByVal SeekCode As String)
         Select Case myDatabasetype
-            Case DatabaseType.MicrosoftAccess
+            Case DatabaseType.Access
                 myConn = New OleDbConnection
                 myCmd = New OleDbCommand
-            Case DatabaseType.MicrosoftSQL
+            Case DatabaseType.SqlServer
                 myConn = New SqlConnection
                 myCmd = New SqlCommand
-            Case DatabaseType.MySQL
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
@@ -119,7 +119,7 @@ Public Class Frm_seektoollocation
             Dim myParamName As String = "@Toolcode"
             ' OleDb binds parameters by position, so the "@Toolcode" name added below only matters
             ' for SQL Server and MySQL.
-            If myDatabasetype = DatabaseType.MicrosoftAccess Then myParamName = "?"
+            If myDatabasetype = DatabaseType.Access Then myParamName = "?"
             If TxtChkForm.Text = "Frm_recvtool" Then
                 ' Quantities are divided by mToolcut here when it is not zero. For example,
                 ' Locationquan 24 with mToolcut 12 shows as 2.00 in the n2 column.
@@ -166,13 +166,13 @@ Public Class Frm_seektoollocation
             If mySqldr.HasRows = True Then
                 mySqldr.Close()
                 Select Case myDatabasetype
-                    Case DatabaseType.MicrosoftAccess
+                    Case DatabaseType.Access
                         myAdapter = New OleDbDataAdapter
                         myAdapter.SelectCommand = New OleDb.OleDbCommand(sqlstr, myConn)
-                    Case DatabaseType.MicrosoftSQL
+                    Case DatabaseType.SqlServer
                         myAdapter = New SqlDataAdapter
                         myAdapter.SelectCommand = New SqlClient.SqlCommand(sqlstr, myConn)
-                    Case DatabaseType.MySQL
+                    Case DatabaseType.MySql
                         myAdapter = New MySqlDataAdapter
                         myAdapter.SelectCommand = New MySqlCommand(sqlstr, myConn)
                 End Select

@@ -9,7 +9,7 @@ Partial Public Class Frm_servicecard
     ''' bind by name, so the same text is used as both placeholder and parameter name.
     ''' </summary>
     Private Function CardnoParam() As String
-        If myDatabasetype = ClassDatabaseType.Ms_access Then
+        If myDatabasetype = DatabaseType.Access Then
             Return "?"
         End If
         Return "@Cardno"
@@ -43,13 +43,13 @@ Partial Public Class Frm_servicecard
         End If
 
         Select Case myDatabasetype
-            Case ClassDatabaseType.Ms_access
+            Case DatabaseType.Access
                 myConn = New OleDb.OleDbConnection
                 myCmd = New OleDb.OleDbCommand
-            Case ClassDatabaseType.Sql_server
+            Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-            Case ClassDatabaseType.MySQL
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
@@ -109,12 +109,12 @@ Partial Public Class Frm_servicecard
             End With
 
             Select Case myDatabasetype
-                Case ClassDatabaseType.Ms_access
+                Case DatabaseType.Access
                     ' "D" records a cancellation under the card number.
                     SaveLogAccess(Text, Name, TxtCardno.Text, "D", "", myConn, myCmd, myTr)
-                Case ClassDatabaseType.Sql_server
+                Case DatabaseType.SqlServer
                     SaveLogSQLServer(Text, Name, TxtCardno.Text, "D", "", myConn, myCmd, myTr)
-                Case ClassDatabaseType.MySQL
+                Case DatabaseType.MySql
                     SaveLogMySQL(Text, Name, TxtCardno.Text, "D", "", myConn, myCmd, myTr)
             End Select
 
@@ -215,13 +215,13 @@ Partial Public Class Frm_servicecard
         End If
 
         Select Case myDatabasetype
-            Case ClassDatabaseType.Ms_access
+            Case DatabaseType.Access
                 myConn = New OleDb.OleDbConnection
                 myCmd = New OleDb.OleDbCommand
-            Case ClassDatabaseType.Sql_server
+            Case DatabaseType.SqlServer
                 myConn = New SqlClient.SqlConnection
                 myCmd = New SqlClient.SqlCommand
-            Case ClassDatabaseType.MySQL
+            Case DatabaseType.MySql
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
@@ -238,19 +238,19 @@ Partial Public Class Frm_servicecard
 
             mSQL = "Select * From Servicecardhead Where Cardno=" & CardnoParam() & " "
             Select Case myDatabasetype
-                Case ClassDatabaseType.Ms_access
+                Case DatabaseType.Access
                     myAdapter = New OleDb.OleDbDataAdapter
                     With myAdapter
                         ' Each adapter gets a new command, so the parameter added below is the
                         ' only one on it.
                         .SelectCommand = New OleDb.OleDbCommand(mSQL, myConn)
                     End With
-                Case ClassDatabaseType.Sql_server
+                Case DatabaseType.SqlServer
                     myAdapter = New SqlClient.SqlDataAdapter
                     With myAdapter
                         .SelectCommand = New SqlClient.SqlCommand(mSQL, myConn)
                     End With
-                Case ClassDatabaseType.MySQL
+                Case DatabaseType.MySql
                     myAdapter = New MySqlDataAdapter
                     With myAdapter
                         .SelectCommand = New MySqlCommand(mSQL, myConn)
@@ -263,17 +263,17 @@ Partial Public Class Frm_servicecard
 
             mSQL = "Select * From Servicecarddetail Where Cardno=" & CardnoParam() & "  "
             Select Case myDatabasetype
-                Case ClassDatabaseType.Ms_access
+                Case DatabaseType.Access
                     myAdapter = New OleDb.OleDbDataAdapter
                     With myAdapter
                         .SelectCommand = New OleDb.OleDbCommand(mSQL, myConn)
                     End With
-                Case ClassDatabaseType.Sql_server
+                Case DatabaseType.SqlServer
                     myAdapter = New SqlClient.SqlDataAdapter
                     With myAdapter
                         .SelectCommand = New SqlClient.SqlCommand(mSQL, myConn)
                     End With
-                Case ClassDatabaseType.MySQL
+                Case DatabaseType.MySql
                     myAdapter = New MySqlDataAdapter
                     With myAdapter
                         .SelectCommand = New MySqlCommand(mSQL, myConn)
@@ -284,17 +284,17 @@ Partial Public Class Frm_servicecard
 
             mSQL = "Select * From Servicecardperson Where Cardno=" & CardnoParam() & "  "
             Select Case myDatabasetype
-                Case ClassDatabaseType.Ms_access
+                Case DatabaseType.Access
                     myAdapter = New OleDb.OleDbDataAdapter
                     With myAdapter
                         .SelectCommand = New OleDb.OleDbCommand(mSQL, myConn)
                     End With
-                Case ClassDatabaseType.Sql_server
+                Case DatabaseType.SqlServer
                     myAdapter = New SqlClient.SqlDataAdapter
                     With myAdapter
                         .SelectCommand = New SqlClient.SqlCommand(mSQL, myConn)
                     End With
-                Case ClassDatabaseType.MySQL
+                Case DatabaseType.MySql
                     myAdapter = New MySqlDataAdapter
                     With myAdapter
                         .SelectCommand = New MySqlCommand(mSQL, myConn)
@@ -341,20 +341,20 @@ Partial Public Class Frm_servicecard
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
 
             Select Case myDatabasetype
-                Case ClassDatabaseType.Ms_access
+                Case DatabaseType.Access
                     If mChkprintdata = "P" Then
                         ' A preview is logged as "P" and a design session as "S".
                         SaveLogAccess(Text, Name, TxtCardno.Text, "P", "", myConn, myCmd, myTr)
                     Else
                         SaveLogAccess(Text, Name, TxtCardno.Text, "S", "", myConn, myCmd, myTr)
                     End If
-                Case ClassDatabaseType.Sql_server
+                Case DatabaseType.SqlServer
                     If mChkprintdata = "P" Then
                         SaveLogSQLServer(Text, Name, TxtCardno.Text, "P", "", myConn, myCmd, myTr)
                     Else
                         SaveLogSQLServer(Text, Name, TxtCardno.Text, "S", "", myConn, myCmd, myTr)
                     End If
-                Case ClassDatabaseType.MySQL
+                Case DatabaseType.MySql
                     If mChkprintdata = "P" Then
                         SaveLogMySQL(Text, Name, TxtCardno.Text, "P", "", myConn, myCmd, myTr)
                     Else

@@ -18,7 +18,7 @@ Partial Public Class Frm_stcode
         End If
 
         Select Case myDatabasetype
-            Case DatabaseType.OLEDB
+            Case DatabaseType.Access
                 myConn = New OleDbConnection
                 myCmd = New OleDbCommand
             Case DatabaseType.SqlServer
@@ -33,7 +33,7 @@ Partial Public Class Frm_stcode
         ' OleDb binds parameters by position and uses "?" in the SQL, while SqlClient and MySQL
         ' bind by the "@SeekCode" name. Each query below has exactly one placeholder, so the same
         ' name serves them all.
-        Dim myParam As String = If(myDatabasetype = DatabaseType.OLEDB, "?", "@SeekCode")
+        Dim myParam As String = If(myDatabasetype = DatabaseType.Access, "?", "@SeekCode")
 
         Try
 
@@ -184,7 +184,7 @@ Partial Public Class Frm_stcode
 
                 mySQL = "Select * From Stcodecount Where Stcode=" & myParam & " Order By Stitem"
                 Select Case myDatabasetype
-                    Case DatabaseType.OLEDB
+                    Case DatabaseType.Access
                         myAdapter = New OleDb.OleDbDataAdapter
                         myAdapter.SelectCommand = New OleDb.OleDbCommand(mySQL, myConn)
                     Case DatabaseType.SqlServer
@@ -206,7 +206,7 @@ Partial Public Class Frm_stcode
 
                 mySQL = "Select * From Stcodelocation Where Stcode=" & myParam & " Order By Locationcode"
                 Select Case myDatabasetype
-                    Case DatabaseType.OLEDB
+                    Case DatabaseType.Access
                         myAdapter = New OleDb.OleDbDataAdapter
                         myAdapter.SelectCommand = New OleDb.OleDbCommand(mySQL, myConn)
                     Case DatabaseType.SqlServer
@@ -225,7 +225,7 @@ Partial Public Class Frm_stcode
 
                 mySQL = "Select * From StcodeSN Where Stcode=" & myParam & " Order By Locationcode,SN"
                 Select Case myDatabasetype
-                    Case DatabaseType.OLEDB
+                    Case DatabaseType.Access
                         myAdapter = New OleDb.OleDbDataAdapter
                         myAdapter.SelectCommand = New OleDb.OleDbCommand(mySQL, myConn)
                     Case DatabaseType.SqlServer
