@@ -1,5 +1,3 @@
-Imports TaltaRix.NanoLib
-Imports TaltaRix.PublicClass
 Partial Public Class Frm_apcode
     Inherits System.Windows.Forms.Form
 

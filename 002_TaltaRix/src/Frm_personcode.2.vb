@@ -2,12 +2,10 @@ Option Strict Off
 Option Explicit On
 
 Imports MySql.Data.MySqlClient
-Imports common.Common
 Imports Stimulsoft.Report
 Imports Stimulsoft.Report.Components
 Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 Imports TaltaRix.myModule
-Imports TaltaRix.common.Common
 Imports System.IO
 
 Partial Public Class Frm_personcode
