@@ -515,9 +515,9 @@ Public Class ReportTests
     <Fact>
     Public Sub J62_StockByCodeAndStockCard()
         Given("Insert Into Stcodemain (Stcode,Stdes,Cuttype,Stquan,Minquan,Maxquan,Locationmain) Values ('RK-1','ของหนึ่ง','Y',13,5,10,'L1'),('RK-2','ของสอง','Y',4,2,100,'L1'),('RK-3','บริการ','N',0,0,0,'L1');" &
-              "Insert Into Recvhead (Docno,Days,Buystatus) Values ('RKR-1','2011-02-10','1'),('RKR-2','2011-03-02','1');" &
+              "Insert Into Recvhead (Docno,Days,Buystatus) Values ('RKR-1','2014-02-10','1'),('RKR-2','2014-03-02','1');" &
               "Insert Into Recvdetail (Docno,Item,Stcode,Addquan,Locationmain) Values ('RKR-1',1,'RK-1',10,'L1'),('RKR-2',1,'RK-1',5,'L1');" &
-              "Insert Into Salehead (Docno,Days,Salestatus) Values ('RKS-1','2011-03-03','1');" &
+              "Insert Into Salehead (Docno,Days,Salestatus) Values ('RKS-1','2014-03-03','1');" &
               "Insert Into Saledetail (Docno,Item,Stcode,Cutquan,Locationmain) Values ('RKS-1',1,'RK-1',2,'L1')")
         Dim f = Open(Of Frm_repstock)(Function(m) m.mnuRepstock)
         f.TxtCode1.Text = "RK-1"
@@ -536,8 +536,8 @@ Public Class ReportTests
         Pick(f.RadioButton10)
         f.TxtCode1.Text = "RK-1"
         f.TxtCode2.Text = ""
-        f.TxtFristday.DateTime = #1/1/2011#
-        Days(f.TxtBeginday, f.TxtEndday, #3/1/2011#, #3/5/2011#)
+        f.TxtFristday.DateTime = #1/1/2014#
+        Days(f.TxtBeginday, f.TxtEndday, #3/1/2014#, #3/5/2014#)
         s = Preview(f.ToolStripPrint)
         Assert.Equal("Rep_stockcard", s.Name)
         Assert.Equal(New Decimal() {10D, 15D, 13D}, s.Numbers("View_sale", "Carrys"))
@@ -552,18 +552,18 @@ Public Class ReportTests
     <Fact>
     Public Sub J62_StockCardCountsGoodsBroughtBack()
         Given("Insert Into Stcodemain (Stcode,Stdes,Cuttype,Stquan,Locationmain) Values ('RK-4','ของสี่','Y',9,'L1');" &
-              "Insert Into Recvhead (Docno,Days,Buystatus) Values ('RKR-4','2011-02-10','1');" &
+              "Insert Into Recvhead (Docno,Days,Buystatus) Values ('RKR-4','2014-02-10','1');" &
               "Insert Into Recvdetail (Docno,Item,Stcode,Addquan,Locationmain) Values ('RKR-4',1,'RK-4',10,'L1');" &
-              "Insert Into Openhead (Docno,Days,JobNo) Values ('RKO-4','2011-02-15','');" &
+              "Insert Into Openhead (Docno,Days,JobNo) Values ('RKO-4','2014-02-15','');" &
               "Insert Into Opendetail (Docno,Item,Stcode,Cutquan,Locationmain) Values ('RKO-4',1,'RK-4',4,'L1');" &
-              "Insert Into Adjusthead (Docno,Days) Values ('RKA-4','2011-02-20'),('RKA-5','2011-03-02');" &
+              "Insert Into Adjusthead (Docno,Days) Values ('RKA-4','2014-02-20'),('RKA-5','2014-03-02');" &
               "Insert Into Adjustdetail (Docno,Item,Refdoc,RefID,JobNo,Stcode,Addquan,Locationmain) Values ('RKA-4',1,'RKO-4',1,'','RK-4',1,'L1'),('RKA-5',1,'RKO-4',1,'','RK-4',2,'L1')")
         Dim f = Open(Of Frm_repstock)(Function(m) m.mnuRepstock)
         Pick(f.RadioButton10)
         f.TxtCode1.Text = "RK-4"
         f.TxtCode2.Text = ""
-        f.TxtFristday.DateTime = #1/1/2011#
-        Days(f.TxtBeginday, f.TxtEndday, #3/1/2011#, #3/5/2011#)
+        f.TxtFristday.DateTime = #1/1/2014#
+        Days(f.TxtBeginday, f.TxtEndday, #3/1/2014#, #3/5/2014#)
         Dim s = Preview(f.ToolStripPrint)
         Assert.Equal(New Decimal() {7D, 9D}, s.Numbers("View_sale", "Carrys"))
         Assert.Equal(New Decimal() {11D, 2D}, s.Numbers("View_sale", "Addquans"))
