@@ -1,5 +1,5 @@
 ' Stand-in for DevComponents DotNetBar (no registry serves it): StyleManager, the colour theme of the
-' main window (J79). Written from the program's own calls, not from the maker's code.
+' main window. Written from the program's own calls, not from the maker's code.
 Imports System.ComponentModel
 
 Namespace DevComponents.DotNetBar

@@ -1,4 +1,4 @@
-' Administration and utility jobs J04-J11 and J73-J81 (issue 14), each run as its user runs
+' Administration and utility jobs, each run as its user runs
 ' it from the main window: the command or key opens the form, the form's own buttons do the work,
 ' and the database or the files beside the program show what was written. Then the rule the jobs
 ' rest on: whose rights a permission row takes away.
@@ -47,16 +47,16 @@ Public Class AdminTests
 
 #End Region
 
-#Region "J04 permissions, J05 document numbers"
+#Region "Permissions, document numbers"
 
     ''' <summary>
-    ''' J04: the administrator picks a second user in Frm_permission (Frm_seekusercode), adds two
+    ''' The administrator picks a second user in Frm_permission (Frm_seekusercode), adds two
     ''' forms to the grid (one through Frm_seekformlist, one typed), takes away saving in the
     ''' document-number form and opening of the brand form, and saves. Logged in as that user, the
     ''' brand command opens nothing and the document-number form does not save, by button or F2.
     ''' </summary>
     <Fact>
-    Public Sub J04_PermissionTakenAwayStopsOpeningAndSaving()
+    Public Sub PermissionTakenAwayStopsOpeningAndSaving()
         Harness.ResetDatabase()
         Exec("Insert Into Personcode (Personcode,Personname,Prguser,Passwords) Values ('CLERK','Counter clerk','Y','clerk')")
         Dim f = Open(Of Frm_permission)("ToolsBtnPermit")
@@ -155,11 +155,11 @@ Public Class AdminTests
     End Sub
 
     ''' <summary>
-    ''' J05: the user sets a new prefix and last number for customers and jobs in Frm_docno and saves;
+    ''' The user sets a new prefix and last number for customers and jobs in Frm_docno and saves;
     ''' the customer form's running code then takes the new format. Answering No saves nothing.
     ''' </summary>
     <Fact>
-    Public Sub J05_NewDocumentNumberFormatIsTakenByTheNextDocument()
+    Public Sub NewDocumentNumberFormatIsTakenByTheNextDocument()
         Harness.ResetDatabase()
         Try
             Dim f = Open(Of Frm_docno)("ToolsBtnDocno")
@@ -187,15 +187,15 @@ Public Class AdminTests
 
 #End Region
 
-#Region "J07 backup, J08 program log"
+#Region "Backup, program log"
 
     ''' <summary>
-    ''' J07: on the MySQL branch the backup command starts Backup\MySqlBackup.exe, which writes a dump
+    ''' On the MySQL branch the backup command starts Backup\MySqlBackup.exe, which writes a dump
     ''' of the program's database into the Backup folder. With the program missing, the command
     ''' shows its error message.
     ''' </summary>
     <Fact>
-    Public Sub J07_BackupStartsMySqlBackupWhichWritesTheDump()
+    Public Sub BackupStartsMySqlBackupWhichWritesTheDump()
         Dim main = Harness.LoggedIn()
         Dim dir = Path.Combine(Application.StartupPath, "Backup")
         Dim before = Directory.GetFiles(dir, "*.sql")
@@ -223,12 +223,12 @@ Public Class AdminTests
     End Sub
 
     ''' <summary>
-    ''' J08: a login today is logged by the program; with two older entries of other forms the log
+    ''' A login today is logged by the program; with two older entries of other forms the log
     ''' form shows today's entry, all three over a wider range, one event kind by its filter; prints
     ''' them, and deletes the old ones by their date range (No keeps them).
     ''' </summary>
     <Fact>
-    Public Sub J08_ProgramLogIsShownPrintedAndOldEntriesDeleted()
+    Public Sub ProgramLogIsShownPrintedAndOldEntriesDeleted()
         Dim main = Harness.LoggedIn()
         Harness.ResetDatabase()
         Dim old = Date.Today.AddDays(-10)
@@ -263,7 +263,7 @@ Public Class AdminTests
 
 #End Region
 
-#Region "J09 licence tool, J10 activate, J11 unregister"
+#Region "Licence tool, activate, unregister"
 
     ''' <summary>A licence file of the test's own (myFilepath), created and counted as a start does.</summary>
     Private Shared Function LicenceFolder() As String
@@ -275,12 +275,12 @@ Public Class AdminTests
     End Function
 
     ''' <summary>
-    ''' J09: Ctrl+Alt+R opens Frm_readcpuid. Reading the processor goes to WMI, which Mono lacks: the
+    ''' Ctrl+Alt+R opens Frm_readcpuid. Reading the processor goes to WMI, which Mono lacks: the
     ''' form's own error message shows and the id reads "None". Reading the company connects with
     ''' DatabaseOption.txt and shows the Company row; the network cards are listed.
     ''' </summary>
     <Fact>
-    Public Sub J09_LicenceToolShowsMachineAndCompany()
+    Public Sub LicenceToolShowsMachineAndCompany()
         Harness.ResetDatabase()
         Dim main = Harness.LoggedIn()
         Dim seen As String = Nothing
@@ -298,12 +298,12 @@ Public Class AdminTests
     End Sub
 
     ''' <summary>
-    ''' J10: Ctrl+Alt+N asks first (No leaves the licence file as it is); Yes rewrites it so that the
+    ''' Ctrl+Alt+N asks first (No leaves the licence file as it is); Yes rewrites it so that the
     ''' next start reads the trial as used up (ReadFile sets myActivate), and arms the main window's
     ''' close timer.
     ''' </summary>
     <Fact>
-    Public Sub J10_ActivateNowEndsTheTrialAndClosesTheProgram()
+    Public Sub ActivateNowEndsTheTrialAndClosesTheProgram()
         Dim main = Harness.LoggedIn()
         Dim savedPath = myFilepath, savedActivate = myActivate
         Dim dir = LicenceFolder()
@@ -332,13 +332,13 @@ Public Class AdminTests
     End Sub
 
     ''' <summary>
-    ''' J11: Ctrl+Alt+U opens nothing for a user other than the vendor's. For the vendor's user code
+    ''' Ctrl+Alt+U opens nothing for a user other than the vendor's. For the vendor's user code
     ''' (set by its login) it opens Frm_unregister: WMI is missing (its own error message, id
     ''' "None"), the serial of the licence file shows with its key; Unregister rewrites the file and
     ''' closing the dialog arms the close timer.
     ''' </summary>
     <Fact>
-    Public Sub J11_UnregisterRewritesTheLicenceFile()
+    Public Sub UnregisterRewritesTheLicenceFile()
         Dim main = Harness.LoggedIn()
         Dim savedPath = myFilepath, savedUser = myUserCode
         Dim dir = LicenceFolder()
@@ -376,14 +376,14 @@ Public Class AdminTests
 
 #End Region
 
-#Region "J73-J81 utilities, J77 captions, J78 language"
+#Region "Utilities, captions, language"
 
     ''' <summary>
-    ''' J73: the calculator opens once in the main window (a second click finds it open) and
+    ''' The calculator opens once in the main window (a second click finds it open) and
     ''' calculates with its keys; dividing by zero shows its error.
     ''' </summary>
     <Fact>
-    Public Sub J73_CalculatorCalculates()
+    Public Sub CalculatorCalculates()
         Dim main = Harness.LoggedIn()
         Dim f = Harness.Click(main.ButtonItemCal)
         Assert.IsType(Of Frm_calculator)(f)
@@ -403,9 +403,9 @@ Public Class AdminTests
         Assert.Equal("Error", calc.Text)
     End Sub
 
-    ''' <summary>J74: both about commands open the about box (version shown), a click on it closes it.</summary>
+    ''' <summary>Both about commands open the about box (version shown), a click on it closes it.</summary>
     <Fact>
-    Public Sub J74_AboutBoxShowsTheVersionAndClosesOnClick()
+    Public Sub AboutBoxShowsTheVersionAndClosesOnClick()
         Dim main = Harness.LoggedIn()
         For Each item In {"ButtonItemAbout", "ControlBtnAbout"}
             Dim f = Harness.Click(Part(main, item))
@@ -418,11 +418,11 @@ Public Class AdminTests
     End Sub
 
     ''' <summary>
-    ''' J75: with Thai the help buttons show; both start Help.pdf through Process.Start, and with no
+    ''' With Thai the help buttons show; both start Help.pdf through Process.Start, and with no
     ''' PDF viewer on this machine the command shows its error message.
     ''' </summary>
     <Fact>
-    Public Sub J75_HelpOpensHelpPdfOrShowsTheError()
+    Public Sub HelpOpensHelpPdfOrShowsTheError()
         Dim main = Harness.LoggedIn()
         Assert.True(File.Exists(Path.Combine(Application.StartupPath, "Help.pdf")))
         Assert.True(main.ButtonItemHelp.Available)
@@ -434,12 +434,12 @@ Public Class AdminTests
     End Sub
 
     ''' <summary>
-    ''' J76: the status bar shows and hides the embedded home page; the web command hands the
+    ''' The status bar shows and hides the embedded home page; the web command hands the
     ''' vendor's address to Process.Start, which has no browser here and fails (the code has no
     ''' handler of its own for that).
     ''' </summary>
     <Fact>
-    Public Sub J76_StatusBarTogglesTheHomePageAndWebCommandStartsTheBrowser()
+    Public Sub StatusBarTogglesTheHomePageAndWebCommandStartsTheBrowser()
         Dim main = Harness.LoggedIn()
         Dim shown = main.WebBrowser.Visible
         Harness.Click(main.MainStatus)
@@ -451,12 +451,12 @@ Public Class AdminTests
     End Sub
 
     ''' <summary>
-    ''' J77: Ctrl+L on the program-log form opens Frm_language on Language\Frm_programlog.ns; the
+    ''' Ctrl+L on the program-log form opens Frm_language on Language\Frm_programlog.ns; the
     ''' user changes the form's Thai caption and a label's, adds an empty row (dropped on save),
     ''' saves; the form opened again shows the new captions.
     ''' </summary>
     <Fact>
-    Public Sub J77_CaptionEditorWritesTheLanguageFileTheFormThenShows()
+    Public Sub CaptionEditorWritesTheLanguageFileTheFormThenShows()
         Dim f = Open(Of Frm_programlog)("ToolsBtnProgramlog")
         Dim file = Path.Combine(Application.StartupPath, "Language", "Frm_programlog.ns")
         Dim original = IO.File.ReadAllBytes(file)
@@ -487,12 +487,12 @@ Public Class AdminTests
     End Sub
 
     ''' <summary>
-    ''' J78: the language button opens Frm_setlanguage; Cancel changes nothing; English and OK write
+    ''' The language button opens Frm_setlanguage; Cancel changes nothing; English and OK write
     ''' ProgramOption.txt and close the program by its timer; the next start reads English and the
     ''' English report folder and hides the Thai-only help.
     ''' </summary>
     <Fact>
-    Public Sub J78_LanguageChoiceIsReadByTheNextStart()
+    Public Sub LanguageChoiceIsReadByTheNextStart()
         Dim main = Harness.LoggedIn()
         Dim options = Path.Combine(Application.StartupPath, "ProgramOption.txt")
         Harness.OnDialog(Of Frm_setlanguage)(Sub(d)
@@ -525,9 +525,9 @@ Public Class AdminTests
         End Try
     End Sub
 
-    ''' <summary>J79: the colour command cycles the theme Silver, Blue, Black; the ribbon takes each.</summary>
+    ''' <summary>The colour command cycles the theme Silver, Blue, Black; the ribbon takes each.</summary>
     <Fact>
-    Public Sub J79_ColourCommandCyclesTheTheme()
+    Public Sub ColourCommandCyclesTheTheme()
         Dim main = Harness.LoggedIn()
         Dim styles As New List(Of String)
         Dim colours As New List(Of Color)
@@ -544,9 +544,9 @@ Public Class AdminTests
         Assert.Equal(colours(0), colours(3))
     End Sub
 
-    ''' <summary>J80: hide leaves only the tray icon; a click on the icon brings the window back.</summary>
+    ''' <summary>Hide leaves only the tray icon; a click on the icon brings the window back.</summary>
     <Fact>
-    Public Sub J80_HideToTrayAndRestore()
+    Public Sub HideToTrayAndRestore()
         Dim main = Harness.LoggedIn()
         Harness.Click(main.ControlBtnHide)
         Assert.False(main.Visible)
@@ -557,9 +557,9 @@ Public Class AdminTests
         Assert.False(main.NotifyIcon.Visible)
     End Sub
 
-    ''' <summary>J81: the exit command closes the main window.</summary>
+    ''' <summary>The exit command closes the main window.</summary>
     <Fact>
-    Public Sub J81_ExitClosesTheProgram()
+    Public Sub ExitClosesTheProgram()
         Dim main = Harness.LoggedIn()
         Harness.Click(main.ButtonItemExit)
         Assert.True(main.IsDisposed)
@@ -568,11 +568,11 @@ Public Class AdminTests
 #End Region
 
     ''' <summary>
-    ''' J04: in Frm_permission's form lookup (Frm_seekformlist), a double-click on the grid after a
+    ''' In Frm_permission's form lookup (Frm_seekformlist), a double-click on the grid after a
     ''' search that found nothing closes the lookup and hands back no screen name.
     ''' </summary>
     <Fact>
-    Public Sub J04_FormLookupDoubleClickOnEmptyGrid()
+    Public Sub FormLookupDoubleClickOnEmptyGrid()
         Dim f = Open(Of Frm_permission)("ToolsBtnPermit")
         Harness.OnDialog(Of Frm_seekformlist)(Sub(d)
                                                    d.RadioButton1.Checked = True

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-' J02: the connection screen, opened from the main window's command.
+' The connection screen, opened from the main window's command.
 Public Class Frm_dataloginTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports Xunit
 
-' J03: the login dialog, opened from the main window's login command (as at the start).
+' The login dialog, opened from the main window's login command (as at the start).
 Public Class Frm_loginTests
 
     <Fact>

@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Xunit
 
-' J01: the start as the user starts it (Frm_main's Load reads the option files and the trial
+' The start as the user starts it (Frm_main's Load reads the option files and the trial
 ' counter, TimerLogin tests the connection and opens Frm_login), and the trial counter rule.
 Public Class Frm_mainStartTests
 

@@ -1,10 +1,10 @@
-' Forms the program opened but lacked (issue 7): the company profile (J06), the issue report
-' (J65) and the layer / box / channel lookups of the item master (J24), each run from its caller.
+' Forms the program opened but lacked: the company profile, the issue report
+' and the layer / box / channel lookups of the item master, each run from its caller.
 Imports System.Reflection
 Imports DevExpress.XtraGrid.Views.Base
 Imports Xunit
 
-Public Class IssueFormsTests
+Public Class LackedFormsTests
 
     <Fact>
     Public Sub CompanyProfileSavedAndLoadedAtNextLogin()

@@ -1,4 +1,4 @@
-' Master-data jobs J12-J31 (issue 9), each run as its user runs it: the main window's command
+' Master-data jobs, each run as its user runs it: the main window's command
 ' opens the form, the form's own buttons add, find (seek dialog), edit, print, design and delete,
 ' and the test database shows what was written. Then the rules the jobs rest on: running codes
 ' from Docno, stock taken from serial numbers, the per-form rights.
@@ -82,7 +82,7 @@ Public Class MasterDataTests
 
 #End Region
 
-#Region "Code lists: one code, descriptions, seek dialog (J12 J14 J16 J17 J21 J22 J23 J25 J26 J28 J29)"
+#Region "Code lists: one code, descriptions, seek dialog"
 
     ''' <summary>
     ''' The code forms: table T has the code column T and the description columns fields; the form
@@ -90,18 +90,18 @@ Public Class MasterDataTests
     ''' or only the code on screen for the fault codes).
     ''' </summary>
     <Theory>
-    <InlineData("J12", "mnuArgroupcode", "Argroupcode", "Argroupdes", 2)>
-    <InlineData("J14", "mnuApgroupcode", "Apgroupcode", "Apgroupdes", 2)>
-    <InlineData("J16", "mnuPdcode", "Pdcode", "Pddes", 2)>
-    <InlineData("J17", "mnuMachinelocationcode", "Machinelocationcode", "Machinelocationdes", 2)>
-    <InlineData("J21", "mnuBrandcode", "Brandcode", "Branddes", 2)>
-    <InlineData("J22", "mnuStgroupcode", "Stgroupcode", "Stgroupdes", 2)>
-    <InlineData("J23", "mnuLocationcode", "Locationcode", "Locationdes", 2)>
-    <InlineData("J25", "mnuCarcode", "Carcode", "Carbrand,Carclass,Carmodel,Carcolor,Carregno", 2)>
-    <InlineData("J26", "mnuErrorcode", "Errorcode", "Errdes1,Errdes2,Repairdes1,Repairdes5,Brandcode,Branddes,Pdcode,Pddes", 1)>
-    <InlineData("J28", "mnuSubstatuscode", "Substatuscode", "Substatusdes", 2)>
-    <InlineData("J29", "mnuCancelcode", "Cancelcode", "Canceldes1,Canceldes2", 2)>
-    Public Sub CodeListJob(ByVal job As String, ByVal command As String, ByVal table As String, ByVal fields As String, ByVal printed As Integer)
+    <InlineData("mnuArgroupcode", "Argroupcode", "Argroupdes", 2)>
+    <InlineData("mnuApgroupcode", "Apgroupcode", "Apgroupdes", 2)>
+    <InlineData("mnuPdcode", "Pdcode", "Pddes", 2)>
+    <InlineData("mnuMachinelocationcode", "Machinelocationcode", "Machinelocationdes", 2)>
+    <InlineData("mnuBrandcode", "Brandcode", "Branddes", 2)>
+    <InlineData("mnuStgroupcode", "Stgroupcode", "Stgroupdes", 2)>
+    <InlineData("mnuLocationcode", "Locationcode", "Locationdes", 2)>
+    <InlineData("mnuCarcode", "Carcode", "Carbrand,Carclass,Carmodel,Carcolor,Carregno", 2)>
+    <InlineData("mnuErrorcode", "Errorcode", "Errdes1,Errdes2,Repairdes1,Repairdes5,Brandcode,Branddes,Pdcode,Pddes", 1)>
+    <InlineData("mnuSubstatuscode", "Substatuscode", "Substatusdes", 2)>
+    <InlineData("mnuCancelcode", "Cancelcode", "Canceldes1,Canceldes2", 2)>
+    Public Sub CodeListJob(ByVal command As String, ByVal table As String, ByVal fields As String, ByVal printed As Integer)
         Fresh()
         Dim f = Open(Of Form)(command)
         Assert.Equal("Frm_" & table.ToLower(), f.Name)
@@ -196,18 +196,18 @@ Public Class MasterDataTests
 
 #End Region
 
-#Region "Lists edited in a grid (J18 J19 J20 J27)"
+#Region "Lists edited in a grid"
 
     ''' <summary>
     ''' Layers, boxes, channels and repair positions: the whole table is one grid; the first save
     ''' inserts the rows, a later one replaces the list, delete empties the table.
     ''' </summary>
     <Theory>
-    <InlineData("J18", "mnuLayer", "Layer")>
-    <InlineData("J19", "mnuBox", "Box")>
-    <InlineData("J20", "mnuChannel", "Channel")>
-    <InlineData("J27", "mnuRepairposition", "Repairposition")>
-    Public Sub GridListJob(ByVal job As String, ByVal command As String, ByVal table As String)
+    <InlineData("mnuLayer", "Layer")>
+    <InlineData("mnuBox", "Box")>
+    <InlineData("mnuChannel", "Channel")>
+    <InlineData("mnuRepairposition", "Repairposition")>
+    Public Sub GridListJob(ByVal command As String, ByVal table As String)
         Fresh()
         Dim f = Open(Of Form)(command)
         Dim view = DirectCast(Part(f, "GridView"), ColumnView)
@@ -262,7 +262,7 @@ Public Class MasterDataTests
 
 #End Region
 
-#Region "Customers and suppliers with phones and contacts (J13 J15)"
+#Region "Customers and suppliers with phones and contacts"
 
     ''' <summary>
     ''' A customer (supplier) with the running code, a group, a phone, a contact and a picture, and
@@ -270,9 +270,9 @@ Public Class MasterDataTests
     ''' with its phones and contacts.
     ''' </summary>
     <Theory>
-    <InlineData("J13", "mnuArcode", "Ar", "BtnAutorun", "BtnSeekcode", "BtnAddPhone")>
-    <InlineData("J15", "mnuApcode", "Ap", "BtnRundoc", "BtnSeek", "BtnAddItem")>
-    Public Sub PartnerJob(ByVal job As String, ByVal command As String, ByVal p As String, ByVal autorun As String, ByVal seekButton As String, ByVal addPhone As String)
+    <InlineData("mnuArcode", "Ar", "BtnAutorun", "BtnSeekcode", "BtnAddPhone")>
+    <InlineData("mnuApcode", "Ap", "BtnRundoc", "BtnSeek", "BtnAddItem")>
+    Public Sub PartnerJob(ByVal command As String, ByVal p As String, ByVal autorun As String, ByVal seekButton As String, ByVal addPhone As String)
         Fresh()
         Exec("Insert Into " & p & "groupcode Values ('G1','กลุ่มหนึ่ง')")
         Dim f = Open(Of Form)(command)
@@ -365,11 +365,11 @@ Public Class MasterDataTests
 
 #End Region
 
-#Region "Goods/parts and tools (J24 J31)"
+#Region "Goods/parts and tools"
 
-    ''' <summary>J24: an item with two units, stock in two places, found, printed, edited, deleted.</summary>
+    ''' <summary>An item with two units, stock in two places, found, printed, edited, deleted.</summary>
     <Fact>
-    Public Sub J24_GoodsAndParts()
+    Public Sub GoodsAndParts()
         Fresh()
         Exec("Insert Into Stgroupcode Values ('SG','อะไหล่')")
         Exec("Insert Into Pdcode Values ('PD','โทรศัพท์')")
@@ -446,9 +446,9 @@ Public Class MasterDataTests
         Next
     End Sub
 
-    ''' <summary>J31: a tool kept by serial number (its stock counts the serials in the store), found, printed, edited, deleted.</summary>
+    ''' <summary>A tool kept by serial number (its stock counts the serials in the store), found, printed, edited, deleted.</summary>
     <Fact>
-    Public Sub J31_Tools()
+    Public Sub Tools()
         Fresh()
         Exec("Insert Into Brandcode Values ('BR','Brand')")
         Exec("Insert Into Locationcode Values ('W1','คลังหนึ่ง')")
@@ -499,10 +499,10 @@ Public Class MasterDataTests
 
 #End Region
 
-#Region "Employees and program users (J30)"
+#Region "Employees and program users"
 
     <Fact>
-    Public Sub J30_EmployeesAndUsers()
+    Public Sub EmployeesAndUsers()
         Fresh()
         Dim main = Harness.LoggedIn()
         Dim f = DirectCast(Harness.Click(main.ToolsBtnPersoncode), Frm_personcode)

@@ -1,4 +1,4 @@
-' Repair-job flow J32-J40 (issue 10), each run as its user runs it: the main window's command
+' Repair-job flow, each run as its user runs it: the main window's command
 ' opens the form, the form's own buttons and keys save, find (seek dialog), edit, print (F5),
 ' design (F6) and delete, and the test database shows what was written. The documents follow the
 ' same jobs through their statuses (Jobhead.Currstatus from the newest Jobstatus row): intake BJ,
@@ -257,7 +257,7 @@ Public Class RepairJobTests
 #Region "One test a job"
 
     <Fact>
-    Public Sub J32_JobIntakeCutsStockAndIsFoundEditedPrintedDeleted()
+    Public Sub JobIntakeCutsStockAndIsFoundEditedPrintedDeleted()
         Fresh()
         Dim f = Open(Of Frm_job)("ToolsBtnJob")
         Dim a = Intake(f, "Customer A", "T01", "P001", 2D, "S001", 1D)
@@ -307,7 +307,7 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
-    Public Sub J32_StatusRowsTypedAtIntakeAreSavedWhereverTheFocusIs()
+    Public Sub StatusRowsTypedAtIntakeAreSavedWhereverTheFocusIs()
         Fresh()
         Dim f = Open(Of Frm_job)("ToolsBtnJob")
         Harness.Click(f.BtnAutorun)
@@ -319,7 +319,7 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
-    Public Sub J33_AssignmentSetsTechniciansAndStatusEA()
+    Public Sub AssignmentSetsTechniciansAndStatusEA()
         Dim jobs = Chain("BJ")
         Dim f = Open(Of Frm_EA)("mnuEA")
         Dim ea = Work(f, "09:01", "T01", jobs)
@@ -348,7 +348,7 @@ Public Class RepairJobTests
 
     ''' <summary>A technician whose name has an apostrophe is assigned like any other.</summary>
     <Fact>
-    Public Sub J33_AssignmentTakesATechnicianWithAnApostropheInTheName()
+    Public Sub AssignmentTakesATechnicianWithAnApostropheInTheName()
         Dim jobs = Chain("BJ")
         Exec("Insert Into Personcode(Personcode,Personname,Prguser) Values ('T03',@p0,'N')", "Ann O'Neil")
         Work(Open(Of Frm_EA)("mnuEA"), "09:01", "T03", jobs(0))
@@ -357,7 +357,7 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
-    Public Sub J34_WorkStartSetsStatusPD()
+    Public Sub WorkStartSetsStatusPD()
         Dim jobs = Chain("EA")
         Dim f = Open(Of Frm_PD)("mnuPD")
         Dim pd = Work(f, "09:02", "T01", jobs)
@@ -380,7 +380,7 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
-    Public Sub J35_RepairCompletedSetsStatusRCAndRepairPositions()
+    Public Sub RepairCompletedSetsStatusRCAndRepairPositions()
         Dim jobs = Chain("PD")
         Dim f = Open(Of Frm_RC)("mnuRC")
         Dim rc = Work(f, "09:03", "T01", jobs)
@@ -405,7 +405,7 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
-    Public Sub J36_CallTellsCustomersTheJobIsDone()
+    Public Sub CallTellsCustomersTheJobIsDone()
         Dim jobs = Chain("RC")
         Dim f = Open(Of Frm_calling)("mnuCalling")
         Harness.Click(f.BtnAutorun)
@@ -430,7 +430,7 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
-    Public Sub J37_QuotationQuotesPartsAndLabour()
+    Public Sub QuotationQuotesPartsAndLabour()
         Dim jobs = Chain("C1")
         Dim f = Open(Of Frm_presale)("ToolsBtnPresale")
         Dim qt = Quote(f, jobs(0))
@@ -459,7 +459,7 @@ Public Class RepairJobTests
 
     ''' <summary>A customer code that matches no customer leaves the shown customer's phone and fax as they are.</summary>
     <Fact>
-    Public Sub J37_UnknownCustomerCodeKeepsThePhoneAndFax()
+    Public Sub UnknownCustomerCodeKeepsThePhoneAndFax()
         Fresh()
         Exec("Insert Into Arcode(Arcode,Arname) Values ('C01','Customer C')")
         Exec("Insert Into Arphone(Arcode,Arphonetype,Arphoneno) Values ('C01','1','02-1111111'),('C01','4','02-2222222')")
@@ -471,7 +471,7 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
-    Public Sub J38_BillClosesTheJob()
+    Public Sub BillClosesTheJob()
         Dim jobs = Chain("QT")
         Dim f = Open(Of Frm_jobbill)("ToolsBtnJobbill")
         Dim sv = Bill(f, jobs(0))
@@ -499,7 +499,7 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
-    Public Sub J38_BillWithAnEmptiedCostCellIsSaved()
+    Public Sub BillWithAnEmptiedCostCellIsSaved()
         Dim jobs = Chain("QT")
         Dim f = Open(Of Frm_jobbill)("ToolsBtnJobbill")
         Dim sv = Bill(f, jobs(0))
@@ -511,7 +511,7 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
-    Public Sub J39_CancellationSetsStatusCL()
+    Public Sub CancellationSetsStatusCL()
         Fresh()
         Dim job = Intake(Open(Of Frm_job)("ToolsBtnJob"), "Customer C", Nothing, "P001", 1D)
         Dim f = Open(Of Frm_canceljob)("ToolsBtnCanceljob")
@@ -544,7 +544,7 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
-    Public Sub J40_ServiceCardSchedulesVisitsAndTechnicians()
+    Public Sub ServiceCardSchedulesVisitsAndTechnicians()
         ' The visit schedule is worked out in the user's Thai regional settings (Buddhist years).
         InThai(Sub()
                    Dim f = Card(New Date(2027, 3, 31), Sub(d)
@@ -627,7 +627,7 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
-    Public Sub J40_ServiceCardVisitsOnDay31StopAtTheContractEnd()
+    Public Sub ServiceCardVisitsOnDay31StopAtTheContractEnd()
         InThai(Sub()
                    Dim f = Card(New Date(2027, 3, 30), Sub(d)
                                                            d.ComboCondition.SelectedIndex = 1
@@ -644,7 +644,7 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
-    Public Sub J40_ServiceCardWeeklyVisitsContinuedFromALaterMonthKeepTheirWeekday()
+    Public Sub ServiceCardWeeklyVisitsContinuedFromALaterMonthKeepTheirWeekday()
         InThai(Sub()
                    ' Tuesdays of January, then continued from March.
                    Dim f = Card(New Date(2027, 3, 31), Sub(d)
@@ -663,7 +663,7 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
-    Public Sub J40_ServiceCardSeekClosedWithoutAChoiceKeepsTheCard()
+    Public Sub ServiceCardSeekClosedWithoutAChoiceKeepsTheCard()
         InThai(Sub()
                    Dim f = Card(New Date(2027, 3, 31), Sub(d)
                                                            d.ComboCondition.SelectedIndex = 1
@@ -679,7 +679,7 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
-    Public Sub J40_ServiceCardTechniciansStayWithTheirVisit()
+    Public Sub ServiceCardTechniciansStayWithTheirVisit()
         InThai(Sub()
                    Dim f = Card(New Date(2027, 3, 31), Sub(d)
                                                            d.ComboCondition.SelectedIndex = 1

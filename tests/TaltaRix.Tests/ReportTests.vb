@@ -1,4 +1,4 @@
-' Report jobs J51-J72 (issue 13), each run as its user runs it: the main window's command opens
+' Report jobs, each run as its user runs it: the main window's command opens
 ' the report form, the user picks a report kind and types the criteria, F5 (Print) previews and
 ' F6 (Design) opens the designer. The report stand-in's window (stubs/Stimulsoft) shows the tables
 ' the form registered and the variables it set; the tests read them from that window. Data are
@@ -111,7 +111,7 @@ Public Class ReportTests
 
 #Region "One test a report form"
     <Fact>
-    Public Sub J51_CustomersByCodeRange()
+    Public Sub CustomersByCodeRange()
         Given("Insert Into Arcode (Arcode,Arname,Arlevel) Values ('RA001','ลูกค้าหนึ่ง','A'),('RA002','ลูกค้าสอง','B'),('RA003','ลูกค้าสาม','A');" &
              "Insert Into Arphone (Arcode,Arphonetype,Arphoneno,Arphoneext) Values ('RA001','1','02-1111111',''),('RA001','2','081-2222222','12')")
         Dim f = Open(Of Frm_reparcode)(Function(m) m.mnuRepArcode)
@@ -131,7 +131,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J52_SuppliersByCodeRange()
+    Public Sub SuppliersByCodeRange()
         Given("Insert Into Apcode (Apcode,Apname,Aptype,Aplevel) Values ('RP001','ผู้ขายหนึ่ง','1','A'),('RP002','ผู้ขายสอง','2','B'),('RP003','ผู้ขายสาม','1','A');" &
              "Insert Into Apphone (Apcode,Apphonetype,Apphoneno,Apphoneext) Values ('RP001','1','02-3333333',''),('RP001','4','02-4444444',''),('RP002','2','089-5555555','7')")
         Dim f = Open(Of Frm_repapcode)(Function(m) m.mnuRepApcode)
@@ -153,7 +153,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J66_ReturnNotesByDay()
+    Public Sub ReturnNotesByDay()
         Given("Insert Into Adjusthead (Docno,Days,Personcode,Carcode) Values ('RJ-001','2011-03-01','P01','CAR1'),('RJ-002','2011-03-02','P02','CAR2'),('RJ-003','2011-03-05','P01','CAR1');" &
              "Insert Into Adjustdetail (Docno,Item,Stcode,Quan,Causecode,JobNo) Values ('RJ-001',1,'S1',2,'C1','J1'),('RJ-001',2,'S2',1,'C1','J1'),('RJ-002',1,'S1',3,'C2','J2'),('RJ-003',1,'S1',1,'C1','J1')")
         Dim f = Open(Of Frm_repadjust)(Function(m) m.mnuRepadjust)
@@ -173,7 +173,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J65_IssuesByDay()
+    Public Sub IssuesByDay()
         Given("Insert Into Openhead (Docno,Days,Opentype,JobNo,Personcode,Carcode) Values ('RI-001','2011-03-01','1','RJOB1','P01','CAR1'),('RI-002','2011-03-02','2','','P02','CAR2'),('RI-003','2011-03-05','1','RJOB1','P01','CAR1');" &
              "Insert Into Opendetail (Docno,Item,Stcode,Quan,Price,Sumprice) Values ('RI-001',1,'S1',2,50,100),('RI-002',1,'S2',1,30,30),('RI-002',2,'S1',1,50,50),('RI-003',1,'S1',1,50,50)")
         Dim f = Open(Of Frm_repopen)(Function(m) m.mnuRepopen)
@@ -191,7 +191,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J67_ClaimsSentByDay()
+    Public Sub ClaimsSentByDay()
         Given("Insert Into Camehead (Docno,Days,Dateline,Apcode) Values ('RC-001','2011-03-01','2011-03-20','RP001'),('RC-002','2011-03-02','2011-03-21','RP002'),('RC-003','2011-03-05','2011-03-22','RP001');" &
              "Insert Into Camedetail (Docno,Item,Stcode,Quan,Camestatus) Values ('RC-001',1,'S1',1,'1'),('RC-002',1,'S2',1,'2'),('RC-003',1,'S1',1,'1')")
         Dim f = Open(Of Frm_repcame)(Function(m) m.mnuRepcame)
@@ -212,7 +212,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J68_ClaimsReturnedByDay()
+    Public Sub ClaimsReturnedByDay()
         Given("Insert Into Camebackhead (Docno,Days,Apcode) Values ('RB-001','2011-03-01','RP001'),('RB-002','2011-03-02','RP002'),('RB-003','2011-03-05','RP001');" &
              "Insert Into Camebackdetail (Docno,Item,Stcode,Quan) Values ('RB-001',1,'S1',1),('RB-001',2,'S2',2),('RB-002',1,'S2',1),('RB-003',1,'S1',1)")
         Dim f = Open(Of Frm_repcameback)(Function(m) m.mnuRepcameback)
@@ -229,7 +229,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J53_JobsByDayAndStatus()
+    Public Sub JobsByDayAndStatus()
         Given("Insert Into Jobhead (Docno,Days,Arcode,Arname,Currstatus) Values ('JD-001','2011-03-01','RA101','ลูกค้า','BJ'),('JD-002','2011-03-02','RA102','ลูกค้า','DC'),('JD-003','2011-03-05','RA101','ลูกค้า','BJ');" &
               "Insert Into Arphone (Arcode,Arphonetype,Arphoneno,Arphoneext) Values ('RA101','1','02-7777777','5')")
         Dim f = Open(Of Frm_repjob)(Function(m) m.mnuRepjob)
@@ -248,7 +248,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J54_JobSummaryAndCommission()
+    Public Sub JobSummaryAndCommission()
         Given("Insert Into Jobhead (Docno,Days,Arcode,Currstatus) Values ('JT-001','2011-04-01','RA201','DC'),('JT-002','2011-04-02','RA202','BJ'),('JT-003','2011-04-09','RA201','DC');" &
               "Insert Into Jobstatus (Docno,Jobday,Jobstatus) Values ('JT-001','2011-04-01','BJ'),('JT-001','2011-04-02','DC'),('JT-002','2011-04-02','BJ'),('JT-003','2011-04-09','DC');" &
               "Insert Into Jobperson (Docno,Personcode,Labor,Commition) Values ('JT-001','T01',300,50),('JT-002','T02',100,0),('JT-003','T01',80,0)")
@@ -269,7 +269,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J55_JobBillsByDayProfitAndCancelled()
+    Public Sub JobBillsByDayProfitAndCancelled()
         Given("Insert Into Jobbillhead (Docno,Days,JobNo,Arcode,Salestatus,Totalall,Totalcost) Values ('RL-001','2011-03-01','JL-001','RA301','1',1000,400),('RL-002','2011-03-02','JL-002','RA301','3',500,100),('RL-003','2011-03-02','JL-003','RA302','1',700,300),('RL-004','2011-03-07','JL-001','RA301','1',90,10);" &
               "Insert Into Jobperson (Docno,Personcode,Labor,Commition) Values ('JL-001','T01',300,50),('JL-001','T02',200,0)")
         Dim f = Open(Of Frm_repjobbill)(Function(m) m.mnuRepjobbill)
@@ -290,7 +290,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J56_CancelledJobsByDayAndPerson()
+    Public Sub CancelledJobsByDayAndPerson()
         Given("Insert Into Canceljob (Docno,Days,JobNo,Arcode,Personcode,Jobstatus) Values ('RX-001','2011-03-01','JX-1','RA401','P01','CL'),('RX-002','2011-03-02','JX-2','RA402','P02','CL'),('RX-003','2011-03-05','JX-3','RA401','P01','CL');" &
               "Insert Into Arphone (Arcode,Arphonetype,Arphoneno,Arphoneext) Values ('RA401','1','02-8888888','')")
         Dim f = Open(Of Frm_repcanceljob)(Function(m) m.mnuRepcanceljob)
@@ -308,7 +308,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J57_QuotationsByDayAndStatus()
+    Public Sub QuotationsByDayAndStatus()
         Given("Insert Into Presalehead (Docno,Days,Arcode,Presalestatus,Totalall) Values ('RQ-001','2011-03-01','RA501','0',100),('RQ-002','2011-03-02','RA502','1',200),('RQ-003','2011-03-05','RA501','0',300)")
         Dim f = Open(Of Frm_reppresale)(Function(m) m.mnuReppresale)
         ' The form opens without an error (its first report kind's caption once broke the language file).
@@ -326,7 +326,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J63_PurchaseOrdersByDayAndSupplier()
+    Public Sub PurchaseOrdersByDayAndSupplier()
         Given("Insert Into Pohead (Docno,Days,Apcode,Totalall) Values ('RO-001','2011-03-01','RP101',100),('RO-002','2011-03-02','RP102',200),('RO-003','2011-03-05','RP101',300);" &
               "Insert Into Apphone (Apcode,Apphonetype,Apphoneno,Apphoneext) Values ('RP101','1','02-6666666','1')")
         Dim f = Open(Of Frm_reppo)(Function(m) m.mnuReppo)
@@ -344,7 +344,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J64_GoodsReceiptsByDayAndItem()
+    Public Sub GoodsReceiptsByDayAndItem()
         Given("Insert Into Recvhead (Docno,Days,Apcode,Totalall) Values ('RR-001','2011-03-01','RP201',100),('RR-002','2011-03-02','RP202',200),('RR-003','2011-03-05','RP201',300);" &
               "Insert Into Recvdetail (Docno,Item,Stcode,Quan) Values ('RR-001',1,'RS-1',2),('RR-002',1,'RS-2',1),('RR-002',2,'RS-1',4),('RR-003',1,'RS-1',1)")
         Dim f = Open(Of Frm_reprecv)(Function(m) m.mnuReprecv)
@@ -362,7 +362,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J69_ToolIssuesByDayAndToolsHeld()
+    Public Sub ToolIssuesByDayAndToolsHeld()
         Given("Insert Into Opentoolhead (Docno,Days,Personcode,Opentype) Values ('RT-001','2011-03-01','P01','1'),('RT-002','2011-03-02','P02','1'),('RT-003','2011-03-05','P01','2');" &
               "Insert Into Opentooldetail (Docno,Item,Toolcode,Quan,Stockstatus) Values ('RT-001',1,'TL-1',1,'Y'),('RT-001',2,'TL-2',1,'N'),('RT-002',1,'TL-1',1,'Y'),('RT-003',1,'TL-3',1,'Y')")
         Dim f = Open(Of Frm_repopentool)(Function(m) m.mnuRepopentool)
@@ -380,7 +380,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J70_ToolReceiptsByDayAndTool()
+    Public Sub ToolReceiptsByDayAndTool()
         Given("Insert Into Recvtoolhead (Docno,Days,Apcode) Values ('RV-001','2011-03-01','RP301'),('RV-002','2011-03-02','RP302'),('RV-003','2011-03-05','RP301');" &
               "Insert Into Recvtooldetail (Docno,Item,Toolcode,Quan) Values ('RV-001',1,'TV-1',2),('RV-002',1,'TV-2',1),('RV-003',1,'TV-1',1)")
         Dim f = Open(Of Frm_reprecvtool)(Function(m) m.mnuReprecvtool)
@@ -399,7 +399,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J71_ToolReturnsByDayAndPerson()
+    Public Sub ToolReturnsByDayAndPerson()
         Given("Insert Into Returntoolhead (Docno,Days,Personcode) Values ('RW-001','2011-03-01','P01'),('RW-002','2011-03-02','P02'),('RW-003','2011-03-05','P01');" &
               "Insert Into Returntooldetail (Docno,Item,Toolcode,Quan) Values ('RW-001',1,'TW-1',1),('RW-002',1,'TW-2',1),('RW-003',1,'TW-1',1)")
         Dim f = Open(Of Frm_repreturntool)(Function(m) m.mnuRepreturntool)
@@ -415,7 +415,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J59_SalesByDayAndReceiptsByPayType()
+    Public Sub SalesByDayAndReceiptsByPayType()
         Given("Insert Into Salehead (Docno,Days,Arcode,Saletype,Salestatus,Totalall) Values ('RS-001','2011-05-01','RA601','1','1',150),('RS-002','2011-05-01','RA602','1','1',30),('RS-003','2011-05-02','RA601','1','3',999),('RS-004','2011-05-09','RA601','1','1',10);" &
               "Insert Into Salepay (Docno,Item,Paytype,Paymoney) Values ('RS-001',1,'1',100),('RS-001',2,'2',50),('RS-002',1,'1',30),('RS-003',1,'1',999),('RS-004',1,'1',10)")
         Dim f = Open(Of Frm_repsale)(Function(m) m.ToolsBtnRepSale)
@@ -437,7 +437,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J60_JobAnalysisByStatusAndByYear()
+    Public Sub JobAnalysisByStatusAndByYear()
         Given("Insert Into Jobhead (Docno,Days,Currstatus) Values ('JA-001','2012-03-05','BJ'),('JA-002','2012-03-20','DC'),('JA-003','2012-03-21','DC'),('JA-004','2012-05-02','DC')")
         Dim f = Open(Of Frm_repanalysis)(Function(m) m.ToolsBtnRepanalysis)
         Days(f.Txtdaybegin, f.Txtdayend, #3/1/2012#, #3/31/2012#)
@@ -461,7 +461,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J61_DashboardChartsAndScreenPrint()
+    Public Sub DashboardChartsAndScreenPrint()
         Given("Insert Into Jobhead (Docno,Days,Currstatus,Finalday,Warrantytype) Values ('JS-001','2013-02-05','BJ','2013-02-10','1'),('JS-002','2013-02-06','DC','2013-02-11','2'),('JS-003','2013-04-01','DC','2013-04-30','1');" &
               "Insert Into Salehead (Docno,Days,Totalall) Values ('SS-001','2013-02-01',100),('SS-002','2013-02-15',50);" &
               "Insert Into Jobbillhead (Docno,Days,Totalall) Values ('BS-001','2013-02-20',25);" &
@@ -513,7 +513,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J62_StockByCodeAndStockCard()
+    Public Sub StockByCodeAndStockCard()
         Given("Insert Into Stcodemain (Stcode,Stdes,Cuttype,Stquan,Minquan,Maxquan,Locationmain) Values ('RK-1','ของหนึ่ง','Y',13,5,10,'L1'),('RK-2','ของสอง','Y',4,2,100,'L1'),('RK-3','บริการ','N',0,0,0,'L1');" &
               "Insert Into Recvhead (Docno,Days,Buystatus) Values ('RKR-1','2014-02-10','1'),('RKR-2','2014-03-02','1');" &
               "Insert Into Recvdetail (Docno,Item,Stcode,Addquan,Locationmain) Values ('RKR-1',1,'RK-1',10,'L1'),('RKR-2',1,'RK-1',5,'L1');" &
@@ -550,7 +550,7 @@ Public Class ReportTests
 
     ''' <summary>Stock card: goods brought back from an issue count in the carry and on their day.</summary>
     <Fact>
-    Public Sub J62_StockCardCountsGoodsBroughtBack()
+    Public Sub StockCardCountsGoodsBroughtBack()
         Given("Insert Into Stcodemain (Stcode,Stdes,Cuttype,Stquan,Locationmain) Values ('RK-4','ของสี่','Y',9,'L1');" &
               "Insert Into Recvhead (Docno,Days,Buystatus) Values ('RKR-4','2014-02-10','1');" &
               "Insert Into Recvdetail (Docno,Item,Stcode,Addquan,Locationmain) Values ('RKR-4',1,'RK-4',10,'L1');" &
@@ -571,7 +571,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J72_ToolStockByCodeAndUnits()
+    Public Sub ToolStockByCodeAndUnits()
         Given("Insert Into Toolcodemain (Toolcode,Tooldes,Cuttype,Toolquan) Values ('TK-1','ไขควง','Y',30),('TK-2','คีม','Y',5),('TK-3','เลิกใช้','N',1);" &
               "Insert Into Toolcodecount (Toolcode,Toolitem,Usecount,Toolcut) Values ('TK-1',1,'อัน',1),('TK-1',2,'โหล',12),('TK-2',1,'อัน',1)")
         Dim f = Open(Of Frm_reptool)(Function(m) m.mnuReptool)
@@ -605,7 +605,7 @@ Public Class ReportTests
     End Sub
 
     <Fact>
-    Public Sub J58_ServiceCardsByDayAndVisitsDone()
+    Public Sub ServiceCardsByDayAndVisitsDone()
         Given("Insert Into Servicecardhead (Cardno,Arcode,Begincontract,Endcontract,Cardstatus,Totalamount) Values ('SC-001','RA701','2011-06-01','2012-05-31','N',1200),('SC-002','RA702','2011-06-02','2012-06-01','N',800),('SC-003','RA701','2011-06-02','2012-06-01','C',500),('SC-004','RA701','2011-06-09','2012-06-08','N',100);" &
               "Insert Into Servicecarddetail (Cardno,Items,Dayappoint,Dayservice,Status,Servicemoney) Values ('SC-001',1,'2011-06-05','2011-06-05','Y',300),('SC-001',2,'2011-07-01',NULL,'N',300),('SC-002',1,'2011-06-06','2011-06-06','Y',200),('SC-004',1,'2011-06-10','2011-06-12','Y',50)")
         Dim f = Open(Of Frm_repservicecard)(Function(m) m.ToolsBtnRepServicecard)

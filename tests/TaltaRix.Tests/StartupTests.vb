@@ -1,4 +1,4 @@
-' The main window's commands and the program's forms open (issue 6): every command of jobs.md,
+' The main window's commands and the program's forms open: every command,
 ' clicked as the user clicks it, opens its form with no error, and every form class opens through
 ' its own constructor and Load.
 Imports System.Reflection

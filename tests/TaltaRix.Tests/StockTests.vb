@@ -1,4 +1,4 @@
-' Stock documents J41-J47 (issue 11), each run as its user runs it: the main window's command
+' Stock documents, each run as its user runs it: the main window's command
 ' opens the form, the user's own lines go into its grid cell by cell (the form looks each item,
 ' place and serial number up itself), the form's buttons save, find (seek dialog), edit, print,
 ' design and delete, and the test database shows the documents and the stock they moved
@@ -135,15 +135,15 @@ Public Class StockTests
 
 #End Region
 
-#Region "J41 sale"
+#Region "Sale"
 
     ''' <summary>
-    ''' J41: a cash sale of three batteries and one phone (its first free serial number comes with
+    ''' A cash sale of three batteries and one phone (its first free serial number comes with
     ''' it) cuts W1 and marks the serial sold; found again, printed, edited (five batteries),
     ''' deleted (all back).
     ''' </summary>
     <Fact>
-    Public Sub J41_Sale()
+    Public Sub Sale()
         Fresh(20, "SN-A", "SN-B", "SN-C")
         Dim f = Open(Of Frm_sale)("ToolsBtnSale")
         SaveEmpty(f, "Salehead")
@@ -215,16 +215,16 @@ Public Class StockTests
 
 #End Region
 
-#Region "J42 issue"
+#Region "Issue"
 
     ''' <summary>
-    ''' J42: an issue to repair job JB1 of four batteries and a phone (its place typed: W2 has none,
+    ''' An issue to repair job JB1 of four batteries and a phone (its place typed: W2 has none,
     ''' W1 gives the first free serial), and five batteries marked WT (to be bought, no stock cut).
     ''' The stock lines go to the job's Jobdetail, the job gets status WT; found, printed, edited,
     ''' deleted.
     ''' </summary>
     <Fact>
-    Public Sub J42_Issue()
+    Public Sub Issue()
         Fresh(20, "SN-A", "SN-B")
         Exec("Insert Into Jobhead (Docno,Days,Arcode,Arname,Artel) Values ('JB1',CurDate(),'AR1','สมศรี มีสุข','081')")
         Dim f = Open(Of Frm_open)("ToolsBtnOpen")
@@ -299,10 +299,10 @@ Public Class StockTests
 
 #End Region
 
-#Region "J43 return of issued goods"
+#Region "Return of issued goods"
 
     ''' <summary>
-    ''' Issue OP1 gave EM1 six batteries and phone SN-A (stock already cut, as J42 leaves it). The
+    ''' Issue OP1 gave EM1 six batteries and phone SN-A (stock already cut, as the issue job leaves it). The
     ''' test setup writes it directly.
     ''' </summary>
     Private Shared Sub IssuedToEM1()
@@ -316,12 +316,12 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
-    ''' J43: EM1 brings back two of the six batteries and the phone; the return note lists what EM1
+    ''' EM1 brings back two of the six batteries and the phone; the return note lists what EM1
     ''' still holds, puts the returned ones back into W1 and onto the issue lines (Returnquan, the
     ''' phone's line closed); found, printed, edited (three batteries), deleted.
     ''' </summary>
     <Fact>
-    Public Sub J43_ReturnOfIssuedGoods()
+    Public Sub ReturnOfIssuedGoods()
         IssuedToEM1()
         Dim f = Open(Of Frm_adjust)("ToolsBtnAdjust")
         f.TxtPersoncode.Text = "EM1"
@@ -365,7 +365,7 @@ Public Class StockTests
 
 #End Region
 
-#Region "J44 purchase order"
+#Region "Purchase order"
 
     ''' <summary>Issue OP1 for job JB1 left five batteries waiting to be bought (WT); written directly.</summary>
     Private Shared Sub WaitingForBatteries()
@@ -392,12 +392,12 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
-    ''' J44: a PO to AP1 for the five waiting batteries (pulled from the issue, which turns PO) and
+    ''' A PO to AP1 for the five waiting batteries (pulled from the issue, which turns PO) and
     ''' two phones; found, printed, edited (three phones), deleted (the issue line waits again).
     ''' Stock does not move.
     ''' </summary>
     <Fact>
-    Public Sub J44_PurchaseOrder()
+    Public Sub PurchaseOrder()
         WaitingForBatteries()
         Dim f = Open(Of Frm_po)("ToolsBtnPo")
         SaveEmpty(f, "Pohead")
@@ -442,7 +442,7 @@ Public Class StockTests
 
     ''' <summary>The PO shows the supplier's phone in its phone box and the fax in the fax box only.</summary>
     <Fact>
-    Public Sub J44_PurchaseOrderShowsTheSupplierFaxOnlyAsFax()
+    Public Sub PurchaseOrderShowsTheSupplierFaxOnlyAsFax()
         Fresh(0)
         Exec("Insert Into Apphone (Apcode,Apphonetype,Apphoneno,Apphoneext) Values ('AP1','3','02-111','12'),('AP1','4','02-222','')")
         Dim f = Open(Of Frm_po)("ToolsBtnPo")
@@ -454,15 +454,15 @@ Public Class StockTests
 
 #End Region
 
-#Region "J45 goods receipt"
+#Region "Goods receipt"
 
     ''' <summary>
-    ''' J45: a direct receipt of 12 batteries, a box of ten (unit picked in Frm_seekstcount) and two
+    ''' A direct receipt of 12 batteries, a box of ten (unit picked in Frm_seekstcount) and two
     ''' phones with their serial numbers, paid in cash and by cheque, adds them to W1; found again,
     ''' printed, edited (one phone less), deleted (stock back to nothing).
     ''' </summary>
     <Fact>
-    Public Sub J45_GoodsReceipt()
+    Public Sub GoodsReceipt()
         Fresh(0)
         Dim f = Open(Of Frm_recv)("ToolsBtnRecv")
         SaveEmpty(f, "Recvhead")
@@ -546,14 +546,14 @@ Public Class StockTests
 
 #End Region
 
-#Region "J46 claim sent"
+#Region "Claim sent"
 
     ''' <summary>
-    ''' J46: two faulty batteries and phone SN-B go back to supplier AP1 for claim: W1 is cut and
+    ''' Two faulty batteries and phone SN-B go back to supplier AP1 for claim: W1 is cut and
     ''' SN-B leaves stock; found, printed, edited (three batteries), deleted (all back).
     ''' </summary>
     <Fact>
-    Public Sub J46_ClaimSent()
+    Public Sub ClaimSent()
         Fresh(10, "SN-A", "SN-B")
         Dim f = Open(Of Frm_came)("ToolsBtnCame")
         Dim g = f.GridView
@@ -599,7 +599,7 @@ Public Class StockTests
 
     ''' <summary>The claim shows the supplier's phone in its phone box and the fax in the fax box only.</summary>
     <Fact>
-    Public Sub J46_ClaimShowsTheSupplierFaxOnlyAsFax()
+    Public Sub ClaimShowsTheSupplierFaxOnlyAsFax()
         Fresh(10)
         Exec("Insert Into Apphone (Apcode,Apphonetype,Apphoneno,Apphoneext) Values ('AP1','3','02-111','12'),('AP1','4','02-222','')")
         Dim f = Open(Of Frm_came)("ToolsBtnCame")
@@ -611,10 +611,10 @@ Public Class StockTests
 
 #End Region
 
-#Region "J47 claim returned"
+#Region "Claim returned"
 
-    ''' <summary>Claim CM1 sent two batteries and phone SN-B to AP1 (stock already cut, as J46 leaves it); written directly.</summary>
-    Private Shared Sub ClaimSent()
+    ''' <summary>Claim CM1 sent two batteries and phone SN-B to AP1 (stock already cut, as the claim-sent job leaves it); written directly.</summary>
+    Private Shared Sub ClaimAlreadySent()
         Fresh(8, "SN-A", "SN-B")
         Exec("Update StcodeSN Set SNstatus='N' Where SN='SN-B'")
         Exec("Update Stcodelocation Set Locationquan=1 Where Stcode='S1'")
@@ -625,13 +625,13 @@ Public Class StockTests
     End Sub
 
     ''' <summary>
-    ''' J47: AP1 sends claim CM1 back: its lines come into the form from the claim, go back into
+    ''' AP1 sends claim CM1 back: its lines come into the form from the claim, go back into
     ''' W1 (SN-B in stock again) and close the claim lines; found, printed, edited, deleted (the
     ''' claim is open again and the stock out).
     ''' </summary>
     <Fact>
-    Public Sub J47_ClaimReturned()
-        ClaimSent()
+    Public Sub ClaimReturned()
+        ClaimAlreadySent()
         Dim f = Open(Of Frm_cameback)("ToolsBtnCameback")
         SaveEmpty(f, "Camebackhead")
         Harness.Click(f.BtnAutorun)
@@ -677,7 +677,7 @@ Public Class StockTests
     ''' </summary>
     <Fact>
     Public Sub ClaimReturnUnderAUsedNumberIsRefused()
-        ClaimSent()
+        ClaimAlreadySent()
         Exec("Insert Into Camehead (Docno,Days,Times,Apcode,Apname,Dateline,Personcode,Personname,Usercode) Values ('CM2',CurDate(),'09:00','AP1','ส่งของ จำกัด',CurDate(),'EM1','ช่างหนึ่ง','ADMIN')")
         Exec("Insert Into Camedetail (Docno,Item,Stcode,Stdes,Stitem,Stcount,Locationmain,Stcut,Cuttype,Costtype,SNtype,SN,Quan,Cutquan,Camestatus) Values " &
              "('CM2',1,'P1','แบตเตอรี่',1,'ก้อน','W1',1,'Y','1','N','',1,1,'1')")

@@ -1,4 +1,4 @@
-' Tool stock jobs J48-J50 (issue 12), each run as its user runs it: the main window's command
+' Tool stock jobs, each run as its user runs it: the main window's command
 ' opens the form, the user's own lines go into its grid cell by cell (the form looks each tool,
 ' unit, place and serial number up itself or through its lookup dialogs), the form's buttons save,
 ' find (seek dialog), edit, print, design and delete, and the test database shows the documents
@@ -111,15 +111,15 @@ Public Class ToolTests
 
 #End Region
 
-#Region "J48 tool receipt"
+#Region "Tool receipt"
 
     ''' <summary>
-    ''' J48: a receipt of three drills, a box of ten drills into W2 (unit and place picked in their
+    ''' A receipt of three drills, a box of ten drills into W2 (unit and place picked in their
     ''' lookups) and three meters with their serial numbers adds them to stock; found again,
     ''' printed, edited (five drills, one meter less), deleted (stock back to nothing).
     ''' </summary>
     <Fact>
-    Public Sub J48_ToolReceipt()
+    Public Sub ToolReceipt()
         Fresh(0)
         Dim f = Open(Of Frm_recvtool)("mnuRecvtool")
         SaveEmpty(f, "Recvtoolhead")
@@ -205,15 +205,15 @@ Public Class ToolTests
 
 #End Region
 
-#Region "J49 lending tools"
+#Region "Lending tools"
 
     ''' <summary>
-    ''' J49: lending EM1 four drills and two meters (the first free serial comes with the code; the
+    ''' Lending EM1 four drills and two meters (the first free serial comes with the code; the
     ''' second meter picked in the tool lookup, its serial in the serial lookup) cuts W1 and marks
     ''' the serials lent; found again, printed, edited (two drills), deleted (all back).
     ''' </summary>
     <Fact>
-    Public Sub J49_LendingTools()
+    Public Sub LendingTools()
         Fresh(10, "SN-A", "SN-B", "SN-C")
         Dim f = Open(Of Frm_opentool)("mnuOpentool")
         SaveEmpty(f, "Opentoolhead")
@@ -271,7 +271,7 @@ Public Class ToolTests
 
 #End Region
 
-#Region "J50 tool return"
+#Region "Tool return"
 
     ''' <summary>
     ''' Receives drills and meters (serial numbers given) with Frm_recvtool as its user does.
@@ -308,13 +308,13 @@ Public Class ToolTests
     End Sub
 
     ''' <summary>
-    ''' J50, after a receipt and a lending made with their forms: EM1 brings back three of the four
+    ''' EM1 brings back three of the four
     ''' drills and one of the two meters of lending OT00001 (its open lines taken through the lending
     ''' lookup), which puts them back in W1 and marks what is fully returned; found again, printed,
     ''' edited (the fourth drill too), deleted (all lent again).
     ''' </summary>
     <Fact>
-    Public Sub J50_ToolReturn()
+    Public Sub ToolReturn()
         Fresh(0)
         Receive(10, "SN-A", "SN-B")
         Assert.Equal("10 | W1=10 W2=0", Stock("T1"))
