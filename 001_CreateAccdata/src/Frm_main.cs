@@ -1,4 +1,3 @@
-using Microsoft.VisualBasic.CompilerServices;
 using System;
 using System.IO;
 using System.Windows.Forms;
@@ -19,7 +18,7 @@ namespace CreateAccdata
 
             // Any value other than "TH", including a missing first line, selects English. Thai
             // messages are already set in the constructor.
-            if (Operators.CompareString(myLanguage, "TH", false) == 0)
+            if (myLanguage == "TH")
             {
                 ToolTip.SetToolTip(BtnOpenfile, "เลือก Folder สำหรับเก็บฐานข้อมูล");
                 ToolTip.SetToolTip(BtnSave, "สร้างฐานข้อมูล");
@@ -100,27 +99,27 @@ namespace CreateAccdata
             // "0", the new database path, four empty lines, another "0", then "S". A reader of
             // this file depends on each value's position, so keep that order.
             string FileName;
-            string secondOption;
-            string lastOption;
-            string window;
-            object poption;
+            string autoConnect;
+            string authentication;
+            string databaseType;
+            string databaseFile;
             FileName = Application.StartupPath + @"\DatabaseOption.txt";
 
-            window = "0";
-            secondOption = "0";
-            lastOption = "S";
-            poption = TxtFolder.Text + @"\" + TxtFilename.Text + ".mdb";
+            databaseType = "0";
+            autoConnect = "0";
+            authentication = "S";
+            databaseFile = TxtFolder.Text + @"\" + TxtFilename.Text + ".mdb";
 
             using (TextWriter tw = File.CreateText(FileName))
             {
-                tw.WriteLine(window);
-                tw.WriteLine(poption);
+                tw.WriteLine(databaseType);
+                tw.WriteLine(databaseFile);
                 tw.WriteLine("");
                 tw.WriteLine("");
                 tw.WriteLine("");
                 tw.WriteLine("");
-                tw.WriteLine(secondOption);
-                tw.WriteLine(lastOption);
+                tw.WriteLine(autoConnect);
+                tw.WriteLine(authentication);
                 tw.Close();
             }
         }
