@@ -25,16 +25,16 @@ Partial Public Class Frm_came
         ' reuse the same command and connection, which hold only one open reader at a time.
         mySqldr = myCmd.ExecuteReader
         '============================================================
-        Dim RecallItem(1000) As String
-        Dim RecallV(1000) As Integer
+        Dim RecallStcode(1000) As String
+        Dim RecallItem(1000) As Integer
         '====================
         Cnt = 0
         Do While mySqldr.Read
             ' Rows whose trimmed Stcode is "-" are left out of the recall list.
             If Trim(mySqldr.Item("Stcode")) = "-" Then
             Else
-                RecallItem(Cnt) = mySqldr.Item("Stcode")
-                RecallV(Cnt) = mySqldr.Item("Item")
+                RecallStcode(Cnt) = mySqldr.Item("Stcode")
+                RecallItem(Cnt) = mySqldr.Item("Item")
                 Cnt = Cnt + 1
             End If
         Loop
@@ -49,8 +49,8 @@ Partial Public Class Frm_came
             myCmd.Transaction = myTr
             myCmd.Parameters.Clear()
             myCmd.Parameters.AddWithValue("@Docno", TxtDocno.Text)
-            myCmd.Parameters.AddWithValue("@Stcode", RecallItem(RR) & "")
-            myCmd.Parameters.AddWithValue("@Item", RecallV(RR))
+            myCmd.Parameters.AddWithValue("@Stcode", RecallStcode(RR) & "")
+            myCmd.Parameters.AddWithValue("@Item", RecallItem(RR))
             mySqldr = myCmd.ExecuteReader
             '------------------------------------
             mySqldr.Read()

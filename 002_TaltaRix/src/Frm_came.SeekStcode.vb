@@ -38,9 +38,9 @@ Partial Public Class Frm_came
             myConn = New MySqlConnection
             myCmd = New MySqlCommand
       End Select
-      Dim mstcode, mLocationcode, mSNLayer, mSNBox As String
+      Dim mSql, mLocationcode, mSNLayer, mSNBox As String
       Dim mSNChannel As String
-      mstcode = "" : mLocationcode = "" : mSNLayer = "" : mSNBox = "" : mSNChannel = ""
+      mSql = "" : mLocationcode = "" : mSNLayer = "" : mSNBox = "" : mSNChannel = ""
       mChkLoop = False
       Try
          With myConn
@@ -49,11 +49,11 @@ Partial Public Class Frm_came
             .Open()
          End With
 
-         mstcode = "Select * From View_stlocationcount Where Stcode=" & AddSeekParameter("@Stcode", SeekCode)
-         mstcode = mstcode & " And  Stitem=1"
+         mSql = "Select * From View_stlocationcount Where Stcode=" & AddSeekParameter("@Stcode", SeekCode)
+         mSql = mSql & " And  Stitem=1"
          With myCmd
             .CommandType = CommandType.Text
-            .CommandText = mstcode
+            .CommandText = mSql
             .Connection = myConn
             mySqldr = .ExecuteReader
          End With
@@ -91,18 +91,18 @@ Partial Public Class Frm_came
                ' and with OleDb's positional "?" markers every later value would bind one place
                ' off.
                myCmd.Parameters.Clear()
-               mstcode = "Select  *  From View_stsn  WHERE  Stcode=" & AddSeekParameter("@Stcode", SeekCode) & " "
-               mstcode = mstcode & " And Locationcode=" & AddSeekParameter("@Locationcode", mLocationcode) & " "
-               mstcode = mstcode & " And SNLayer=" & AddSeekParameter("@SNLayer", mSNLayer) & " "
-               mstcode = mstcode & " And SNBox=" & AddSeekParameter("@SNBox", mSNBox) & " "
-               mstcode = mstcode & " And SNChannel=" & AddSeekParameter("@SNChannel", mSNChannel) & " "
-               mstcode = mstcode & " And SNStatus='Y'"
+               mSql = "Select  *  From View_stsn  WHERE  Stcode=" & AddSeekParameter("@Stcode", SeekCode) & " "
+               mSql = mSql & " And Locationcode=" & AddSeekParameter("@Locationcode", mLocationcode) & " "
+               mSql = mSql & " And SNLayer=" & AddSeekParameter("@SNLayer", mSNLayer) & " "
+               mSql = mSql & " And SNBox=" & AddSeekParameter("@SNBox", mSNBox) & " "
+               mSql = mSql & " And SNChannel=" & AddSeekParameter("@SNChannel", mSNChannel) & " "
+               mSql = mSql & " And SNStatus='Y'"
                ' Only the first row is read, so the row receives the lowest free serial at that
                ' exact location, layer, box and channel.
-               mstcode = mstcode & " Order by SN"
+               mSql = mSql & " Order by SN"
                With myCmd
                   .CommandType = CommandType.Text
-                  .CommandText = mstcode
+                  .CommandText = mSql
                   .Connection = myConn
                   mySqldr = .ExecuteReader
                End With
