@@ -11,7 +11,7 @@ Partial Public Class Frm_cameback
         Dim Str As String
         Dim i As Integer
         Dim Countmycam, Myindex() As Integer
-        Dim Myunit() As String
+        Dim Mystcode() As String
         Dim _Stcode As Object
 
         Dim _unitquan As Decimal
@@ -34,7 +34,7 @@ Partial Public Class Frm_cameback
 
         ' The Stcode and Item keys are buffered here so the reader can be closed before any update
         ' runs. A MySQL connection allows only one open data reader at a time.
-        ReDim Myunit(1000)
+        ReDim Mystcode(1000)
         ReDim Myindex(1000)
 
         Countmycam = 0
@@ -42,7 +42,7 @@ Partial Public Class Frm_cameback
             ' Lines whose Stcode is "-" are skipped completely. They change no stock and flag no
             ' line of the referenced document.
             If Trim(mySqldr.Item("Stcode")) <> "-" Then
-                Myunit(Countmycam) = mySqldr.Item("Stcode")
+                Mystcode(Countmycam) = mySqldr.Item("Stcode")
                 Myindex(Countmycam) = mySqldr.Item("Item")
                 Countmycam = Countmycam + 1
             End If
@@ -61,7 +61,7 @@ Partial Public Class Frm_cameback
                     .Transaction = myTr
                     .Parameters.Clear()
                     .Parameters.AddWithValue("@Docno", TxtDocno.Text)
-                    .Parameters.AddWithValue("@Stcode", Myunit(i))
+                    .Parameters.AddWithValue("@Stcode", Mystcode(i))
                     .Parameters.AddWithValue("@Item", Myindex(i))
                     mySqldr = .ExecuteReader
                 End With

@@ -132,7 +132,7 @@ Partial Public Class Frm_cameback
         Dim ds As DataSet
         Dim i As Integer, j As Integer
         Dim mAptel As String, mApfax As String
-        Dim mJ As Integer, mI As Integer
+        Dim mTelcount As Integer, mFaxcount As Integer
         Dim mParam As String
 
         If SeekCode.Length = 0 Then Exit Sub
@@ -190,15 +190,15 @@ Partial Public Class Frm_cameback
                 End With
                 mAptel = ""
                 mApfax = ""
-                mJ = 0
-                mI = 0
+                mTelcount = 0
+                mFaxcount = 0
                 ' Type "4" rows are faxes and type "1" rows are skipped. Every other type counts
                 ' as a phone. Only the first two of each kind are kept, since the counters are
                 ' tested with < 3.
                 Do While mySqldr.Read()
                     If mySqldr("Apphonetype") <> "1" AndAlso mySqldr("Apphonetype") <> "4" Then
-                        mJ = mJ + 1
-                        If mJ < 3 Then
+                        mTelcount = mTelcount + 1
+                        If mTelcount < 3 Then
                             ' Each entry gets a leading comma that Mid(..., 2) strips later. For
                             ' example, 111 with ext 12 followed by 222 gives ",111-12,222", which
                             ' is shown as "111-12,222".
@@ -208,8 +208,8 @@ Partial Public Class Frm_cameback
 
                     End If
                     If mySqldr("Apphonetype") = "4" Then
-                        mI = mI + 1
-                        If mI < 3 Then
+                        mFaxcount = mFaxcount + 1
+                        If mFaxcount < 3 Then
                             mApfax = mApfax & "," + mySqldr("Apphoneno")
                             If mySqldr("Apphoneext").Length <> 0 Then mApfax = mApfax & ("-" & mySqldr("Apphoneext"))
                         End If
