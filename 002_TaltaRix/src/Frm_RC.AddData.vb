@@ -26,7 +26,7 @@ Partial Public Class Frm_RC
         Dim mydrmysql As MySql.Data.MySqlClient.MySqlDataReader
         Dim mytrmysql As MySql.Data.MySqlClient.MySqlTransaction
         Dim mRunno As Integer
-        Dim mRunno1 As Integer
+        Dim mRow As Integer
 
         ' When adding is not allowed, the method exits silently with no message.
         If mCanadd = "N" Then
@@ -139,7 +139,7 @@ Partial Public Class Frm_RC
             ' Row values are read through the focused row, so the loop walks the grid by moving
             ' focus. MoveNext runs for skipped rows too, so the loop stays aligned with RowCount.
             GridView.MoveFirst()
-            For mRunno1 = 0 To GridView.RowCount() - 1
+            For mRow = 0 To GridView.RowCount() - 1
                 If Convert.ToString(GridView.GetFocusedRowCellValue("JobNo")).Length > 0 Then
                     ' These run before the detail insert and before MoveNext, so focus is still on
                     ' this row.
@@ -172,7 +172,7 @@ Partial Public Class Frm_RC
                     End With
                 End If
                 GridView.MoveNext()
-            Next mRunno1
+            Next mRow
 
             ' The commit happens only after every row is written. Any exception before this point
             ' leaves the header, details, job updates and counter uncommitted.

@@ -39,7 +39,7 @@ Partial Public Class Frm_RC
         End Select
 
         Dim SQLString As String
-        Dim myJobototal As String = ""
+        Dim myMachinelocationdes As String = ""
         ' The grid's JobNo column is the key stored as Docno in Jobstatus and Jobhead.
         Dim myDocno As Object = GridView.GetFocusedRowCellValue("JobNo")
         Dim myCurrstatus As Object = GridView.GetFocusedRowCellValue("Currstatus")
@@ -59,7 +59,7 @@ Partial Public Class Frm_RC
         ' insert still runs.
         mySqldr.Read()
         If mySqldr.HasRows = True Then
-            myJobototal = mySqldr.Item("Machinelocationdes")
+            myMachinelocationdes = mySqldr.Item("Machinelocationdes")
         End If
         mySqldr.Close()
 
@@ -92,7 +92,7 @@ Partial Public Class Frm_RC
             AddParam("Jobpersoncode", TxtPersoncode.Text)
             AddParam("Jobpersonname", TxtPersonname.Text)
             AddParam("Machinelocationcode", myMachinelocationcode)
-            AddParam("Machinelocationdes", myJobototal)
+            AddParam("Machinelocationdes", myMachinelocationdes)
             .Connection = myConn
             .Transaction = myTr
             .ExecuteNonQuery()

@@ -113,7 +113,7 @@ Partial Public Class Frm_RC
                 myCmd = New MySqlCommand
         End Select
         Dim I As Integer
-        Dim mJob As Integer
+        Dim mItem As Integer
         Dim mStrSql As String = ""
         ' With no rows there is nothing to save, so the connection is never opened.
         If Me.GridViewDes.RowCount = 0 Then Exit Sub
@@ -135,7 +135,7 @@ Partial Public Class Frm_RC
             For I = 0 To GridViewDes.RowCount - 1
                 ' Item is converted to Integer here. A value that is not a number throws, and the
                 ' whole save is rolled back.
-                mJob = Me.GridViewDes.GetFocusedRowCellValue("Item")
+                mItem = Me.GridViewDes.GetFocusedRowCellValue("Item")
                 Dim mDocno As String = Me.GridViewDes.GetFocusedRowCellValue("Docno")
                 mStrSql = "Update Jobdetail Set "
                 mStrSql = mStrSql & "Repairposition=" & If(myDatabasetype = 0, "?", "@Repairposition") & " "
@@ -150,7 +150,7 @@ Partial Public Class Frm_RC
                     ' Repairposition, Docno, then Item.
                     AddParameter(myCmd, "@Repairposition", Me.GridViewDes.GetFocusedRowCellValue("Repairposition"))
                     AddParameter(myCmd, "@Docno", mDocno)
-                    AddParameter(myCmd, "@Item", mJob)
+                    AddParameter(myCmd, "@Item", mItem)
                     .ExecuteNonQuery()
                 End With
 
@@ -192,11 +192,11 @@ Partial Public Class Frm_RC
                 myCmd = New MySqlCommand
         End Select
         Dim I As Integer
-        Dim mJob As Integer
+        Dim mItem As Integer
         Dim mStrSql As String = ""
         Me.GridViewDes.MoveFirst()
         For I = 0 To GridViewDes.RowCount - 1
-            mJob = Me.GridViewDes.GetFocusedRowCellValue("Item")
+            mItem = Me.GridViewDes.GetFocusedRowCellValue("Item")
             Dim mDocno As String = Me.GridViewDes.GetFocusedRowCellValue("Docno")
             mStrSql = "Update Jobdetail Set "
             mStrSql = mStrSql & "Repairposition=" & If(myDatabasetype = 0, "?", "@Repairposition") & " "
@@ -209,7 +209,7 @@ Partial Public Class Frm_RC
                 .Parameters.Clear()
                 AddParameter(myCmd, "@Repairposition", Me.GridViewDes.GetFocusedRowCellValue("Repairposition"))
                 AddParameter(myCmd, "@Docno", mDocno)
-                AddParameter(myCmd, "@Item", mJob)
+                AddParameter(myCmd, "@Item", mItem)
                 .ExecuteNonQuery()
             End With
 
