@@ -325,7 +325,7 @@ Partial Public Class Frm_RC
     End Sub
 
 
-    Private Sub TxtArcode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPersoncode.Leave
+    Private Sub TxtPersoncode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPersoncode.Leave
         ' An empty box skips the lookup.
         If TxtPersoncode.Text <> "" Then
             ShowPersoncode(TxtPersoncode.Text)

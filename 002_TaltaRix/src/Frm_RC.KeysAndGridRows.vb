@@ -309,7 +309,7 @@ Partial Public Class Frm_RC
 
     End Sub
 
-    Private Sub TxtDocno_Leave_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
+    Private Sub TxtDocno_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
         ' A blank document number skips the lookup. Any other text, including a generated number,
         ' is searched with ShowRC.
         If Not TxtDocno.Text.Length > 0 Then Exit Sub
@@ -317,7 +317,7 @@ Partial Public Class Frm_RC
 
     End Sub
 
-    Private Sub BtnSeekcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekdoc.Click
+    Private Sub BtnSeekdoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekdoc.Click
         Dim frm As New Frm_seekRC
         frm.Location = New System.Drawing.Point(129, 101)
         frm.ShowDialog(Me)

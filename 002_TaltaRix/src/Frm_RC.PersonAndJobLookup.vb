@@ -86,7 +86,7 @@ Partial Public Class Frm_RC
         End Try
     End Sub
 
-    Private Sub RepositoryItemButtonEdit1_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpMachine.ButtonClick
+    Private Sub RpMachine_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpMachine.ButtonClick
         Dim myFrm As New Frm_seekmachinelocationcode
 
         ' The lookup forms return the chosen code through the shared myFormParameterStrA.
