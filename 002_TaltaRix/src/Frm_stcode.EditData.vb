@@ -325,7 +325,7 @@ Partial Public Class Frm_stcode
             If Mid(ComboSNtype.Text, 1, 1) = "Y" Then
 
                 Dim i As Integer
-                Dim j As Integer = 0
+                Dim mCountSN As Integer = 0
                 GridViewSN.MoveFirst()
                 For k As Integer = 0 To GridViewSN.RowCount - 1
 
@@ -350,10 +350,10 @@ Partial Public Class Frm_stcode
                             .ExecuteNonQuery()
                         End With
 
-                        ' j counts only the serials just inserted with status "Y", which is the
-                        ' in-stock total.
+                        ' mCountSN counts only the serials just inserted with status "Y", which is
+                        ' the in-stock total.
                         If GridViewSN.GetFocusedRowCellValue("SNstatus") = "Y" Then
-                            j = j + 1
+                            mCountSN = mCountSN + 1
                         End If
 
                     End If
@@ -364,7 +364,7 @@ Partial Public Class Frm_stcode
 
                 ' With no in-stock serials, location quantities and Stquan keep the values saved
                 ' from the grid and the text box.
-                If j > 0 Then
+                If mCountSN > 0 Then
                     myCmd.Parameters.Clear()
                     ' The query counts in-stock serials per location slot. Example: 3 serials in
                     ' slot A and 2 in slot B give 3 and 2.
@@ -436,7 +436,7 @@ Partial Public Class Frm_stcode
                     myCmd.Parameters.Clear()
                     ' The item total becomes the in-stock serial count. In the example above, 3 +
                     ' 2 gives Stquan 5.
-                    mySQLStr = "Update Stcodemain Set Stquan=" & SqlParam(j) & " "
+                    mySQLStr = "Update Stcodemain Set Stquan=" & SqlParam(mCountSN) & " "
                     mySQLStr &= " Where  Stcode=" & SqlTextParam(Me.TxtStcode.Text) & " "
 
                     With myCmd

@@ -275,10 +275,10 @@ Partial Public Class Frm_stcode
     End Sub
 
     Private Sub BtnRemoveItem_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BtnRemoveItem.Click
-        Dim mystr As Integer = GridView.GetFocusedRowCellValue("Stitem")
+        Dim myStitem As Integer = GridView.GetFocusedRowCellValue("Stitem")
         mChkLoop = False
         ' The row numbered 1 is never deleted, so the grid always keeps its base pack row.
-        If mystr = 1 Then
+        If myStitem = 1 Then
         Else
             GridView.DeleteRow(GridView.FocusedRowHandle)
         End If

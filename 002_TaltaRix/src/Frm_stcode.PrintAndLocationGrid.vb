@@ -173,10 +173,10 @@ Partial Public Class Frm_stcode
 
     Private Sub BtnRemoveStcodelocation_Click(sender As Object, e As EventArgs) Handles BtnRemoveStcodelocation.Click
         mChkLoop = False
-        Dim intRowHandle As Integer
-        intRowHandle = GridViewLocation.RowCount
+        Dim intRowCount As Integer
+        intRowCount = GridViewLocation.RowCount
         ' At least one location row is always kept. With one row left the click does nothing.
-        If intRowHandle = 1 Then
+        If intRowCount = 1 Then
             mChkLoop = True
         Else
             ' CalQuan runs while mChkLoop is False, so its own cell writes do not fire

@@ -168,7 +168,7 @@ Partial Public Class Frm_stcode
             Dim SelectRow As Integer
             Dim RtnRowHandle As Integer
             Dim TmpRowcount As Integer
-            Dim TmpCarunqstr As String
+            Dim TmpSN As String
             Dim ColArray() As DevExpress.XtraGrid.Columns.GridColumn
             Dim ValueArray() As Object
 
@@ -177,18 +177,18 @@ Partial Public Class Frm_stcode
             ReDim Preserve ColArray(0)
             ColArray(0) = SN
 
-            TmpCarunqstr = GridViewSN.GetFocusedRowCellValue("SN")
+            TmpSN = GridViewSN.GetFocusedRowCellValue("SN")
 
             ReDim Preserve ValueArray(0)
-            ValueArray(0) = TmpCarunqstr
+            ValueArray(0) = TmpSN
 
             RtnRowHandle = LocateRowByMultipleValues(GridViewSN, ColArray, ValueArray, 0)
             If RtnRowHandle < 0 Then
                 ReturnVal = "Not Found"
-                TmpCarunqstr = SelectRow
+                TmpSN = SelectRow
             Else
                 ReturnVal = RtnRowHandle
-                TmpCarunqstr = SelectRow
+                TmpSN = SelectRow
             End If
 
             If ReturnVal = "Not Found" Then

@@ -56,7 +56,7 @@ Partial Public Class Frm_stcode
             ' matches, the form is left as it was and the title is not switched to Edit mode.
             mySqldr.Read()
 
-            Dim mySTcode As String = ""
+            Dim mySTGROUPcode As String = ""
             Dim myPDcode As String = ""
             Dim myBRANDcode As String = ""
             Dim myLOCATIONcode As String = ""
@@ -77,7 +77,7 @@ Partial Public Class Frm_stcode
 
                 TxtStdes.Text = mySqldr.Item("Stdes")
                 TxtStname.Text = mySqldr.Item("Stname")
-                mySTcode = mySqldr.Item("Stgroupcode")
+                mySTGROUPcode = mySqldr.Item("Stgroupcode")
                 myPDcode = mySqldr.Item("Pdcode")
                 TxtMinquan.Value = mySqldr.Item("Minquan")
                 TxtMaxquan.Value = mySqldr.Item("Maxquan")
@@ -121,7 +121,7 @@ Partial Public Class Frm_stcode
                     .CommandText = mySQL
                     .Connection = myConn
                     .Parameters.Clear()
-                    .Parameters.AddWithValue(myParam, mySTcode)
+                    .Parameters.AddWithValue(myParam, mySTGROUPcode)
                     mySqldr = .ExecuteReader
                 End With
                 mySqldr.Read()
