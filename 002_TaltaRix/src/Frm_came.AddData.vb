@@ -12,7 +12,7 @@ Partial Public Class Frm_came
     Private Sub AddCameParameter(ByVal paramName As String, ByVal paramValue As Object)
         Dim prm As Object = myCmd.CreateParameter()
         prm.ParameterName = paramName
-        prm.Value = CStr("" & paramValue)
+        prm.Value = "" & paramValue
         myCmd.Parameters.Add(prm)
     End Sub
 

@@ -44,7 +44,7 @@ Partial Public Class Frm_cameback
             mCut = CDec(GridView.GetFocusedRowCellValue("Stcut"))
             ' Added quantity = Quan * Stcut, for example 4 * 12 = 48. It is written even when Quan
             ' is 0 or less.
-            mSum = CDec(mQuan * mCut)
+            mSum = mQuan * mCut
             GridView.SetFocusedRowCellValue(GridView.Columns.Item("Addquan"), mSum)
 
             If mQuan > 0 Then
@@ -140,7 +140,7 @@ Partial Public Class Frm_cameback
             GridView.SetFocusedRowCellValue(GridView.Columns.Item("Cost"), mCost)
 
             ' Line cost = unit cost * Quan, for example 240 * 4 = 960.
-            mSum = CDec(mCost * mQuan)
+            mSum = mCost * mQuan
             GridView.SetFocusedRowCellValue(GridView.Columns.Item("Sumcost"), mSum)
         Catch ex As Exception
             ' Cells written before the error keep their new values.

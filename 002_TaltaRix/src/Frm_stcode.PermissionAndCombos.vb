@@ -27,7 +27,7 @@ Partial Public Class Frm_stcode
 
             ' Single quotes in the user code and form name are doubled so they cannot end the SQL
             ' string literal.
-            mySQL = "Select * From Permission Where Usercode='" & Replace(CStr(myUserCode), "'", "''") & "' "
+            mySQL = "Select * From Permission Where Usercode='" & Replace(myUserCode, "'", "''") & "' "
             mySQL &= "And Formname='" & Replace(myFormname, "'", "''") & "'"
 
 
