@@ -115,19 +115,19 @@ Partial Public Class Frm_came
         ElseIf e.KeyCode = Keys.Up Then
             e.Handled = True
             SendKeys.SendWait("+{Tab}")
-        ElseIf e.KeyCode = 113 Then     'F2
+        ElseIf e.KeyCode = Keys.F2 Then
             SaveData()
-        ElseIf e.KeyCode = 114 Then     'F3
+        ElseIf e.KeyCode = Keys.F3 Then
             DeleteData()
-        ElseIf e.KeyCode = 115 Then     'F4
+        ElseIf e.KeyCode = Keys.F4 Then
             ClearText()
-        ElseIf e.KeyCode = 116 Then     'F5
+        ElseIf e.KeyCode = Keys.F5 Then
             PrintData("P")
-        ElseIf e.KeyCode = 117 Then     'F6
+        ElseIf e.KeyCode = Keys.F6 Then
             PrintData("D")
-        ElseIf e.KeyCode = 120 Then     'F9
+        ElseIf e.KeyCode = Keys.F9 Then
             Me.Close()
-        ElseIf e.KeyCode = 123 Then     'F12
+        ElseIf e.KeyCode = Keys.F12 Then
             Me.Text = SwitchMode(Me.Text)
         ElseIf e.Control And e.KeyCode = Keys.L Then
             ' Ctrl+L opens the language form, except when myVersion is "SS". The form name is
