@@ -566,7 +566,7 @@ Public Class Frm_box
         End Select
         Dim mDataset As DataSet
         Dim mReport As New Stimulsoft.Report.StiReport
-        Dim mSql As String = myReportPath & "\Rep_box.mrt"
+        Dim mReportPath As String = myReportPath & "\Rep_box.mrt"
         Dim sSelect As String = ""
         Try
             ' The cursor is reset both before the not-found message and in Finally, so it never
@@ -601,7 +601,7 @@ Public Class Frm_box
                 End If
             End If
             mReport.ScriptLanguage = Stimulsoft.Report.StiReportLanguageType.VB
-            mReport.Load(mSql)
+            mReport.Load(mReportPath)
             ' Compiled before the two values are set, so they go to the compiled report instance.
             mReport.Compile()
             mReport("Companyname") = myCompanyName

@@ -669,7 +669,7 @@ Public Class Frm_errorcode
             Case DatabaseType.MySql
                 myConn = New MySql.Data.MySqlClient.MySqlConnection
         End Select
-        Dim mCls As New Stimulsoft.Report.StiReport
+        Dim mReport As New Stimulsoft.Report.StiReport
         Dim mRepname As String = myReportPath & "\Rep_carcode.mrt"
         Dim mSql As String = ""
         Try
@@ -708,19 +708,19 @@ Public Class Frm_errorcode
             End If
             '=====  Report=====
             mRepname = myReportPath & "\Rep_errorcode.mrt"
-            mCls.ScriptLanguage = Stimulsoft.Report.StiReportLanguageType.VB
-            mCls.Load(mRepname)
-            mCls.Compile()
+            mReport.ScriptLanguage = Stimulsoft.Report.StiReportLanguageType.VB
+            mReport.Load(mRepname)
+            mReport.Compile()
             '===== Report Parameters =====
-            mCls("Companyname") = myCompanyName
-            mCls("Printname") = myUserName
+            mReport("Companyname") = myCompanyName
+            mReport("Printname") = myUserName
             ' Fill named the table "Errorcode", and the report layout must refer to that name to
             ' find its data.
-            mCls.RegData(ds)
+            mReport.RegData(ds)
             If mChkprintdata = "P" Then
-                mCls.Show()
+                mReport.Show()
             Else
-                mCls.Design()
+                mReport.Design()
             End If
             myConn.Close()
         Catch ex As Exception

@@ -33,15 +33,15 @@ Public Class Frm_pdcode
     End Sub
     Private Sub SetLanguage()
         '--------------------------พื้นที่แปลภาษา----------------------------------
-        Dim strDirectory As String = Application.StartupPath & "\" & "Language\" & Me.Name & ".ns"
+        Dim strFilename As String = Application.StartupPath & "\" & "Language\" & Me.Name & ".ns"
         ' The file name comes from Me.Name, so renaming the form drops its translation file.
         ' Without the file, the built-in texts stay.
-        If Not System.IO.File.Exists(strDirectory) Then
+        If Not System.IO.File.Exists(strFilename) Then
             Exit Sub
         End If
         Dim ReadStr As String
-        Using sFileName As IO.StreamReader = IO.File.OpenText(strDirectory)
-            ReadStr = sFileName.ReadLine
+        Using objReader As IO.StreamReader = IO.File.OpenText(strFilename)
+            ReadStr = objReader.ReadLine
             Do While ReadStr IsNot Nothing
                 ' Each line is comma-separated. The first field selects the kind of entry, and for
                 ' MSG the second field selects which message is replaced.
@@ -66,12 +66,12 @@ Public Class Frm_pdcode
                         If mSubStr(1) = "NFD" Then mNotFoundMsg = ShowLangMSG(mSubStr(1), mSubStr)
                         If mSubStr(1) = "ERR" Then mErrorMsg = ShowLangMSG(mSubStr(1), mSubStr)
                 End Select
-                ReadStr = sFileName.ReadLine
+                ReadStr = objReader.ReadLine
                 ' Reading stops at the first blank line as well as at end of file. Trim of Nothing
                 ' gives an empty string, so end of file also leaves the loop here.
                 If Trim(ReadStr).Length = 0 Then Exit Do
             Loop
-            sFileName.Close()
+            objReader.Close()
         End Using
         '---------------------------------------------------------------------------------
     End Sub

@@ -40,40 +40,40 @@ Public Class Frm_repairposition
     Private Sub SetLanguage()
         ' The file is Language\<form name>.ns under the program folder. If it is missing, the
         ' designer texts and the Thai messages below stay in use.
-        Dim mLango As String = Application.StartupPath & "\Language\" & Me.Name & ".ns"
-        If Not IO.File.Exists(mLango) Then
+        Dim mFilename As String = Application.StartupPath & "\Language\" & Me.Name & ".ns"
+        If Not IO.File.Exists(mFilename) Then
         Else
-            Dim mTest As String
-            Dim mtmpo As String
+            Dim mType As String
+            Dim mLine As String
             Dim Mystr() As String
-            Dim fs As IO.StreamReader = IO.File.OpenText(mLango)
+            Dim fs As IO.StreamReader = IO.File.OpenText(mFilename)
             Try
-                mtmpo = fs.ReadLine
-                Do While Not mtmpo Is Nothing
+                mLine = fs.ReadLine
+                Do While Not mLine Is Nothing
                     ' Each line is comma-separated, and its first field is a tag that selects
                     ' which kind of control the line applies to.
-                    Mystr = Split(mtmpo, ",", , CompareMethod.Binary)
-                    mTest = Trim(Mystr(0))
+                    Mystr = Split(mLine, ",", , CompareMethod.Binary)
+                    mType = Trim(Mystr(0))
 
-                    If mTest = "LAB" Or mTest = "BTN" Or mTest = "CHB" Or mTest = "TOT" Or mTest = "GRB" Or mTest = "TAB" Then
+                    If mType = "LAB" Or mType = "BTN" Or mType = "CHB" Or mType = "TOT" Or mType = "GRB" Or mType = "TAB" Then
                         ShowLangText(Me, TabControl, ToolTip, Mystr)
 
-                    ElseIf mTest = "RBT" Then
+                    ElseIf mType = "RBT" Then
                         ShowLangRadio(Me, TabControl, Mystr)
 
-                    ElseIf mTest = "CMB" Then
+                    ElseIf mType = "CMB" Then
                         ShowLangCombo(Me, TabControl, Mystr)
 
-                    ElseIf mTest = "FRM" Then
+                    ElseIf mType = "FRM" Then
                         ShowLangForm(Me, Mystr)
 
-                    ElseIf mTest = "GRD" Then
+                    ElseIf mType = "GRD" Then
                         ShowLangGrid(Me, GridView, Mystr)
 
-                    ElseIf mTest = "TST" Or mTest = "TSP" Then
+                    ElseIf mType = "TST" Or mType = "TSP" Then
                         ShowLangToolStrip(Me, Mystr)
 
-                    ElseIf mTest = "MSG" Then
+                    ElseIf mType = "MSG" Then
                         ' MSG lines must have a second field naming the message. A code not listed
                         ' here is ignored.
                         If Mystr(1) = "ADD" Then mAddMsg = ShowLangMSG(Mystr(1), Mystr)
@@ -85,11 +85,11 @@ Public Class Frm_repairposition
                         If Mystr(1) = "ERR" Then mErrorMsg = ShowLangMSG(Mystr(1), Mystr)
                     End If
 
-                    mtmpo = fs.ReadLine
+                    mLine = fs.ReadLine
                     ' Reading stops at the first blank line, and lines after it are ignored. Trim
                     ' turns the Nothing returned at end of file into "", so the end of the file
                     ' also stops the loop.
-                    If Trim(mtmpo).Length = 0 Then Exit Do
+                    If Trim(mLine).Length = 0 Then Exit Do
                 Loop
                 fs.Close()
             Finally
@@ -242,7 +242,7 @@ Public Class Frm_repairposition
                 myConn = New MySql.Data.MySqlClient.MySqlConnection
         End Select
 
-        Dim mada As DataSet
+        Dim mDataset As DataSet
         ' The grid shows only the Repairposition column, because AutoPopulateColumns is off.
         Dim mSql As String = "Select * From Repairposition"
         Try
@@ -262,9 +262,9 @@ Public Class Frm_repairposition
                     myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
                     myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(mSql, myConn)
             End Select
-            mada = New DataSet
-            myAdapter.Fill(mada, "Repairposition")
-            GridControl.DataSource = mada.Tables("Repairposition")
+            mDataset = New DataSet
+            myAdapter.Fill(mDataset, "Repairposition")
+            GridControl.DataSource = mDataset.Tables("Repairposition")
             GridView.MoveFirst()
             myConn.Close()
 
@@ -564,7 +564,7 @@ Public Class Frm_repairposition
         Dim mSql As String
 
         Dim mrptname As String
-        Dim mada As DataSet
+        Dim mDataset As DataSet
 
         ' "P" prints, and any other value opens the report designer. Each mode checks its own
         ' permission flag.
@@ -612,13 +612,13 @@ Public Class Frm_repairposition
                     myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(mSql, myConn)
             End Select
 
-            mada = New DataSet
-            myAdapter.Fill(mada, "Repairposition")
+            mDataset = New DataSet
+            myAdapter.Fill(mDataset, "Repairposition")
 
             ' The empty-table check applies only to printing. Design mode opens even when there
             ' are no rows.
             If mChkprintdata = "P" Then
-                If mada.Tables("Repairposition").Rows.Count = 0 Then
+                If mDataset.Tables("Repairposition").Rows.Count = 0 Then
                     Cursor.Current = Cursors.Default
                     MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                     myConn.Close()
@@ -635,7 +635,7 @@ Public Class Frm_repairposition
             myreport("Printname") = myUserName
             ' Data sources in the .mrt file must use the table name "Repairposition" given to
             ' Fill.
-            myreport.RegData(mada)
+            myreport.RegData(mDataset)
             If mChkprintdata = "P" Then
                 myreport.Show()
             Else

@@ -29,7 +29,7 @@ Public Class Frm_repanalysis
 
     Private Sub SetLanguage()
         Dim objRsLang As StreamReader
-        Dim strLine, Sql, ControlName, mStr() As String
+        Dim strLine, mType, ControlName, mStr() As String
         Dim FileName As String
         FileName = Application.StartupPath & "\Language\" & Me.Name & ".ns"
         If Not IO.File.Exists(FileName) Then
@@ -42,25 +42,25 @@ Public Class Frm_repanalysis
             ComboEndstatus.Items.Clear()
             Do While Not strLine Is Nothing
                 mStr = Split(strLine, ",")
-                Sql = Trim(mStr(0))
+                mType = Trim(mStr(0))
 
-                If Sql = "LAB" Or Sql = "BTN" Or Sql = "CHB" Or Sql = "TOT" Or Sql = "GRB" Or Sql = "TAB" Then
+                If mType = "LAB" Or mType = "BTN" Or mType = "CHB" Or mType = "TOT" Or mType = "GRB" Or mType = "TAB" Then
                     Call ShowLangText(Me, TabControl, ToolTip, mStr)
                 End If
 
-                If Sql = "RBT" Then
+                If mType = "RBT" Then
                     Call ShowLangRadio(Me, TabControl, mStr)
                 End If
-                If Sql = "CMB" Then
+                If mType = "CMB" Then
                     Call ShowLangCombo(Me, TabControl, mStr)
                 End If
-                If Sql = "FRM" Then
+                If mType = "FRM" Then
                     Call ShowLangForm(Me, mStr)
                 End If
-                If Sql = "TST" Or Sql = "TSP" Then
+                If mType = "TST" Or mType = "TSP" Then
                     Call ShowLangToolStrip(Me, mStr)
                 End If
-                If Sql = "MSG" Then
+                If mType = "MSG" Then
                     If mStr(1) = "WAN1" Then mWarningMsg1 = ShowLangMSG(mStr(1), mStr)
                     If mStr(1) = "WAN2" Then mWarningMsg2 = ShowLangMSG(mStr(1), mStr)
                     If mStr(1) = "DUP" Then mDupMsg = ShowLangMSG(mStr(1), mStr)
@@ -88,8 +88,8 @@ Public Class Frm_repanalysis
                 myCmd = New MySql.Data.MySqlClient.MySqlCommand
         End Select
         Dim mCommand As String = ""
-        Dim mFrmno As String
-        mFrmno = Me.Name
+        Dim mFormname As String
+        mFormname = Me.Name
         Try
             With myConn
                 If .State = ConnectionState.Open Then .Close()
@@ -99,7 +99,7 @@ Public Class Frm_repanalysis
             mCommand = "Select * From Permission " _
                         & "Where Usercode='" & myUserCode & "' "
             mCommand = mCommand _
-                        & "And Formname='" & mFrmno & "'"
+                        & "And Formname='" & mFormname & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mCommand

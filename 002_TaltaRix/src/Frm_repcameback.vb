@@ -157,7 +157,7 @@ Public Class Frm_repcameback
 
         Dim myStrSql As String = ""
 
-        Dim mCommandname As String = Me.Name
+        Dim mFormname As String = Me.Name
         Try
             With myConn
                 ' ADO.NET will not change ConnectionString on an open connection, so a shared
@@ -168,7 +168,7 @@ Public Class Frm_repcameback
             End With
 
             myStrSql = "Select * From Permission Where Usercode='" & SqlText(myUserCode) & "' "
-            myStrSql &= "And Formname='" & mCommandname & "'"
+            myStrSql &= "And Formname='" & mFormname & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = myStrSql

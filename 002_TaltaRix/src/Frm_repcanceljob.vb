@@ -193,7 +193,7 @@ Public Class Frm_repcanceljob
         Dim mydra As DataRow
         Dim myds As DataSet
         Dim myDt As DataTable
-        Dim mCondition, mSqlstr, mRepName, mDocno As String
+        Dim mCondition, mSqlstr, mRepName, mArtel As String
         Dim mRowcount As Integer
         Dim myReport As StiReport = New StiReport
         Try
@@ -231,14 +231,14 @@ Public Class Frm_repcanceljob
                         Exit Sub
                     End If
                 End If
-                mDocno = ""
+                mArtel = ""
                 For mRowcount = 0 To myDt.Rows.Count - 1 Step 1
                     mydra = myDt.Rows(mRowcount)
                     mSqlstr = CStr(mydra.Item("Arcode"))
-                    mDocno = ShowArtel(mSqlstr)
+                    mArtel = ShowArtel(mSqlstr)
                     mydra = myDt.Rows(mRowcount)
                     mydra.BeginEdit()
-                    mydra.Item("Artel") = mDocno
+                    mydra.Item("Artel") = mArtel
                     mydra.EndEdit()
                 Next
                 myReport.ScriptLanguage = StiReportLanguageType.VB
@@ -284,14 +284,14 @@ Public Class Frm_repcanceljob
                         Exit Sub
                     End If
                 End If
-                mDocno = ""
+                mArtel = ""
                 For mRowcount = 0 To myDt.Rows.Count - 1 Step 1
                     mydra = myDt.Rows(mRowcount)
                     mSqlstr = CStr(mydra.Item("Arcode"))
-                    mDocno = ShowArtel(mSqlstr)
+                    mArtel = ShowArtel(mSqlstr)
                     mydra = myDt.Rows(mRowcount)
                     mydra.BeginEdit()
-                    mydra.Item("Artel") = mDocno
+                    mydra.Item("Artel") = mArtel
                     mydra.EndEdit()
                 Next
                 myReport.ScriptLanguage = StiReportLanguageType.VB
@@ -337,14 +337,14 @@ Public Class Frm_repcanceljob
                         Exit Sub
                     End If
                 End If
-                mDocno = ""
+                mArtel = ""
                 For mRowcount = 0 To myDt.Rows.Count - 1 Step 1
                     mydra = myDt.Rows(mRowcount)
                     mSqlstr = CStr(mydra.Item("Arcode"))
-                    mDocno = ShowArtel(mSqlstr)
+                    mArtel = ShowArtel(mSqlstr)
                     mydra = myDt.Rows(mRowcount)
                     mydra.BeginEdit()
-                    mydra.Item("Artel") = mDocno
+                    mydra.Item("Artel") = mArtel
                     mydra.EndEdit()
                 Next
                 myReport.ScriptLanguage = StiReportLanguageType.VB
@@ -390,14 +390,14 @@ Public Class Frm_repcanceljob
                         Exit Sub
                     End If
                 End If
-                mDocno = ""
+                mArtel = ""
                 For mRowcount = 0 To myDt.Rows.Count - 1 Step 1
                     mydra = myDt.Rows(mRowcount)
                     mSqlstr = CStr(mydra.Item("Arcode"))
-                    mDocno = ShowArtel(mSqlstr)
+                    mArtel = ShowArtel(mSqlstr)
                     mydra = myDt.Rows(mRowcount)
                     mydra.BeginEdit()
-                    mydra.Item("Artel") = mDocno
+                    mydra.Item("Artel") = mArtel
                     mydra.EndEdit()
                 Next
                 myReport.ScriptLanguage = StiReportLanguageType.VB
@@ -444,14 +444,14 @@ Public Class Frm_repcanceljob
                         Exit Sub
                     End If
                 End If
-                mDocno = ""
+                mArtel = ""
                 For mRowcount = 0 To myDt.Rows.Count - 1 Step 1
                     mydra = myDt.Rows(mRowcount)
                     mSqlstr = CStr(mydra.Item("Arcode"))
-                    mDocno = ShowArtel(mSqlstr)
+                    mArtel = ShowArtel(mSqlstr)
                     mydra = myDt.Rows(mRowcount)
                     mydra.BeginEdit()
-                    mydra.Item("Artel") = mDocno
+                    mydra.Item("Artel") = mArtel
                     mydra.EndEdit()
                 Next
                 myReport.ScriptLanguage = StiReportLanguageType.VB

@@ -41,7 +41,7 @@ Public Class Frm_repjobtotal
         Dim FileToOpen As String
         Dim readFile As System.IO.StreamReader
         Dim ReadString As String
-        Dim mIndex As String
+        Dim mType As String
         Dim mItemArray() As String
 
         mPath = Application.StartupPath & "\Language"
@@ -67,24 +67,24 @@ Public Class Frm_repjobtotal
             ReadString = readFile.ReadLine()
             While Not ReadString Is Nothing
                 mItemArray = Split(ReadString, ",")
-                mIndex = Trim(mItemArray(0))
-                If mIndex = "LAB" Or mIndex = "BTN" Or mIndex = "CHB" Or mIndex = "TOT" Or mIndex = "GRB" Or mIndex = "TAB" Then
+                mType = Trim(mItemArray(0))
+                If mType = "LAB" Or mType = "BTN" Or mType = "CHB" Or mType = "TOT" Or mType = "GRB" Or mType = "TAB" Then
                     Call ShowLangText(Me, TabControl, ToolTip, mItemArray)
                 End If
-                If mIndex = "RBT" Then
+                If mType = "RBT" Then
                     Call ShowLangRadio(Me, TabControl, mItemArray)
                 End If
-                If mIndex = "CMB" Then
+                If mType = "CMB" Then
                     Call ShowLangCombo(Me, TabControl, mItemArray)
                 End If
 
-                If mIndex = "FRM" Then
+                If mType = "FRM" Then
                     Call ShowLangForm(Me, mItemArray)
                 End If
-                If mIndex = "TST" Or mIndex = "TSP" Then
+                If mType = "TST" Or mType = "TSP" Then
                     Call ShowLangToolStrip(Me, mItemArray)
                 End If
-                If mIndex = "MSG" Then
+                If mType = "MSG" Then
                     ' A MSG line needs a second field. A line holding only the tag throws here;
                     ' the Finally still disposes the reader.
                     If mItemArray(1) = "WAN1" Then mWarningMsg1 = ShowLangMSG(mItemArray(1), mItemArray)

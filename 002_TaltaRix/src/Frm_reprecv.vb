@@ -77,39 +77,39 @@ Public Class Frm_reprecv
 
     Private Sub SetLanguage()
         Dim mStr As String
-        Dim mLangname As String
+        Dim mType As String
         Dim mTextArr() As String
         Dim mLangfile As String = Application.StartupPath & "\Language\" & Me.Name & ".ns"
         If Not System.IO.File.Exists(mLangfile) Then Exit Sub
-        Using kt As System.IO.StreamReader = System.IO.File.OpenText(mLangfile)
-            mStr = kt.ReadLine
+        Using mReader As System.IO.StreamReader = System.IO.File.OpenText(mLangfile)
+            mStr = mReader.ReadLine
             ' The combos are cleared before reading. When a language file exists, only its CMB
             ' lines fill them, and the designer items are dropped.
             Me.ComboBuytype.Items.Clear()
             Me.ComboTaxtype.Items.Clear()
             Do While Not mStr Is Nothing
                 mTextArr = Split(mStr, ",")
-                mLangname = Trim(mTextArr(0))
+                mType = Trim(mTextArr(0))
                 ' The first field of each line picks the handler. Lines with any other tag are
                 ' skipped.
-                If mLangname = "LAB" Or mLangname = "BTN" Or mLangname = "CHB" Or mLangname = "TOT" Or mLangname = "GRB" Or mLangname = "TAB" Then
+                If mType = "LAB" Or mType = "BTN" Or mType = "CHB" Or mType = "TOT" Or mType = "GRB" Or mType = "TAB" Then
                     Call ShowLangText(Me, TabControl, ToolTip, mTextArr)
                 End If
-                If mLangname = "RBT" Then
+                If mType = "RBT" Then
                     Call ShowLangRadio(Me, TabControl, mTextArr)
                 End If
-                If mLangname = "CMB" Then
+                If mType = "CMB" Then
                     Call ShowLangCombo(Me, TabControl, mTextArr)
                 End If
-                If mLangname = "FRM" Then
+                If mType = "FRM" Then
                     Call ShowLangForm(Me, mTextArr)
                 End If
-                If mLangname = "TST" Or mLangname = "TSP" Then
+                If mType = "TST" Or mType = "TSP" Then
                     Call ShowLangToolStrip(Me, mTextArr)
                 End If
                 ' MSG lines need a second field naming the message. Only WAN1, WAN2, DUP, NFD and
                 ' ERR are used.
-                If mLangname = "MSG" Then
+                If mType = "MSG" Then
                     If mTextArr(1) = "WAN1" Then
                         mWarningMsg1 = ShowLangMSG(mTextArr(1), mTextArr)
                     End If
@@ -126,12 +126,12 @@ Public Class Frm_reprecv
                         mErrorMsg = ShowLangMSG(mTextArr(1), mTextArr)
                     End If
                 End If
-                mStr = kt.ReadLine
+                mStr = mReader.ReadLine
                 ' Reading stops at the first blank line, and any lines after it are ignored. At
                 ' end of file Trim turns Nothing into "", so the loop also ends there.
                 If Trim(mStr).Length = 0 Then Exit Do
             Loop
-            kt.Close()
+            mReader.Close()
         End Using
     End Sub
 
@@ -150,8 +150,8 @@ Public Class Frm_reprecv
         End Select
 
         Dim cmdString As String = ""
-        Dim chkfile As String
-        chkfile = Me.Name
+        Dim chkFormname As String
+        chkFormname = Me.Name
         Try
             With myConn
                 If myConn.State = ConnectionState.Open Then
@@ -171,7 +171,7 @@ Public Class Frm_reprecv
                 ' A missing user code is sent as an empty string, which matches no row and so
                 ' keeps the defaults.
                 .Parameters.AddWithValue("@Usercode", If(myUserCode, ""))
-                .Parameters.AddWithValue("@Formname", chkfile)
+                .Parameters.AddWithValue("@Formname", chkFormname)
                 mySqldr = .ExecuteReader
             End With
 
@@ -264,13 +264,13 @@ Public Class Frm_reprecv
         Dim ds As DataSet
         Dim i As Integer
         Dim dr As DataRow
-        Dim Key1 As String
+        Dim myAptel As String
         Dim myApcode As String
         Dim k As Integer
-        Dim Key2 As String
+        Dim myAptel2 As String
         Dim myApcode2 As String
         Dim l As Integer
-        Dim Key3 As String
+        Dim myAptel3 As String
         Dim myApcode3 As String
 
 
@@ -319,18 +319,18 @@ Public Class Frm_reprecv
                 ' The phone column is filled only after Fill. ShowAptel swaps the shared
                 ' connection, so the query must already be done.
                 myConn.Close()
-                Key1 = ""
+                myAptel = ""
                 'หาเบอร์โทรศัพท์--------------------------
                 For i = 0 To ds.Tables("Recvhead").Rows.Count - 1
                     dr = ds.Tables("Recvhead").Rows(i)
                     myApcode = dr("Apcode")
-                    Key1 = ShowAptel(myApcode)
+                    myAptel = ShowAptel(myApcode)
 
                     dr = ds.Tables("Recvhead").Rows(i)
                     dr.BeginEdit()
                     ' Aptel is overwritten on every row with the joined phone list, so the report
                     ' shows phones read now, not any stored value.
-                    dr("Aptel") = Key1
+                    dr("Aptel") = myAptel
                     dr.EndEdit()
                 Next
                 '------------------------------------------
@@ -385,16 +385,16 @@ Public Class Frm_reprecv
 
 
                 myConn.Close()
-                Key2 = ""
+                myAptel2 = ""
                 'หาเบอร์โทรศัพท์--------------------------
                 For k = 0 To ds.Tables("Recvhead").Rows.Count - 1
                     dr = ds.Tables("Recvhead").Rows(k)
                     myApcode2 = dr("Apcode")
-                    Key2 = ShowAptel(myApcode2)
+                    myAptel2 = ShowAptel(myApcode2)
 
                     dr = ds.Tables("Recvhead").Rows(k)
                     dr.BeginEdit()
-                    dr("Aptel") = Key2
+                    dr("Aptel") = myAptel2
                     dr.EndEdit()
                 Next
                 '------------------------------------------
@@ -445,16 +445,16 @@ Public Class Frm_reprecv
 
 
                 myConn.Close()
-                Key3 = ""
+                myAptel3 = ""
                 'หาเบอร์โทรศัพท์--------------------------
                 For l = 0 To ds.Tables("Recvhead").Rows.Count - 1
                     dr = ds.Tables("Recvhead").Rows(l)
                     myApcode3 = dr("Apcode")
-                    Key3 = ShowAptel(myApcode3)
+                    myAptel3 = ShowAptel(myApcode3)
 
                     dr = ds.Tables("Recvhead").Rows(l)
                     dr.BeginEdit()
-                    dr("Aptel") = Key3
+                    dr("Aptel") = myAptel3
                     dr.EndEdit()
                 Next
                 '------------------------------------------

@@ -531,18 +531,18 @@ Public Class Frm_reprecvtool
         ' The lookup dialog returns the chosen code through the shared myFormParameterStrA. A
         ' blank result leaves the code box unchanged.
         If RadioButton2.Checked = True Then
-            Dim myLotnoFrm As New Frm_seekapcode
-            myLotnoFrm.Location = New Point(129, 101)
-            myLotnoFrm.ShowDialog(Me)
+            Dim mySeekFrm As New Frm_seekapcode
+            mySeekFrm.Location = New Point(129, 101)
+            mySeekFrm.ShowDialog(Me)
             If Trim(myFormParameterStrA).Length > 0 Then
                 TxtCode1.Text = myFormParameterStrA
             End If
         End If
 
         If RadioButton3.Checked = True Then
-            Dim myLotnoFrm As New Frm_seektoolcode
-            myLotnoFrm.Location = New Point(129, 101)
-            myLotnoFrm.ShowDialog(Me)
+            Dim mySeekFrm As New Frm_seektoolcode
+            mySeekFrm.Location = New Point(129, 101)
+            mySeekFrm.ShowDialog(Me)
             If Trim(myFormParameterStrA).Length > 0 Then
                 TxtCode1.Text = myFormParameterStrA
             End If

@@ -75,26 +75,26 @@ Public Class Frm_repreturntool
         If Not System.IO.File.Exists(mLanguagefilename) Then Exit Sub
         Dim fsA As System.IO.StreamReader = System.IO.File.OpenText(mLanguagefilename)
         Dim mResult As String()
-        Dim mObjName As String
+        Dim mObjType As String
         Dim mLine As String
         Try
             mLine = fsA.ReadLine()
             Do Until mLine Is Nothing
                 mResult = Split(mLine, ",")
-                mObjName = Trim(mResult(0))
+                mObjType = Trim(mResult(0))
                 ' The first comma-separated field is a tag for the kind of control; lines with any
                 ' other tag are skipped.
-                If mObjName = "LAB" Or mObjName = "BTN" Or mObjName = "CHB" Or mObjName = "TOT" Or mObjName = "GRB" Or mObjName = "TAB" Then
+                If mObjType = "LAB" Or mObjType = "BTN" Or mObjType = "CHB" Or mObjType = "TOT" Or mObjType = "GRB" Or mObjType = "TAB" Then
                     ShowLangText(Me, TabControl, ToolTip, mResult)
-                ElseIf mObjName = "RBT" Then
+                ElseIf mObjType = "RBT" Then
                     ShowLangRadio(Me, TabControl, mResult)
-                ElseIf mObjName = "CMB" Then
+                ElseIf mObjType = "CMB" Then
                     ShowLangCombo(Me, TabControl, mResult)
-                ElseIf mObjName = "FRM" Then
+                ElseIf mObjType = "FRM" Then
                     ShowLangForm(Me, mResult)
-                ElseIf mObjName = "TST" Or mObjName = "TSP" Then
+                ElseIf mObjType = "TST" Or mObjType = "TSP" Then
                     ShowLangToolStrip(Me, mResult)
-                ElseIf mObjName = "MSG" Then
+                ElseIf mObjType = "MSG" Then
                     ' MSG lines carry a message key in the second field; only these five keys
                     ' replace the default texts.
                     If mResult(1) = "WAN1" Then mWarningMsg1 = ShowLangMSG(mResult(1), mResult)

@@ -77,12 +77,12 @@ Public Class Frm_reptool
     Private Sub SetLanguage()
         Dim myfilename As String = Application.StartupPath & "\Language\" + Me.Name + ".ns"
         If Not System.IO.File.Exists(myfilename) Then Exit Sub
-        Dim mystr As System.IO.StreamReader = System.IO.File.OpenText(myfilename)
+        Dim myReader As System.IO.StreamReader = System.IO.File.OpenText(myfilename)
         Try
             Dim mystrline As String
             Dim mystrsplit() As String
             Dim myfieldname As String
-            mystrline = mystr.ReadLine()
+            mystrline = myReader.ReadLine()
             Do Until mystrline Is Nothing
                 mystrsplit = Split(mystrline, ",")
                 myfieldname = Trim(mystrsplit(0))
@@ -107,14 +107,14 @@ Public Class Frm_reptool
                     If mystrsplit(1) = "NFD" Then mNotFoundMsg = ShowLangMSG(mystrsplit(1), mystrsplit)
                     If mystrsplit(1) = "ERR" Then mErrorMsg = ShowLangMSG(mystrsplit(1), mystrsplit)
                 End If
-                mystrline = mystr.ReadLine()
+                mystrline = myReader.ReadLine()
                 ' Reading stops at the first blank line, so entries after it are ignored. At end
                 ' of file, Trim of Nothing gives an empty string and also ends the loop.
                 If Trim(mystrline).Length() = 0 Then Exit Do
             Loop
-            mystr.Close()
+            myReader.Close()
         Finally
-            If mystr IsNot Nothing Then DirectCast(mystr, IDisposable).Dispose()
+            If myReader IsNot Nothing Then DirectCast(myReader, IDisposable).Dispose()
         End Try
     End Sub
 

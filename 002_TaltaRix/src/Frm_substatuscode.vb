@@ -44,71 +44,71 @@ Public Class Frm_substatuscode
     End Sub
 
     Private Sub SetLanguage()
-        Dim NewName, Var, VarX As String
-        Dim Str() As String
+        Dim mFilename, mLine, mType As String
+        Dim mStr() As String
         ' The file is Language\<form name>.ns under the program folder. Without it the designer
         ' texts and the messages above stay as they are.
-        NewName = Application.StartupPath & "\Language\" & Me.Name & ".ns"
-        If Not File.Exists(NewName) Then
+        mFilename = Application.StartupPath & "\Language\" & Me.Name & ".ns"
+        If Not File.Exists(mFilename) Then
             Exit Sub
         End If
 
-        Using myfile As System.IO.StreamReader = System.IO.File.OpenText(NewName)
-            Var = myfile.ReadLine
-            Do Until Var Is Nothing
+        Using myfile As System.IO.StreamReader = System.IO.File.OpenText(mFilename)
+            mLine = myfile.ReadLine
+            Do Until mLine Is Nothing
                 ' Fields are comma separated. The first field is the kind of entry, and MSG lines
                 ' need a second field naming which message they replace.
-                Str = Split(Var, ",")
-                VarX = Trim(Str(0))
-                If VarX = "LAB" Or VarX = "BTN" Or VarX = "CHB" _
-                Or VarX = "TOT" Or VarX = "GRB" Or VarX = "TAB" Then
-                    ShowLangText(Me, TabControl, ToolTip, Str)
+                mStr = Split(mLine, ",")
+                mType = Trim(mStr(0))
+                If mType = "LAB" Or mType = "BTN" Or mType = "CHB" _
+                Or mType = "TOT" Or mType = "GRB" Or mType = "TAB" Then
+                    ShowLangText(Me, TabControl, ToolTip, mStr)
                 End If
 
-                If VarX = "RBT" Then
-                    ShowLangRadio(Me, TabControl, Str)
+                If mType = "RBT" Then
+                    ShowLangRadio(Me, TabControl, mStr)
                 End If
 
-                If VarX = "CMB" Then
-                    ShowLangCombo(Me, TabControl, Str)
+                If mType = "CMB" Then
+                    ShowLangCombo(Me, TabControl, mStr)
                 End If
 
-                If VarX = "FRM" Then
-                    ShowLangForm(Me, Str)
+                If mType = "FRM" Then
+                    ShowLangForm(Me, mStr)
                 End If
 
-                If VarX = "TST" Or VarX = "TSP" Then
-                    ShowLangToolStrip(Me, Str)
+                If mType = "TST" Or mType = "TSP" Then
+                    ShowLangToolStrip(Me, mStr)
                 End If
 
-                If VarX = "MSG" Then
-                    If Str(1) = "ADD" Then
-                        mAddMsg = ShowLangMSG(Str(1), Str)
+                If mType = "MSG" Then
+                    If mStr(1) = "ADD" Then
+                        mAddMsg = ShowLangMSG(mStr(1), mStr)
                     End If
-                    If Str(1) = "EDT" Then
-                        mEditMsg = ShowLangMSG(Str(1), Str)
+                    If mStr(1) = "EDT" Then
+                        mEditMsg = ShowLangMSG(mStr(1), mStr)
                     End If
-                    If Str(1) = "DEL" Then
-                        mDeleteMsg = ShowLangMSG(Str(1), Str)
+                    If mStr(1) = "DEL" Then
+                        mDeleteMsg = ShowLangMSG(mStr(1), mStr)
                     End If
-                    If Str(1) = "WAN" Then
-                        mWarningMsg = ShowLangMSG(Str(1), Str)
+                    If mStr(1) = "WAN" Then
+                        mWarningMsg = ShowLangMSG(mStr(1), mStr)
                     End If
-                    If Str(1) = "DUP" Then
-                        mDupMsg = ShowLangMSG(Str(1), Str)
+                    If mStr(1) = "DUP" Then
+                        mDupMsg = ShowLangMSG(mStr(1), mStr)
                     End If
-                    If Str(1) = "NFD" Then
-                        mNotFoundMsg = ShowLangMSG(Str(1), Str)
+                    If mStr(1) = "NFD" Then
+                        mNotFoundMsg = ShowLangMSG(mStr(1), mStr)
                     End If
-                    If Str(1) = "ERR" Then
-                        mErrorMsg = ShowLangMSG(Str(1), Str)
+                    If mStr(1) = "ERR" Then
+                        mErrorMsg = ShowLangMSG(mStr(1), mStr)
                     End If
                 End If
 
-                Var = myfile.ReadLine
+                mLine = myfile.ReadLine
                 ' Reading stops at the first blank line, so later lines are never applied. Trim of
                 ' Nothing gives "", so end of file also leaves here.
-                If Trim(Var).Length = 0 Then Exit Do
+                If Trim(mLine).Length = 0 Then Exit Do
             Loop
             myfile.Close()
         End Using
@@ -664,7 +664,7 @@ Public Class Frm_substatuscode
         End Select
 
         Dim report As New StiReport
-        Dim NewName As String = myReportPath & "\Rep_substatuscode.mrt"
+        Dim mReportPath As String = myReportPath & "\Rep_substatuscode.mrt"
         Dim mSql As String = ""
 
         Try
@@ -704,7 +704,7 @@ Public Class Frm_substatuscode
             End If
 
             report.ScriptLanguage = StiReportLanguageType.VB
-            report.Load(NewName)
+            report.Load(mReportPath)
             report.Compile()
             report("Companyname") = myCompanyName
             report("Printname") = myUserName
