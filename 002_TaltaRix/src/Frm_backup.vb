@@ -334,8 +334,7 @@ Public Class Frm_backup
             Cursor.Current = Cursors.Default
             LabelRestore.Visible = True
             ' Built the same way as the rename target so the label shows the new file's full path.
-            Dim kk As String = strPathNext & Src_Database & "-R" & Y & M & D & ".mdb"
-            LbRestoreFile.Text = kk
+            LbRestoreFile.Text = strPathNext & Src_Database & "-R" & Y & M & D & ".mdb"
 
             MessageBox.Show("Process Complete Successfully ! ", "Message", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Catch ex As Exception
