@@ -30,11 +30,11 @@ Partial Public Class Frm_sale
         End Select
 
         Dim dsx1 As DataSet
-        Dim cost, Cutquan, Price, sumprice, Sumcost, Pricesum As Decimal
+        Dim cost, mStcut, mQuan, mPrice, Sumcost, Pricesum As Decimal
 
         Dim mTypeCut As String
 
-        Dim mTypeQuan As String
+        Dim mCosttype As String
         Dim mStcode As String
         Dim mStitem As Integer
         Dim mSQLx As String
@@ -46,31 +46,30 @@ Partial Public Class Frm_sale
             myConn.ConnectionString = myStrConn
             myConn.Open()
 
-            ' Price holds the row's Quan value, not a price, and Cutquan holds Stcut. Their
-            ' product is written into the Cutquan column. For example, Quan 3 and Stcut 12 give
-            ' 36.
-            Price = GridView.GetFocusedRowCellValue("Quan")
+            ' The row's Quan times its Stcut is written into the Cutquan column. For example, Quan
+            ' 3 and Stcut 12 give 36.
+            mQuan = GridView.GetFocusedRowCellValue("Quan")
 
-            Cutquan = GridView.GetFocusedRowCellValue("Stcut")
+            mStcut = GridView.GetFocusedRowCellValue("Stcut")
 
-            Sumcost = Price * Cutquan
+            Sumcost = mQuan * mStcut
 
             GridView.SetFocusedRowCellValue(GridView.Columns("Cutquan"), Sumcost)
 
             ' A quantity of zero or less skips the cost lookup and forces a cost of 0.
-            If Price > 0 Then
+            If mQuan > 0 Then
 
                 mStcode = GridView.GetFocusedRowCellValue("Stcode")
 
                 mStitem = GridView.GetFocusedRowCellValue("Stitem")
 
-                mTypeQuan = GridView.GetFocusedRowCellValue("Costtype")
+                mCosttype = GridView.GetFocusedRowCellValue("Costtype")
                 mTypeCut = GridView.GetFocusedRowCellValue("Cuttype")
 
 
                 ' Costtype "1" takes the standard cost, "2" the average received cost and "3"
                 ' zero. Any other value leaves cost at its default of 0.
-                If mTypeQuan = "1" Then
+                If mCosttype = "1" Then
                     ' OleDb binds the "?" marker by position, so the parameter name matters only
                     ' for the SQL Server and MySQL providers.
                     mSQLx = "Select  *  From View_stcount  Where Stcode=" & If(myDatabasetype = 0, "?", "@Stcode")
@@ -89,7 +88,7 @@ Partial Public Class Frm_sale
                             ' The stock cost is scaled by Stcut. For example, Stcut 12 and Stdcost
                             ' 2.50 give 30. If the value can't be converted, for instance when it
                             ' is null, cost becomes 0.
-                            cost = Cutquan * mySqldr.Item("Stdcost")
+                            cost = mStcut * mySqldr.Item("Stdcost")
                         Catch There As System.Exception
                             cost = 0
 
@@ -99,7 +98,7 @@ Partial Public Class Frm_sale
                     mySqldr.Close()
                 End If
 
-                If mTypeQuan = "2" Then
+                If mCosttype = "2" Then
                     ' The average cost is total Amount divided by total Addquan over receipts from
                     ' myDatebegin to today, excluding Buystatus '3'. For example, 1,000 over 400
                     ' units gives 2.50.
@@ -129,7 +128,7 @@ Partial Public Class Frm_sale
 
                     If mySqldr.HasRows = True Then
                         Try
-                            cost = Cutquan * mySqldr.Item("Costs")
+                            cost = mStcut * mySqldr.Item("Costs")
                         Catch There As System.Exception
                             cost = 0
 
@@ -139,7 +138,7 @@ Partial Public Class Frm_sale
                 End If
 
 
-                If mTypeQuan = "3" Then
+                If mCosttype = "3" Then
                     cost = 0
                 End If
 
@@ -151,7 +150,7 @@ Partial Public Class Frm_sale
             GridView.SetFocusedRowCellValue(GridView.Columns("Cost"), cost)
 
             ' Sumcost is cost times quantity. For example, 30 × 3 gives 90.
-            Sumcost = cost * Price
+            Sumcost = cost * mQuan
 
             GridView.SetFocusedRowCellValue(GridView.Columns("Sumcost"), Sumcost)
 
@@ -159,10 +158,10 @@ Partial Public Class Frm_sale
             ' ====================================================================================
             ' ====================================================================================
 
-            sumprice = GridView.GetFocusedRowCellValue("Price")
+            mPrice = GridView.GetFocusedRowCellValue("Price")
 
             ' The line price total is unit price times quantity.
-            Pricesum = (sumprice * Price)
+            Pricesum = (mPrice * mQuan)
 
             GridView.SetFocusedRowCellValue(GridView.Columns("Sumprice"), Pricesum)
 
