@@ -21,12 +21,12 @@ Partial Public Class Frm_sale
         ' For sale type "1" the payment rows must add up exactly to the grand total, with no
         ' rounding tolerance.
         If Mid(ComboSaletype.Text, 1, 1) = "1" Then
-            Dim Xrecord As Decimal = 0
+            Dim mSumpay As Decimal = 0
             ' The summary must be refreshed first, or it may hold a total from before the last
             ' edit.
             GridViewSalepay.UpdateTotalSummary()
-            Xrecord = Paymoney.SummaryItem.SummaryValue
-            If TxtTotalall.Value <> Xrecord Then
+            mSumpay = Paymoney.SummaryItem.SummaryValue
+            If TxtTotalall.Value <> mSumpay Then
                 MessageBox.Show(mChkSalepay, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If

@@ -59,7 +59,7 @@ Partial Public Class Frm_sale
                 .Open()                                 'ทำการเปิด Connection
             End With
             ''''''''''''''''''''''''''''''''''''
-            Dim CodeA As String = CStr(GridView.GetFocusedRowCellValue("Stcode"))
+            Dim mStcode As String = CStr(GridView.GetFocusedRowCellValue("Stcode"))
             ' OleDb ignores parameter names and binds by position with "?". The AddWithValue calls
             ' below must therefore stay in the same order as the placeholders, Stcode first and
             ' then SN.
@@ -81,7 +81,7 @@ Partial Public Class Frm_sale
                 .Connection = myConn
                 .Parameters.Clear()
                 ' A focused row with no stock code sends an empty string instead of Nothing.
-                .Parameters.AddWithValue("@Stcode", If(CodeA, ""))
+                .Parameters.AddWithValue("@Stcode", If(mStcode, ""))
                 .Parameters.AddWithValue("@SN", SeekCode)
                 mySqldr = .ExecuteReader
             End With
@@ -140,9 +140,9 @@ Partial Public Class Frm_sale
         Dim fldSearch() As DevExpress.XtraGrid.Columns.GridColumn = {SN}   ''field ที่ใช้กำหนดเงื่อนไขอ้างอิง
         Dim valueList() As Object                                               ''ข้อมูลที่เราต้องการอ้างอิง 
 
-        Dim Keyman As String
-        Keyman = CStr(GridView.GetFocusedRowCellValue("SN"))
-        valueList = {Keyman}
+        Dim mSN As String
+        mSN = CStr(GridView.GetFocusedRowCellValue("SN"))
+        valueList = {mSN}
 
         If myModule.LocateDupData(GridView, fldSearch) = True Then
             MessageBox.Show(mChkDupSN, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -90,7 +90,7 @@ Partial Public Class Frm_sale
             If mySqldr.HasRows = True Then
                 Dim getStitem As Integer
                 Dim getStcount As String
-                Dim SumStcut As Decimal
+                Dim getStcut As Decimal
                 Dim getPrice As Decimal
                 Dim getPriceB As Decimal
                 Dim getPriceC As Decimal
@@ -104,7 +104,7 @@ Partial Public Class Frm_sale
                 ' set, and the Catch block shows the error.
                 getStitem = mySqldr.Item("Stitem")
                 getStcount = mySqldr.Item("Usecount")
-                SumStcut = mySqldr.Item("Stcut")
+                getStcut = mySqldr.Item("Stcut")
 
                 getPrice = mySqldr.Item("PriceA")
                 getPriceB = mySqldr.Item("PriceB")
@@ -114,7 +114,7 @@ Partial Public Class Frm_sale
 
                 GridView.SetFocusedRowCellValue(GridView.Columns("Stitem"), getStitem)
                 GridView.SetFocusedRowCellValue(GridView.Columns("Stcount"), getStcount)
-                GridView.SetFocusedRowCellValue(GridView.Columns("Stcut"), SumStcut)
+                GridView.SetFocusedRowCellValue(GridView.Columns("Stcut"), getStcut)
                 ' The tier comes from the first letter of the combo text. Anything other than B to
                 ' E, including empty text, uses PriceA.
                 HeadPriceType = Mid(ComboArpricetype.Text, 1, 1)
