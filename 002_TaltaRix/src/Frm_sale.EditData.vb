@@ -183,7 +183,7 @@ Partial Public Class Frm_sale
 
             strSql = "Update  Salehead Set "
 
-            strSql = strSql & "Days='" & CheckDate(CDate(TxtDays.DateTime)) & "',"
+            strSql = strSql & "Days='" & CheckDate(TxtDays.DateTime) & "',"
             strSql = strSql & "Times='" & EscapeSqlText(TxtTimes.Text) & "',"
             strSql = strSql & "Arcode='" & EscapeSqlText(TxtArcode.Text) & "',"
             strSql = strSql & "Artitle='" & EscapeSqlText(TxtArtitle.Text) & "',"
@@ -196,8 +196,8 @@ Partial Public Class Frm_sale
             strSql = strSql & "Arbranchcode='" & EscapeSqlText(TxtArbranchcode.Text) & "',"
             strSql = strSql & "Arpricetype='" & EscapeSqlText(Mid(ComboArpricetype.Text, 1, 1)) & "',"
             strSql = strSql & "Saletype='" & EscapeSqlText(Mid(ComboSaletype.Text, 1, 1)) & "',"
-            strSql = strSql & "Dateline='" & CheckDate(CDate(TxtDateline.DateTime)) & "',"
-            strSql = strSql & "Sendday='" & CheckDate(CDate(TxtSendday.DateTime)) & "',"
+            strSql = strSql & "Dateline='" & CheckDate(TxtDateline.DateTime) & "',"
+            strSql = strSql & "Sendday='" & CheckDate(TxtSendday.DateTime) & "',"
             strSql = strSql & "Taxtype='" & EscapeSqlText(Mid(ComboTaxtype.Text, 1, 1)) & "',"
             strSql = strSql & "Taxdoc='" & EscapeSqlText(TxtTaxdoc.Text) & "',"
             strSql = strSql & "Taxrate=" & TxtTaxrate.Value & ","
