@@ -77,7 +77,7 @@ Partial Public Class Frm_presale
     Private Sub CalculateCost()
 
         Dim mStcode As String
-        Dim mStcostRate As Integer
+        Dim mStitem As Integer
         Dim mQuan As Decimal
         Dim mStQuan As Decimal
         Dim mCosttype As String
@@ -111,7 +111,7 @@ Partial Public Class Frm_presale
             If mQuan > 0 Then
 
                 mStcode = GridView.GetFocusedRowCellValue("Stcode")
-                mStcostRate = GridView.GetFocusedRowCellValue("Stitem")
+                mStitem = GridView.GetFocusedRowCellValue("Stitem")
                 mCosttype = GridView.GetFocusedRowCellValue("Costtype")
                 mCuttype = GridView.GetFocusedRowCellValue("Cuttype")
 
@@ -119,7 +119,7 @@ Partial Public Class Frm_presale
                     mSQL = "Select  *  From View_stcount " & _
                      StcodeCondition(mStcode)
 
-                    mSQL = mSQL & " And Stitem=" & mStcostRate
+                    mSQL = mSQL & " And Stitem=" & mStitem
 
                     With myConn
                         If .State = ConnectionState.Open Then .Close()

@@ -13,8 +13,8 @@ Partial Public Class Frm_presale
         Dim I As Integer
         ' The row count is taken once, after AddNewRow, so rows added inside the loop do not
         ' change how many passes run.
-        Dim mDr As Int32 = GridView.RowCount
-        For I = 1 To mDr
+        Dim mRowcount As Int32 = GridView.RowCount
+        For I = 1 To mRowcount
             GridView.SetFocusedRowCellValue(GridView.Columns("Item"), I)
             ' Text columns get an empty string and numeric columns 0.0, so no cell of the new row
             ' starts out null.

@@ -9,9 +9,9 @@ Partial Public Class Frm_presale
     Inherits System.Windows.Forms.Form
 
     Private Sub ShowStcode(ByVal SeekCode As String)
-        Dim SNStatus As String
+        Dim mSNtype As String
         Dim StrSql As String
-        Dim iPrice As Decimal
+        Dim aPrice As Decimal
         Dim bPrice As Decimal
         Dim cPrice As Decimal
         Dim dPrice As Decimal
@@ -72,7 +72,7 @@ Partial Public Class Frm_presale
             ' Read is called before HasRows, and only the first matching row is used.
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                iPrice = mySqldr.Item("PriceA")
+                aPrice = mySqldr.Item("PriceA")
                 bPrice = mySqldr.Item("PriceB")
                 cPrice = mySqldr.Item("PriceC")
                 dPrice = mySqldr.Item("PriceD")
@@ -102,7 +102,7 @@ Partial Public Class Frm_presale
                 ElseIf usePricetype = "E" Then
                     GridView.SetFocusedRowCellValue(GridView.Columns("Price"), ePrice)
                 Else
-                    GridView.SetFocusedRowCellValue(GridView.Columns("Price"), iPrice)
+                    GridView.SetFocusedRowCellValue(GridView.Columns("Price"), aPrice)
                 End If
                 GridView.SetFocusedRowCellValue(GridView.Columns("Locationmain"), mySqldr.Item("Locationmain"))
                 GridView.SetFocusedRowCellValue(GridView.Columns("Layer"), mySqldr.Item("Stlayer"))
@@ -110,8 +110,8 @@ Partial Public Class Frm_presale
                 GridView.SetFocusedRowCellValue(GridView.Columns("Channel"), mySqldr.Item("Stchannel"))
 
                 GridView.SetFocusedRowCellValue(GridView.Columns("Sttype"), mySqldr.Item("Sttype"))
-                SNStatus = mySqldr.Item("SNtype")
-                If SNStatus = "Y" Then
+                mSNtype = mySqldr.Item("SNtype")
+                If mSNtype = "Y" Then
                     ' The open reader holds the connection, so it must be closed before the
                     ' command runs the serial query on the same connection.
                     mySqldr.Close()

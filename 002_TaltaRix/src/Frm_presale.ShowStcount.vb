@@ -5,12 +5,12 @@ Partial Public Class Frm_presale
     Inherits System.Windows.Forms.Form
 
     Private Sub RepositoryItemButtonEdit1_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RepositoryItemButtonEdit1.ButtonClick
-        Dim Fpdg As New Frm_seekstcount
-        Fpdg.TxtStcode.Text = GridView.GetFocusedRowCellValue("Stcode")
-        Fpdg.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
-        Fpdg.Location = New Point(129, 101)
-        Fpdg.ShowDialog(Me)
-        Fpdg.Dispose()
+        Dim frmSeek_stcount As New Frm_seekstcount
+        frmSeek_stcount.TxtStcode.Text = GridView.GetFocusedRowCellValue("Stcode")
+        frmSeek_stcount.TxtStdes.Text = GridView.GetFocusedRowCellValue("Stdes")
+        frmSeek_stcount.Location = New Point(129, 101)
+        frmSeek_stcount.ShowDialog(Me)
+        frmSeek_stcount.Dispose()
         ' The variant code is read from the shared parameter after the dialog closes.
         Call ShowStcount(myFormParameterStrA)
     End Sub
@@ -115,10 +115,10 @@ Partial Public Class Frm_presale
         End Try
     End Sub
     Private Sub BtnSeekPerson_Clic(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekPerson.Click
-        Dim FpS As New Frm_seekpersoncode
-        FpS.Location = New Point(129, 101)
-        FpS.ShowDialog(Me)
-        FpS.Dispose()
+        Dim frmSeek_personcode As New Frm_seekpersoncode
+        frmSeek_personcode.Location = New Point(129, 101)
+        frmSeek_personcode.ShowDialog(Me)
+        frmSeek_personcode.Dispose()
         TxtSalecode.Text = myFormParameterStrA
     End Sub
 
@@ -128,10 +128,10 @@ Partial Public Class Frm_presale
 
 
     Private Sub BtnSeekJob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekJob.Click
-        Dim Ff As New Frm_seekjob
-        Ff.Location = New Point(129, 101)
-        Ff.ShowDialog(Me)
-        Ff.Dispose()
+        Dim frmSeek_job As New Frm_seekjob
+        frmSeek_job.Location = New Point(129, 101)
+        frmSeek_job.ShowDialog(Me)
+        frmSeek_job.Dispose()
         Call ShowJob(myFormParameterStrA)
     End Sub
 
