@@ -306,15 +306,15 @@ Partial Public Class Frm_calling
         End Try
     End Sub
 
-    Private Sub TxtArcode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPersoncode.Leave
+    Private Sub TxtPersoncode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPersoncode.Leave
         ' A blank code skips the lookup and leaves the name box as it is.
         If TxtPersoncode.Text = "" Then Exit Sub
         ShowPersoncode(TxtPersoncode.Text)
     End Sub
     Private Sub BtnSeekPersoncode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekPersoncode.Click
-        Dim myNewAccount As New Frm_seekpersoncode
-        myNewAccount.Location = New System.Drawing.Point(129, 101)
-        myNewAccount.ShowDialog(Me)
+        Dim frmSeek As New Frm_seekpersoncode
+        frmSeek.Location = New System.Drawing.Point(129, 101)
+        frmSeek.ShowDialog(Me)
         ' The lookup form returns its choice through myFormParameterStrA. An empty choice makes
         ' ShowPersoncode return without touching either box.
         ShowPersoncode(myFormParameterStrA)
@@ -370,9 +370,9 @@ Partial Public Class Frm_calling
     End Sub
 
     Private Sub RepositoryItemButtonEdit1_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpMachine.ButtonClick
-        Dim myNewAccount As New Frm_seekmachinelocationcode
-        myNewAccount.Location = New System.Drawing.Point(129, 101)
-        myNewAccount.ShowDialog(Me)
+        Dim frmSeek As New Frm_seekmachinelocationcode
+        frmSeek.Location = New System.Drawing.Point(129, 101)
+        frmSeek.ShowDialog(Me)
         ' An empty result means nothing was picked, so the focused cell keeps its value.
         If myFormParameterStrA = "" Then Exit Sub
         ' The value goes only into the focused row's Machinelocationcode cell.

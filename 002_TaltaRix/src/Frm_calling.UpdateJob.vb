@@ -31,17 +31,17 @@ Partial Public Class Frm_calling
             Case 2
                 myCmd = New MySql.Data.MySqlClient.MySqlCommand
         End Select
-        Dim ThisMachine As String = ""
+        Dim LocationDes As String = ""
         Dim JobNumber As Object
         Dim Jobstatus As Object
         Dim Jobstatus1 As String
-        Dim TPcode As Object
+        Dim LocationCode As Object
         Dim myReader As MySql.Data.MySqlClient.MySqlDataReader
         Dim mySqlReader As OleDb.OleDbDataReader
         Dim sqlClientReader As SqlClient.SqlDataReader
         JobNumber = GridView.GetFocusedRowCellValue("JobNo")
         Jobstatus = GridView.GetFocusedRowCellValue("Currstatus")
-        TPcode = GridView.GetFocusedRowCellValue("Machinelocationcode")
+        LocationCode = GridView.GetFocusedRowCellValue("Machinelocationcode")
         ' Looks up the location description so the history entry carries both the code and the
         ' description.
         Dim myCmdstr As String = "Select   *  From Machinelocationcode Where  Machinelocationcode=" & JobParamMark("Machinelocationcode") & " "
@@ -54,13 +54,13 @@ Partial Public Class Frm_calling
             ' the command is enlisted in it.
             .Transaction = myTr
             .Parameters.Clear()
-            AddJobParam(myCmd, "Machinelocationcode", TPcode)
+            AddJobParam(myCmd, "Machinelocationcode", LocationCode)
             mySqldr = .ExecuteReader
         End With
 
         mySqldr.Read()
         ' With no matching location, the description stays empty and the entry is still written.
-        If mySqldr.HasRows = True Then ThisMachine = mySqldr.Item("Machinelocationdes")
+        If mySqldr.HasRows = True Then LocationDes = mySqldr.Item("Machinelocationdes")
         mySqldr.Close()
 
         ' A job at CL or C2 gets a C2 entry, telling the customer to collect. A job at RC or C1
@@ -97,8 +97,8 @@ Partial Public Class Frm_calling
                 AddJobParam(myCmd, "Refdoc", TxtDocno.Text)
                 AddJobParam(myCmd, "Jobpersoncode", TxtPersoncode.Text)
                 AddJobParam(myCmd, "Jobpersonname", TxtPersonname.Text)
-                AddJobParam(myCmd, "Machinelocationcode", TPcode)
-                AddJobParam(myCmd, "Machinelocationdes", ThisMachine)
+                AddJobParam(myCmd, "Machinelocationcode", LocationCode)
+                AddJobParam(myCmd, "Machinelocationdes", LocationDes)
                 .ExecuteNonQuery()
             End With
         ElseIf Jobstatus = "RC" _
@@ -128,8 +128,8 @@ Partial Public Class Frm_calling
                 AddJobParam(myCmd, "Refdoc", TxtDocno.Text)
                 AddJobParam(myCmd, "Jobpersoncode", TxtPersoncode.Text)
                 AddJobParam(myCmd, "Jobpersonname", TxtPersonname.Text)
-                AddJobParam(myCmd, "Machinelocationcode", TPcode)
-                AddJobParam(myCmd, "Machinelocationdes", ThisMachine)
+                AddJobParam(myCmd, "Machinelocationcode", LocationCode)
+                AddJobParam(myCmd, "Machinelocationdes", LocationDes)
                 .ExecuteNonQuery()
             End With
         End If
@@ -195,7 +195,7 @@ Partial Public Class Frm_calling
         ' these arrays.
         Dim JobNos(1000) As String
         Dim CurrentS(1000) As String
-        Dim No1, i As Integer
+        Dim JobCount, i As Integer
 
         myCmdstr = "Select   *  From View_calling Where  Docno=" & JobParamMark("Docno")
         myCmdstr = myCmdstr & " Order by Docno"
@@ -209,20 +209,20 @@ Partial Public Class Frm_calling
             AddJobParam(myCmd, "Docno", TxtDocno.Text)
             mySqldr = .ExecuteReader
         End With
-        No1 = 0
+        JobCount = 0
         Do While (mySqldr.Read())
             ' Rows whose JobNo is "-" carry no job and are skipped.
             If Trim(mySqldr.Item("JobNo")) <> "-" Then
-                JobNos(No1) = mySqldr.Item("JobNo")
-                CurrentS(No1) = mySqldr.Item("Currstatus")
-                No1 += 1
+                JobNos(JobCount) = mySqldr.Item("JobNo")
+                CurrentS(JobCount) = mySqldr.Item("Currstatus")
+                JobCount += 1
             End If
         Loop
         mySqldr.Close()
 
 
         Dim Jobstatus As String
-        For i = 0 To No1 - 1
+        For i = 0 To JobCount - 1
             myCmdstr = "Select * From Jobstatus Where Docno= " & JobParamMark("Docno") & " " & _
                      " Order By Jobday DESC ,Jobtime DESC "
             With myCmd
