@@ -105,8 +105,8 @@ Partial Public Class Frm_servicecard
                     ' CDate reads the string in the current culture, and every date here is built
                     ' as day/month/year. A month-first culture would read these strings
                     ' differently.
-                    mBegDate = CDate("01" & "/" & CStr(TxtBeginmonth.Text) & "/" & CStr(TxtBeginyear.Text))
-                    mEndDate = CDate("01" & "/" & CStr(TxtEndmonth.Text) & "/" & CStr(TxtEndyear.Text))
+                    mBegDate = CDate("01" & "/" & TxtBeginmonth.Text & "/" & TxtBeginyear.Text)
+                    mEndDate = CDate("01" & "/" & TxtEndmonth.Text & "/" & TxtEndyear.Text)
                     Dim mTot As Integer = 0
                     Dim mStr_Endmonth As String = ""
                     Dim mDate_Endmonth As Date
@@ -179,17 +179,17 @@ Partial Public Class Frm_servicecard
                     ' use their last day instead.
                     Dim mDay As Integer = CInt(TxtDate.Text) 'เลือกทุกวันที่
                     Dim mBegDate, mEndDate, mCount, mtmp, mItems As Date, mSpan As Integer = 0
-                    mBegDate = CDate("01" & "/" & CStr(TxtBeginmonth.Text) & "/" & CStr(TxtBeginyear.Text))
+                    mBegDate = CDate("01" & "/" & TxtBeginmonth.Text & "/" & TxtBeginyear.Text)
 
                     ' E.g. mDay = 31 with begin month 2/2023 gives 28/2/2023.
                     If mDay > DateTime.DaysInMonth(Year(mBegDate), Month(mBegDate)) Then
                         mBegDate = CDate(DateTime.DaysInMonth(Year(mBegDate), Month(mBegDate)) & "/" &
-                                       CStr(TxtBeginmonth.Text) & "/" & CStr(TxtBeginyear.Text))
+                                       TxtBeginmonth.Text & "/" & TxtBeginyear.Text)
                     Else
                         mBegDate = CDate(CStr(mDay) & "/" &
-                                       CStr(TxtBeginmonth.Text) & "/" & CStr(TxtBeginyear.Text))
+                                       TxtBeginmonth.Text & "/" & TxtBeginyear.Text)
                     End If
-                    mEndDate = CDate("01" & "/" & CStr(TxtEndmonth.Text) & "/" & CStr(TxtEndyear.Text))
+                    mEndDate = CDate("01" & "/" & TxtEndmonth.Text & "/" & TxtEndyear.Text)
                     Dim mTot As Integer = 0
 
                     Dim mStr_Endmonth As String = ""
@@ -260,8 +260,8 @@ Partial Public Class Frm_servicecard
                     If TxtCondition.Text = "1" Then '/Each Day  1=รายวัน
                         Dim mDay As Integer = CInt(TxtDate.Text)
                         Dim mBegDate, mEndDate, mCount, mItems As Date, mSpan As Integer = 0
-                        mBegDate = CDate("01" & "/" & CStr(TxtBeginmonth.Text) & "/" & CStr(TxtBeginyear.Text))
-                        mEndDate = CDate("01" & "/" & CStr(TxtEndmonth.Text) & "/" & CStr(TxtEndyear.Text))
+                        mBegDate = CDate("01" & "/" & TxtBeginmonth.Text & "/" & TxtBeginyear.Text)
+                        mEndDate = CDate("01" & "/" & TxtEndmonth.Text & "/" & TxtEndyear.Text)
 
                         Dim mTot As Integer
                         Dim mStr_Endmonth As String = ""
@@ -350,16 +350,16 @@ Partial Public Class Frm_servicecard
                         mTot = CInt(GridView.GetFocusedRowCellValue("Items"))
                         mItems = CDate(GridView.GetFocusedRowCellValue("Dayappoint"))
 
-                        mBegDate = CDate("01" & "/" & CStr(TxtBeginmonth.Text) & "/" & CStr(TxtBeginyear.Text))
+                        mBegDate = CDate("01" & "/" & TxtBeginmonth.Text & "/" & TxtBeginyear.Text)
                         If mDay > DateTime.DaysInMonth(Year(mBegDate), Month(mBegDate)) Then
                             mBegDate = CDate(DateTime.DaysInMonth(Year(mBegDate), Month(mBegDate)) & "/" &
-                                           CStr(TxtBeginmonth.Text) & "/" & CStr(TxtBeginyear.Text))
+                                           TxtBeginmonth.Text & "/" & TxtBeginyear.Text)
                         Else
-                            mBegDate = CDate(CStr(mDay) & "/" & CStr(TxtBeginmonth.Text) & "/" &
-                                           CStr(TxtBeginyear.Text))
+                            mBegDate = CDate(CStr(mDay) & "/" & TxtBeginmonth.Text & "/" &
+                                           TxtBeginyear.Text)
                         End If
 
-                        mEndDate = CDate("01" & "/" & CStr(TxtEndmonth.Text) & "/" & CStr(TxtEndyear.Text))
+                        mEndDate = CDate("01" & "/" & TxtEndmonth.Text & "/" & TxtEndyear.Text)
                         Dim mStr_Endmonth As String = ""
                         Dim mDate_Endmonth As Date
 

@@ -137,7 +137,7 @@ Partial Public Class Frm_servicecard
     Private Sub BtnCalc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnCalc.Click
         ' The start date may equal the end date. Only a start date that is later than the end date
         ' is rejected.
-        If CDate(TxtBegincontract.DateTime).Date > CDate(TxtEndcontract.DateTime).Date Then
+        If TxtBegincontract.DateTime.Date > TxtEndcontract.DateTime.Date Then
             MessageBox.Show(mWarningMsg3, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
             Exit Sub
@@ -191,10 +191,10 @@ Partial Public Class Frm_servicecard
             ' The months are passed zero-based, so a March start is sent as "2". These shared
             ' fields carry input to Frm_calccard, and they hold its results after ShowDialog
             ' returns.
-            myFormParameterStrA = CStr(Month(CDate(TxtBegincontract.DateTime).Date) - 1)
-            myFormParameterStrB = CStr(Year(CDate(TxtBegincontract.DateTime).Date))
-            myFormParameterStrC = CStr(Month(CDate(TxtEndcontract.DateTime).Date) - 1)
-            myFormParameterStrD = CStr(Year(CDate(TxtEndcontract.DateTime).Date))
+            myFormParameterStrA = CStr(Month(TxtBegincontract.DateTime.Date) - 1)
+            myFormParameterStrB = CStr(Year(TxtBegincontract.DateTime.Date))
+            myFormParameterStrC = CStr(Month(TxtEndcontract.DateTime.Date) - 1)
+            myFormParameterStrD = CStr(Year(TxtEndcontract.DateTime.Date))
             ocalc.ShowDialog(Me)
 
             ' After the dialog closes, fields A to F are read as the dialog's output, not as the
@@ -227,7 +227,7 @@ Partial Public Class Frm_servicecard
     End Sub
 
     Private Sub BtnEdit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnEdit.Click
-        If CDate(TxtBegincontract.DateTime).Date > CDate(TxtEndcontract.DateTime).Date Then
+        If TxtBegincontract.DateTime.Date > TxtEndcontract.DateTime.Date Then
             MessageBox.Show(mWarningMsg3, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 
             Exit Sub
