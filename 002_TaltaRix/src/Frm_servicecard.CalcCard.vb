@@ -101,7 +101,7 @@ Partial Public Class Frm_servicecard
                     ' In weekly mode TxtDate is a weekday compared with Weekday(...,
                     ' FirstDayOfWeek.Monday), so 1 = Monday through 7 = Sunday.
                     Dim mDay As Integer = CInt(TxtDate.Text)
-                    Dim mBegDate, mEndDate, mCount, mItems As Date, mSpan As Integer = 0
+                    Dim mBegDate, mEndDate, mVisitDate, mLastDate As Date, mSpan As Integer = 0
                     ' CDate reads the string in the current culture, and every date here is built
                     ' as day/month/year. A month-first culture would read these strings
                     ' differently.
@@ -130,17 +130,17 @@ Partial Public Class Frm_servicecard
                         mSpan = mDay - Weekday(mBegDate, FirstDayOfWeek.Monday)
                     End If
 
-                    mCount = DateAdd(DateInterval.Day, mSpan, mBegDate)
+                    mVisitDate = DateAdd(DateInterval.Day, mSpan, mBegDate)
 
                     ' If the first visit already falls after the end date, no rows are added.
-                    While mCount <= mDate_Endmonth
+                    While mVisitDate <= mDate_Endmonth
                         mTot = mTot + 1
                         ' AddNewRow focuses the new row, and the SetFocusedRowCellValue calls
                         ' below write into it. They must come after this call.
                         GridView.AddNewRow()
 
                         GridView.SetFocusedRowCellValue(GridView.Columns("Items"), mTot)
-                        GridView.SetFocusedRowCellValue(GridView.Columns("Dayappoint"), mCount)
+                        GridView.SetFocusedRowCellValue(GridView.Columns("Dayappoint"), mVisitDate)
                         GridView.SetFocusedRowCellValue(GridView.Columns("Description"), "")
 
                         ' 0 = instalments: only the first visit carries the full amount with
@@ -170,7 +170,7 @@ Partial Public Class Frm_servicecard
                         GridView.SetFocusedRowCellValue(GridView.Columns("Refsaleno"), "")
                         GridView.SetFocusedRowCellValue(GridView.Columns("Status"), "N")
                         ' Stepping 7 days keeps every visit on the same weekday.
-                        mCount = DateAdd(DateInterval.Day, 7, mCount)
+                        mVisitDate = DateAdd(DateInterval.Day, 7, mVisitDate)
                     End While
                     '------------------------
                 ElseIf TxtCondition.Text = "2" Then 'เดือน  2=รายเดือน
@@ -178,7 +178,7 @@ Partial Public Class Frm_servicecard
                     ' In monthly mode TxtDate is a day of the month. Months shorter than that day
                     ' use their last day instead.
                     Dim mDay As Integer = CInt(TxtDate.Text) 'เลือกทุกวันที่
-                    Dim mBegDate, mEndDate, mCount, mtmp, mItems As Date, mSpan As Integer = 0
+                    Dim mBegDate, mEndDate, mVisitDate, mtmp, mLastDate As Date, mSpan As Integer = 0
                     mBegDate = CDate("01" & "/" & TxtBeginmonth.Text & "/" & TxtBeginyear.Text)
 
                     ' E.g. mDay = 31 with begin month 2/2023 gives 28/2/2023.
@@ -202,24 +202,24 @@ Partial Public Class Frm_servicecard
                         mDate_Endmonth = TxtEndcontract.DateTime.Date
                     End If
 
-                    mCount = mBegDate
-                    Do While mCount <= mDate_Endmonth
+                    mVisitDate = mBegDate
+                    Do While mVisitDate <= mDate_Endmonth
 
                         ' DateAdd by a month clamps to the shorter month, so the chosen day is set
                         ' again each pass. E.g. 31 Jan 2024 steps to 29 Feb, then to 29 Mar, and
                         ' here becomes 31 Mar again.
-                        If mDay > DateTime.DaysInMonth(Year(mCount), Month(mCount)) Then
-                            mCount = CDate(DateTime.DaysInMonth(Year(mCount), Month(mCount)) & "/" & CStr(Month(mCount)) & "/" & CStr(Year(mCount)))
+                        If mDay > DateTime.DaysInMonth(Year(mVisitDate), Month(mVisitDate)) Then
+                            mVisitDate = CDate(DateTime.DaysInMonth(Year(mVisitDate), Month(mVisitDate)) & "/" & CStr(Month(mVisitDate)) & "/" & CStr(Year(mVisitDate)))
                         Else
-                            mCount = CDate(CStr(mDay) & "/" & CStr(Month(mCount)) & "/" & CStr(Year(mCount)))
+                            mVisitDate = CDate(CStr(mDay) & "/" & CStr(Month(mVisitDate)) & "/" & CStr(Year(mVisitDate)))
                         End If
-                        If mCount > mDate_Endmonth Then Exit Do
+                        If mVisitDate > mDate_Endmonth Then Exit Do
 
                         mTot = mTot + 1
 
                         GridView.AddNewRow()
                         GridView.SetFocusedRowCellValue(GridView.Columns("Items"), mTot)
-                        GridView.SetFocusedRowCellValue(GridView.Columns("Dayappoint"), mCount)
+                        GridView.SetFocusedRowCellValue(GridView.Columns("Dayappoint"), mVisitDate)
                         GridView.SetFocusedRowCellValue(GridView.Columns("Description"), "")
 
                         If ComboServicepaytype.SelectedIndex = 0 Then '===รายงวด
@@ -242,7 +242,7 @@ Partial Public Class Frm_servicecard
 
                         GridView.SetFocusedRowCellValue(GridView.Columns("Refsaleno"), "")
                         GridView.SetFocusedRowCellValue(GridView.Columns("Status"), "N")
-                        mCount = DateAdd(DateInterval.Month, 1, mCount)
+                        mVisitDate = DateAdd(DateInterval.Month, 1, mVisitDate)
 
                     Loop
                 End If
@@ -259,7 +259,7 @@ Partial Public Class Frm_servicecard
                     GridView.MoveLast()
                     If TxtCondition.Text = "1" Then '/Each Day  1=รายวัน
                         Dim mDay As Integer = CInt(TxtDate.Text)
-                        Dim mBegDate, mEndDate, mCount, mItems As Date, mSpan As Integer = 0
+                        Dim mBegDate, mEndDate, mVisitDate, mLastDate As Date, mSpan As Integer = 0
                         mBegDate = CDate("01" & "/" & TxtBeginmonth.Text & "/" & TxtBeginyear.Text)
                         mEndDate = CDate("01" & "/" & TxtEndmonth.Text & "/" & TxtEndyear.Text)
 
@@ -267,23 +267,23 @@ Partial Public Class Frm_servicecard
                         Dim mStr_Endmonth As String = ""
                         Dim mDate_Endmonth As Date
                         mTot = CInt(GridView.GetFocusedRowCellValue("Items"))
-                        mItems = CDate(GridView.GetFocusedRowCellValue("Dayappoint"))
+                        mLastDate = CDate(GridView.GetFocusedRowCellValue("Dayappoint"))
 
                         ' Moves the last visit forward to the chosen weekday (0..6 days), and the
                         ' next line adds a week. E.g. last visit Tue 5 Mar 2024 with mDay = 2
                         ' gives span 0 and a next visit on 12 Mar.
-                        If mDay - Weekday(mItems, FirstDayOfWeek.Monday) < 0 Then
-                            mSpan = mDay - Weekday(mItems, FirstDayOfWeek.Monday) + 7
+                        If mDay - Weekday(mLastDate, FirstDayOfWeek.Monday) < 0 Then
+                            mSpan = mDay - Weekday(mLastDate, FirstDayOfWeek.Monday) + 7
                         Else
-                            mSpan = mDay - Weekday(mItems, FirstDayOfWeek.Monday)
+                            mSpan = mDay - Weekday(mLastDate, FirstDayOfWeek.Monday)
                         End If
-                        mItems = DateAdd(DateInterval.Day, mSpan, mItems)
-                        mCount = DateAdd(DateInterval.Day, 7, mItems)
+                        mLastDate = DateAdd(DateInterval.Day, mSpan, mLastDate)
+                        mVisitDate = DateAdd(DateInterval.Day, 7, mLastDate)
 
                         ' A begin month later than the next weekly date moves the start to the
                         ' chosen weekday on or after the 1st of that month.
-                        If mBegDate > mCount Then
-                            mCount = DateAdd(DateInterval.Day, (mDay - Weekday(mBegDate, FirstDayOfWeek.Monday) + 7) Mod 7, mBegDate)
+                        If mBegDate > mVisitDate Then
+                            mVisitDate = DateAdd(DateInterval.Day, (mDay - Weekday(mBegDate, FirstDayOfWeek.Monday) + 7) Mod 7, mBegDate)
                         End If
 
                         mStr_Endmonth = DateTime.DaysInMonth(Year(mEndDate), Month(mEndDate)) & "/" & CStr(Month(mEndDate)) & "/" &
@@ -299,14 +299,14 @@ Partial Public Class Frm_servicecard
                         ' 1.
                         mTotn = mTot
 
-                        While mCount <= mDate_Endmonth
+                        While mVisitDate <= mDate_Endmonth
 
                             mTotn = mTotn + 1
 
                             GridView.AddNewRow()
 
                             GridView.SetFocusedRowCellValue(GridView.Columns("Items"), mTotn)
-                            GridView.SetFocusedRowCellValue(GridView.Columns("Dayappoint"), mCount)
+                            GridView.SetFocusedRowCellValue(GridView.Columns("Dayappoint"), mVisitDate)
                             GridView.SetFocusedRowCellValue(GridView.Columns("Description"), "")
 
                             If ComboServicepaytype.SelectedIndex = 0 Then '===รายงวด
@@ -334,7 +334,7 @@ Partial Public Class Frm_servicecard
                             GridView.SetFocusedRowCellValue(GridView.Columns("Refsaleno"), "")
                             GridView.SetFocusedRowCellValue(GridView.Columns("Status"), "N")
                             ' Weekly step, as in the new-schedule branch.
-                            mCount = DateAdd(DateInterval.Day, 7, mCount)
+                            mVisitDate = DateAdd(DateInterval.Day, 7, mVisitDate)
 
                         End While
                         '------------------------
@@ -344,11 +344,11 @@ Partial Public Class Frm_servicecard
                         GridView.MoveLast()
 
                         Dim mDay As Integer = CInt(TxtDate.Text) 'เลือกทุกวันที่
-                        Dim mBegDate, mEndDate, mCount, mtmp, mItems As Date
+                        Dim mBegDate, mEndDate, mVisitDate, mtmp, mLastDate As Date
                         Dim mSpan As Integer = 0
                         Dim mTot As Integer
                         mTot = CInt(GridView.GetFocusedRowCellValue("Items"))
-                        mItems = CDate(GridView.GetFocusedRowCellValue("Dayappoint"))
+                        mLastDate = CDate(GridView.GetFocusedRowCellValue("Dayappoint"))
 
                         mBegDate = CDate("01" & "/" & TxtBeginmonth.Text & "/" & TxtBeginyear.Text)
                         If mDay > DateTime.DaysInMonth(Year(mBegDate), Month(mBegDate)) Then
@@ -366,10 +366,10 @@ Partial Public Class Frm_servicecard
                         ' Starts at the begin-month date when that is later than the last visit.
                         ' Otherwise it starts one month after the last visit, and the loop then
                         ' resets the day to mDay.
-                        If mBegDate > mItems Then
-                            mCount = mBegDate
+                        If mBegDate > mLastDate Then
+                            mVisitDate = mBegDate
                         Else
-                            mCount = DateAdd(DateInterval.Month, 1, mItems)
+                            mVisitDate = DateAdd(DateInterval.Month, 1, mLastDate)
                         End If
                         mStr_Endmonth = DateTime.DaysInMonth(Year(mEndDate), Month(mEndDate)) & "/" & CStr(Month(mEndDate)) & "/" &
                                         CStr(Year(mEndDate)) 'วันที่ปลายเดือน
@@ -379,21 +379,21 @@ Partial Public Class Frm_servicecard
                         End If
 
                         Dim mTotn As Integer = mTot
-                        While mCount <= mDate_Endmonth
+                        While mVisitDate <= mDate_Endmonth
                             ' Same per-month clamp as in the new-schedule branch, so a day lowered
                             ' by DateAdd returns to mDay where the month allows it.
-                            If mDay > DateTime.DaysInMonth(Year(mCount), Month(mCount)) Then
-                                mCount = CDate(DateTime.DaysInMonth(Year(mCount), Month(mCount)) & "/" & CStr(Month(mCount)) & "/" & CStr(Year(mCount)))
+                            If mDay > DateTime.DaysInMonth(Year(mVisitDate), Month(mVisitDate)) Then
+                                mVisitDate = CDate(DateTime.DaysInMonth(Year(mVisitDate), Month(mVisitDate)) & "/" & CStr(Month(mVisitDate)) & "/" & CStr(Year(mVisitDate)))
                             Else
-                                mCount = CDate(CStr(mDay) & "/" & CStr(Month(mCount)) & "/" & CStr(Year(mCount)))
+                                mVisitDate = CDate(CStr(mDay) & "/" & CStr(Month(mVisitDate)) & "/" & CStr(Year(mVisitDate)))
                             End If
-                            If mCount > mDate_Endmonth Then Exit While
+                            If mVisitDate > mDate_Endmonth Then Exit While
 
                             mTotn = mTotn + 1
                             GridView.AddNewRow()
 
                             GridView.SetFocusedRowCellValue(GridView.Columns("Items"), mTotn)
-                            GridView.SetFocusedRowCellValue(GridView.Columns("Dayappoint"), mCount)
+                            GridView.SetFocusedRowCellValue(GridView.Columns("Dayappoint"), mVisitDate)
                             GridView.SetFocusedRowCellValue(GridView.Columns("Description"), "")
 
                             If ComboServicepaytype.SelectedIndex = 0 Then '===รายงวด
@@ -421,7 +421,7 @@ Partial Public Class Frm_servicecard
                             GridView.SetFocusedRowCellValue(GridView.Columns("Status"), "N")
                             ' DateAdd may lower the day for short months; the next pass restores
                             ' it.
-                            mCount = DateAdd(DateInterval.Month, 1, mCount)
+                            mVisitDate = DateAdd(DateInterval.Month, 1, mVisitDate)
                         End While
                     End If
 

@@ -110,20 +110,20 @@ Partial Public Class Frm_servicecard
 
                 ' This drops the last character, which is the trailing comma from the loop, so
                 ' "081,082," becomes "081,082".
-                Dim my As Integer
-                my = Trim(TxtArmobile.Text).Length
-                If my > 0 Then
-                    TxtArmobile.Text = Mid(TxtArmobile.Text, 1, my - 1)
+                Dim mLength As Integer
+                mLength = Trim(TxtArmobile.Text).Length
+                If mLength > 0 Then
+                    TxtArmobile.Text = Mid(TxtArmobile.Text, 1, mLength - 1)
                 End If
 
-                my = Trim(TxtArtel.Text).Length
-                If my > 0 Then
-                    TxtArtel.Text = Mid(TxtArtel.Text, 1, my - 1)
+                mLength = Trim(TxtArtel.Text).Length
+                If mLength > 0 Then
+                    TxtArtel.Text = Mid(TxtArtel.Text, 1, mLength - 1)
                 End If
 
-                my = Trim(TxtArfax.Text).Length
-                If my > 0 Then
-                    TxtArfax.Text = Mid(TxtArfax.Text, 1, my - 1)
+                mLength = Trim(TxtArfax.Text).Length
+                If mLength > 0 Then
+                    TxtArfax.Text = Mid(TxtArfax.Text, 1, mLength - 1)
                 End If
             End If
         Catch ex As Exception
