@@ -12,7 +12,7 @@ Partial Public Class Frm_apcode
         Dim mySqlSda As SqlDataReader
         Dim mySqlMyda As MySqlDataReader
         Dim myds As DataSet
-        Dim retAddr As String = ""
+        Dim myApgroupcode As String = ""
         Dim mySeekParam As String = "@SeekCode"
 
 
@@ -60,9 +60,9 @@ Partial Public Class Frm_apcode
             End With
 
             mySqldr.Read()
-            retAddr = ""
-            ' When no supplier row exists, the fields keep their current values and retAddr stays
-            ' "", so the group lookup runs with an empty code.
+            myApgroupcode = ""
+            ' When no supplier row exists, the fields keep their current values and myApgroupcode
+            ' stays "", so the group lookup runs with an empty code.
             If mySqldr.HasRows = True Then
                 Me.Text = SetMode(mFormtext, "Edit")
                 ' A NULL in the numeric or coded columns cannot convert to the control's type. It
@@ -73,8 +73,8 @@ Partial Public Class Frm_apcode
                 TxtApcallname.Text = mySqldr.Item("Apcallname").ToString()
                 ' Aptype "1" to "5" maps to index 0 to 4, so "3" selects index 2.
                 ComboAptype.SelectedIndex = mySqldr.Item("Aptype") - 1
-                ' retAddr carries the group code into the Apgroupcode query below.
-                retAddr = mySqldr.Item("Apgroupcode").ToString()
+                ' myApgroupcode carries the group code into the Apgroupcode query below.
+                myApgroupcode = mySqldr.Item("Apgroupcode").ToString()
                 TxtApaddr1.Text = mySqldr.Item("Apaddr1").ToString()
                 TxtApaddr2.Text = mySqldr.Item("Apaddr2").ToString()
                 TxtApdocaddr1.Text = mySqldr.Item("Apdocaddr1").ToString()
@@ -134,7 +134,7 @@ Partial Public Class Frm_apcode
                 .CommandText = mySqlcmd
                 .Connection = myConn
                 .Parameters.Clear()
-                .Parameters.AddWithValue(mySeekParam, retAddr)
+                .Parameters.AddWithValue(mySeekParam, myApgroupcode)
                 mySqldr = .ExecuteReader
             End With
 
