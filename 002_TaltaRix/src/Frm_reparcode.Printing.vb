@@ -19,7 +19,7 @@ Partial Public Class Frm_reparcode
         Dim mTotalAmount As Decimal '..Analysis
         Dim mArlevel2 As String '.....Analysis
         Dim mArpricetype2 As String
-        Dim mArsex22 As String '...Analysis
+        Dim mArsex2 As String '...Analysis
 
         ' "P" means preview and needs print rights; any other value opens the designer and needs
         ' design rights. Only the exact value "N" blocks either one.
@@ -1126,11 +1126,11 @@ Partial Public Class Frm_reparcode
                         ' that order. Any other Arsex value is not counted.
                         For I = 1 To 3
                             mTotalAmount = 0
-                            If I = 1 Then mArsex22 = "N"
-                            If I = 2 Then mArsex22 = "M"
-                            If I = 3 Then mArsex22 = "F"
+                            If I = 1 Then mArsex2 = "N"
+                            If I = 2 Then mArsex2 = "M"
+                            If I = 3 Then mArsex2 = "F"
                             mSql = "Select  Count(Arcode) As Aramount From Arcode "
-                            mSql += " Where Arsex = '" & mArsex22 & "'"
+                            mSql += " Where Arsex = '" & mArsex2 & "'"
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = mSql
@@ -1143,7 +1143,7 @@ Partial Public Class Frm_reparcode
                             End If
                             mySqldr.Close()
                             Row = ObjDs.Tables("Arcode").NewRow
-                            Row("Arsex") = mArsex22
+                            Row("Arsex") = mArsex2
                             Row("Aramount") = mTotalAmount
                             ObjDs.Tables("Arcode").Rows.Add(Row)
                         Next
