@@ -18,7 +18,7 @@ Partial Public Class Frm_apcode
         Dim mySql As String
         Dim myBuffer() As Byte
         Dim i As Integer
-        Dim mRowperpage As Integer
+        Dim mRunNo As Integer
         '--------------------------------------------------------------------------------------------
         ' Check can add or not
         If mCanadd = "N" Then
@@ -86,14 +86,14 @@ Partial Public Class Frm_apcode
                     ' If Docno has no row, the typed code is kept and the counter is not touched.
                     If mySqldr.HasRows = True Then
                         TxtApcode.Text = Trim(mySqldr.Item("Apdocref")) & RunDigit(mySqldr.Item("Apdocrun") + 1)
-                        mRowperpage = mySqldr.Item("Apdocrun")
-                        mRowperpage = mRowperpage + 1
+                        mRunNo = mySqldr.Item("Apdocrun")
+                        mRunNo = mRunNo + 1
                         ' The reader must be closed before another command runs on this
                         ' connection.
                         mySqldr.Close()
                         ' There is no Where clause, so Docno is treated as a one-row table. The
                         ' counter change is part of myTr, so a rollback restores it.
-                        mySql = "Update Docno Set Apdocrun=" & mRowperpage & ""
+                        mySql = "Update Docno Set Apdocrun=" & mRunNo & ""
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = mySql
