@@ -43,11 +43,11 @@ Partial Public Class Frm_personcode
                     mySqldr.Read()
                     If mySqldr.HasRows = True Then
                         TxtPersoncode.Text = Trim(myCompanyBranchcode) & Trim(mySqldr("Personcoderef")) & RunDigit(mySqldr("Personcoderun") + 1)
-                        Dim Xm_Runno As Integer = mySqldr("Personcoderun")
-                        Xm_Runno += 1
+                        Dim mRunNo As Integer = mySqldr("Personcoderun")
+                        mRunNo += 1
                         mySqldr.Close()
                         '--------------
-                        Sql = "Update Docno Set Personcoderun=" & Xm_Runno & ""
+                        Sql = "Update Docno Set Personcoderun=" & mRunNo & ""
                         With myCmd
                             .CommandType = CommandType.Text
                             .CommandText = Sql
