@@ -243,7 +243,7 @@ Partial Public Class Frm_repsale
         End Select
 
         Dim strSql As String = ""
-        Dim mFmdName As String = Me.Name
+        Dim mFormname As String = Me.Name
 
         Try
             With myConn
@@ -272,7 +272,7 @@ Partial Public Class Frm_repsale
                 .Parameters.Add(prmUsercode)
                 Dim prmFormname As Object = .CreateParameter()
                 prmFormname.ParameterName = "@Formname"
-                prmFormname.Value = mFmdName
+                prmFormname.Value = mFormname
                 .Parameters.Add(prmFormname)
                 mySqldr = .ExecuteReader
                 ' The shared command object is reused elsewhere, so its parameters are cleared to
