@@ -85,7 +85,7 @@ Partial Public Class Frm_repapcode
                 myCmd = New MySql.Data.MySqlClient.MySqlCommand
         End Select
         Dim sql As String = ""
-        Dim mForname As String = Me.Name
+        Dim mFormname As String = Me.Name
         Try
             With myConn
                 ' The shared connection may still be open from elsewhere, and ConnectionString
@@ -99,7 +99,7 @@ Partial Public Class Frm_repapcode
             ' for the other providers.
             If myDatabasetype = 0 Then mParamName = "?"
             sql = "Select * From Permission Where Usercode=" & mParamName & " "
-            sql = sql & "And Formname='" & mForname & "'"
+            sql = sql & "And Formname='" & mFormname & "'"
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = sql
