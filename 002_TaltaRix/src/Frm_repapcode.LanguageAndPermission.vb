@@ -204,9 +204,9 @@ Partial Public Class Frm_repapcode
             ' over in myFormParameterStrA so the editor knows which file to edit.
             If myVersion <> "SS" Then
                 myFormParameterStrA = Me.Name
-                Dim ff = New Frm_language
-                ff.Location = New Point(129, 101)
-                ff.ShowDialog()
+                Dim frmLanguage = New Frm_language
+                frmLanguage.Location = New Point(129, 101)
+                frmLanguage.ShowDialog()
             End If
         End If
     End Sub
