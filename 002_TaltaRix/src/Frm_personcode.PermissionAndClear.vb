@@ -227,8 +227,8 @@ Partial Public Class Frm_personcode
     End Sub
 
     Private Sub BtnSeek_Click(sender As Object, e As EventArgs) Handles BtnSeek.Click
-        Dim f1 = New Frm_seekpersoncode
-        With f1
+        Dim frmSeek = New Frm_seekpersoncode
+        With frmSeek
             .Location = New Point(129, 101)
             .ShowDialog(Me)
         End With
