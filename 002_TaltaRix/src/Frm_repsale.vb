@@ -547,14 +547,14 @@ Partial Public Class Frm_repsale
     ''' The first item has no "=" and gives "".
     ''' </summary>
     Function GetLocationcode() As String
-        Dim a As String = ""
+        Dim mLocationcode As String = ""
         Dim I As Integer
         For I = ComboLocationcode.Text.Length - 1 To 1 Step -1
             If Mid(ComboLocationcode.Text, I, 1) = "=" Then
-                a = Mid(ComboLocationcode.Text, 1, I - 1)
+                mLocationcode = Mid(ComboLocationcode.Text, 1, I - 1)
             End If
         Next
-        GetLocationcode = a
+        GetLocationcode = mLocationcode
     End Function
 
 End Class
