@@ -223,17 +223,17 @@ Partial Public Class Frm_apcode
         ' ข้อมูลจะถูกส่งคืน GroupCode
         ' รายละเอียดกลุ่มออก
 
-        Dim intLen As Integer = 0
+        Dim intPos As Integer = 0
         Dim retCode As String = ""
 
         ' Mid is 1-based. The loop does not stop at the first match, so the leftmost "=" wins.
         ' Text with no "=" gives "". Example: "G01 = Retail" has "=" at 5, giving Mid(text, 1, 3)
         ' = "G01".
-        For intLen = ComboApgroupcode.Text.Length - 1 To 1 Step -1
-            If Mid(ComboApgroupcode.Text, intLen, 1) = "=" Then
-                ' intLen - 2 drops the "=" and the single space before it, matching the "code =
+        For intPos = ComboApgroupcode.Text.Length - 1 To 1 Step -1
+            If Mid(ComboApgroupcode.Text, intPos, 1) = "=" Then
+                ' intPos - 2 drops the "=" and the single space before it, matching the "code =
                 ' description" text that ShowApcode builds.
-                retCode = Mid(ComboApgroupcode.Text, 1, intLen - 2)
+                retCode = Mid(ComboApgroupcode.Text, 1, intPos - 2)
             End If
         Next
 
