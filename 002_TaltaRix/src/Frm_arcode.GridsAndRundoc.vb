@@ -106,7 +106,7 @@ Partial Public Class Frm_arcode
         Dim CountPos As Integer = ComboArgroupcode.Text.Length - 1
         GetArgroupcode = ComboArgroupcode.Text
         While CountPos > 0
-            If CType(Mid(ComboArgroupcode.Text, CountPos, 1), String) = "=" Then
+            If Mid(ComboArgroupcode.Text, CountPos, 1) = "=" Then
                 GetArgroupcode = Mid(ComboArgroupcode.Text, 1, CountPos - 1)
             End If
             CountPos -= 1
