@@ -153,7 +153,7 @@ Partial Public Class Frm_reparcode
             Loop
             aSr.Close()
         Finally
-            If Not aSr Is Nothing Then Call CType(aSr, IDisposable).Dispose()
+            If Not aSr Is Nothing Then aSr.Dispose()
         End Try
 
     End Sub
