@@ -201,7 +201,7 @@ Partial Public Class Frm_repservicecard
         Me.LbNDay.Visible = False
 
 
-        CType(Me.TxtBeginday, Control).Visible = True : CType(Me.TxtEndday, Control).Visible = True
+        Me.TxtBeginday.Visible = True : Me.TxtEndday.Visible = True
         ' Both dates start as today, giving a one-day range.
         Me.TxtBeginday.DateTime = Date.Now
         Me.TxtEndday.DateTime = Date.Now
@@ -212,7 +212,7 @@ Partial Public Class Frm_repservicecard
         Me.TxtMultibegin.Location = New System.Drawing.Point(584, 79)
         Me.TxtMultiend.Location = New System.Drawing.Point(584, 105)
 
-        CType(Me.TxtBeginday2, Control).Visible = True : CType(Me.TxtEndday2, Control).Visible = True
+        Me.TxtBeginday2.Visible = True : Me.TxtEndday2.Visible = True
         Me.TxtBeginday2.DateTime = Date.Now
         Me.TxtEndday2.DateTime = Date.Now
         Me.TxtMultibegin2.Text = "" : Me.TxtMultiend2.Text = ""
