@@ -110,7 +110,7 @@ Partial Public Class Frm_showanalysis
         Dim mMydr As MySqlDataReader
         Dim mMonth As String
         Dim mAmount As Integer
-        Dim mTotalAmount As Integer
+        Dim mMonths As Integer
         Dim mYear As Integer
         Dim mRowHead As DataRow
         Dim mSql As String
@@ -137,7 +137,7 @@ Partial Public Class Frm_showanalysis
             End If
             ChartService.Series(0).Points.Clear()
             mSql = ""
-            mTotalAmount = 0
+            mMonths = 0
             ' With a qualitative argument scale, "01" to "12" are plotted as categories rather
             ' than numbers.
             ChartService.Series(0).ArgumentScaleType = DevExpress.XtraCharts.ScaleType.Qualitative
@@ -163,14 +163,14 @@ Partial Public Class Frm_showanalysis
             mDs = New DataSet
             myAdapter.Fill(mDs, "Servicecardhead")
             mAmount = 0
-            ' mTotalAmount is the month number, running from 1 to 12, inside this loop.
-            For mTotalAmount = 1 To 12
+            ' mMonths is the month number, running from 1 to 12, inside this loop.
+            For mMonths = 1 To 12
                 mAmount = 0
 
                 mSql = "Select Count(Cardno) As Amount From Servicecardhead "
                 ' Month() and Year() must be available in the SQL of whichever backend
                 ' myDatabasetype selects.
-                mSql = mSql & "Where Month(Begincontract)=" & mTotalAmount & " And Year(Begincontract)=" & mYear & " "
+                mSql = mSql & "Where Month(Begincontract)=" & mMonths & " And Year(Begincontract)=" & mYear & " "
                 mSql = mSql & "And Cardstatus = 'N' "
                 With myCmd
                     .CommandType = CommandType.Text
@@ -192,7 +192,7 @@ Partial Public Class Frm_showanalysis
                 mySqldr.Close()
                 ' Months are zero-padded, for example 3 becomes "03", so the text labels in the
                 ' grid and chart keep calendar order.
-                mMonth = Trim(CStr(mTotalAmount))
+                mMonth = Trim(CStr(mMonths))
                 If mMonth.Length = 1 Then mMonth = "0" & mMonth
 
                 'create data table
