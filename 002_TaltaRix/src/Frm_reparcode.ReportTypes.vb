@@ -31,7 +31,7 @@ Partial Public Class Frm_reparcode
         Dim myDR As OleDb.OleDbDataReader
         Dim mySqlReader As SqlClient.SqlDataReader
         Dim myMysqlDR As MySql.Data.MySqlClient.MySqlDataReader
-        Dim myRowver As Integer, myRecords As Integer
+        Dim myRowcount As Integer, myRecords As Integer
         Try
             ' ConnectionString can only be changed while the connection is closed, so an open
             ' connection is closed first.
@@ -55,14 +55,14 @@ Partial Public Class Frm_reparcode
                 .Parameters.AddWithValue("@Arcode", If(ChkArcode, ""))
                 mySqldr = .ExecuteReader()
             End With
-            myRowver = 0
+            myRowcount = 0
             myRecords = 0
             ' Every row is read, but only the first four are kept. The query has no ORDER BY, so
             ' which four are kept depends on the order the database returns them in.
             While mySqldr.Read
-                myRowver += 1
-                ' myRowver counts rows from 1, so "< 5" keeps rows 1 to 4.
-                If myRowver < 5 Then
+                myRowcount += 1
+                ' myRowcount counts rows from 1, so "< 5" keeps rows 1 to 4.
+                If myRowcount < 5 Then
                     ' Each number is prefixed with a comma, and the leading comma is stripped
                     ' after the loop. For example, rows ("1111", ext "22") and ("3333", no ext)
                     ' build ",1111-22,3333".
