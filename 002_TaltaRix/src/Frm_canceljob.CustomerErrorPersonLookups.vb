@@ -85,21 +85,21 @@ Partial Public Class Frm_canceljob
                 End With
 
                 Dim mTel, mFax, mMobile As String
-                Dim imb As Integer
+                Dim itel As Integer
                 Dim ifx As Integer
                 Dim imo As Integer
                 mTel = ""
                 mFax = ""
                 mMobile = ""
-                imb = 0
+                itel = 0
                 ifx = 0
                 imo = 0
                 While mySqldr.Read
                     ' Rows whose type is neither 1 nor 4 count as telephone numbers. Only the
                     ' first two are kept, each followed by "-" and its extension when one exists.
                     If mySqldr.Item("Arphonetype") <> "1" And mySqldr.Item("Arphonetype") <> "4" Then
-                        imb = imb + 1
-                        If imb < 3 Then
+                        itel = itel + 1
+                        If itel < 3 Then
                             mTel = mTel & "," + mySqldr.Item("Arphoneno")
                             If mySqldr.Item("Arphoneext").ToString.Length <> 0 Then
                                 mTel = mTel & "-" & mySqldr.Item("Arphoneext")
