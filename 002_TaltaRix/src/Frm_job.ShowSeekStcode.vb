@@ -172,8 +172,8 @@ Partial Public Class Frm_job
     Private Sub GridView_CellValueChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles GridView.CellValueChanged
         Dim STR_searchtext As String
         Dim mQuan As Decimal
-        Dim mCuttype As Decimal
-        Dim mAmount As Decimal
+        Dim mStcut As Decimal
+        Dim mCutquan As Decimal
         Dim mReduceitempercent As Decimal
         Dim mReduceitem As Decimal
         Dim mSumcost As Decimal
@@ -205,11 +205,11 @@ Partial Public Class Frm_job
                         Exit Sub
                     End If
                 Else
-                    'mQuan * mCuttype
-                    mCuttype = CDec(GridView.GetFocusedRowCellValue("Stcut"))
+                    'mQuan * mStcut
+                    mStcut = CDec(GridView.GetFocusedRowCellValue("Stcut"))
                     mQuan = CDec(GridView.GetFocusedRowCellValue("Quan"))
-                    mAmount = mQuan * mCuttype
-                    GridView.SetFocusedRowCellValue(GridView.Columns("Cutquan"), mAmount)
+                    mCutquan = mQuan * mStcut
+                    GridView.SetFocusedRowCellValue(GridView.Columns("Cutquan"), mCutquan)
                     CalTempall()
                     CalculateCost()
                     CalTaxPaytype()
