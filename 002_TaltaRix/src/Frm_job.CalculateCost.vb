@@ -11,7 +11,7 @@ Partial Public Class Frm_job
 
     Private Sub CalculateCost()
         Dim mCostSt As String
-        Dim mCosttype As Decimal
+        Dim mCost As Decimal
         Dim mCuttype As String
         Dim mAmount As Decimal
 
@@ -102,9 +102,9 @@ Partial Public Class Frm_job
                         ' rather than aborting the whole line.
                         Try
                             ' Cost is per sale unit: Stdcost 10 with Stcut 2 gives Cost 20.
-                            mCosttype = mCutsale * mySqldr.Item("Stdcost")
+                            mCost = mCutsale * mySqldr.Item("Stdcost")
                         Catch
-                            mCosttype = 0
+                            mCost = 0
                         End Try
 
                     End If
@@ -142,9 +142,9 @@ Partial Public Class Frm_job
                     If mySqldr.HasRows = True Then
 
                         Try
-                            mCosttype = mCutsale * mySqldr.Item("Costs")
+                            mCost = mCutsale * mySqldr.Item("Costs")
                         Catch
-                            mCosttype = 0
+                            mCost = 0
                         End Try
 
                     End If
@@ -157,18 +157,18 @@ Partial Public Class Frm_job
 
                 '======================================================================รับถัวเฉลี่ย
                 If mCostSt = "3" Then
-                    mCosttype = 0
+                    mCost = 0
                 End If
                 '=============================================================================================================
 
             Else
-                mCosttype = 0
+                mCost = 0
 
             End If
 
-            GridView.SetFocusedRowCellValue(GridView.Columns("Cost"), mCosttype)
+            GridView.SetFocusedRowCellValue(GridView.Columns("Cost"), mCost)
             '===================================================================    คำนวนค่าต้นทุน  (รวม)
-            mSumcost = mCosttype * mQuansale
+            mSumcost = mCost * mQuansale
 
             ' Cost already includes Stcut, so Sumcost is Cost times Quan: 20 × 3 = 60.
             GridView.SetFocusedRowCellValue(GridView.Columns("Sumcost"), mSumcost)
