@@ -22,7 +22,7 @@ Partial Public Class Frm_job
 #Region "ChkStcount"
     Private Sub ShowStcount(ByVal SeekCode As String)
         Dim mSelect As String
-        Dim WCode As String
+        Dim mStcode As String
         Select Case myDatabaseType
             Case 0
                 myConn = New OleDbConnection
@@ -42,7 +42,7 @@ Partial Public Class Frm_job
                 .ConnectionString = myStrConn
                 .Open()
             End With
-            WCode = GridView.GetFocusedRowCellValue("Stcode")
+            mStcode = GridView.GetFocusedRowCellValue("Stcode")
             Dim mQuan As String
             If myDatabaseType = 0 Then
                 mSelect = "Select * From Stcodecount Where Stcode = ?"
@@ -56,7 +56,7 @@ Partial Public Class Frm_job
                 .Connection = myConn
                 Dim mParam As Object = .CreateParameter()
                 mParam.ParameterName = "@Stcode"
-                mParam.Value = WCode
+                mParam.Value = mStcode
                 .Parameters.Clear()
                 .Parameters.Add(mParam)
                 mySqldr = .ExecuteReader
@@ -67,7 +67,7 @@ Partial Public Class Frm_job
             Dim mPriceC As Decimal
             Dim mPriceD As Decimal
             Dim mPriceE As Decimal
-            Dim mStype As String
+            Dim mPriceActive As String
             mySqldr.Read()
             If mySqldr.HasRows = True Then
                 mPriceA = mySqldr.Item("PriceA")
@@ -79,14 +79,14 @@ Partial Public Class Frm_job
                 GridView.SetFocusedRowCellValue(GridView.Columns("Stcut"), mySqldr.Item("Stcut"))
                 GridView.SetFocusedRowCellValue(GridView.Columns("Stcount"), mySqldr.Item("Usecount"))
                 GridView.SetFocusedRowCellValue(GridView.Columns("Cutquan"), mySqldr.Item("Stcut") * mQuan)
-                mStype = Mid(ComboArpricetype.Text, 1, 1)
-                If mStype = "B" Then
+                mPriceActive = Mid(ComboArpricetype.Text, 1, 1)
+                If mPriceActive = "B" Then
                     GridView.SetFocusedRowCellValue(GridView.Columns("Price"), mPriceB)
-                ElseIf mStype = "C" Then
+                ElseIf mPriceActive = "C" Then
                     GridView.SetFocusedRowCellValue(GridView.Columns("Price"), mPriceC)
-                ElseIf mStype = "D" Then
+                ElseIf mPriceActive = "D" Then
                     GridView.SetFocusedRowCellValue(GridView.Columns("Price"), mPriceD)
-                ElseIf mStype = "E" Then
+                ElseIf mPriceActive = "E" Then
                     GridView.SetFocusedRowCellValue(GridView.Columns("Price"), mPriceE)
                 Else
                     GridView.SetFocusedRowCellValue(GridView.Columns("Price"), mPriceA)
