@@ -47,7 +47,7 @@ Partial Public Class Frm_job
 
         Dim mSql As String
         Dim mTotalcost As Decimal
-        Dim mTotaltrader As Decimal
+        Dim mTotalprice As Decimal
         Dim mTotalreduceitem As Decimal
         Dim mJobnodocrun As Integer
         Dim xTrantype As String
@@ -197,7 +197,7 @@ Partial Public Class Frm_job
             ' Totalcost.
             mTotalcost = Sumcost.SummaryItem.SummaryValue
             mTotalreduceitem = Reduceitem.SummaryItem.SummaryValue
-            mTotaltrader = Price.SummaryItem.SummaryValue
+            mTotalprice = Price.SummaryItem.SummaryValue
 
             ' The job starts as "BJ". It becomes "EA" only when at least one technician row is
             ' saved.
@@ -262,7 +262,7 @@ Partial Public Class Frm_job
             mSql = mSql & "'" & SqlText(TxtJobrecvname.Text) & "',"
             mSql = mSql & "'" & SqlText(Mid(ComboTaxtype.Text, 1, 1)) & "',"
             mSql = mSql & "" & TxtTaxrate.Value & ","
-            mSql = mSql & "" & mTotaltrader & ","
+            mSql = mSql & "" & mTotalprice & ","
             mSql = mSql & "" & mTotalreduceitem & ","
             mSql = mSql & "" & TxtTotalamount.Value & ","
             mSql = mSql & "" & TxtReducepercent.Value & ","
