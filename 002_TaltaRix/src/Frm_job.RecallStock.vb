@@ -13,7 +13,7 @@ Partial Public Class Frm_job
         ' run on this connection while the first reader is open.
         Dim Stcode(1000) As String, Item(1000) As Integer
         Dim i, X As Integer
-        Dim pnLocation, pnLayer, pnBox, pnChannel, pnCutquan, Cuttype, pnitem As Object
+        Dim pnLocation, pnLayer, pnBox, pnChannel, pnCutquan, Cuttype, pnStcode As Object
         Dim SNtype, SNnum As String
         Dim Balancec As Decimal
         SQL = "Select   *  From View_job Where  Docno=@Docno "
@@ -63,7 +63,7 @@ Partial Public Class Frm_job
             mySqldr.Read()
             If mySqldr.HasRows = True Then
                 Cuttype = mySqldr.Item("Cuttype")
-                pnitem = mySqldr.Item("Stcode")
+                pnStcode = mySqldr.Item("Stcode")
                 pnLocation = mySqldr.Item("Locationmain")
                 pnLayer = mySqldr.Item("Layer")
                 pnBox = mySqldr.Item("Box")
@@ -84,7 +84,7 @@ Partial Public Class Frm_job
                         .Transaction = myTr
                         .Parameters.Clear()
                         .Parameters.AddWithValue("@Cutquan", pnCutquan)
-                        .Parameters.AddWithValue("@Stcode", pnitem)
+                        .Parameters.AddWithValue("@Stcode", pnStcode)
                         .Parameters.AddWithValue("@Locationcode", pnLocation)
                         .Parameters.AddWithValue("@StLayer", pnLayer)
                         .Parameters.AddWithValue("@StBox", pnBox)
@@ -101,7 +101,7 @@ Partial Public Class Frm_job
                         .Connection = myConn
                         .Transaction = myTr
                         .Parameters.Clear()
-                        .Parameters.AddWithValue("@Stcode", pnitem)
+                        .Parameters.AddWithValue("@Stcode", pnStcode)
                         mySqldr = .ExecuteReader()
                     End With
                     mySqldr.Read()
@@ -122,7 +122,7 @@ Partial Public Class Frm_job
                             .Transaction = myTr
                             .Parameters.Clear()
                             .Parameters.AddWithValue("@Stquan", Balancec)
-                            .Parameters.AddWithValue("@Stcode", pnitem)
+                            .Parameters.AddWithValue("@Stcode", pnStcode)
                             .ExecuteNonQuery()
                         End With
                     Else
@@ -141,7 +141,7 @@ Partial Public Class Frm_job
                             .Connection = myConn
                             .Transaction = myTr
                             .Parameters.Clear()
-                            .Parameters.AddWithValue("@Stcode", pnitem)
+                            .Parameters.AddWithValue("@Stcode", pnStcode)
                             .Parameters.AddWithValue("@Locationcode", pnLocation)
                             .Parameters.AddWithValue("@SN", SNnum)
                             .Parameters.AddWithValue("@SNLayer", pnLayer)
