@@ -254,10 +254,10 @@ Partial Public Class Frm_job
     End Sub
 
     Private Sub BtnSeekcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekcode.Click
-        Dim From As New Frm_seekjob
-        From.Location = New Point(129, 101)
-        From.ShowDialog(Me)
-        From.Dispose()
+        Dim myfrm As New Frm_seekjob
+        myfrm.Location = New Point(129, 101)
+        myfrm.ShowDialog(Me)
+        myfrm.Dispose()
         ' ShowDoc runs whenever the dialog closes, whatever its result, using the value
         ' myFormParameterStrA holds at that moment.
         ShowDoc(myFormParameterStrA)
