@@ -7,7 +7,6 @@ Partial Public Class Frm_job
     Inherits System.Windows.Forms.Form
 
     Private Sub GridViewPerson_CellValueChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles GridViewPerson.CellValueChanged
-        Dim DataValue As String
         If mChkLoop = False Then
             Exit Sub
         End If
@@ -15,8 +14,7 @@ Partial Public Class Frm_job
         ' The column is matched by its Name, so renaming the Personcode column silently stops this
         ' lookup.
         If e.Column.Name = "Personcode" Then
-            DataValue = Convert.ToString(e.Value)
-            ShowPerson(DataValue)
+            ShowPerson(Convert.ToString(e.Value))
         End If
     End Sub
     Private Sub BtnSeekStgroup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekStgroup.Click
@@ -402,26 +400,20 @@ Partial Public Class Frm_job
     ''' other columns pass through.
     ''' </summary>
     Private Sub GridViewStatus_CellValueChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles GridViewStatus.CellValueChanged
-        Dim DataValue, DataStaus As String
-
         If mChkLoop = False Then
             Exit Sub
         End If
 
         If e.Column.Name = "Jobpersoncode" Then
-            DataValue = Convert.ToString(e.Value)
-            ShowJobperson(DataValue)
+            ShowJobperson(Convert.ToString(e.Value))
         End If
         If e.Column.Name = "Jobstatus" Then
-            DataStaus = Convert.ToString(e.Value)
             ' Trim turns Nothing into an empty string, so a cleared status cell ends in the early
             ' exit. Trim also strips spaces, so "BJ " still matches BJ.
-            ShowJobstatus(Trim(DataStaus))
+            ShowJobstatus(Trim(Convert.ToString(e.Value)))
         End If
         If e.Column.Name = "Machinelocationcode" Then
-            Dim DataLocationcode As String
-            DataLocationcode = Convert.ToString(e.Value)
-            ShowMachinelocation(DataLocationcode)
+            ShowMachinelocation(Convert.ToString(e.Value))
         End If
 
     End Sub

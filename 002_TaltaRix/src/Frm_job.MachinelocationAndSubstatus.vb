@@ -124,13 +124,11 @@ Partial Public Class Frm_job
     End Sub
 
     Private Sub GridViewSubstatus_CellValueChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles GridViewSubstatus.CellValueChanged
-        Dim mycod As String
         ' Changes made by code while the flag is False are ignored. This keeps ShowSubstatuscode
         ' from starting itself again when it writes Substatuscode.
         If mChkLoop = False Then Exit Sub
         If e.Column.Name = "Substatuscode" Then
-            mycod = Convert.ToString(e.Value)
-            ShowSubstatuscode(mycod)
+            ShowSubstatuscode(Convert.ToString(e.Value))
         End If
     End Sub
 
