@@ -94,7 +94,7 @@ Partial Public Class Frm_jobbill
                     mySqldr = .ExecuteReader()
                 End With
                 '-------------------------------------------------------------------------
-                Dim mySqlFax As String = ""
+                Dim myPhoneFax As String = ""
                 Dim myPhoneTel1 As String = ""
                 Dim myPhoneMobile As String = ""
                 Dim myPhoneTelQty As Integer = 0
@@ -118,9 +118,9 @@ Partial Public Class Frm_jobbill
                     If mySqldr("Arphonetype") = "4" Then
                         myPhoneFaxQty += 1
                         If myPhoneFaxQty < (3) Then
-                            mySqlFax = mySqlFax & "," + mySqldr("Arphoneno")
+                            myPhoneFax = myPhoneFax & "," + mySqldr("Arphoneno")
                             If mySqldr("Arphoneext").ToString.Length <> 0 Then
-                                mySqlFax = mySqlFax & "-" & mySqldr("Arphoneext")
+                                myPhoneFax = myPhoneFax & "-" & mySqldr("Arphoneext")
                             End If
                         End If                      'For mobiles
                     End If
@@ -141,8 +141,8 @@ Partial Public Class Frm_jobbill
                 End If
 
 
-                If mySqlFax.ToString.Length > 0 Then
-                    TxtArfax.Text = Mid(mySqlFax, 2, mySqlFax.ToString.Length)
+                If myPhoneFax.ToString.Length > 0 Then
+                    TxtArfax.Text = Mid(myPhoneFax, 2, myPhoneFax.ToString.Length)
                     myConn.Close()
                 End If
                 If myPhoneMobile.ToString.Length > 0 Then
