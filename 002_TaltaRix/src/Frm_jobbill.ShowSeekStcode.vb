@@ -194,7 +194,7 @@ Partial Public Class Frm_jobbill
     ''' </summary>
     Private Sub GridView_CellValueChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles GridView.CellValueChanged
         Dim mySeekCode As String
-        Dim xAmt As Decimal
+        Dim xReduceitem As Decimal
         Dim xReduceitempercent As Decimal
         Dim xSumcost As Decimal
 
@@ -225,8 +225,8 @@ Partial Public Class Frm_jobbill
             xSumcost = GridView.GetFocusedRowCellValue("Sumcost")
             ' The percent applies to Sumcost. For example, 1500 at 10 gives Reduceitem 150.
             ' Writing Reduceitem raises this event again, so the Reduceitem branch also runs.
-            xAmt = (xSumcost * xReduceitempercent) / 100
-            GridView.SetFocusedRowCellValue(GridView.Columns("Reduceitem"), xAmt)
+            xReduceitem = (xSumcost * xReduceitempercent) / 100
+            GridView.SetFocusedRowCellValue(GridView.Columns("Reduceitem"), xReduceitem)
 
             CalTempall()
             CalculateCost()
