@@ -178,10 +178,10 @@ Partial Public Class Frm_jobbill
             ' myFormParameterStrA before the language dialog opens modally.
             If myVersion <> "SS" Then
                 myFormParameterStrA = Me.Name
-                Dim myFrom As New Frm_language
-                myFrom.Location = New System.Drawing.Point(129, 101)
-                myFrom.ShowDialog()
-                myFrom.Dispose()
+                Dim myFrm As New Frm_language
+                myFrm.Location = New System.Drawing.Point(129, 101)
+                myFrm.ShowDialog()
+                myFrm.Dispose()
             End If
         End If
     End Sub
@@ -210,10 +210,10 @@ Partial Public Class Frm_jobbill
         If e.Control And e.KeyCode = Keys.L Then
             If myVersion <> "SS" Then
                 myFormParameterStrA = Me.Name
-                Dim myFrom As New Frm_language
-                myFrom.Location = New System.Drawing.Point(129, 101)
-                myFrom.ShowDialog()
-                myFrom.Dispose()
+                Dim myFrm As New Frm_language
+                myFrm.Location = New System.Drawing.Point(129, 101)
+                myFrm.ShowDialog()
+                myFrm.Dispose()
             End If
         End If
     End Sub

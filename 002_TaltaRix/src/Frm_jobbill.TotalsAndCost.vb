@@ -411,12 +411,12 @@ Partial Public Class Frm_jobbill
     End Sub
 
     Private Sub RpStcode_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpStcode.ButtonClick
-        Dim myForm_strA As New Frm_seekstsale
-        myForm_strA.Location = New Point(129, 101) '限制在表單內
+        Dim myFrm As New Frm_seekstsale
+        myFrm.Location = New Point(129, 101) '限制在表單內
         ' ShowDialog blocks until the picker closes, so the myFormParameterStr values are read
         ' after the selection has been made.
-        myForm_strA.ShowDialog(Me)
-        myForm_strA.Dispose()
+        myFrm.ShowDialog(Me)
+        myFrm.Dispose()
         ShowStcode(myFormParameterStrA, myFormParameterStrB, myFormParameterStrC)
 
         ' If the picker returns an empty code, the line keeps its current Stcode.
