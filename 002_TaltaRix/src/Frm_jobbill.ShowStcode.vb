@@ -146,7 +146,7 @@ Partial Public Class Frm_jobbill
     Private Sub RpStcount_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpStcount.ButtonClick
         Dim mFrmSeekstcount As New Frm_seekstcount
 
-        mFrmSeekstcount.Location = New Point(CInt(129), CInt(101))
+        mFrmSeekstcount.Location = New Point(129, 101)
         mFrmSeekstcount.TxtStcode.Text = CStr(GridView.GetFocusedRowCellValue("Stcode"))
         mFrmSeekstcount.TxtStdes.Text = CStr(GridView.GetFocusedRowCellValue("Stdes"))
         mFrmSeekstcount.ShowDialog(Me)
