@@ -5,7 +5,7 @@ Imports System.IO
 Imports DevExpress.XtraGrid.Views.Grid
 Public Class Frm_seekbrandcode
     Dim mErrorMsg As String = "ไม่สามารถจัดการข้อมูล เนื่องจาก "
-    Private Sub Frm_seekpdcode_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_seekbrandcode_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CreateLanguageFileWithGrid(Me, TabControl, GridControl)
         SetLanguage()
         ClearText()

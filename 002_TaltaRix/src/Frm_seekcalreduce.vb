@@ -118,7 +118,7 @@ Public Class Frm_seekcalreduce
         Me.Close()
     End Sub
 
-    Private Sub ToolStripExit_Click_(sender As Object, e As EventArgs) Handles ToolStripExit.Click
+    Private Sub ToolStripExit_Click(sender As Object, e As EventArgs) Handles ToolStripExit.Click
         Me.Close()
     End Sub
 

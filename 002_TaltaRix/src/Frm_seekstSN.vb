@@ -12,7 +12,7 @@ Public Class Frm_seekstSN
     ''' so a caller that reads myFormParameterStrA after the form closes gets an empty string unless
     ''' a serial was picked.
     ''' </summary>
-    Private Sub Frm_seekmaitem_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_seekstSN_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Call CreateLanguageFileWithGrid(Me, TabControl, GridControl)
 
@@ -85,7 +85,7 @@ Public Class Frm_seekstSN
     ''' <summary>
     ''' Enter and Down move focus forward, and Up moves it back, by simulating Tab.
     ''' </summary>
-    Private Sub Frm_seekmaitem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub Frm_seekstSN_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
         ElseIf e.KeyCode = Keys.Down Then
@@ -112,7 +112,7 @@ Public Class Frm_seekstSN
         End If
     End Sub
 
-    Private Sub Frm_seekmaitem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub Frm_seekstSN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' Swallows the Enter character that KeyDown already turned into a Tab.
         If e.KeyChar = Chr(13) Then
             e.Handled = True

@@ -10,7 +10,7 @@ Public Class Frm_seekstcount
 
     Dim mErrorMsg As String = "ไม่สามารถจัดการข้อมูล เนื่องจาก "
 
-    Private Sub Frm_seekmaitem_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_seekstcount_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call CreateLanguageFileWithGrid(Me, TabControl, GridControl)
         Call SetLanguage()
 
@@ -85,7 +85,7 @@ Public Class Frm_seekstcount
         End Using
     End Sub
 
-    Private Sub Frm_seekmaitem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub Frm_seekstcount_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
         End If
@@ -121,7 +121,7 @@ Public Class Frm_seekstcount
         End If
     End Sub
 
-    Private Sub Frm_seekmaitem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub Frm_seekstcount_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' KeyDown has already turned Enter into Tab, so the Enter character is swallowed here.
         If e.KeyChar = ChrW(Keys.Enter) Then
             e.Handled = True

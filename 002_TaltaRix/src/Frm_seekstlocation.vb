@@ -10,7 +10,7 @@ Public Class Frm_seekstlocation
     Public mSNtype As String
     Dim mErrorMsg As String = "ไม่สามารถจัดการข้อมูล เนื่องจาก "
 
-    Private Sub Frm_seekmaitem_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_seekstlocation_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CreateLanguageFileWithGrid(Me, TabControl, GridControl)
         SetLanguage()
 
@@ -59,7 +59,7 @@ Public Class Frm_seekstlocation
             sr.Close()
         End Using
     End Sub
-    Private Sub Frm_seekmaitem_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub Frm_seekstlocation_KeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles MyBase.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
             Exit Sub
@@ -87,7 +87,7 @@ Public Class Frm_seekstlocation
         End If
 
     End Sub
-    Private Sub Frm_seekmaitem_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub Frm_seekstlocation_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles MyBase.KeyPress
         ' Swallows Return so Enter, already turned into Tab above, does not also beep.
         If e.KeyChar = Chr(Keys.Return) Then e.Handled = True
     End Sub

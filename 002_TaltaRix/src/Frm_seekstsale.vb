@@ -745,7 +745,7 @@ Public Class Frm_seekstsale
         myConn.Close()
     End Sub
 
-    Private Sub GridView1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridViewLocation.Click
+    Private Sub GridViewLocation_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridViewLocation.Click
         Dim MyDataSet As DataSet
         Dim Stcode, Locationcode, SnLayer, SnBox, SnChannel, myStr As String
 
@@ -799,7 +799,7 @@ Public Class Frm_seekstsale
         myConn.Close()
     End Sub
 
-    Private Sub GridView1_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridViewLocation.DoubleClick
+    Private Sub GridViewLocation_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridViewLocation.DoubleClick
         Dim mSNtype, myStr As String
         If GridViewLocation.RowCount = 0 Then
             Exit Sub
@@ -872,7 +872,7 @@ Public Class Frm_seekstsale
         Me.Close()
 
     End Sub
-    Private Sub GridView2_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridViewSN.DoubleClick
+    Private Sub GridViewSN_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridViewSN.DoubleClick
         Dim mSNtype, myStr As String
         If GridViewSN.RowCount = 0 Then
             Exit Sub

@@ -9,7 +9,7 @@ Imports MySql.Data.MySqlClient
 Public Class Frm_seektoolSN
     Dim mErrorMsg As String = "ไม่สามารถจัดการข้อมูล เนื่องจาก "
 
-    Private Sub Frm_seekmaitem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
+    Private Sub Frm_seektoolSN_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         ' Enter and Down move focus forward and Up moves it back by simulating Tab. This relies on
         ' KeyPreview being set on the form.
         If e.KeyCode = Keys.Enter Then
@@ -32,14 +32,14 @@ Public Class Frm_seektoolSN
             End If
         End If
     End Sub
-    Private Sub Frm_seekmaitem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
+    Private Sub Frm_seektoolSN_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles MyBase.KeyPress
         ' Swallows the Enter character so the focused control does not also act on it after focus
         ' has moved.
         If e.KeyChar = ChrW(13) Then
             e.Handled = True
         End If
     End Sub
-    Private Sub Frm_seekmaitem_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_seektoolSN_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Call CreateLanguageFileWithGrid(Me, Me.TabControl, Me.GridControl)
         Call SetLanguage()
         ' Cleared so a value left over from another screen is not read back as a selection.

@@ -8,7 +8,7 @@ Imports MySql.Data.MySqlClient
 ''' </summary>
 Public Class Frm_seektoolcount
     Dim mErrorMsg As String = "ไม่สามารถจัดการข้อมูล เนื่องจาก "
-    Private Sub Frm_seekmaitem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Frm_seektoolcount_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         ' With KeyPreview on, Enter and Down act as Tab and Up as Shift+Tab; the early exits keep
         ' these keys from reaching the later checks.
         If e.KeyCode = Keys.Enter Then
@@ -41,14 +41,14 @@ Public Class Frm_seektoolcount
         End If
     End Sub
 
-    Private Sub Frm_seekmaitem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub Frm_seektoolcount_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Swallows the Enter character that the KeyDown handler has already turned into Tab.
         If e.KeyChar = Chr(13) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub Frm_seekmaitem_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub Frm_seektoolcount_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         CreateLanguageFileWithGrid(Me, TabControl, GridControl)
         SetLanguage()
         ' Cleared so that closing without choosing hands back an empty string; the same shared

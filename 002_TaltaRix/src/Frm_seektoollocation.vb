@@ -13,7 +13,7 @@ Public Class Frm_seektoollocation
     Public mToolsntype As String
     Dim mErrorMsg As String = "ไม่สามารถจัดการข้อมูล เนื่องจาก "
 
-    Private Sub Frm_seekmaitem_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub Frm_seektoollocation_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
@@ -41,14 +41,14 @@ Public Class Frm_seektoollocation
         End If
     End Sub
 
-    Private Sub Frm_seekmaitem_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
+    Private Sub Frm_seektoollocation_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
         ' Stops the Enter character after KeyDown has already turned it into a Tab.
         If e.KeyChar = ChrW(13) Then
             e.Handled = True
         End If
     End Sub
 
-    Private Sub Frm_seekmaitem_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_seektoollocation_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Call CreateLanguageFileWithGrid(Me, TabControl, GridControl)
         ' Runs before the query so a translated mErrorMsg is already in place if the query fails.
