@@ -17,7 +17,7 @@ Public Class Frm_seekRC
     Sub SetLanguage()
         Dim pathFileName As String, aryTextFile() As String
         Dim objReader As System.IO.StreamReader
-        Dim myArray As String, myMemo As String
+        Dim myLine As String, myMemo As String
         Dim tmpstr() As String
         ' The file is Language\<form name>.ns under the program folder. If it is missing, the
         ' designer texts stay.
@@ -28,11 +28,11 @@ Public Class Frm_seekRC
         objReader = System.IO.File.OpenText(pathFileName)
 
         Try
-            myArray = objReader.ReadLine
-            While Not myArray Is Nothing
+            myLine = objReader.ReadLine
+            While Not myLine Is Nothing
                 ' Each line holds a comma-separated record, and the first field is a tag that
                 ' picks the handler.
-                tmpstr = Split(myArray, ",")
+                tmpstr = Split(myLine, ",")
                 myMemo = Trim(tmpstr(0))
                 If myMemo = "LAB" Or myMemo = "BTN" Or myMemo = "CHB" Or myMemo = "TOT" Or myMemo = "GRB" Or myMemo = "TAB" Then
                     ShowLangText(Me, TabControl, ToolTip, tmpstr)
@@ -47,10 +47,10 @@ Public Class Frm_seekRC
                     ' A MSG line needs at least two fields, or tmpstr(1) throws.
                     If tmpstr(1) = "ERR" Then mErrorMsg = ShowLangMSG(tmpstr(1), tmpstr)
                 End If
-                myArray = objReader.ReadLine
+                myLine = objReader.ReadLine
                 ' Reading stops at the first blank line, and also at end of file, because
                 ' Trim(Nothing) is "". Lines after a blank line are never applied.
-                If Trim(myArray).Length = 0 Then Exit While
+                If Trim(myLine).Length = 0 Then Exit While
             End While
             objReader.Close()
         Finally

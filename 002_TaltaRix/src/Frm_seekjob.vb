@@ -214,94 +214,94 @@ Public Class Frm_seekjob
                 myConn = New MySql.Data.MySqlClient.MySqlConnection
         End Select
 
-        Dim mStr, mStr2, mStr3, mstr0 As String
+        Dim mStr, mPersonFilter, mStatusFilter, mSql As String
         Dim mParams As New List(Of KeyValuePair(Of String, String))
         mStr = ""
-        mStr3 = ""
-        mStr2 = ""
+        mStatusFilter = ""
+        mPersonFilter = ""
         ' TxtChkFrm is hidden; its Text picks the status filter, and only Frm_PD and Frm_RC also
         ' filter by employee.
         If myJobprocess = "Y" Then
             If TxtChkFrm.Text = "Frm_calling" Then      'ดึงจากเมนูย่อยต้องโชว์ rc approve
-                mStr3 = " (Currstatus='CL' Or Currstatus='RC' Or Currstatus='C1' Or Currstatus='C2') "
+                mStatusFilter = " (Currstatus='CL' Or Currstatus='RC' Or Currstatus='C1' Or Currstatus='C2') "
             ElseIf TxtChkFrm.Text = "Frm_jobbill" Then
-                mStr3 = " (Currstatus='CL' Or Currstatus='RC' Or Currstatus='C1' Or Currstatus='C2' Or Currstatus='WC') "
+                mStatusFilter = " (Currstatus='CL' Or Currstatus='RC' Or Currstatus='C1' Or Currstatus='C2' Or Currstatus='WC') "
             ElseIf TxtChkFrm.Text = "Frm_EA" Then
-                mStr3 = " (Currstatus='BJ') "
+                mStatusFilter = " (Currstatus='BJ') "
             ElseIf TxtChkFrm.Text = "Frm_PD" Then   'ดึงจากเมนูย่อยต้องโชว์ รพ. รายjob
-                mStr3 = " (Currstatus='QT'  Or Currstatus='EA') "
+                mStatusFilter = " (Currstatus='QT'  Or Currstatus='EA') "
                 ' The person parameter is added before any search parameter, matching its earlier
                 ' place in the SQL, which keeps positional "?" binding correct.
-                mStr2 = " (Personcode =" & AddParam(mParams, "pPerson", TxtPerson.Text) & ") "
+                mPersonFilter = " (Personcode =" & AddParam(mParams, "pPerson", TxtPerson.Text) & ") "
             ElseIf TxtChkFrm.Text = "Frm_RC" Then   'ดึงจากเมนูย่อยต้องโชว์ รพ. รายjob
-                mStr3 = " (Currstatus='PD'  Or Currstatus='PR') "
-                mStr2 = " (Personcode =" & AddParam(mParams, "pPerson", TxtPerson.Text) & ") "
+                mStatusFilter = " (Currstatus='PD'  Or Currstatus='PR') "
+                mPersonFilter = " (Personcode =" & AddParam(mParams, "pPerson", TxtPerson.Text) & ") "
             End If
         End If
         If RadioButton1.Checked = True Then
             ' With an employee filter the query reads View_jobperson instead of Jobhead.
-            If mStr2 = "" Then
-                mstr0 = "Select * From Jobhead Where "
+            If mPersonFilter = "" Then
+                mSql = "Select * From Jobhead Where "
             Else
-                mstr0 = "Select * From View_jobperson Where " & mStr2 & "  And "
+                mSql = "Select * From View_jobperson Where " & mPersonFilter & "  And "
             End If
-            If mStr3 <> "" Then mstr0 = mstr0 & mStr3 & "  And "
+            If mStatusFilter <> "" Then mSql = mSql & mStatusFilter & "  And "
             ' Between includes both ends, so the default range after ClearText returns only rows
             ' whose Days value equals today.
-            mstr0 = mstr0 & " Days Between " & SeekDate(TxtBeginday.DateTime) & " And " & SeekDate(TxtEndday.DateTime) & " "
-            mstr0 = mstr0 & " Order By Days,Docno"
+            mSql = mSql & " Days Between " & SeekDate(TxtBeginday.DateTime) & " And " & SeekDate(TxtEndday.DateTime) & " "
+            mSql = mSql & " Order By Days,Docno"
         End If
         If RadioButton2.Checked = True Then
-            If mStr2 = "" Then
-                mstr0 = "Select * From Jobhead Where "
+            If mPersonFilter = "" Then
+                mSql = "Select * From Jobhead Where "
             Else
-                mstr0 = "Select * From View_jobperson Where " & mStr2 & "  And "
+                mSql = "Select * From View_jobperson Where " & mPersonFilter & "  And "
             End If
-            If mStr3 <> "" Then mstr0 = mstr0 & mStr3 & " And "
+            If mStatusFilter <> "" Then mSql = mSql & mStatusFilter & " And "
             ' The text is wrapped in % for a substring match; an empty TxtSeek matches every row
             ' whose column is not null.
-            mstr0 = mstr0 & " Machineno Like " & AddParam(mParams, "pSeek", "%" & TxtSeek.Text & "%") & "  Order By Days,Docno"
+            mSql = mSql & " Machineno Like " & AddParam(mParams, "pSeek", "%" & TxtSeek.Text & "%") & "  Order By Days,Docno"
         End If
         If RadioButton3.Checked = True Then
-            If mStr2 = "" Then
-                mstr0 = "Select * From Jobhead Where "
+            If mPersonFilter = "" Then
+                mSql = "Select * From Jobhead Where "
             Else
-                mstr0 = "Select * From View_jobperson Where " & mStr2 & "  And "
+                mSql = "Select * From View_jobperson Where " & mPersonFilter & "  And "
             End If
-            If mStr3 <> "" Then mstr0 = mstr0 & mStr3 & "  And  "
-            mstr0 = mstr0 & "  Docno Like " & AddParam(mParams, "pSeek", "%" & TxtSeek.Text & "%") & "  Order By Days,Docno"
+            If mStatusFilter <> "" Then mSql = mSql & mStatusFilter & "  And  "
+            mSql = mSql & "  Docno Like " & AddParam(mParams, "pSeek", "%" & TxtSeek.Text & "%") & "  Order By Days,Docno"
         End If
         If RadioButton4.Checked = True Then
-            If mStr2 = "" Then
-                mstr0 = "Select * From Jobhead Where "
+            If mPersonFilter = "" Then
+                mSql = "Select * From Jobhead Where "
             Else
-                mstr0 = "Select * From View_jobperson Where " & mStr2 & "  And "
+                mSql = "Select * From View_jobperson Where " & mPersonFilter & "  And "
             End If
-            If mStr3 <> "" Then mstr0 = mstr0 & mStr3 & "  And  "
-            mstr0 = mstr0 & " Arname Like " & AddParam(mParams, "pSeek", "%" & TxtSeek.Text & "%") & "  Order By Days,Docno"
+            If mStatusFilter <> "" Then mSql = mSql & mStatusFilter & "  And  "
+            mSql = mSql & " Arname Like " & AddParam(mParams, "pSeek", "%" & TxtSeek.Text & "%") & "  Order By Days,Docno"
         End If
         If RadioButton5.Checked = True Then
-            If mStr2 = "" Then
-                mstr0 = "Select * From Jobhead Where "
+            If mPersonFilter = "" Then
+                mSql = "Select * From Jobhead Where "
             Else
-                mstr0 = "Select * From View_jobperson Where " & mStr2 & "  And "
+                mSql = "Select * From View_jobperson Where " & mPersonFilter & "  And "
             End If
-            If mStr3 <> "" Then mstr0 = mstr0 & mStr3 & " And "
-            mstr0 = mstr0 & " Currstatus Like " & AddParam(mParams, "pSeek", "%" & TxtSeek.Text & "%") & "  Order By Days,Docno"
+            If mStatusFilter <> "" Then mSql = mSql & mStatusFilter & " And "
+            mSql = mSql & " Currstatus Like " & AddParam(mParams, "pSeek", "%" & TxtSeek.Text & "%") & "  Order By Days,Docno"
         End If
         If RadioButton6.Checked = True Then
-            If mStr2 = "" Then
-                mstr0 = "Select * From Jobhead Where "
+            If mPersonFilter = "" Then
+                mSql = "Select * From Jobhead Where "
             Else
-                mstr0 = "Select * From View_jobperson Where " & mStr2 & "  And "
+                mSql = "Select * From View_jobperson Where " & mPersonFilter & "  And "
             End If
-            If mStr3 <> "" Then mstr0 = mstr0 & mStr3 & " And "
+            If mStatusFilter <> "" Then mSql = mSql & mStatusFilter & " And "
             ' Each of the three Like clauses gets its own parameter name even though the values
             ' are identical, so no named parameter appears twice.
-            mstr0 = mstr0 & " (Artel Like " & AddParam(mParams, "pSeek1", "%" & TxtSeek.Text & "%") & " "
-            mstr0 = mstr0 & " Or Arfax Like " & AddParam(mParams, "pSeek2", "%" & TxtSeek.Text & "%") & "  "
-            mstr0 = mstr0 & " Or Armobile Like " & AddParam(mParams, "pSeek3", "%" & TxtSeek.Text & "%") & ")  "
-            mstr0 = mstr0 & "  Order By Days,Docno"
+            mSql = mSql & " (Artel Like " & AddParam(mParams, "pSeek1", "%" & TxtSeek.Text & "%") & " "
+            mSql = mSql & " Or Arfax Like " & AddParam(mParams, "pSeek2", "%" & TxtSeek.Text & "%") & "  "
+            mSql = mSql & " Or Armobile Like " & AddParam(mParams, "pSeek3", "%" & TxtSeek.Text & "%") & ")  "
+            mSql = mSql & "  Order By Days,Docno"
         End If
 
         Try
@@ -315,13 +315,13 @@ Public Class Frm_seekjob
             Select Case myDatabasetype
                 Case 0 ' Access
                     myAdapter = New OleDb.OleDbDataAdapter
-                    myAdapter.SelectCommand = SetParams(New OleDb.OleDbCommand(mstr0, myConn), mParams)
+                    myAdapter.SelectCommand = SetParams(New OleDb.OleDbCommand(mSql, myConn), mParams)
                 Case 1 ' Sql Server
                     myAdapter = New SqlDataAdapter
-                    myAdapter.SelectCommand = SetParams(New SqlCommand(mstr0, myConn), mParams)
+                    myAdapter.SelectCommand = SetParams(New SqlCommand(mSql, myConn), mParams)
                 Case 2 'MySql
                     myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
-                    myAdapter.SelectCommand = SetParams(New MySql.Data.MySqlClient.MySqlCommand(mstr0, myConn), mParams)
+                    myAdapter.SelectCommand = SetParams(New MySql.Data.MySqlClient.MySqlCommand(mSql, myConn), mParams)
             End Select
             Dim objds As DataSet = New DataSet()
             ' The table is always named "Jobhead", even when the rows come from View_jobperson,

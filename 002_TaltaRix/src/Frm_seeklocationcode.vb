@@ -20,9 +20,9 @@ Public Class Frm_seeklocationcode
         Dim pFileLanguage As String
         pFileLanguage = Application.StartupPath & "\Language\" & Me.Name & ".ns"
         If Not System.IO.File.Exists(pFileLanguage) Then Exit Sub
-        Using objWrite As System.IO.StreamReader = System.IO.File.OpenText(pFileLanguage)
+        Using objRead As System.IO.StreamReader = System.IO.File.OpenText(pFileLanguage)
             Dim strRead As String
-            strRead = objWrite.ReadLine
+            strRead = objRead.ReadLine
             Dim strArr() As String
             Dim strType As String
             While Not strRead Is Nothing
@@ -54,11 +54,11 @@ Public Class Frm_seeklocationcode
                         mErrorMsg = ShowLangMSG(strArr(1), strArr)
                     End If
                 End If
-                strRead = objWrite.ReadLine
+                strRead = objRead.ReadLine
                 ' Reading stops at the first blank line, so any entries after it are ignored.
                 If Trim(strRead).Length = 0 Then Exit While
             End While
-            objWrite.Close()
+            objRead.Close()
         End Using
     End Sub
     Private Sub ToolStripExit_Click(sender As Object, e As EventArgs) Handles ToolStripExit.Click

@@ -292,11 +292,11 @@ Public Class Frm_seekopenstatus
                 myAdapter.Fill(myDataset, "View_open")
                 Dim dt1 As DataTable = myDataset.Tables("View_open")
                 Dim nl As DataRow
-                Dim Dset As String
+                Dim mline As String
                 Dim mparts() As String
                 For i As Integer = 0 To ListBox.Items.Count - 1
-                    Dset = ListBox.Items(i).ToString
-                    mparts = Split(Dset, ChrW(31))
+                    mline = ListBox.Items(i).ToString
+                    mparts = Split(mline, ChrW(31))
                     nl = dt1.NewRow
                     ' Display text is parsed back with CDate and CDec under the current culture,
                     ' so the grid's display format must be one these accept.

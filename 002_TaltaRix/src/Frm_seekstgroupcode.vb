@@ -143,12 +143,12 @@ Public Class Frm_seekstgroupcode
                 myConn = New MySql.Data.MySqlClient.MySqlConnection
         End Select
 
-        Dim miUser As String = ""
+        Dim miSql As String = ""
         ' OleDb takes only positional "?" markers, while SqlClient and MySQL need the named
         ' marker.
         Dim miSeek As String = If(myDatabasetype = 0, "?", "@Seek")
-        If RadioButton1.Checked = True Then miUser = "Select * From Stgroupcode Where Stgroupdes Like " & miSeek & " Order By Stgroupcode"
-        If RadioButton2.Checked = True Then miUser = "Select * From Stgroupcode Where Stgroupcode Like " & miSeek & " Order By Stgroupcode"
+        If RadioButton1.Checked = True Then miSql = "Select * From Stgroupcode Where Stgroupdes Like " & miSeek & " Order By Stgroupcode"
+        If RadioButton2.Checked = True Then miSql = "Select * From Stgroupcode Where Stgroupcode Like " & miSeek & " Order By Stgroupcode"
 
         Try
 
@@ -163,13 +163,13 @@ Public Class Frm_seekstgroupcode
             Select Case myDatabasetype
                 Case 0
                     myAdapter = New OleDb.OleDbDataAdapter
-                    myAdapter.SelectCommand = New OleDb.OleDbCommand(miUser, myConn)
+                    myAdapter.SelectCommand = New OleDb.OleDbCommand(miSql, myConn)
                 Case 1
                     myAdapter = New SqlClient.SqlDataAdapter
-                    myAdapter.SelectCommand = New SqlClient.SqlCommand(miUser, myConn)
+                    myAdapter.SelectCommand = New SqlClient.SqlCommand(miSql, myConn)
                 Case 2
                     myAdapter = New MySql.Data.MySqlClient.MySqlDataAdapter
-                    myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(miUser, myConn)
+                    myAdapter.SelectCommand = New MySql.Data.MySqlClient.MySqlCommand(miSql, myConn)
             End Select
             ' Access uses the positional "?" placeholder, so there the "@Seek" name is ignored and
             ' the value binds by position. The text is wrapped in % on both sides, so it matches

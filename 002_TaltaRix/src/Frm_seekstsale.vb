@@ -520,34 +520,34 @@ Public Class Frm_seekstsale
 
     Public Function GetStgroupcode() As String
         '*สำหรับตัดข้อมูลออก
-        Dim a As String
-        a = ""
+        Dim mStgroupcode As String
+        mStgroupcode = ""
         Dim I As Integer
-        ' The scan runs from the end toward the start and overwrites a at every "=", so the
+        ' The scan runs from the end toward the start and overwrites mStgroupcode at every "=", so the
         ' leftmost "=" wins: "A01=Tools" gives "A01". The last character is never tested. Text
         ' with no "=", such as the first item or an empty combo, gives "". That turns the LIKE
         ' filters into '%', which matches every group.
         For I = ComboStgroupcode.Text.Length - 1 To 1 Step -1
             If Mid(ComboStgroupcode.Text, I, 1) = "=" Then
-                a = Mid(ComboStgroupcode.Text, 1, I - 1)
+                mStgroupcode = Mid(ComboStgroupcode.Text, 1, I - 1)
             End If
         Next
-        GetStgroupcode = a
+        GetStgroupcode = mStgroupcode
     End Function
 
     Public Function GetLocationcode() As String
         '*สำหรับตัดข้อมูลออก
-        Dim a As String
-        a = ""
+        Dim mLocationcode As String
+        mLocationcode = ""
         Dim I As Integer
         ' Same rule as GetStgroupcode: the code before the leftmost "=", or "" for the first item,
         ' which makes the warehouse filter match every row.
         For I = ComboStlocation.Text.Length - 1 To 1 Step -1
             If Mid(ComboStlocation.Text, I, 1) = "=" Then
-                a = Mid(ComboStlocation.Text, 1, I - 1)
+                mLocationcode = Mid(ComboStlocation.Text, 1, I - 1)
             End If
         Next
-        GetLocationcode = a
+        GetLocationcode = mLocationcode
     End Function
 
     Private Sub GridView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles GridView.DoubleClick

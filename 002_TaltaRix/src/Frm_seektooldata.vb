@@ -204,25 +204,25 @@ Public Class Frm_seektooldata
         Dim lLocationcode As String = SqlText(GetLocationcode())
         ' The unused side of the name OR keeps this marker instead of an empty string. An empty
         ' value would become LIKE '%', match every row and cancel the chosen condition.
-        Dim lToolnamepic As String = "99Blank99"
+        Dim lTooldes As String = "99Blank99"
         Dim lToolname As String = "99Blank99"
         ' The condition is read from the first character of the combo text. "1" searches Tooldes
         ' only and "2" searches Toolname only. Anything else, such as the first entry, searches
         ' both with the same text.
         If Mid(ComboCond.Text, 1, 1) = "1" Then
-            lToolnamepic = SqlText(TxtSeek.Text)
+            lTooldes = SqlText(TxtSeek.Text)
         Else
             If Mid(ComboCond.Text, 1, 1) = "2" Then
                 lToolname = SqlText(TxtSeek.Text)
             Else
                 lToolname = SqlText(TxtSeek.Text)
-                lToolnamepic = SqlText(TxtSeek.Text)
+                lTooldes = SqlText(TxtSeek.Text)
             End If
         End If
         If RadioButton1.Checked Then
             'ค้นหาจากรายละเอียดข้างหน้า
             T_select = "Select * From ToolcodeMain "
-            T_select &= " Where (Tooldes Like '" & lToolnamepic & "%' OR Toolname Like '" & lToolname & "%') "
+            T_select &= " Where (Tooldes Like '" & lTooldes & "%' OR Toolname Like '" & lToolname & "%') "
             ' The location code is matched with the same pattern as the names. In this prefix mode
             ' "A1" also matches "A10". The suffix and contains modes below put '%' at the other
             ' end or at both ends.
@@ -232,14 +232,14 @@ Public Class Frm_seektooldata
         If RadioButton2.Checked Then
             'ค้นหาจากรายละเอียดข้างหลัง
             T_select = "Select * From ToolcodeMain "
-            T_select &= " Where (Tooldes Like '%" & lToolnamepic & "' OR Toolname Like '%" & lToolname & "') "
+            T_select &= " Where (Tooldes Like '%" & lTooldes & "' OR Toolname Like '%" & lToolname & "') "
             T_select &= " And Locationmain Like '%" & lLocationcode & "' "
             T_select &= " Order By Toolcode"
         End If
         If RadioButton3.Checked Then
             'ค้นจากคำบางคำในกลุ่ม
             T_select = "Select * From ToolcodeMain "
-            T_select &= " Where (Tooldes Like '%" & lToolnamepic & "%' OR Toolname Like '%" & lToolname & "%') "
+            T_select &= " Where (Tooldes Like '%" & lTooldes & "%' OR Toolname Like '%" & lToolname & "%') "
             T_select &= " And Locationmain Like '%" & lLocationcode & "%' "
             T_select &= " Order By Toolcode"
         End If
@@ -285,21 +285,21 @@ Public Class Frm_seektooldata
             If RadioButton1.Checked Then
                 'ค้นหาจากรายละเอียดข้างหน้า
                 T_select = "Select * From View_toollocation "
-                T_select &= " Where (Tooldes Like '" & lToolnamepic & "%' OR Toolname Like '" & lToolname & "%') "
+                T_select &= " Where (Tooldes Like '" & lTooldes & "%' OR Toolname Like '" & lToolname & "%') "
                 T_select &= " And Locationcode Like '" & lLocationcode & "%' "
                 T_select &= " Order By Toolcode"
             End If
             If RadioButton2.Checked Then
                 'ค้นหาจากรายละเอียดข้างหลัง
                 T_select = "Select * From View_toollocation "
-                T_select &= " Where (Tooldes Like '%" & lToolnamepic & "' OR Toolname Like '%" & lToolname & "') "
+                T_select &= " Where (Tooldes Like '%" & lTooldes & "' OR Toolname Like '%" & lToolname & "') "
                 T_select &= " And Locationcode Like '%" & lLocationcode & "' "
                 T_select &= " Order By Toolcode"
             End If
             If RadioButton3.Checked Then
                 'ค้นจากคำบางคำในกลุ่ม
                 T_select = "Select * From View_toollocation "
-                T_select &= " Where (Tooldes Like '%" & lToolnamepic & "%' OR Toolname Like '%" & lToolname & "%') "
+                T_select &= " Where (Tooldes Like '%" & lTooldes & "%' OR Toolname Like '%" & lToolname & "%') "
                 T_select &= " And Locationcode Like '%" & lLocationcode & "%' "
                 T_select &= " Order By Toolcode"
             End If
@@ -343,7 +343,7 @@ Public Class Frm_seektooldata
             If RadioButton1.Checked Then
                 'ค้นหาจากรายละเอียดข้างหน้า
                 T_select = "Select * From View_toolsn "
-                T_select &= " Where (Tooldes Like '" & lToolnamepic & "%' OR Toolname Like '" & lToolname & "%') "
+                T_select &= " Where (Tooldes Like '" & lTooldes & "%' OR Toolname Like '" & lToolname & "%') "
                 T_select &= " And Locationcode Like '" & lLocationcode & "%' "
                 T_select &= " And SNstatus='Y' "
                 T_select &= " Order By Toolcode,SN"
@@ -351,7 +351,7 @@ Public Class Frm_seektooldata
             If RadioButton2.Checked Then
                 'ค้นหาจากรายละเอียดข้างหลัง
                 T_select = "Select * From View_toolsn "
-                T_select &= " Where (Tooldes Like '%" & lToolnamepic & "' OR Toolname Like '%" & lToolname & "') "
+                T_select &= " Where (Tooldes Like '%" & lTooldes & "' OR Toolname Like '%" & lToolname & "') "
                 T_select &= " And Locationcode Like '%" & lLocationcode & "' "
                 T_select &= " And SNstatus='Y' "
                 T_select &= " Order By Toolcode,SN"
@@ -359,7 +359,7 @@ Public Class Frm_seektooldata
             If RadioButton3.Checked Then
                 'ค้นจากคำบางคำในกลุ่ม
                 T_select = "Select * From View_toolsn "
-                T_select &= " Where (Tooldes Like '%" & lToolnamepic & "%' OR Toolname Like '%" & lToolname & "%') "
+                T_select &= " Where (Tooldes Like '%" & lTooldes & "%' OR Toolname Like '%" & lToolname & "%') "
                 T_select &= " And Locationcode Like '%" & lLocationcode & "%' "
                 T_select &= " And SNstatus='Y' "
                 T_select &= " Order By Toolcode,SN"
