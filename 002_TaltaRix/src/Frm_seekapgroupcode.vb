@@ -48,7 +48,7 @@ Public Class Frm_seekapgroupcode
          iFile.Close()
       Finally
          If iFile IsNot Nothing Then
-            CType(iFile, IDisposable).Dispose()
+            iFile.Dispose()
          End If
       End Try
    End Sub

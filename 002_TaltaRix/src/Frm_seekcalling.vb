@@ -89,7 +89,7 @@ Public Class Frm_seekcalling
 
         Finally
             If myFileVar IsNot Nothing Then
-                DirectCast(myFileVar, IDisposable).Dispose()
+                myFileVar.Dispose()
             End If
         End Try
 

@@ -49,7 +49,7 @@ Public Class Frm_seekjob
             SR.Close()
         Finally
             If Not (SR Is Nothing) Then
-                CType(SR, IDisposable).Dispose()
+                SR.Dispose()
             End If
         End Try
     End Sub

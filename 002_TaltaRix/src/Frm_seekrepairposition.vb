@@ -90,7 +90,7 @@ Public Class Frm_seekrepairposition
         Finally
             ' The reader is disposed even if a language handler throws.
             If Not sr Is Nothing Then
-                DirectCast(sr, IDisposable).Dispose()
+                sr.Dispose()
             End If
         End Try
 

@@ -122,7 +122,7 @@ Public Class Frm_seekstSN
     Private Sub ShowSeekStsn(ByVal SeekCode As String)
 
         ' Uses 0 for OleDb, 1 for SQL Server and 2 for MySQL.
-        Select Case CInt(myDatabasetype)
+        Select Case myDatabasetype
             Case 0
                 myConn = New OleDb.OleDbConnection
             Case 1
@@ -152,7 +152,7 @@ Public Class Frm_seekstSN
 
             myStrSQL &= " Order By SN"
 
-            Select Case CInt(myDatabasetype)
+            Select Case myDatabasetype
                 Case 0
                     myAdapter = New OleDb.OleDbDataAdapter
                     ' OleDb binds parameters by position with ?, so the named placeholder is
