@@ -29,8 +29,7 @@ Public Class Frm_seekcameback
         End If
     End Sub
     Private Sub Frm_seekcameback_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles Me.KeyPress
-        Dim c As Char = e.KeyChar
-        If c = ChrW(Keys.Enter) Then
+        If e.KeyChar = ChrW(Keys.Enter) Then
             ' The Enter character is swallowed so it does not also reach the control that now has
             ' focus.
             e.Handled = True
