@@ -23,10 +23,10 @@ Partial Public Class Frm_recv
         Dim SqlTrSvr As SqlClient.SqlTransaction
         Dim SqldrMySql As MySql.Data.MySqlClient.MySqlDataReader
         Dim SqlTrMySql As MySql.Data.MySqlClient.MySqlTransaction
-        Dim R1 As Boolean
-        Dim VRecvquan, VOpenquan, VQQRecvquan, VQQPaymoney As Decimal
+        Dim chkpass As Boolean
+        Dim VRecvquan, VOpenquan, VTotalcost, VTotalReduceitem As Decimal
         Dim VCurrentrun As Integer
-        Dim QQSNtype As String
+        Dim VSNtype As String
         Dim dr As DataRow
         Dim dt As DataTable
         If mCanadd = "N" Then
@@ -61,10 +61,10 @@ Partial Public Class Frm_recv
             End With
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
             'Check Description Exist
-            R1 = False
-            R1 = GridView.LocateByDisplayText(0, Stcode, "")
+            chkpass = False
+            chkpass = GridView.LocateByDisplayText(0, Stcode, "")
             GridView.MoveFirst()
-            If R1 = False Then
+            If chkpass = False Then
                 MessageBox.Show(mChkDes, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
@@ -142,8 +142,8 @@ Partial Public Class Frm_recv
                 mySqldr.Close()
             Else
                 mySqldr.Close()
-                VQQRecvquan = Sumcost.SummaryItem.SummaryValue
-                VQQPaymoney = Reduceitem.SummaryItem.SummaryValue
+                VTotalcost = Sumcost.SummaryItem.SummaryValue
+                VTotalReduceitem = Reduceitem.SummaryItem.SummaryValue
                 SqlC = "Insert Into Recvhead(Docno,Refdoc,Podoc,Days,Times,Apcode,Aptitle,Apname,Apaddr1,Apaddr2,Aptel,Apfax," _
                 & "Buytype,Aptaxid,Apbranchcode,Dateline,Taxtype,Taxdoc,Taxrate,Totalcost,TotalReduceitem,Totalamount,Reducepercent,Totalreduce," _
                 & "Totalall,Totaltrade,Totaltax,Comments,Buystatus,Usercode)" _
@@ -166,8 +166,8 @@ Partial Public Class Frm_recv
                 SqlC = SqlC & "'" & Mid(ComboTaxtype.Text, 1, 1) & "',"
                 SqlC = SqlC & "'" & SqlText(TxtTaxdoc.Text) & "',"
                 SqlC = SqlC & "" & TxtTaxrate.Value & ","
-                SqlC = SqlC & "" & VQQRecvquan & ","
-                SqlC = SqlC & "" & VQQPaymoney & ","
+                SqlC = SqlC & "" & VTotalcost & ","
+                SqlC = SqlC & "" & VTotalReduceitem & ","
                 SqlC = SqlC & "" & TxtTotalamount.Value & ","
                 SqlC = SqlC & "" & TxtReducepercent.Value & ","
                 SqlC = SqlC & "" & TxtTotalreduce.Value & ","
@@ -186,7 +186,7 @@ Partial Public Class Frm_recv
                 End With
                 GridView.MoveFirst()
                 For i = 0 To GridView.RowCount - 1
-                    QQSNtype = GridView.GetFocusedRowCellValue("SNtype")
+                    VSNtype = GridView.GetFocusedRowCellValue("SNtype")
                     If GridView.GetFocusedRowCellValue("Stcode").ToString.Length > 0 Then
                         If Trim(GridView.GetFocusedRowCellValue("Stcode")) <> "-" Then
                             AddStock()

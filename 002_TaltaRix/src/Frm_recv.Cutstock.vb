@@ -57,7 +57,7 @@ Partial Public Class Frm_recv
                 ' Only the first row that matches this Docno, Stcode and Item is used.
                 mySqldr.Read()
                 If mySqldr.HasRows = True Then
-                    Dim Cuttype As Object, TwSNtype As String, TwSN As String, Stcode As Object, Locationmain As Object, Layer As Object, Box As Object, Channel As Object, Quan As Object
+                    Dim Cuttype As Object, SNtype As String, SN As String, Stcode As Object, Locationmain As Object, Layer As Object, Box As Object, Channel As Object, Quan As Object
                     Cuttype = mySqldr("Cuttype")
                     Stcode = mySqldr("Stcode")
                     Locationmain = mySqldr("Locationmain")
@@ -65,8 +65,8 @@ Partial Public Class Frm_recv
                     Box = mySqldr("Box")
                     Channel = mySqldr("Channel")
                     Quan = mySqldr.Item("Addquan")
-                    TwSNtype = mySqldr("SNtype")
-                    TwSN = mySqldr("SN")
+                    SNtype = mySqldr("SNtype")
+                    SN = mySqldr("SN")
                     ' The reader is closed here, after every field has been copied into locals, so
                     ' the update below can run on the same connection.
                     mySqldr.Close()
@@ -131,7 +131,7 @@ Partial Public Class Frm_recv
                         ' The serial record is removed only when the line is serial-tracked and
                         ' also took the Cuttype "Y" path. It must match the same bin as the
                         ' quantity update.
-                        If TwSNtype = "Y" Then
+                        If SNtype = "Y" Then
                             strsql = "Delete From StcodeSN   Where Stcode=@Stcode "
                             strsql = strsql & " And Locationcode=@Locationcode And SN=@SN And SNLayer=@Layer And "
                             strsql = strsql & "SNBox=@Box And SNChannel=@Channel"
@@ -143,7 +143,7 @@ Partial Public Class Frm_recv
                                 .Parameters.Clear()
                                 .Parameters.AddWithValue("@Stcode", Convert.ToString(Stcode))
                                 .Parameters.AddWithValue("@Locationcode", Convert.ToString(Locationmain))
-                                .Parameters.AddWithValue("@SN", Convert.ToString(TwSN))
+                                .Parameters.AddWithValue("@SN", Convert.ToString(SN))
                                 .Parameters.AddWithValue("@Layer", Convert.ToString(Layer))
                                 .Parameters.AddWithValue("@Box", Convert.ToString(Box))
                                 .Parameters.AddWithValue("@Channel", Convert.ToString(Channel))

@@ -92,10 +92,10 @@ Partial Public Class Frm_recv
                 GridView.MoveNext()
             Next mRow
             GridView.MoveFirst()
-            Dim Stockcost, Amount As Decimal
+            Dim Stockcost, TotalReduceitem As Decimal
             ' Totals come from the grid footer summaries, not from the header text boxes.
             Stockcost = CDec(Sumcost.SummaryItem.SummaryValue)
-            Amount = CDec(Reduceitem.SummaryItem.SummaryValue)
+            TotalReduceitem = CDec(Reduceitem.SummaryItem.SummaryValue)
             ' Each statement clears the shared parameter list before its first SqlParam call, so
             ' numbering and positions start again at zero.
             myCmd.Parameters.Clear()
@@ -142,7 +142,7 @@ Partial Public Class Frm_recv
             mySQL = mySQL & "Taxdoc=" & SqlParam(TxtTaxdoc.Text) & ","
             mySQL = mySQL & "Taxrate=" & TxtTaxrate.Value & ","
             mySQL = mySQL & "Totalcost=" & Stockcost & ","
-            mySQL = mySQL & "TotalReduceitem=" & Amount & ","
+            mySQL = mySQL & "TotalReduceitem=" & TotalReduceitem & ","
             mySQL = mySQL & "Totalamount=" & TxtTotalamount.Value & ","
             mySQL = mySQL & "Reducepercent=" & TxtReducepercent.Value & ","
             mySQL = mySQL & "Totalreduce=" & TxtTotalreduce.Value & ","
@@ -250,28 +250,28 @@ Partial Public Class Frm_recv
                 ' 10 and two rows of Openquan 6, the first gets 6 and "0", and the second gets 4
                 ' and "1".
                 Dim oTb As DataTable
-                Dim oItem, oORecvquan As Decimal
+                Dim oRecvquan, oOpenquan As Decimal
                 oTb = dsRecvrefer.Tables("Recvrefer")
-                oItem = GridView.GetFocusedRowCellValue("Addquan")
-                oORecvquan = 0
+                oRecvquan = GridView.GetFocusedRowCellValue("Addquan")
+                oOpenquan = 0
                 For nn As Integer = 0 To dsRecvrefer.Tables("Recvrefer").Rows.Count - 1
                     ' Rows are matched on the grid's Item column, not on the mRow number written
                     ' to Recvdetail.Item.
                     If dsRecvrefer.Tables("Recvrefer").Rows(nn)("RecvItem") = GridView.GetFocusedRowCellValue("Item") Then
                         If dsRecvrefer.Tables("Recvrefer").Rows(nn)("Openstcode") = GridView.GetFocusedRowCellValue("Stcode") Then
-                            oORecvquan = CDec(dsRecvrefer.Tables("Recvrefer").Rows(nn)("Openquan"))
+                            oOpenquan = CDec(dsRecvrefer.Tables("Recvrefer").Rows(nn)("Openquan"))
                             Dim dRows As System.Data.DataRow
                             dRows = oTb.Rows(nn)
                             dRows.BeginEdit()
-                            If oItem >= oORecvquan Or oItem = oORecvquan Then
-                                dRows("Recvquan") = oORecvquan
+                            If oRecvquan >= oOpenquan Or oRecvquan = oOpenquan Then
+                                dRows("Recvquan") = oOpenquan
                                 dRows("Remainstatus") = "0"
                             Else
-                                dRows("Recvquan") = oItem
+                                dRows("Recvquan") = oRecvquan
                                 dRows("Remainstatus") = "1"
                             End If
                             dRows.EndEdit()
-                            oItem = oItem - CDec(dRows("Recvquan"))
+                            oRecvquan = oRecvquan - CDec(dRows("Recvquan"))
                         End If
                     End If
                 Next nn

@@ -84,16 +84,16 @@ Partial Public Class Frm_recv
             Next
 
             ' Totals the open quantity for each run of consecutive equal codes. Codes A, A, B, A
-            ' with 36, 4, 10, 2 give A=40, B=10, A=2, and crStcode ends at 2.
-            Dim crStcode As Integer = 0
+            ' with 36, 4, 10, 2 give A=40, B=10, A=2, and crRun ends at 2.
+            Dim crRun As Integer = 0
             ' The arrays hold one slot per open line, which is the most runs there can be.
-            Dim crBefore(dtRecvrefer.Rows.Count - 1) As String
+            Dim crStcode(dtRecvrefer.Rows.Count - 1) As String
             Dim crQuan(dtRecvrefer.Rows.Count - 1) As Decimal
             ' With no open lines, Rows(0) throws, and no grid line is added.
             Dim strStcode As String = dtRecvrefer.Rows(0)("Openstcode")
             Dim dblQuan As Decimal = dtRecvrefer.Rows(0)("Openquan")
-            crBefore(crStcode) = strStcode
-            crQuan(crStcode) = dblQuan
+            crStcode(crRun) = strStcode
+            crQuan(crRun) = dblQuan
 
             For i As Integer = 1 To dtRecvrefer.Rows.Count - 1
                 If strStcode = dtRecvrefer.Rows(i)("Openstcode") Then
@@ -101,19 +101,19 @@ Partial Public Class Frm_recv
                 Else
                     strStcode = dtRecvrefer.Rows(i)("Openstcode")
                     dblQuan = dtRecvrefer.Rows(i)("Openquan")
-                    crStcode += 1
+                    crRun += 1
                 End If
                 ' Both arrays are written on every pass so the current run's running total is
                 ' always stored.
-                crBefore(crStcode) = strStcode
-                crQuan(crStcode) = dblQuan
+                crStcode(crRun) = strStcode
+                crQuan(crRun) = dblQuan
             Next
 
-            For i As Integer = 0 To crStcode
+            For i As Integer = 0 To crRun
                 ' The grid line is added before ShowStcode is called with that run's code and
                 ' total.
                 AddRecvItem()
-                Me.ShowStcode(crBefore(i), crQuan(i))
+                Me.ShowStcode(crStcode(i), crQuan(i))
             Next
         Catch Ex As Exception
             MessageBox.Show(mErrorMsg & Ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)

@@ -112,7 +112,7 @@ Partial Public Class Frm_recv
 
     Private Sub ShowStcount(ByVal SeekCode As String)
         Dim Myds As DataSet
-        Dim MyStr, MyStcode, mCntR As String
+        Dim MyStr, MyStcode, mQuan As String
         Dim Mydr As OleDb.OleDbDataReader
         Dim MyMysqldr As MySql.Data.MySqlClient.MySqlDataReader
         Dim Ex As Exception
@@ -157,7 +157,7 @@ Partial Public Class Frm_recv
             End With
             ' The quantity is read as text and is converted implicitly in the multiplication
             ' below.
-            mCntR = GridView.GetFocusedRowCellValue("Quan")
+            mQuan = GridView.GetFocusedRowCellValue("Quan")
             mySqldr.Read()
             If mySqldr.HasRows = True Then
                 GridView.SetFocusedRowCellValue(GridView.Columns("Stitem"), mySqldr.Item("Stitem"))
@@ -165,7 +165,7 @@ Partial Public Class Frm_recv
                 GridView.SetFocusedRowCellValue(GridView.Columns("Stcount"), mySqldr.Item("Usecount"))
                 ' Only the unit-related fields change. Quan stays as entered, for example Stcut 6
                 ' with Quan 4 gives Addquan 24.
-                GridView.SetFocusedRowCellValue(GridView.Columns("Addquan"), mySqldr.Item("Stcut") * mCntR)
+                GridView.SetFocusedRowCellValue(GridView.Columns("Addquan"), mySqldr.Item("Stcut") * mQuan)
             End If
             mySqldr.Close()
             myConn.Close()

@@ -238,7 +238,7 @@ Partial Public Class Frm_recv
     Private Sub CheckDup()
         Dim mcolumn() As DevExpress.XtraGrid.Columns.GridColumn
         Dim foundRowIndex, foundRowIndex2 As String
-        Dim mseektext, msgchksn, msgmainloc As String
+        Dim mseektext, msn, mlocation As String
         Dim findIndex, mfocus, i As Integer
         Dim colValues() As Object
         If mChkLoop = False Then Exit Sub
@@ -250,14 +250,14 @@ Partial Public Class Frm_recv
         mcolumn(0) = Stcode
         mcolumn(1) = Locationmain
         mcolumn(2) = SN
-        msgmainloc = GridView.GetFocusedRowCellValue("Locationmain")
-        msgchksn = GridView.GetFocusedRowCellValue("SN")
+        mlocation = GridView.GetFocusedRowCellValue("Locationmain")
+        msn = GridView.GetFocusedRowCellValue("SN")
         mseektext = GridView.GetFocusedRowCellValue("Stcode")
 
         ReDim colValues(2)
         colValues(0) = mseektext
-        colValues(1) = msgmainloc
-        colValues(2) = msgchksn
+        colValues(1) = mlocation
+        colValues(2) = msn
 
         findIndex = LocateRowByMultipleValues(GridView, mcolumn, colValues, 0)
         If GridView.GetFocusedRowCellValue("SN") <> "" Then
@@ -297,7 +297,7 @@ Partial Public Class Frm_recv
                 mySubCmd = New MySqlCommand
         End Select
 
-        Dim myRow1, mstcut As Object
+        Dim msntype, mstcode As Object
         Dim mChannel, mBox, mLayer, mlocation, msn As String
         Dim shSQL As String
         Try
@@ -310,9 +310,9 @@ Partial Public Class Frm_recv
             ' The guard is lowered after the connection opens and is raised again after the Try
             ' block, so an error in the query still restores it.
             mChkLoop = False
-            myRow1 = GridView.GetFocusedRowCellValue("SNtype")
-            If myRow1 = "Y" Then
-                mstcut = GridView.GetFocusedRowCellValue("Stcode")
+            msntype = GridView.GetFocusedRowCellValue("SNtype")
+            If msntype = "Y" Then
+                mstcode = GridView.GetFocusedRowCellValue("Stcode")
                 msn = GridView.GetFocusedRowCellValue("SN")
                 mlocation = GridView.GetFocusedRowCellValue("Locationmain")
                 mLayer = GridView.GetFocusedRowCellValue("Layer")
@@ -320,7 +320,7 @@ Partial Public Class Frm_recv
                 mChannel = GridView.GetFocusedRowCellValue("Channel")
 
                 shSQL = "Select   *  From StcodeSN Where " & _
-                        " Stcode='" & SqlText(mstcut) & "'"
+                        " Stcode='" & SqlText(mstcode) & "'"
                 shSQL = shSQL & " And SN='" & SqlText(msn) & "'"
                 shSQL = shSQL & " And Locationcode='" & SqlText(mlocation) & "' And SNLayer='" & SqlText(mLayer) & "' And SNBox = '" & SqlText(mBox) & "' And SNChannel = '" & SqlText(mChannel) & "' "
                 shSQL = shSQL & " Order by Stcode"
