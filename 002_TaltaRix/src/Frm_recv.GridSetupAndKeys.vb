@@ -224,40 +224,40 @@ Partial Public Class Frm_recv
     ''' Shift+Tab. SendWait returns only after the keys have been processed.
     ''' </summary>
     Private Sub GridView_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridView.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
-        ElseIf e.KeyCode = 40 Then
+        ElseIf e.KeyCode = Keys.Down Then
             SendKeys.SendWait("{Tab}")
-        ElseIf e.KeyCode = 38 Then
+        ElseIf e.KeyCode = Keys.Up Then
             SendKeys.SendWait("+{Tab}")
         Else
             ' The function keys are checked one by one. A key code matches at most one of these
             ' tests.
-            If e.KeyCode = 113 Then     'F2  SaveData
+            If e.KeyCode = Keys.F2 Then     'F2  SaveData
                 Call SaveData()
             End If
-            If e.KeyCode = 114 Then     'F3 DeleteData
+            If e.KeyCode = Keys.F3 Then     'F3 DeleteData
                 Call DeleteData()
             End If
-            If e.KeyCode = 115 Then     'F4 ClearText
+            If e.KeyCode = Keys.F4 Then     'F4 ClearText
                 Call ClearText()
             End If
-            If e.KeyCode = 116 Then     'F5 
+            If e.KeyCode = Keys.F5 Then     'F5 
                 Call PrintData("P")
             End If
-            If e.KeyCode = 117 Then     'F6 
+            If e.KeyCode = Keys.F6 Then     'F6 
                 Call PrintData("D")
             End If
-            If e.KeyCode = 120 Then     'F9 Close
+            If e.KeyCode = Keys.F9 Then     'F9 Close
                 Me.Close()
             End If
             ' The returned text becomes the form caption.
-            If e.KeyCode = 123 Then     'F12  SwicthMode 
+            If e.KeyCode = Keys.F12 Then     'F12  SwicthMode 
                 Me.Text = SwitchMode(Me.Text)
             End If
-            ' In VB, = binds tighter than And, so this reads e.Control And (e.KeyCode = 76): Ctrl
+            ' In VB, = binds tighter than And, so this reads e.Control And (e.KeyCode = Keys.L): Ctrl
             ' held and L pressed.
-            If (e.Control And e.KeyCode = 76) Then      'ctrl+L
+            If (e.Control And e.KeyCode = Keys.L) Then      'ctrl+L
                 ' The language dialog opens only when myVersion is not "SS". The form name is
                 ' placed in myFormParameterStrA before the dialog opens.
                 If myVersion <> "SS" Then
@@ -277,35 +277,35 @@ Partial Public Class Frm_recv
     ''' Same key map as GridView_KeyDown. Keep the two in step when changing a shortcut.
     ''' </summary>
     Private Sub GridViewRecvpay_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles GridViewRecvpay.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             SendKeys.SendWait("{Tab}")
-        ElseIf e.KeyCode = 40 Then
+        ElseIf e.KeyCode = Keys.Down Then
             SendKeys.SendWait("{Tab}")
-        ElseIf e.KeyCode = 38 Then
+        ElseIf e.KeyCode = Keys.Up Then
             SendKeys.SendWait("+{Tab}")
         Else
-            If e.KeyCode = 113 Then     'F2  SaveData
+            If e.KeyCode = Keys.F2 Then     'F2  SaveData
                 Call SaveData()
             End If
-            If e.KeyCode = 114 Then     'F3 DeleteData
+            If e.KeyCode = Keys.F3 Then     'F3 DeleteData
                 Call DeleteData()
             End If
-            If e.KeyCode = 115 Then     'F4 ClearText
+            If e.KeyCode = Keys.F4 Then     'F4 ClearText
                 Call ClearText()
             End If
-            If e.KeyCode = 116 Then     'F5 
+            If e.KeyCode = Keys.F5 Then     'F5 
                 Call PrintData("P")
             End If
-            If e.KeyCode = 117 Then     'F6 
+            If e.KeyCode = Keys.F6 Then     'F6 
                 Call PrintData("D")
             End If
-            If e.KeyCode = 120 Then     'F9 Close
+            If e.KeyCode = Keys.F9 Then     'F9 Close
                 Me.Close()
             End If
-            If e.KeyCode = 123 Then     'F12  SwicthMode 
+            If e.KeyCode = Keys.F12 Then     'F12  SwicthMode 
                 Me.Text = SwitchMode(Me.Text)
             End If
-            If (e.Control And e.KeyCode = 76) Then      'ctrl+L
+            If (e.Control And e.KeyCode = Keys.L) Then      'ctrl+L
                 If myVersion <> "SS" Then
                     myFormParameterStrA = Me.Name
                     Dim frm As New Frm_language
