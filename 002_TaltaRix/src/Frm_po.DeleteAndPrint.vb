@@ -172,29 +172,29 @@ Partial Public Class Frm_po
         End If
         ' The function keys run the same actions as the toolbar: F2 saves, F3 deletes, F4 clears,
         ' F5 prints, F6 designs, F9 closes and F12 switches mode.
-        If e.KeyCode = 113 Then
+        If e.KeyCode = Keys.F2 Then
             Call SaveData()
         End If
-        If e.KeyCode = 114 Then
+        If e.KeyCode = Keys.F3 Then
             Call DeleteData()
         End If
-        If e.KeyCode = 115 Then
+        If e.KeyCode = Keys.F4 Then
             Call ClearText()
         End If
-        If e.KeyCode = 116 Then
+        If e.KeyCode = Keys.F5 Then
             Call PrintData("P")
         End If
-        If e.KeyCode = 117 Then
+        If e.KeyCode = Keys.F6 Then
             Call PrintData("D")
         End If
-        If e.KeyCode = 120 Then
+        If e.KeyCode = Keys.F9 Then
             Me.Close()
         End If
-        If e.KeyCode = 123 Then
+        If e.KeyCode = Keys.F12 Then
             Me.Text = SwitchMode(Me.Text)
         End If
         ' Ctrl+L opens the language form, except when myVersion is "SS".
-        If e.Control And e.KeyCode = 76 Then
+        If e.Control And e.KeyCode = Keys.L Then
             If myVersion = "SS" Then Exit Sub
             ' The language form gets this form's name through a shared variable, not as an
             ' argument.
