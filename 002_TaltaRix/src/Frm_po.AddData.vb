@@ -23,7 +23,7 @@ Partial Public Class Frm_po
         Dim dSumcost As Decimal
         Dim dReduceitem As Decimal
         Dim myrow As Integer
-        Dim Docref As Integer
+        Dim Docrun As Integer
 
 
         If mCanadd = "N" Then Exit Sub
@@ -93,10 +93,10 @@ Partial Public Class Frm_po
                     mySqlDr.Read()
                     If mySqlDr.HasRows = True Then
                         TxtDocno.Text = mySqlDr.Item("Podocref") & RunDigit(mySqlDr.Item("Podocrun") + 1)
-                        Docref = mySqlDr.Item("Podocrun")
-                        Docref = Docref + 1
+                        Docrun = mySqlDr.Item("Podocrun")
+                        Docrun = Docrun + 1
                         mySqlDr.Close()
-                        strSql = "Update Docno Set Podocrun=" & Docref & ""
+                        strSql = "Update Docno Set Podocrun=" & Docrun & ""
                         'อัพเดทข้อมูลลง table
                         With myCmd
                             .CommandType = CommandType.Text

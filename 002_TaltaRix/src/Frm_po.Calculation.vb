@@ -42,7 +42,7 @@ Partial Public Class Frm_po
             Dim lcCosttype, lcCuttype As String
             Dim lcQuan, lcAddQuan, lcStcut As Decimal
             Dim lcStcode As String
-            Dim lcStatitem As Integer
+            Dim lcStitem As Integer
             ' OleDb binds "?" markers by position and ignores the name; SQL Server and MySQL bind
             ' by the name @Stcode. There is only one parameter, so both styles get the same value.
             Dim loParam As String = If(myDatabasetype = DatabaseType.Access, "?", "@Stcode")
@@ -56,12 +56,12 @@ Partial Public Class Frm_po
             ' A zero or negative quantity skips the lookup and leaves the cost at 0.
             If lcQuan > 0 Then
                 lcStcode = GridView.GetFocusedRowCellValue("Stcode")
-                lcStatitem = GridView.GetFocusedRowCellValue("Stitem")
+                lcStitem = GridView.GetFocusedRowCellValue("Stitem")
                 lcCosttype = GridView.GetFocusedRowCellValue("Costtype")
                 lcCuttype = GridView.GetFocusedRowCellValue("Cuttype")
                 If lcCosttype = "1" Then ' Standard cost
                     loSql = "Select  *  From View_stcount  Where Stcode=" & loParam
-                    loSql = loSql & " And Stitem=" & lcStatitem
+                    loSql = loSql & " And Stitem=" & lcStitem
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = loSql

@@ -10,7 +10,7 @@ Partial Public Class Frm_po
     End Sub
     Private Sub DeleteData()
         Dim mCommand As String
-        Dim mSumCount As Integer
+        Dim mRow As Integer
         ' A value of "N" blocks deletion without any message, whether the call comes from the
         ' toolbar or the F3 key.
         If mCandelete = "N" Then Exit Sub
@@ -101,7 +101,7 @@ Partial Public Class Frm_po
                 End With
 
                 '*** Record Open Detail ***
-                For mSumCount = 0 To dsPorefer.Tables("Porefer").Rows.Count - 1
+                For mRow = 0 To dsPorefer.Tables("Porefer").Rows.Count - 1
                     ' Each referenced request line, matched by document, item and stock code
                     ' together, is set back to 'WT'.
                     mCommand = "Update Opendetail Set Openstatus='WT' Where "
@@ -114,9 +114,9 @@ Partial Public Class Frm_po
                         .Connection = myConn
                         .Transaction = myTr
                         .Parameters.Clear()
-                        .Parameters.AddWithValue("@Opendoc", dsPorefer.Tables("Porefer").Rows(mSumCount)("Opendoc"))
-                        .Parameters.AddWithValue("@Openitem", dsPorefer.Tables("Porefer").Rows(mSumCount)("Openitem"))
-                        .Parameters.AddWithValue("@Openstcode", dsPorefer.Tables("Porefer").Rows(mSumCount)("Openstcode"))
+                        .Parameters.AddWithValue("@Opendoc", dsPorefer.Tables("Porefer").Rows(mRow)("Opendoc"))
+                        .Parameters.AddWithValue("@Openitem", dsPorefer.Tables("Porefer").Rows(mRow)("Openitem"))
+                        .Parameters.AddWithValue("@Openstcode", dsPorefer.Tables("Porefer").Rows(mRow)("Openstcode"))
                         .ExecuteNonQuery()
                     End With
                 Next

@@ -28,8 +28,8 @@ Partial Public Class Frm_po
     Private Sub ShowApcode(ByVal SeekCode As String)
         If SeekCode.Length = 0 Then Exit Sub 'check Apcode is blank return
 
-        Dim ti As Integer, mi As Integer
-        Dim tt As String, ft As String
+        Dim mPhoneCount As Integer, mFaxCount As Integer
+        Dim mPhone As String, mFax As String
         'setObj connection and command
         Select Case myDatabasetype
             Case 0
@@ -43,8 +43,8 @@ Partial Public Class Frm_po
                 myCmd = New MySqlCommand
         End Select
         Dim sAddCond As String = ""
-        tt = ""
-        ft = ""
+        mPhone = ""
+        mFax = ""
         Try
             With myConn
                 If .State = ConnectionState.Open Then .Close()
@@ -86,29 +86,29 @@ Partial Public Class Frm_po
                     mySqldr = .ExecuteReader
                     .Parameters.Clear()
                 End With
-                ft = ""
-                tt = ""
-                ti = 0
-                mi = 0
+                mFax = ""
+                mPhone = ""
+                mPhoneCount = 0
+                mFaxCount = 0
                 Do While mySqldr.Read
                     If mySqldr.Item("Apphonetype") <> "1" AndAlso mySqldr.Item("Apphonetype") <> "4" Then
-                        ti += 1
-                        ' Only the first two phone numbers are kept, but ti still counts every
-                        ' row.
-                        If ti < 3 Then
+                        mPhoneCount += 1
+                        ' Only the first two phone numbers are kept, but mPhoneCount still counts
+                        ' every row.
+                        If mPhoneCount < 3 Then
                             ' Each number gets a leading comma and an optional "-ext". For
                             ' example, numbers 021234567 (ext 12) and 029999999 give
                             ' ",021234567-12,029999999".
-                            tt &= "," + mySqldr.Item("Apphoneno")
-                            If mySqldr.Item("Apphoneext").ToString.Length <> 0 Then tt &= "-" & mySqldr.Item("Apphoneext")
+                            mPhone &= "," + mySqldr.Item("Apphoneno")
+                            If mySqldr.Item("Apphoneext").ToString.Length <> 0 Then mPhone &= "-" & mySqldr.Item("Apphoneext")
                         End If
                     End If
                     ' Type "4" rows go to the fax box, again at most two.
                     If mySqldr.Item("Apphonetype") = "4" Then
-                        mi += 1
-                        If mi < 3 Then
-                            ft &= "," + mySqldr.Item("Apphoneno")
-                            If mySqldr.Item("Apphoneext").ToString.Length <> 0 Then ft &= "-" & mySqldr.Item("Apphoneext")
+                        mFaxCount += 1
+                        If mFaxCount < 3 Then
+                            mFax &= "," + mySqldr.Item("Apphoneno")
+                            If mySqldr.Item("Apphoneext").ToString.Length <> 0 Then mFax &= "-" & mySqldr.Item("Apphoneext")
                         End If
                     End If
                 Loop
@@ -116,8 +116,8 @@ Partial Public Class Frm_po
 
                 ' Mid from position 2 drops the leading comma. A box is emptied when no numbers
                 ' were found.
-                If tt.ToString.Length > 0 Then TxtAptel.Text = Mid(tt, 2, tt.ToString.Length) Else TxtAptel.Text = ""
-                If ft.ToString.Length > 0 Then TxtApfax.Text = Mid(ft, 2, ft.ToString.Length) Else TxtApfax.Text = ""
+                If mPhone.ToString.Length > 0 Then TxtAptel.Text = Mid(mPhone, 2, mPhone.ToString.Length) Else TxtAptel.Text = ""
+                If mFax.ToString.Length > 0 Then TxtApfax.Text = Mid(mFax, 2, mFax.ToString.Length) Else TxtApfax.Text = ""
 
                 myConn.Close()
 

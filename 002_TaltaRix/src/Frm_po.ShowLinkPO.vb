@@ -50,13 +50,13 @@ Partial Public Class Frm_po
             myAdapter.Fill(dsPorefer, "Porefer")
             Dim dtshow2 As DataTable = dsPorefer.Tables("Porefer")
             Dim N As Integer = 0
-            Dim Showi As String = ""
+            Dim Laststcode As String = ""
             For I = 0 To dtkeep.Rows.Count - 1
                 myRow = dtshow2.NewRow()
                 myRow("Docno") = TxtDocno.Text
                 ' Poitem increases only when the stock code changes from the previous row, so
                 ' View_open must be sorted by Stcode or one code gets several item numbers.
-                If Showi <> dtkeep.Rows(I)("Stcode") Then
+                If Laststcode <> dtkeep.Rows(I)("Stcode") Then
                     N = N + 1
                 End If
                 myRow("Poitem") = N
@@ -67,7 +67,7 @@ Partial Public Class Frm_po
                 myRow("Openquan") = dtkeep.Rows(I)("Quan") * dtkeep.Rows(I)("Stcut")
                 myRow("Openitem") = dtkeep.Rows(I)("item")
                 dtshow2.Rows.Add(myRow)
-                Showi = dtkeep.Rows(I)("Stcode")
+                Laststcode = dtkeep.Rows(I)("Stcode")
             Next
 
             Dim J As Integer = 0
