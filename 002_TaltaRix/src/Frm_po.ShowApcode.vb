@@ -14,7 +14,7 @@ Partial Public Class Frm_po
         If TxtApcode.Text = "" Then Exit Sub
         ShowApcode(TxtApcode.Text)
     End Sub
-    Private Sub BtnSeekArcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekApcode.Click
+    Private Sub BtnSeekApcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekApcode.Click
         Dim FrmSub As New Frm_seekapcode                   'set instane to form
         FrmSub.Location = New Point(129, 101)        'set Location to Form
         FrmSub.ShowDialog(Me)                              'show form frmsub
