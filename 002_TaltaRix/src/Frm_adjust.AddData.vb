@@ -12,7 +12,7 @@ Partial Public Class Frm_adjust
     Private Sub AddData()
         Dim mySqlcmd As String
         Dim i As Integer
-        Dim mySNquan As Decimal
+        Dim myOutBillquan As Decimal
         Dim myQty As Decimal
         If mCanadd = "N" Then
             Return
@@ -148,7 +148,7 @@ Partial Public Class Frm_adjust
                 ' Rows with Quan of zero or less get no return check, no stock update and no
                 ' detail row.
                 If GridView.GetFocusedRowCellValue("Quan") > 0 Then
-                    mySNquan = 0 : myQty = 0
+                    myOutBillquan = 0 : myQty = 0
                     myCmd.Parameters.Clear()
                     mySqlcmd = "Select * From  Opendetail Where  Stcode=" & AddParam(Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " "
                     mySqlcmd = mySqlcmd & " And Docno=" & AddParam(Convert.ToString(GridView.GetFocusedRowCellValue("Refdoc"))) & " "
@@ -164,7 +164,7 @@ Partial Public Class Frm_adjust
                     If mySqldr.HasRows = True Then
                         ' If no matching issue line is found, the issued quantity stays 0, so any
                         ' positive Addquan is refused.
-                        mySNquan = mySqldr.Item("Cutquan")
+                        myOutBillquan = mySqldr.Item("Cutquan")
                     End If
                     mySqldr.Close()
 
@@ -193,7 +193,7 @@ Partial Public Class Frm_adjust
                     ' For example, with Cutquan 10 and 6 already returned, an Addquan of 4 passes
                     ' and an Addquan of 5 is refused. Refusing exits without Commit, so no line of
                     ' this document is kept.
-                    If mySNquan < myQty + GridView.GetFocusedRowCellValue("Addquan") Then
+                    If myOutBillquan < myQty + GridView.GetFocusedRowCellValue("Addquan") Then
                         MessageBox.Show(mChkReturn, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                         Exit Sub
                     End If

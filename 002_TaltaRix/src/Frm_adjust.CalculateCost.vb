@@ -29,7 +29,7 @@ Partial Public Class Frm_adjust
         Dim Sumcost, Sumprice As Decimal
         Dim Price As Decimal
         Dim Stitem As Integer
-        Dim Quan, Addquan As Decimal
+        Dim Cutquan, Quan As Decimal
         Dim Stcode, Cuttype As String
         Dim SqlStr As String
         Dim ds As DataSet
@@ -45,19 +45,19 @@ Partial Public Class Frm_adjust
                 .Open()
             End With
 
-            Addquan = GridView.GetFocusedRowCellValue("Quan")
+            Quan = GridView.GetFocusedRowCellValue("Quan")
             Dim Stcut As Decimal = GridView.GetFocusedRowCellValue("Stcut")
             ' Cut quantity is the entered quantity times the cut factor, for example 4 × 12 = 48.
-            Quan = (Addquan) * (Stcut)
+            Cutquan = (Quan) * (Stcut)
             'รับ/จ่าย = Rectype 
             'ใน Content_stock รับเข้า Addquan > o
             'ใน Content_stock จ่ายออก Addquan < o
-            GridView.SetFocusedRowCellValue(GridView.Columns("Cutquan"), Quan)
+            GridView.SetFocusedRowCellValue(GridView.Columns("Cutquan"), Cutquan)
 
 
             ' Only a positive quantity looks up a cost. Zero or a negative quantity gives a cost
             ' of 0.
-            If Addquan > 0 Then 'เป็นรับเพิ่มจำนวน
+            If Quan > 0 Then 'เป็นรับเพิ่มจำนวน
 
                 Stcode = GridView.GetFocusedRowCellValue("Stcode")
                 Stitem = GridView.GetFocusedRowCellValue("Stitem")
@@ -145,13 +145,13 @@ Partial Public Class Frm_adjust
             End If
 
             GridView.SetFocusedRowCellValue(GridView.Columns("Cost"), Cost)
-            ' Cost already includes Stcut, so with Stcut 12, Stdcost 2.5 and Addquan 4 the cost is
+            ' Cost already includes Stcut, so with Stcut 12, Stdcost 2.5 and Quan 4 the cost is
             ' 30 and Sumcost is 120.
-            Sumcost = Cost * Addquan
+            Sumcost = Cost * Quan
 
             GridView.SetFocusedRowCellValue(GridView.Columns("Sumcost"), Sumcost)
             Price = GridView.GetFocusedRowCellValue("Price")
-            Sumprice = Price * Addquan
+            Sumprice = Price * Quan
             GridView.SetFocusedRowCellValue(GridView.Columns("Sumprice"), Sumprice)
             ' The summary must be refreshed before it is read, or the total shows the value from
             ' before this edit.

@@ -83,8 +83,8 @@ Partial Public Class Frm_adjust
             myDt = myDs.Tables("View_open")
             '-----------------------------------------------------------
             Dim myrow As DataRow
-            Dim mySum As Decimal
-            Dim mySumcost As Decimal
+            Dim myQuan As Decimal
+            Dim myCost As Decimal
             Dim mystcut As Decimal
             Dim mycosttype As String
             Dim mycuttype As String
@@ -154,17 +154,17 @@ Partial Public Class Frm_adjust
                 mySqldr.Close()
                 ' This is the quantity still held. For example, Quan 10 less Addquan 4 leaves 6 to
                 ' return.
-                mySum = myDt.Rows(Ro).Item("Quan") - myDt.Rows(Ro).Item("Addquan")
-                myrow("Quan") = mySum
+                myQuan = myDt.Rows(Ro).Item("Quan") - myDt.Rows(Ro).Item("Addquan")
+                myrow("Quan") = myQuan
                 ' Stored Addquan is the held quantity times Stcut. For example, Stcut 12 with 6
                 ' held gives 72.
-                myrow("Addquan") = myDt.Rows(Ro).Item("Stcut") * mySum
+                myrow("Addquan") = myDt.Rows(Ro).Item("Stcut") * myQuan
                 '-----------------------------------
-                mySumcost = 0
+                myCost = 0
                 mystcut = myDt.Rows(Ro).Item("Stcut")
                 ' Cost is looked up only when something is still held. A zero or negative
                 ' remainder always gets a cost of 0.
-                If mySum > 0 Then
+                If myQuan > 0 Then
                     mystcode = myDt.Rows(Ro).Item("Stcode")
                     mystitem = myDt.Rows(Ro).Item("Stitem")
                     mycosttype = myDt.Rows(Ro).Item("Costtype")
@@ -195,9 +195,9 @@ Partial Public Class Frm_adjust
                         mySqldr.Read()
                         If mySqldr.HasRows = True Then
                             Try
-                                mySumcost = mystcut * mySqldr.Item("Stdcost")
+                                myCost = mystcut * mySqldr.Item("Stdcost")
                             Catch
-                                mySumcost = 0
+                                myCost = 0
                             End Try
                         End If
                         mySqldr.Close()
@@ -231,9 +231,9 @@ Partial Public Class Frm_adjust
                         mySqldr.Read()
                         If mySqldr.HasRows = True Then
                             Try
-                                mySumcost = mystcut * mySqldr.Item("Costs")
+                                myCost = mystcut * mySqldr.Item("Costs")
                             Catch
-                                mySumcost = 0
+                                myCost = 0
                             End Try
                         End If
                         mySqldr.Close()
@@ -241,17 +241,17 @@ Partial Public Class Frm_adjust
                     End If
                     ' Costtype "3", and any code other than "1" or "2", keeps the cost at 0.
                     If mycosttype = "3" Then
-                        mySumcost = 0
+                        myCost = 0
                     End If
                     '------------------------------------
                 Else
-                    mySumcost = 0
+                    myCost = 0
                 End If
-                myrow("Cost") = mySumcost
+                myrow("Cost") = myCost
                 myrow("Price") = myDt.Rows(Ro).Item("Price")
                 '-------------------------------------
-                myrow("Sumcost") = mySumcost * mySum
-                myrow("Sumprice") = myDt.Rows(Ro).Item("Price") * mySum
+                myrow("Sumcost") = myCost * myQuan
+                myrow("Sumprice") = myDt.Rows(Ro).Item("Price") * myQuan
                 myDt1.Rows.Add(myrow)
             Next
             myConn.Close()
