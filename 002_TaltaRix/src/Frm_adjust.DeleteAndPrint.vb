@@ -309,7 +309,7 @@ Partial Public Class Frm_adjust
     End Sub
 
 
-    Private Sub TxtArcode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPersoncode.Leave
+    Private Sub TxtPersoncode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPersoncode.Leave
         ' An empty code is skipped, so leaving the box blank triggers no lookup.
         If TxtPersoncode.Text <> "" Then
             Call ShowPersoncode(TxtPersoncode.Text)
