@@ -13,7 +13,7 @@ Partial Public Class Frm_EA
         Dim mySqlTr As SqlClient.SqlTransaction
         Dim myMysqldr As MySqlDataReader
         Dim myMySqlTr As MySqlTransaction
-        Dim i, mGRn, n As Integer
+        Dim i, mDocrun, n As Integer
 
         If mCanadd = "N" Then Exit Sub
         ' This check runs before automatic numbering, so a document number must be present even
@@ -71,12 +71,12 @@ Partial Public Class Frm_EA
                             ' The number is the EAdocref prefix plus the formatted next run. For
                             ' example, if EAdocrun is 41, run 42 is used and 42 is written back.
                             TxtDocno.Text = mySqldr.Item("EAdocref") & RunDigit(mySqldr.Item("EAdocrun") + 1)
-                            mGRn = mySqldr.Item("EAdocrun")
-                            mGRn = mGRn + 1
+                            mDocrun = mySqldr.Item("EAdocrun")
+                            mDocrun = mDocrun + 1
                             ' The reader must be closed before another command runs on the same
                             ' connection.
                             .Close()
-                            strSql = "Update Docno Set EAdocrun=" & mGRn & ""
+                            strSql = "Update Docno Set EAdocrun=" & mDocrun & ""
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = strSql

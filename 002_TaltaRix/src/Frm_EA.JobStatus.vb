@@ -15,15 +15,15 @@ Partial Public Class Frm_EA
                 myCmd = New MySql.Data.MySqlClient.MySqlCommand
 
         End Select
-        Dim Jobstatus, Docno, Jobdes As Object
+        Dim Jobstatus, Docno, Machinecode As Object
         Dim Laststatus As String
         Dim mySQL As String
-        Dim Jobdecript As String = ""
+        Dim Machinedes As String = ""
         Docno = GridView.GetFocusedRowCellValue("JobNo")
         Jobstatus = GridView.GetFocusedRowCellValue("Currstatus")
-        Jobdes = GridView.GetFocusedRowCellValue("Machinelocationcode")
+        Machinecode = GridView.GetFocusedRowCellValue("Machinelocationcode")
         '-------------------------------------------------
-        mySQL = "Select   *  From Machinelocationcode Where  Machinelocationcode='" & Jobdes & "' "
+        mySQL = "Select   *  From Machinelocationcode Where  Machinelocationcode='" & Machinecode & "' "
         With myCmd
             .CommandType = CommandType.Text
             .CommandText = mySQL
@@ -33,7 +33,7 @@ Partial Public Class Frm_EA
         End With
         mySqldr.Read()
         If mySqldr.HasRows = True Then
-            Jobdecript = mySqldr.Item("Machinelocationdes")
+            Machinedes = mySqldr.Item("Machinelocationdes")
         End If
         mySqldr.Close()
         '------------------------------------------------------
@@ -48,8 +48,8 @@ Partial Public Class Frm_EA
         mySQL += "'" & SqlQuote(TxtDocno.Text) & "',"
         mySQL += "'" & SqlQuote(TxtPersoncode.Text) & "',"
         mySQL += "'" & SqlQuote(TxtPersonname.Text) & "',"
-        mySQL += "'" & Jobdes & "',"
-        mySQL += "'" & Jobdecript & "')"
+        mySQL += "'" & Machinecode & "',"
+        mySQL += "'" & Machinedes & "')"
         With myCmd
             .CommandType = CommandType.Text
             .CommandText = mySQL

@@ -21,7 +21,7 @@ Partial Public Class Frm_EA
 
     Private Sub SetLanguage()
         Dim LanguageFile As String
-        Dim n As String
+        Dim StrLine As String
         Dim ArrString() As String
         Dim sr As StreamReader
 
@@ -34,11 +34,11 @@ Partial Public Class Frm_EA
 
         sr = IO.File.OpenText(LanguageFile)
         Using sr
-            n = sr.ReadLine
-            Do While Not n Is Nothing
+            StrLine = sr.ReadLine
+            Do While Not StrLine Is Nothing
                 ' Each line is a tag followed by comma-separated fields. A line with no comma
                 ' gives a single-element array.
-                ArrString = Split(n, ",")
+                ArrString = Split(StrLine, ",")
                 ' Only the tag is trimmed and matched case-sensitively. Lines with unknown tags
                 ' are skipped.
                 Select Case Trim(ArrString(0))
@@ -68,11 +68,11 @@ Partial Public Class Frm_EA
                         If ArrString(1) = "NFD" Then mNotFoundMsg = myModule.ShowLangMSG(ArrString(1), ArrString)
                         If ArrString(1) = "ERR" Then mErrorMsg = myModule.ShowLangMSG(ArrString(1), ArrString)
                 End Select
-                n = sr.ReadLine
-                ' At end of file n is Nothing, and Trim returns an empty string for it, so this
+                StrLine = sr.ReadLine
+                ' At end of file StrLine is Nothing, and Trim returns an empty string for it, so this
                 ' also ends the loop. A blank line likewise stops reading, and any lines after it
                 ' are never applied.
-                If Trim(n).Length = 0 Then Exit Do
+                If Trim(StrLine).Length = 0 Then Exit Do
             Loop
             sr.Close()
         End Using
