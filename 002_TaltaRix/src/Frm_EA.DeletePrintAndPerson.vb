@@ -309,7 +309,7 @@ Partial Public Class Frm_EA
 
     End Sub
 
-    Private Sub TxtArcode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPersoncode.Leave
+    Private Sub TxtPersoncode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPersoncode.Leave
         ' An empty code is not looked up, so leaving a blank field keeps the current name.
         If Me.TxtPersoncode.Text <> "" Then
             ShowPersoncode(Me.TxtPersoncode.Text)
@@ -381,7 +381,7 @@ Partial Public Class Frm_EA
 
     End Sub
 
-    Private Sub RepositoryItemButtonEdit1_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpMachine.ButtonClick
+    Private Sub RpMachine_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpMachine.ButtonClick
         Dim f3 As New Frm_seekmachinelocationcode
         f3.Location = New Point(129, 101)
         f3.ShowDialog(Me)
