@@ -256,7 +256,7 @@ Partial Public Class Frm_PD
             myConn.Close()
         End Try
     End Sub
-    Private Sub TxtArcode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPersoncode.Leave
+    Private Sub TxtPersoncode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPersoncode.Leave
         ' A blank code is skipped, so leaving the box empty keeps the current name.
         If TxtPersoncode.Text <> "" Then Call ShowPersoncode(TxtPersoncode.Text)
     End Sub
@@ -314,7 +314,7 @@ Partial Public Class Frm_PD
             myConn.Close()
         End Try
     End Sub
-    Private Sub RepositoryItemButtonEdit1_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpMachine.ButtonClick
+    Private Sub RpMachine_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpMachine.ButtonClick
         Dim FormSeek As New Frm_seekmachinelocationcode
 
         FormSeek.Location = New System.Drawing.Point(129, 101)
