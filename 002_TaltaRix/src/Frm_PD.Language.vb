@@ -16,11 +16,11 @@ Partial Public Class Frm_PD
     ''' </summary>
     Private Sub SetLanguage()
         ' This is a file path, for example StartupPath\Language\Frm_PD.ns for a form named Frm_PD.
-        Dim mFolder As String = Application.StartupPath & "\Language\" & Me.Name & ".ns"
+        Dim mFile As String = Application.StartupPath & "\Language\" & Me.Name & ".ns"
         ' Without the file, the designer captions and the current message strings stay as they
         ' are.
-        If Not File.Exists(mFolder) Then Exit Sub
-        Using reader As System.IO.StreamReader = System.IO.File.OpenText(mFolder)
+        If Not File.Exists(mFile) Then Exit Sub
+        Using reader As System.IO.StreamReader = System.IO.File.OpenText(mFile)
             Dim strText As String
             strText = reader.ReadLine
             While Not strText Is Nothing

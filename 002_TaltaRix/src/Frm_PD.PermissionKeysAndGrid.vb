@@ -223,14 +223,14 @@ Partial Public Class Frm_PD
     End Sub
 
     Private Sub GridView_CellValueChanged(ByVal sender As System.Object, ByVal e As DevExpress.XtraGrid.Views.Base.CellValueChangedEventArgs) Handles GridView.CellValueChanged
-        Dim St As String
+        Dim mJobno As String
         ' Ignores the value changes made while the grid is being filled by code.
         If mChkLoop = False Then Exit Sub
         If e.Column.Name = "JobNo" Then
-            St = e.Value
+            mJobno = e.Value
             ' A JobNo of "-" is left alone and does not trigger the job lookup.
-            If Trim(St) <> "-" Then
-                ShowJob(St)
+            If Trim(mJobno) <> "-" Then
+                ShowJob(mJobno)
             End If
         End If
     End Sub
