@@ -34,14 +34,14 @@ Partial Public Class Frm_open
                 Exit Sub
             End If
         End If
-        Dim tStr As String
-        tStr = ""
+        Dim tConfirmMsg As String
+        tConfirmMsg = ""
         If BtnAdjust.Visible = True Then
-            tStr = mAdjustMsg
+            tConfirmMsg = mAdjustMsg
         Else
-            tStr = mEditMsg
+            tConfirmMsg = mEditMsg
         End If
-        If MessageBox.Show(tStr, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
+        If MessageBox.Show(tConfirmMsg, "Message", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = Windows.Forms.DialogResult.No Then Exit Sub
 
 
         Select Case myDatabasetype
@@ -60,10 +60,10 @@ Partial Public Class Frm_open
         End Select
 
         Dim mysqlstr As String
-        Dim tStr2 As String
+        Dim tStockstatus As String
         Dim t As Integer
         Dim mChk As Boolean
-        Dim tStr4 As String, tJobNo As String
+        Dim tOldJobNo As String, tDoctype As String
         Dim tKeeptype As String, tPendingcode As String, tPendingname As String
 
         mysqlstr = ""
@@ -122,11 +122,11 @@ Partial Public Class Frm_open
                 MessageBox.Show(mNotFoundMsg, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
-            tStr2 = mySqldr.Item("Stockstatus")
+            tStockstatus = mySqldr.Item("Stockstatus")
             mySqldr.Close()
 
             If (Mid(ComboKeeptype.Text, 1, 1) = "1" Or Mid(ComboKeeptype.Text, 1, 1) = "2") Then
-                If tStr2 = "N" Then
+                If tStockstatus = "N" Then
                     MessageBox.Show(mWarningMsg6, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                     Exit Sub
                 End If
@@ -134,7 +134,7 @@ Partial Public Class Frm_open
 
             RecallStock()
 
-            tStr4 = ""
+            tOldJobNo = ""
             mysqlstr = "Select * From Openhead Where Docno='" + TxtDocno.Text + "'"
             With myCmd
                 .CommandType = CommandType.Text
@@ -145,11 +145,11 @@ Partial Public Class Frm_open
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                tStr4 = mySqldr.Item("JobNo")
+                tOldJobNo = mySqldr.Item("JobNo")
             End If
             mySqldr.Close()
 
-            mysqlstr = "Delete From Jobstatus Where  Docno='" + tStr4 + "' And Reftype='" + Name + "'" +
+            mysqlstr = "Delete From Jobstatus Where  Docno='" + tOldJobNo + "' And Reftype='" + Name + "'" +
                         " And Refdoc='" + TxtDocno.Text + "'"
             With myCmd
                 .CommandType = CommandType.Text
@@ -158,7 +158,7 @@ Partial Public Class Frm_open
                 .Transaction = myTr
                 .ExecuteNonQuery()
             End With
-            mysqlstr = "Delete From Jobdetail Where  Docno='" + tStr4 + "' And Docref='" + Name + "'" +
+            mysqlstr = "Delete From Jobdetail Where  Docno='" + tOldJobNo + "' And Docref='" + Name + "'" +
                         " And Docrefno='" + TxtDocno.Text + "'"
             With myCmd
                 .CommandType = CommandType.Text
@@ -168,8 +168,8 @@ Partial Public Class Frm_open
                 .ExecuteNonQuery()
             End With
 
-            CalJobMoney(myConn, myTr, tStr4)
-            SetJobCurrStatus(myConn, myTr, tStr4)
+            CalJobMoney(myConn, myTr, tOldJobNo)
+            SetJobCurrStatus(myConn, myTr, tOldJobNo)
 
             '*****************************Open Detail*******************************
             Dim tItem As Integer
@@ -234,9 +234,9 @@ Partial Public Class Frm_open
             End With
 
             If Mid(ComboOpentype.Text, 1, 1) = "1" Then
-                tJobNo = "J"
+                tDoctype = "J"
             Else
-                tJobNo = "Y"
+                tDoctype = "Y"
             End If
 
             '*****************************Stock detail*******************************
@@ -292,7 +292,7 @@ Partial Public Class Frm_open
                     mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Recvstatus") & "',"
                     mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Returnquan") & ","
                     mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Addquan") & ","
-                    mysqlstr = mysqlstr + "'" + tJobNo + "')"
+                    mysqlstr = mysqlstr + "'" + tDoctype + "')"
 
                     With myCmd
                         .CommandType = CommandType.Text
