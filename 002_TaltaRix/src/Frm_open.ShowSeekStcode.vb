@@ -22,9 +22,9 @@ Partial Public Class Frm_open
         Dim StrSqlCmd As String
         ' "A" is kept when the customer has no Arcode row, and any tier other than B to E falls
         ' back to PriceA below.
-        Dim Arprice As String = "A"
+        Dim Arpricetype As String = "A"
         Dim sqlLo As String
-        Dim ArpricePr As Decimal, ArpriceB As Decimal, ArpriceC As Decimal, ArpriceD As Decimal, ArpriceE As Decimal
+        Dim ArpriceA As Decimal, ArpriceB As Decimal, ArpriceC As Decimal, ArpriceD As Decimal, ArpriceE As Decimal
         Dim Location As String, stlayer As String, stbox As String, stchannel As String
 
         ' An empty code returns before any connection is made or any cell is touched.
@@ -69,7 +69,7 @@ Partial Public Class Frm_open
             ' Only the first row is used. HasRows still reports true after Read, so it tells
             ' whether that row exists.
             If mySqldr.HasRows = True Then
-                Arprice = mySqldr.Item("Arpricetype")
+                Arpricetype = mySqldr.Item("Arpricetype")
             End If
             mySqldr.Close()
 
@@ -91,7 +91,7 @@ Partial Public Class Frm_open
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
-                ArpricePr = mySqldr.Item("PriceA")
+                ArpriceA = mySqldr.Item("PriceA")
                 ArpriceB = mySqldr.Item("PriceB")
                 ArpriceC = mySqldr.Item("PriceC")
                 ArpriceD = mySqldr.Item("PriceD")
@@ -119,16 +119,16 @@ Partial Public Class Frm_open
                 GridView.SetFocusedRowCellValue(GridView.Columns("Openstatus"), "PR")
                 GridView.SetFocusedRowCellValue(GridView.Columns("Recvstatus"), "-")
 
-                If Arprice = "B" Then
+                If Arpricetype = "B" Then
                     GridView.SetFocusedRowCellValue(GridView.Columns("Price"), ArpriceB)
-                ElseIf Arprice = "C" Then
+                ElseIf Arpricetype = "C" Then
                     GridView.SetFocusedRowCellValue(GridView.Columns("Price"), ArpriceC)
-                ElseIf Arprice = "D" Then
+                ElseIf Arpricetype = "D" Then
                     GridView.SetFocusedRowCellValue(GridView.Columns("Price"), ArpriceD)
-                ElseIf Arprice = "E" Then
+                ElseIf Arpricetype = "E" Then
                     GridView.SetFocusedRowCellValue(GridView.Columns("Price"), ArpriceE)
                 Else
-                    GridView.SetFocusedRowCellValue(GridView.Columns("Price"), ArpricePr)
+                    GridView.SetFocusedRowCellValue(GridView.Columns("Price"), ArpriceA)
                 End If
                 ' Location and bin values are copied out here because the reader is closed before
                 ' the serial query, and they feed its parameters.
