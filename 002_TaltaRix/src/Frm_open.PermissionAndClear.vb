@@ -160,7 +160,7 @@ Partial Public Class Frm_open
         ' The fifteen rows below are filled through SetFocusedRowCellValue, which raises
         ' CellValueChanged. This flag keeps those writes from running the edit logic.
         mChkLoop = False
-        Dim mAdapter As DataSet
+        Dim mDataSet As DataSet
         Dim mSql As String
         Dim i As Integer
 
@@ -199,9 +199,9 @@ Partial Public Class Frm_open
                     myAdapter.SelectCommand = New MySqlCommand(mSql, myConn)
 
             End Select
-            mAdapter = New DataSet
-            myAdapter.Fill(mAdapter, "Opendetail")
-            GridControl.DataSource = mAdapter.Tables("Opendetail")
+            mDataSet = New DataSet
+            myAdapter.Fill(mDataSet, "Opendetail")
+            GridControl.DataSource = mDataSet.Tables("Opendetail")
             ' Each line is numbered 1 to 15 in Item. Quan starts at 1 and the cost fields start at
             ' 0, so the first recalculations give 0 until Stcut or Cost is entered.
             For i = 1 To 15
