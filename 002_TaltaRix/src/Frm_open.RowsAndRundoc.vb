@@ -168,11 +168,11 @@ Partial Public Class Frm_open
     ''' empty.
     ''' </summary>
     Private Sub BtnAddItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAddItem.Click
-        Dim col As Integer
+        Dim i As Integer
         mChkLoop = False
         GridView.AddNewRow()
-        For col = 1 To GridView.RowCount
-            GridView.SetFocusedRowCellValue(GridView.Columns("Item"), col)
+        For i = 1 To GridView.RowCount
+            GridView.SetFocusedRowCellValue(GridView.Columns("Item"), i)
             GridView.SetFocusedRowCellValue(GridView.Columns("Stcode"), "")
             GridView.SetFocusedRowCellValue(GridView.Columns("Stdes"), "")
             GridView.SetFocusedRowCellValue(GridView.Columns("Stitem"), 0.0)
@@ -204,7 +204,7 @@ Partial Public Class Frm_open
             GridView.AddNewRow()
             GridView.DeleteRow(GridView.FocusedRowHandle)
 
-        Next col
+        Next i
         mChkLoop = True
     End Sub
 
