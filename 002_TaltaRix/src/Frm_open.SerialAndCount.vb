@@ -112,8 +112,8 @@ Partial Public Class Frm_open
 
             myConn.Close()
 
-        Catch OleEx As Exception
-            MessageBox.Show(mErrorMsg & OleEx.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
             Exit Sub
         Finally
@@ -278,8 +278,8 @@ Partial Public Class Frm_open
 
             myConn.Close()
 
-        Catch OleEx As Exception
-            MessageBox.Show(mErrorMsg & OleEx.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        Catch ex As Exception
+            MessageBox.Show(mErrorMsg & ex.Message, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             myConn.Close()
             Exit Sub
         Finally
