@@ -5,7 +5,7 @@ Partial Public Class Frm_opentool
     Private Sub Cutstock()
         Dim Cutquans As Decimal
 
-        Dim s As Object = GridView.GetFocusedRowCellValue("Cuttype")
+        Dim Cuttype As Object = GridView.GetFocusedRowCellValue("Cuttype")
 
         Dim Itemcode, Locationcode As Object
         Dim Toolsntype, Ssn As String
@@ -19,7 +19,7 @@ Partial Public Class Frm_opentool
 
 
         ' Rows not flagged for consumption leave all stock untouched.
-        If s <> "Y" Then
+        If Cuttype <> "Y" Then
             Exit Sub
         End If
 
