@@ -15,14 +15,14 @@ Partial Public Class Frm_opentool
         AddParam("@Docno", TxtDocno.Text)
         mySqldr = myCmd.ExecuteReader
 
-        ' itmids and itemBatchNo are parallel: index i pairs a tool code with its Item number.
+        ' toolcodes and itemNos are parallel: index i pairs a tool code with its Item number.
         Dim maxEntries As Integer = 1000
-        Dim itmids(maxEntries) As String
-        Dim itemBatchNo(maxEntries) As Integer
+        Dim toolcodes(maxEntries) As String
+        Dim itemNos(maxEntries) As Integer
 
-        Dim intTmp = 0
-        Dim xitem, xLocationmain, xCuttype, xcutquanmin As Object
-        Dim xlocationquans, xToolsntype As String
+        Dim entryCount = 0
+        Dim xToolcode, xLocationmain, xCuttype, xcutquan As Object
+        Dim xSN, xToolsntype As String
         Dim xlocationquan1 As Decimal
         ' The row data is collected into the arrays first and the reader closed, because the
         ' same command and connection are reused for every later query in this loop.
@@ -30,19 +30,19 @@ Partial Public Class Frm_opentool
 
             ' Lines whose Toolcode is "-" are skipped, so they return no stock.
             If Trim(mySqldr("Toolcode")) <> "-" Then
-                itmids(intTmp) = mySqldr("Toolcode")
-                itemBatchNo(intTmp) = mySqldr("Item")
-                intTmp = intTmp + 1
+                toolcodes(entryCount) = mySqldr("Toolcode")
+                itemNos(entryCount) = mySqldr("Item")
+                entryCount = entryCount + 1
             End If
         End While
         mySqldr.Close()
 
-        For i = 0 To intTmp - 1
+        For i = 0 To entryCount - 1
 
             xsql = "Select   *  From View_opentool Where  Docno=@Docno "
             ' Item comes from an Integer array and is placed in the SQL text as a number;
             ' Toolcode is passed as a parameter.
-            xsql = xsql & " And Toolcode=@Toolcode And Item=" & itemBatchNo(i) & " "
+            xsql = xsql & " And Toolcode=@Toolcode And Item=" & itemNos(i) & " "
             xsql = xsql & " Order by Toolcode"
             myCmd.CommandType = CommandType.Text
             myCmd.CommandText = xsql
@@ -50,18 +50,18 @@ Partial Public Class Frm_opentool
             myCmd.Transaction = myTr
             myCmd.Parameters.Clear()
             AddParam("@Docno", TxtDocno.Text)
-            AddParam("@Toolcode", itmids(i) & "")
+            AddParam("@Toolcode", toolcodes(i) & "")
             mySqldr = myCmd.ExecuteReader
 
             ' Only the first row matching this document, tool code and item is used.
             mySqldr.Read()
             If mySqldr.HasRows = True Then
                 xCuttype = mySqldr("Cuttype")
-                xitem = mySqldr("Toolcode")
+                xToolcode = mySqldr("Toolcode")
                 xLocationmain = mySqldr("Locationmain")
-                xcutquanmin = mySqldr("Cutquan")
+                xcutquan = mySqldr("Cutquan")
                 xToolsntype = mySqldr("Toolsntype")
-                xlocationquans = mySqldr("SN")
+                xSN = mySqldr("SN")
                 mySqldr.Close()
 
                 ' Only cut-type "Y" lines restore stock; other lines leave location, total and
@@ -69,7 +69,7 @@ Partial Public Class Frm_opentool
                 If xCuttype = "Y" Then
                     ' Adds the line's cut quantity back at its main location. For example,
                     ' Locationquan 7 with Cutquan 3 becomes 10.
-                    xsql = "Update Toolcodelocation Set Locationquan=(Locationquan + " & CDec(xcutquanmin).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
+                    xsql = "Update Toolcodelocation Set Locationquan=(Locationquan + " & CDec(xcutquan).ToString(System.Globalization.CultureInfo.InvariantCulture) & ")"
                     xsql = xsql & " Where Toolcode=@Toolcode "
                     xsql = xsql & " AND Locationcode=@Locationcode "
                     myCmd.CommandType = CommandType.Text
@@ -77,7 +77,7 @@ Partial Public Class Frm_opentool
                     myCmd.Connection = myConn
                     myCmd.Transaction = myTr
                     myCmd.Parameters.Clear()
-                    AddParam("@Toolcode", xitem & "")
+                    AddParam("@Toolcode", xToolcode & "")
                     AddParam("@Locationcode", xLocationmain & "")
                     myCmd.ExecuteNonQuery()
 
@@ -89,7 +89,7 @@ Partial Public Class Frm_opentool
                     myCmd.Connection = myConn
                     myCmd.Transaction = myTr
                     myCmd.Parameters.Clear()
-                    AddParam("@Toolcode", xitem & "")
+                    AddParam("@Toolcode", xToolcode & "")
                     mySqldr = myCmd.ExecuteReader
 
                     mySqldr.Read()
@@ -108,7 +108,7 @@ Partial Public Class Frm_opentool
                         myCmd.Connection = myConn
                         myCmd.Transaction = myTr
                         myCmd.Parameters.Clear()
-                        AddParam("@Toolcode", xitem & "")
+                        AddParam("@Toolcode", xToolcode & "")
                         myCmd.ExecuteNonQuery()
                     Else
                         mySqldr.Close()
@@ -124,9 +124,9 @@ Partial Public Class Frm_opentool
                         myCmd.Connection = myConn
                         myCmd.Transaction = myTr
                         myCmd.Parameters.Clear()
-                        AddParam("@Toolcode", xitem & "")
+                        AddParam("@Toolcode", xToolcode & "")
                         AddParam("@Locationcode", xLocationmain & "")
-                        AddParam("@SN", xlocationquans & "")
+                        AddParam("@SN", xSN & "")
                         myCmd.ExecuteNonQuery()
                     End If
 
