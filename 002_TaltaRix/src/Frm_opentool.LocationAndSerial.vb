@@ -44,7 +44,7 @@ Partial Public Class Frm_opentool
                 myConn = New MySqlClient.MySqlConnection
                 myCmd = New MySqlClient.MySqlCommand
         End Select
-        Dim mRefnumber As String = ""
+        Dim mSql As String = ""
         Dim mToolcode As String = ""
         Try
             If myConn.State = ConnectionState.Open Then myConn.Close()
@@ -53,12 +53,12 @@ Partial Public Class Frm_opentool
 
             mToolcode = GridView.GetFocusedRowCellValue("Toolcode")
 
-            mRefnumber = "Select * From View_toollocation  Where Toolcode =" & AddSqlParam("Toolcode", mToolcode) & " "
-            mRefnumber &= "And Locationcode =" & AddSqlParam("Locationcode", SeekCode) & " "
+            mSql = "Select * From View_toollocation  Where Toolcode =" & AddSqlParam("Toolcode", mToolcode) & " "
+            mSql &= "And Locationcode =" & AddSqlParam("Locationcode", SeekCode) & " "
 
             With myCmd
                 .CommandType = CommandType.Text
-                .CommandText = mRefnumber
+                .CommandText = mSql
                 .Connection = myConn
                 mySqldr = .ExecuteReader
             End With
@@ -75,16 +75,16 @@ Partial Public Class Frm_opentool
                     myCmd.Parameters.Clear()
                     ' Toolcode and Locationcode are read from the first reader here, so this text
                     ' must be built before the reader is closed.
-                    mRefnumber = "Select  *  From View_toolsn  WHERE  " & " Toolcode=" & AddSqlParam("Toolcode", mySqldr.Item("Toolcode")) & " " & " And Locationcode=" & AddSqlParam("Locationcode", mySqldr.Item("Locationcode")) & " "
-                    mRefnumber = mRefnumber & " And SNStatus='Y'"
+                    mSql = "Select  *  From View_toolsn  WHERE  " & " Toolcode=" & AddSqlParam("Toolcode", mySqldr.Item("Toolcode")) & " " & " And Locationcode=" & AddSqlParam("Locationcode", mySqldr.Item("Locationcode")) & " "
+                    mSql = mSql & " And SNStatus='Y'"
                     ' Only the first row is read, so the lowest available SN is the one offered.
-                    mRefnumber &= " Order by SN"
+                    mSql &= " Order by SN"
                     ' The first reader must be closed before running a second reader on the same
                     ' connection.
                     mySqldr.Close()
                     With myCmd
                         .CommandType = CommandType.Text
-                        .CommandText = mRefnumber
+                        .CommandText = mSql
                         .Connection = myConn
                         mySqldr = .ExecuteReader
                     End With
@@ -146,7 +146,7 @@ Partial Public Class Frm_opentool
                 myConn = New MySqlClient.MySqlConnection
                 myCmd = New MySqlClient.MySqlCommand
         End Select
-        Dim mRefnumber As String = ""
+        Dim mSql As String = ""
         Dim mToolcode As String = ""
         Try
             If myConn.State = ConnectionState.Open Then myConn.Close()
@@ -155,16 +155,16 @@ Partial Public Class Frm_opentool
 
             mToolcode = GridView.GetFocusedRowCellValue("Toolcode")
 
-            mRefnumber = "Select  *  From View_toolsn  WHERE "
-            mRefnumber &= " Toolcode =" & AddSqlParam("Toolcode", mToolcode)
+            mSql = "Select  *  From View_toolsn  WHERE "
+            mSql &= " Toolcode =" & AddSqlParam("Toolcode", mToolcode)
             ' The serial must belong to this tool and be available. Its own location then replaces
             ' any location set earlier on the row.
-            mRefnumber &= " And SN =" & AddSqlParam("SN", SeekCode)
-            mRefnumber = mRefnumber & " And SNStatus='Y'"
+            mSql &= " And SN =" & AddSqlParam("SN", SeekCode)
+            mSql = mSql & " And SNStatus='Y'"
 
             With myCmd
                 .CommandType = CommandType.Text
-                .CommandText = mRefnumber
+                .CommandText = mSql
                 .Connection = myConn
                 mySqldr = .ExecuteReader
             End With
