@@ -323,7 +323,7 @@ Partial Public Class Frm_recvtool
                 GridView.SetFocusedRowCellValue(GridView.Columns("Item"), CStr(i))
                 GridView.SetFocusedRowCellValue(GridView.Columns("Toolcode"), "")
                 GridView.SetFocusedRowCellValue(GridView.Columns("Tooldes"), "")
-                GridView.SetFocusedRowCellValue(GridView.Columns("Toolitem"), CInt(0))
+                GridView.SetFocusedRowCellValue(GridView.Columns("Toolitem"), 0)
                 GridView.SetFocusedRowCellValue(GridView.Columns("Toolcount"), "")
                 GridView.SetFocusedRowCellValue(GridView.Columns("Locationmain"), "")
                 GridView.SetFocusedRowCellValue(GridView.Columns("Toolcut"), CDbl(0))
