@@ -227,7 +227,7 @@ Partial Public Class Frm_recvtool
                 myConn = New MySqlConnection
                 myCmd = New MySqlCommand
         End Select
-        Dim mValue1 As Object
+        Dim mToolcode As Object
         Dim mSN As String
 
         Try
@@ -241,7 +241,7 @@ Partial Public Class Frm_recvtool
             ' Only serial-tracked tools ("Y") are checked against serial numbers already in
             ' ToolcodeSN stock.
             If mChkseries = "Y" Then
-                mValue1 = GridView.GetFocusedRowCellValue("Toolcode")
+                mToolcode = GridView.GetFocusedRowCellValue("Toolcode")
                 mSN = GridView.GetFocusedRowCellValue("SN")
                 Dim mSql As String = "Select   *  From ToolcodeSN Where  Toolcode=" & If(myDatabasetype = 0, "?", "@Toolcode")
                 mSql = mSql & " And SN=" & If(myDatabasetype = 0, "?", "@SN")
@@ -254,7 +254,7 @@ Partial Public Class Frm_recvtool
                     mParamToolcode.ParameterName = "@Toolcode"
                     ' Appending "" turns an empty cell (Nothing) into an empty string before it is
                     ' bound.
-                    mParamToolcode.Value = mValue1 & ""
+                    mParamToolcode.Value = mToolcode & ""
                     .Parameters.Add(mParamToolcode)
                     Dim mParamSN As Object = .CreateParameter()
                     mParamSN.ParameterName = "@SN"
