@@ -291,10 +291,10 @@ Partial Public Class Frm_recvtool
         Try
             Dim mQuan As Decimal = GridView.GetFocusedRowCellValue("Quan")
             Dim mCost As Decimal = GridView.GetFocusedRowCellValue("Cost")
-            Dim mWH1 As Decimal = GridView.GetFocusedRowCellValue("Toolcut")
+            Dim mToolcut As Decimal = GridView.GetFocusedRowCellValue("Toolcut")
             ' Addquan is worked out again here so that a change to Cost alone still leaves it in
             ' step with Quan.
-            mAddquan = mQuan * mWH1
+            mAddquan = mQuan * mToolcut
             GridView.SetFocusedRowCellValue(GridView.Columns("Addquan"), mAddquan)
             ' The line cost uses the entered quantity, not Addquan. Example: 3 × 2.50 = 7.50.
             mSumcost = mQuan * mCost
