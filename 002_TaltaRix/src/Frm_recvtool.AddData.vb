@@ -65,14 +65,14 @@ Partial Public Class Frm_recvtool
             mySqldr.Close()
             myCmd.Parameters.Clear()
 
-            Dim chkTr As Boolean = False
+            Dim mChk As Boolean = False
             Dim mCount As Integer
             ' The save stops unless a row in column 0 shows the Toolcode text. Focus is moved back
             ' to the first row afterwards.
-            chkTr = GridView.LocateByDisplayText(0, Toolcode, "")
+            mChk = GridView.LocateByDisplayText(0, Toolcode, "")
             GridView.MoveFirst()
 
-            If chkTr = False Then
+            If mChk = False Then
                 MessageBox.Show(mChkDes, "Message", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
                 Exit Sub
             End If

@@ -18,7 +18,7 @@ Partial Public Class Frm_recvtool
     Private Sub EditData()
         Dim I, J As Integer
         Dim SQL As String
-        Dim mChkSN As Boolean
+        Dim mChk As Boolean
         Dim mSumCost As Decimal
         Dim mTooltype As String
 
@@ -55,13 +55,13 @@ Partial Public Class Frm_recvtool
             '3. Begin	Tran
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
             '4. Save Master file
-            mChkSN = False
+            mChk = False
             ' The search starts at row 0 and compares the text shown in the Toolcode column with
             ' an empty string. If the check fails, nothing has been written yet, so leaving here
             ' changes nothing in the database.
-            mChkSN = GridView.LocateByDisplayText(0, Toolcode, "")
+            mChk = GridView.LocateByDisplayText(0, Toolcode, "")
             GridView.MoveFirst()
-            If mChkSN = False Then
+            If mChk = False Then
                 MessageBox.Show(mChkDes, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
