@@ -64,9 +64,9 @@ Partial Public Class Frm_returntool
     End Sub
 #Region "Seek"
     Private Sub BtnSeekcode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSeekcode.Click
-        Dim aGb As New Frm_seekreturntool
-        aGb.Location = New Point(129, 101)
-        aGb.ShowDialog(Me)
+        Dim aForm As New Frm_seekreturntool
+        aForm.Location = New Point(129, 101)
+        aForm.ShowDialog(Me)
         ' The seek dialog leaves its choice in myFormParameterStrA. A blank value leaves the form
         ' as it is.
         If Trim(myFormParameterStrA).Length > 0 Then
@@ -174,9 +174,9 @@ Partial Public Class Frm_returntool
 
 #Region "Seek"
     Private Sub BtnSeekPr_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSeekPr.Click
-        Dim aGb As New Frm_seekpersoncode
-        aGb.Location = New Point(129, 101)
-        aGb.ShowDialog(Me)
+        Dim aForm As New Frm_seekpersoncode
+        aForm.Location = New Point(129, 101)
+        aForm.ShowDialog(Me)
         If Trim(myFormParameterStrA).Length > 0 Then
             ShowPersoncode(myFormParameterStrA)
         End If
