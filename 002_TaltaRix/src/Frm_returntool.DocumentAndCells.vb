@@ -241,7 +241,7 @@ Partial Public Class Frm_returntool
         Dim aLocationcode As String
         Dim aSNcode As String
         Dim aQty As Decimal
-        Dim aCost As Decimal
+        Dim aToolcut As Decimal
         Dim aAddquan As Decimal
         If e.Column.Name = "Toolcode" Then
             aItemcode = If(e.Value Is Nothing OrElse IsDBNull(e.Value), "", CStr(e.Value))
@@ -271,11 +271,11 @@ Partial Public Class Frm_returntool
                     Exit Sub
                 End If
             End If
-            aCost = GridView.GetFocusedRowCellValue("Toolcut")
+            aToolcut = GridView.GetFocusedRowCellValue("Toolcut")
             aQty = GridView.GetFocusedRowCellValue("Quan")
             ' The line amount is quantity times Toolcut; 3 × 12.50 gives 37.50. CalTempall and
             ' CalcalateCost then recompute from the updated line.
-            aAddquan = aQty * aCost
+            aAddquan = aQty * aToolcut
             GridView.SetFocusedRowCellValue(GridView.Columns("Addquan"), aAddquan)
             Call CalTempall()
             Call CalcalateCost()
