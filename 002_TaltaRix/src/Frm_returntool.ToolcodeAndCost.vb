@@ -111,15 +111,15 @@ Partial Public Class Frm_returntool
     ''' </summary>
     Private Sub CalTempall()
         Try
-            Dim Quan, toolprice, toolcutValue As Decimal
-            Dim value2 As Decimal
+            Dim Quan, costValue, toolcutValue As Decimal
+            Dim addquanValue As Decimal
             Quan = GridView.GetFocusedRowCellValue("Quan")
-            toolprice = GridView.GetFocusedRowCellValue("Cost")
+            costValue = GridView.GetFocusedRowCellValue("Cost")
             toolcutValue = GridView.GetFocusedRowCellValue("Toolcut")
-            value2 = Quan * toolcutValue
-            GridView.SetFocusedRowCellValue(GridView.Columns("Addquan"), value2)
+            addquanValue = Quan * toolcutValue
+            GridView.SetFocusedRowCellValue(GridView.Columns("Addquan"), addquanValue)
             Dim Sum As Decimal
-            Sum = Quan * toolprice
+            Sum = Quan * costValue
 
             GridView.SetFocusedRowCellValue(GridView.Columns("Sumcost"), Sum)
             ' The summary is refreshed before SummaryValue is read, so the total includes the
