@@ -174,7 +174,7 @@ Partial Public Class Frm_returntool
                 .ConnectionString = myStrConn
                 .Open()
             End With
-            Dim CostAdj As Decimal
+            Dim ToolcutSeek As Decimal
             Dim ToolitemSeek As Integer
 
             ' The Toolcode comes from the focused row, so ShowToolcode must have filled it before
@@ -198,10 +198,10 @@ Partial Public Class Frm_returntool
             If mySqldr.HasRows = True Then
                 ToolitemSeek = mySqldr.Item("Toolitem")
                 tcount = mySqldr.Item("Usecount")
-                CostAdj = mySqldr.Item("Toolcut")
+                ToolcutSeek = mySqldr.Item("Toolcut")
                 GridView.SetFocusedRowCellValue(GridView.Columns("Toolitem"), ToolitemSeek)
                 GridView.SetFocusedRowCellValue(GridView.Columns("Toolcount"), tcount)
-                GridView.SetFocusedRowCellValue(GridView.Columns("Toolcut"), CostAdj)
+                GridView.SetFocusedRowCellValue(GridView.Columns("Toolcut"), ToolcutSeek)
             Else
                 mySqldr.Close()
                 GridView.SetFocusedRowCellValue(GridView.Columns("Toolitem"), 0)
