@@ -99,12 +99,12 @@ Partial Public Class Frm_returntool
                         mySqldr.Read()
                         If mySqldr.HasRows = True Then
                             TxtDocno.Text = mySqldr.Item("Returntooldocref") & RunDigit(mySqldr.Item("Returntooldocrun") + 1)
-                            Dim ccc As Integer = mySqldr.Item("Returntooldocrun")
-                            ccc = ccc + 1
+                            Dim mDocrun As Integer = mySqldr.Item("Returntooldocrun")
+                            mDocrun = mDocrun + 1
                             ' The reader must be closed before the next command runs on the same
                             ' connection.
                             mySqldr.Close()
-                            Str = "Update Docno Set Returntooldocrun=" & ccc & ""
+                            Str = "Update Docno Set Returntooldocrun=" & mDocrun & ""
                             With myCmd
                                 .CommandType = CommandType.Text
                                 .CommandText = Str
