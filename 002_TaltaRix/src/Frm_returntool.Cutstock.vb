@@ -18,7 +18,7 @@ Partial Public Class Frm_returntool
             .Parameters.AddWithValue("@Docno", TxtDocno.Text)
             mySqldr = .ExecuteReader
         End With
-        Dim Cutquan, Item, Docno, Cuttype, Locationcode, Addquan As Object
+        Dim Quan, Item, Docno, Cuttype, Locationcode, Addquan As Object
         Dim Toolcode As Object
         Dim SN As String
         Dim Toolsntype As String
@@ -65,7 +65,7 @@ Partial Public Class Frm_returntool
                     Cuttype = mySqldr.Item("Cuttype")
                     Toolcode = mySqldr.Item("Toolcode")
                     Locationcode = mySqldr.Item("Locationmain")
-                    Cutquan = mySqldr.Item("Quan")
+                    Quan = mySqldr.Item("Quan")
                     Addquan = mySqldr.Item("Addquan")
                     Toolsntype = mySqldr.Item("Toolsntype")
                     SN = mySqldr.Item("SN")
@@ -137,7 +137,7 @@ Partial Public Class Frm_returntool
                         End If
                         ' Quan lowers Returnquan and Addquan lowers Addquan. Example: Returnquan
                         ' 5, Addquan 4 with Quan 2 and Addquan 1 gives 3 and 3.
-                        Str = "Update Opentooldetail Set Returnquan=Returnquan-" & CDec(Cutquan).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", Addquan=Addquan-" & CDec(Addquan).ToString(System.Globalization.CultureInfo.InvariantCulture) & " Where "
+                        Str = "Update Opentooldetail Set Returnquan=Returnquan-" & CDec(Quan).ToString(System.Globalization.CultureInfo.InvariantCulture) & ", Addquan=Addquan-" & CDec(Addquan).ToString(System.Globalization.CultureInfo.InvariantCulture) & " Where "
                         Str = Str & "Toolcode=@Toolcode And Docno=@Docno And Item=" & Item & " "
                         With myCmd
                             .CommandType = CommandType.Text
