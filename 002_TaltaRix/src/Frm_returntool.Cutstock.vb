@@ -23,16 +23,16 @@ Partial Public Class Frm_returntool
         Dim SN As String
         Dim Toolsntype As String
 
-        ' Arr and ArrI are parallel: entry i pairs a tool code with its item number, so a code
-        ' repeated on several items is handled once per item.
-        Dim Arr(1000) As String
-        Dim ArrI(1000) As Integer
+        ' ArrToolcode and ArrItem are parallel: entry i pairs a tool code with its item number, so
+        ' a code repeated on several items is handled once per item.
+        Dim ArrToolcode(1000) As String
+        Dim ArrItem(1000) As Integer
         Dim MaxArr As Integer = 0
         While mySqldr.Read
             ' Lines whose tool code is "-" are skipped and never touch stock.
             If Trim(mySqldr.Item("Toolcode")) <> "-" Then
-                Arr(MaxArr) = mySqldr.Item("Toolcode")
-                ArrI(MaxArr) = mySqldr.Item("Item")
+                ArrToolcode(MaxArr) = mySqldr.Item("Toolcode")
+                ArrItem(MaxArr) = mySqldr.Item("Item")
                 MaxArr = MaxArr + 1
             End If
         End While
@@ -42,7 +42,7 @@ Partial Public Class Frm_returntool
         If MaxArr > 0 Then
             For i As Integer = 0 To MaxArr - 1
                 Str = "Select   *  From View_returntool Where  Docno=@Docno "
-                Str = Str & " And Toolcode=@Toolcode And Item=" & ArrI(i) & " "
+                Str = Str & " And Toolcode=@Toolcode And Item=" & ArrItem(i) & " "
                 Str = Str & " Order by Toolcode"
                 With myCmd
                     .CommandType = CommandType.Text
@@ -51,7 +51,7 @@ Partial Public Class Frm_returntool
                     .Transaction = myTr
                     .Parameters.Clear()
                     .Parameters.AddWithValue("@Docno", TxtDocno.Text)
-                    .Parameters.AddWithValue("@Toolcode", Arr(i))
+                    .Parameters.AddWithValue("@Toolcode", ArrToolcode(i))
                     mySqldr = .ExecuteReader
                 End With
                 ' Each line is read again by code and item. If the row is gone, the reader is
