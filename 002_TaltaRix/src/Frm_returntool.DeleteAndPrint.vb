@@ -47,8 +47,8 @@ Partial Public Class Frm_returntool
         End Select
         Dim mysql As String = ""
         Dim i As Integer
-        Dim mLocationcode As String
-        Dim mlockqty As Decimal
+        Dim mToolcode As String
+        Dim mLocationquan As Decimal
         Try
             With myConn
                 If .State = ConnectionState.Open Then .Close()
@@ -99,7 +99,7 @@ Partial Public Class Frm_returntool
             ' first row and move once per pass.
             GridView.MoveFirst()
             For i = 0 To GridView.RowCount - 1
-                mLocationcode = GridView.GetFocusedRowCellValue("Toolcode")
+                mToolcode = GridView.GetFocusedRowCellValue("Toolcode")
                 ' SUM without GROUP BY always returns one row, which is NULL when the tool has no
                 ' location rows. That NULL is stored as 0.
                 mysql = "Select Sum(Toolcodelocation.Locationquan) As Locationquans From Toolcodelocation "
@@ -110,23 +110,23 @@ Partial Public Class Frm_returntool
                     .Connection = myConn
                     .Transaction = myTr
                     .Parameters.Clear()
-                    AddParameter(myCmd, "@Toolcode", mLocationcode)
+                    AddParameter(myCmd, "@Toolcode", mToolcode)
                     mySqldr = .ExecuteReader
                 End With
                 mySqldr.Read()
                 If mySqldr.HasRows = True Then
-                    If IsDBNull(mySqldr.Item("Locationquans")) Then mlockqty = 0 Else mlockqty = mySqldr.Item("Locationquans")
+                    If IsDBNull(mySqldr.Item("Locationquans")) Then mLocationquan = 0 Else mLocationquan = mySqldr.Item("Locationquans")
                     mySqldr.Close()
                     ' Toolquan is replaced by the location total, not adjusted by the returned
                     ' amount. For example, locations holding 3 and 5 give Toolquan = 8.
-                    mysql = "Update Toolcodemain Set Toolquan=" & mlockqty.ToString(System.Globalization.CultureInfo.InvariantCulture) & " Where Toolcode=@Toolcode"
+                    mysql = "Update Toolcodemain Set Toolquan=" & mLocationquan.ToString(System.Globalization.CultureInfo.InvariantCulture) & " Where Toolcode=@Toolcode"
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = mysql
                         .Connection = myConn
                         .Transaction = myTr
                         .Parameters.Clear()
-                        AddParameter(myCmd, "@Toolcode", mLocationcode)
+                        AddParameter(myCmd, "@Toolcode", mToolcode)
                         .ExecuteNonQuery()
                     End With
                     mySqldr.Close()
