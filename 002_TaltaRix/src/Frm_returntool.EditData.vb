@@ -64,34 +64,34 @@ Partial Public Class Frm_returntool
                 Exit Sub
             End If
             Dim mCheck As Boolean = False
-            mCheck = CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).LocateByDisplayText(0, Toolcode, "")
-            CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).MoveFirst()
+            mCheck = GridView.LocateByDisplayText(0, Toolcode, "")
+            GridView.MoveFirst()
             If mCheck = False Then
                 MessageBox.Show(mChkDes, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If
             ' The loops read the focused row, so focus goes back to the first row before each
             ' pass.
-            CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).MoveFirst()
+            GridView.MoveFirst()
             ' The whole grid is checked before any write. Rows with an empty code or "-" are not
             ' checked. Every other row needs a location, and rows with Toolsntype "Y" also need a
             ' serial number.
             For I = 0 To GridView.RowCount - 1
-                If CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Toolcode").ToString.Length > 0 Then
-                    If Trim(CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Toolcode")) <> "-" Then
-                        If CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Locationmain").ToString.Length = 0 Then
+                If GridView.GetFocusedRowCellValue("Toolcode").ToString.Length > 0 Then
+                    If Trim(GridView.GetFocusedRowCellValue("Toolcode")) <> "-" Then
+                        If GridView.GetFocusedRowCellValue("Locationmain").ToString.Length = 0 Then
                             MessageBox.Show(mChkStock, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                             Exit Sub
                         End If
-                        If CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Toolsntype") = "Y" Then
-                            If CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("SN").ToString.Length = 0 Then
+                        If GridView.GetFocusedRowCellValue("Toolsntype") = "Y" Then
+                            If GridView.GetFocusedRowCellValue("SN").ToString.Length = 0 Then
                                 MessageBox.Show(mChkSN, "Message", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                                 Exit Sub
                             End If
                         End If
                     End If
                 End If
-                CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).MoveNext()
+                GridView.MoveNext()
             Next
             Dim Mtotalcost As Decimal = Sumcost.SummaryItem.SummaryValue
             StrSql = "Select * From Returntoolhead " & _
@@ -168,14 +168,14 @@ Partial Public Class Frm_returntool
                 End With
 
             End If
-            CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).MoveFirst()
+            GridView.MoveFirst()
             For I = 0 To GridView.RowCount - 1
                 Dim mTooltype As String
-                mTooltype = CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Toolsntype")
+                mTooltype = GridView.GetFocusedRowCellValue("Toolsntype")
                 ' Rows with an empty code are neither stored nor stocked. Rows with "-" are stored
                 ' as lines but skip AddStock.
-                If CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Toolcode").ToString.Length > 0 Then
-                    If Trim(CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Toolcode")) <> "-" Then
+                If GridView.GetFocusedRowCellValue("Toolcode").ToString.Length > 0 Then
+                    If Trim(GridView.GetFocusedRowCellValue("Toolcode")) <> "-" Then
                         AddStock()
                     End If
                     StrSql = "Insert Into Returntooldetail(Docno,Item,Toolcode,Tooldes,Toolitem,Toolcount,Locationmain,Toolcut,Cuttype,"
@@ -201,30 +201,30 @@ Partial Public Class Frm_returntool
                         .CommandText = StrSql
                         .Parameters.Clear()
                         .Parameters.AddWithValue("@Docno", TxtDocno.Text)
-                        .Parameters.AddWithValue("@Item", CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Item"))
+                        .Parameters.AddWithValue("@Item", GridView.GetFocusedRowCellValue("Item"))
                         ' Concatenating with "" stores an empty cell as an empty string instead of
                         ' a database null.
-                        .Parameters.AddWithValue("@Toolcode", "" & CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Toolcode"))
-                        .Parameters.AddWithValue("@Tooldes", "" & CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Tooldes"))
-                        .Parameters.AddWithValue("@Toolitem", CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Toolitem"))
-                        .Parameters.AddWithValue("@Toolcount", "" & CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Toolcount"))
-                        .Parameters.AddWithValue("@Locationmain", "" & CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Locationmain"))
-                        .Parameters.AddWithValue("@Toolcut", CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Toolcut"))
+                        .Parameters.AddWithValue("@Toolcode", "" & GridView.GetFocusedRowCellValue("Toolcode"))
+                        .Parameters.AddWithValue("@Tooldes", "" & GridView.GetFocusedRowCellValue("Tooldes"))
+                        .Parameters.AddWithValue("@Toolitem", GridView.GetFocusedRowCellValue("Toolitem"))
+                        .Parameters.AddWithValue("@Toolcount", "" & GridView.GetFocusedRowCellValue("Toolcount"))
+                        .Parameters.AddWithValue("@Locationmain", "" & GridView.GetFocusedRowCellValue("Locationmain"))
+                        .Parameters.AddWithValue("@Toolcut", GridView.GetFocusedRowCellValue("Toolcut"))
                         ' Only the first character is kept, e.g. "Yes" is stored as "Y".
-                        .Parameters.AddWithValue("@Cuttype", Mid(CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Cuttype"), 1, 1))
-                        .Parameters.AddWithValue("@Toolsntype", Mid(CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Toolsntype"), 1, 1))
-                        .Parameters.AddWithValue("@SN", "" & CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("SN"))
-                        .Parameters.AddWithValue("@Quan", CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Quan"))
-                        .Parameters.AddWithValue("@Addquan", CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Addquan"))
-                        .Parameters.AddWithValue("@Cost", CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Cost"))
-                        .Parameters.AddWithValue("@Sumcost", CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).GetFocusedRowCellValue("Sumcost"))
+                        .Parameters.AddWithValue("@Cuttype", Mid(GridView.GetFocusedRowCellValue("Cuttype"), 1, 1))
+                        .Parameters.AddWithValue("@Toolsntype", Mid(GridView.GetFocusedRowCellValue("Toolsntype"), 1, 1))
+                        .Parameters.AddWithValue("@SN", "" & GridView.GetFocusedRowCellValue("SN"))
+                        .Parameters.AddWithValue("@Quan", GridView.GetFocusedRowCellValue("Quan"))
+                        .Parameters.AddWithValue("@Addquan", GridView.GetFocusedRowCellValue("Addquan"))
+                        .Parameters.AddWithValue("@Cost", GridView.GetFocusedRowCellValue("Cost"))
+                        .Parameters.AddWithValue("@Sumcost", GridView.GetFocusedRowCellValue("Sumcost"))
                         .Connection = myConn
                         .Transaction = myTr
                         .ExecuteNonQuery()
                         .Parameters.Clear()
                     End With
                 End If
-                CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).MoveNext()
+                GridView.MoveNext()
             Next
             ' The edit log ("E") uses the same connection and transaction, so it commits or rolls
             ' back with the data.
@@ -238,7 +238,7 @@ Partial Public Class Frm_returntool
             End Select
             myTr.Commit()
             myConn.Close()
-            CType(GridView, DevExpress.XtraGrid.Views.Grid.GridView).MoveFirst()
+            GridView.MoveFirst()
             ' The form is cleared only after a successful commit.
             If myClearText = "Y" Then Call ClearText()
         Catch ex As Exception
