@@ -364,12 +364,12 @@ Partial Public Class Frm_toolcode
                     Dim vLocationcode(100) As String
                     Dim vCountdata(100) As Decimal
                     Dim vcnt1 As Integer = 0
-                    Dim xa As Integer = 0
+                    Dim vcntloc As Integer = 0
                     Do While mySqldr.Read
-                        vToolcode(xa) = mySqldr.Item("Toolcode")
-                        vLocationcode(xa) = mySqldr.Item("Locationcode")
-                        vCountdata(xa) = mySqldr.Item("Countdata")
-                        xa = xa + 1
+                        vToolcode(vcntloc) = mySqldr.Item("Toolcode")
+                        vLocationcode(vcntloc) = mySqldr.Item("Locationcode")
+                        vCountdata(vcntloc) = mySqldr.Item("Countdata")
+                        vcntloc = vcntloc + 1
                     Loop
                     ' The reader must be closed before the same connection runs another command.
                     mySqldr.Close()
@@ -383,7 +383,7 @@ Partial Public Class Frm_toolcode
                         .Parameters.AddWithValue("@Toolcode", TxtToolcode.Text)
                         .ExecuteNonQuery()
                     End With
-                    For vcnt1 = 0 To xa - 1
+                    For vcnt1 = 0 To vcntloc - 1
                         myquerry = "Insert Into Toolcodelocation(Toolcode,Locationcode,Locationquan)"
                         myquerry = myquerry & " Values (@Toolcode,@Locationcode,@Locationquan)"
                         With myCmd
