@@ -376,15 +376,15 @@ Partial Public Class Frm_toolcode
 
                     ' The arrays hold indexes 0 to 100. More than 101 location groups raise an
                     ' IndexOutOfRangeException, which rolls back the whole edit.
-                    Dim mSN(100) As String
+                    Dim mToolcode(100) As String
                     Dim mLocation(100) As String
-                    Dim mItemnumber(100) As Decimal
+                    Dim mCountdata(100) As Decimal
                     mycount = 0
                     i = 0
                     Do While mySqldr.Read()
-                        mSN(i) = mySqldr.Item("Toolcode")
+                        mToolcode(i) = mySqldr.Item("Toolcode")
                         mLocation(i) = mySqldr.Item("Locationcode")
-                        mItemnumber(i) = mySqldr.Item("Countdata")
+                        mCountdata(i) = mySqldr.Item("Countdata")
                         i = i + 1
                     Loop
                     mySqldr.Close()
@@ -410,7 +410,7 @@ Partial Public Class Frm_toolcode
                             .Transaction = myTr
                             AddParam("Toolcode", TxtToolcode.Text)
                             AddParam("Locationcode", CStr("" & mLocation(mycount)))
-                            AddParam("Locationquan", mItemnumber(mycount))
+                            AddParam("Locationquan", mCountdata(mycount))
                             AddParam("WhereToolcode", TxtToolcode.Text)
                             AddParam("WhereLocationcode", CStr("" & mLocation(mycount)))
                             .ExecuteNonQuery()
