@@ -119,8 +119,8 @@ Partial Public Class Frm_toolcode
                 AddParam("Toolquan", TxtToolquan.Value)
                 AddParam("Toolcount", TxtToolcount.Text)
                 ' Concatenating with "" turns Nothing into an empty string before it is bound.
-                AddParam("Locationmain", CStr("" & GetLocationmain()))
-                AddParam("Brandcode", CStr("" & GetBrandcode()))
+                AddParam("Locationmain", "" & GetLocationmain())
+                AddParam("Brandcode", "" & GetBrandcode())
                 AddParam("Toolcolor", TxtToolcolor.Text)
                 AddParam("Toolmodel", TxtToolmodel.Text)
                 AddParam("Toolclass", TxtToolclass.Text)
@@ -409,10 +409,10 @@ Partial Public Class Frm_toolcode
                             .Connection = myConn
                             .Transaction = myTr
                             AddParam("Toolcode", TxtToolcode.Text)
-                            AddParam("Locationcode", CStr("" & mLocation(mycount)))
+                            AddParam("Locationcode", "" & mLocation(mycount))
                             AddParam("Locationquan", mCountdata(mycount))
                             AddParam("WhereToolcode", TxtToolcode.Text)
-                            AddParam("WhereLocationcode", CStr("" & mLocation(mycount)))
+                            AddParam("WhereLocationcode", "" & mLocation(mycount))
                             .ExecuteNonQuery()
                         End With
 
