@@ -27,7 +27,7 @@ Partial Public Class Frm_toolcode
     ''' <summary>
     ''' The location grid always keeps at least one row; removing the last one is ignored.
     ''' </summary>
-    Private Sub BtnRemoveStcodelocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRemoveToolcodelocation.Click
+    Private Sub BtnRemoveToolcodelocation_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRemoveToolcodelocation.Click
         Dim mRowCount As Integer
         mRowCount = GridViewLocation.RowCount
         If mRowCount = 1 Then
@@ -359,7 +359,7 @@ Partial Public Class Frm_toolcode
         KeyPreview = True
     End Sub
 
-    Private Sub RpLocationSN_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpSNLocation.ButtonClick
+    Private Sub RpSNLocation_ButtonClick(ByVal sender As Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpSNLocation.ButtonClick
         Dim mFrm As New Frm_seeklocationcode
         mFrm.Location = New Point(129, 101)
         mFrm.ShowDialog(Me)
