@@ -209,8 +209,8 @@ Partial Public Class Frm_toolcode
         Dim mFocusedRow As Integer = GridViewLocation.FocusedRowHandle
         Dim mRowCount As Integer = GridViewLocation.RowCount
         Dim mGridColumnItem() As GridColumn = {Me.Locationcode}
-        Dim mItemcode As String = GridViewLocation.GetFocusedRowCellValue("Locationcode")
-        Dim mStrItem() As Object = {mItemcode}
+        Dim mLocationcode As String = GridViewLocation.GetFocusedRowCellValue("Locationcode")
+        Dim mStrItem() As Object = {mLocationcode}
         ' Searches from row 0; any row index of 0 or more counts as a duplicate, and -1 means none
         ' was found.
         Dim mLoc As Integer = LocateRowByMultipleValues(GridViewLocation, mGridColumnItem, mStrItem, 0)
@@ -293,8 +293,8 @@ Partial Public Class Frm_toolcode
         Dim mFocusedRow As Integer = GridViewSN.FocusedRowHandle
         Dim mRowCount As Integer = GridViewSN.RowCount
         Dim mGridColumnItem() As GridColumn = {Me.SN}
-        Dim mItemcode As String = GridViewSN.GetFocusedRowCellValue("SN")
-        Dim mStrItem() As Object = {mItemcode}
+        Dim mSN As String = GridViewSN.GetFocusedRowCellValue("SN")
+        Dim mStrItem() As Object = {mSN}
         Dim mLoc As Integer = LocateRowByMultipleValues(GridViewSN, mGridColumnItem, mStrItem, 0)
         Dim mCol As String
         Dim mRow As String
@@ -323,9 +323,9 @@ Partial Public Class Frm_toolcode
         Dim mFocusedRow As Integer = GridViewSN.FocusedRowHandle
         Dim mRowCount As Integer = GridViewSN.RowCount
         Dim mGridColumnItem() As GridColumn = {Me.Locationcode, Me.SN}
-        Dim mItemStock As String = GridViewSN.GetFocusedRowCellValue("Locationcode")
-        Dim mItemcode As String = GridViewSN.GetFocusedRowCellValue("SN")
-        Dim mStrItem() As Object = {mItemStock, mItemcode}
+        Dim mLocationcode As String = GridViewSN.GetFocusedRowCellValue("Locationcode")
+        Dim mSN As String = GridViewSN.GetFocusedRowCellValue("SN")
+        Dim mStrItem() As Object = {mLocationcode, mSN}
         Dim mLoc As Integer = LocateRowByMultipleValues(GridViewSN, mGridColumnItem, mStrItem, 0)
         Dim mCol As String
         Dim mRow As String
