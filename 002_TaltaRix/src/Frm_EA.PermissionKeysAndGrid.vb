@@ -313,14 +313,14 @@ Partial Public Class Frm_EA
         End Try
     End Sub
 
-    Private Sub TxtDocno_Leave_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
+    Private Sub TxtDocno_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
         ' Leaving the box with any text loads that document. An empty box skips the lookup.
         If Me.TxtDocno.Text.Length > 0 Then
             ShowEA(Me.TxtDocno.Text)
         End If
     End Sub
 
-    Private Sub BtnSeekcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekdoc.Click
+    Private Sub BtnSeekdoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekdoc.Click
         Dim mF As New Frm_seekEA
         ' ShowDialog blocks until the lookup window closes. The next line then loads whatever
         ' document number myFormParameterStrA holds at that point.

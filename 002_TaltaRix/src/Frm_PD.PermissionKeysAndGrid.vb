@@ -336,12 +336,12 @@ Partial Public Class Frm_PD
         End Try
     End Sub
 
-    Private Sub TxtDocno_Leave_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
+    Private Sub TxtDocno_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
         ' Leaving the number box with text in it loads that document.
         If TxtDocno.Text.Length > 0 Then ShowPD(TxtDocno.Text)
     End Sub
 
-    Private Sub BtnSeekcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekdoc.Click
+    Private Sub BtnSeekdoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekdoc.Click
         Dim f As New Frm_seekPD
         f.Location = New Point(129, 101)
         f.ShowDialog(Me)

@@ -44,14 +44,14 @@ Partial Public Class Frm_adjust
         End Try
     End Sub
 
-    Private Sub TxtDocno_Leave_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
+    Private Sub TxtDocno_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
         ' Leaving an empty box loads nothing and keeps the current mode.
         If TxtDocno.Text.Length > 0 Then
             ShowAdjust(TxtDocno.Text)
         End If
     End Sub
 
-    Private Sub BtnSeekcode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSeekdoc.Click
+    Private Sub BtnSeekdoc_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSeekdoc.Click
         Dim Frm As New Frm_seekadjust
         Frm.Location = New Point(129, 101)
         Frm.ShowDialog(Me)

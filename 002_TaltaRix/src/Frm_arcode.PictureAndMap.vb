@@ -44,7 +44,7 @@ Partial Public Class Frm_arcode
     Private Sub ToolStripExit_Click(sender As Object, e As System.EventArgs) Handles ToolStripExit.Click
         Me.Close()
     End Sub
-    Private Sub BtnOpenFile_Click_1(sender As Object, e As System.EventArgs) Handles BtnOpenFile.Click
+    Private Sub BtnOpenFile_Click(sender As Object, e As System.EventArgs) Handles BtnOpenFile.Click
         Me.OpenFileDialog.Filter = _
                     "Jpg files (*.jpg)|*.jpg|" & _
                     "Png files (*.png)|*.png|" & _

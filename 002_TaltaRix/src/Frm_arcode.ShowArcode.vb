@@ -6,7 +6,7 @@ Imports System.IO
 Partial Public Class Frm_arcode
     Inherits System.Windows.Forms.Form
 
-    Private Sub BtnSeekarcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekcode.Click
+    Private Sub BtnSeekcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekcode.Click
         Dim vDialog As New Frm_seekarcode
         vDialog.Location = New Point(129, 101)
         vDialog.ShowDialog(Me)

@@ -452,7 +452,7 @@ Public Class Frm_brandcode
     ''' the description is filled in. If it is not found, the mode and the description stay
     ''' unchanged.
     ''' </summary>
-    Private Sub TxtPdcode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtBrandcode.Leave
+    Private Sub TxtBrandcode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtBrandcode.Leave
         If TxtBrandcode.Text.Length > 0 Then
             Showbrandcode(TxtBrandcode.Text)
         End If

@@ -369,7 +369,7 @@ Partial Public Class Frm_calling
         End Try
     End Sub
 
-    Private Sub RepositoryItemButtonEdit1_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpMachine.ButtonClick
+    Private Sub RpMachine_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles RpMachine.ButtonClick
         Dim frmSeek As New Frm_seekmachinelocationcode
         frmSeek.Location = New System.Drawing.Point(129, 101)
         frmSeek.ShowDialog(Me)

@@ -364,14 +364,14 @@ Partial Public Class Frm_calling
 
     End Sub
 
-    Private Sub TxtDocno_Leave_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
+    Private Sub TxtDocno_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
         ' Any non-empty number, typed or generated, is looked up when the box loses focus.
         If TxtDocno.Text.Length > 0 Then
             ShowCalling(TxtDocno.Text)
         End If
     End Sub
 
-    Private Sub BtnSeekcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekdoc.Click
+    Private Sub BtnSeekdoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekdoc.Click
         Dim obj As New Frm_seekcalling With {.Location = New Point(129, 101)}
         ' The dialog is modal, so myFormParameterStrA holds its chosen document number only after
         ' it closes. The same shared field is also used by the Ctrl+L language form.

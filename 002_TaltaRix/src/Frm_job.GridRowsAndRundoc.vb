@@ -186,7 +186,7 @@ Partial Public Class Frm_job
     Private Sub BtnRemoveitemDoclink_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnRemoveitemDoclink.Click
         GridViewDoclink.DeleteRow(GridViewDoclink.FocusedRowHandle)
     End Sub
-    Private Sub BtnAutorun_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAutorun.Click
+    Private Sub BtnAutorun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAutorun.Click
         ' The title is rebuilt from mFormtext, the base title, and not from the current Me.Text.
         Me.Text = SetMode(mFormtext, "Add")
         ' mChkrundoc is set to "Y" before Rundoc, so it stays "Y" even if Rundoc exits early or

@@ -278,13 +278,13 @@ Partial Public Class Frm_open
     ''' <summary>
     ''' Leaving the box loads the document only when something was typed.
     ''' </summary>
-    Private Sub TxtDocno_Leave_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
+    Private Sub TxtDocno_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
         If TxtDocno.Text.Length > 0 Then
             'Show Main detail
             Call ShowOpen(TxtDocno.Text)
         End If
     End Sub
-    Private Sub BtnSeekcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekdoc.Click
+    Private Sub BtnSeekdoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekdoc.Click
         Dim myfrm As New Frm_seekopen
         myfrm.Location = New System.Drawing.Point(129, 101)
 

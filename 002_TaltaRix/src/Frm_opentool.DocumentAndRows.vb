@@ -214,7 +214,7 @@ Partial Public Class Frm_opentool
         End Try
     End Sub
 
-    Private Sub TxtPersoncode_Leave_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPersoncode.Leave
+    Private Sub TxtPersoncode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPersoncode.Leave
         ' An unknown code leaves the title and name from the previous person on the form.
         If TxtPersoncode.Text.Length > 0 Then Call ShowPersoncode(TxtPersoncode.Text)
     End Sub

@@ -129,7 +129,7 @@ Partial Public Class Frm_presale
         End Try
     End Sub
 
-    Private Sub TxtDocno_Leave_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
+    Private Sub TxtDocno_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TxtDocno.Leave
         ' A blank box triggers no lookup when focus leaves it.
         If TxtDocno.Text.Length > 0 Then ShowPresalehead(TxtDocno.Text)
     End Sub

@@ -114,7 +114,7 @@ Partial Public Class Frm_presale
             myConn.Close()
         End Try
     End Sub
-    Private Sub BtnSeekPerson_Clic(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekPerson.Click
+    Private Sub BtnSeekPerson_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnSeekPerson.Click
         Dim frmSeek_personcode As New Frm_seekpersoncode
         frmSeek_personcode.Location = New Point(129, 101)
         frmSeek_personcode.ShowDialog(Me)

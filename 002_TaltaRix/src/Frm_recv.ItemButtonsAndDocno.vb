@@ -113,7 +113,7 @@ Partial Public Class Frm_recv
         CalTax()
     End Sub
 
-    Private Sub BtnAutorun_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAutorun.Click
+    Private Sub BtnAutorun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAutorun.Click
         Me.Text = SetMode(mFormtext, "Add")
         ' "Y" records that the number in TxtDocno was generated here rather than typed.
         mChkrundoc = "Y"

@@ -86,7 +86,7 @@ Partial Public Class Frm_recvtool
             TxtTotalcost.Value = CDec(0)
         End If
     End Sub
-    Private Sub BtnAutorun_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAutorun.Click
+    Private Sub BtnAutorun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnAutorun.Click
         mChkrundoc = "Y"
         Call Rundoc()
     End Sub

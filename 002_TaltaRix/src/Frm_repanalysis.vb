@@ -868,7 +868,7 @@ Public Class Frm_repanalysis
         Label7.Visible = False
     End Sub
 
-    Private Sub RadioButton2__Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton2.Click
+    Private Sub RadioButton2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton2.Click
         Label1.Visible = False
         Label2.Visible = False
         Txtdaybegin.Visible = False
@@ -894,7 +894,7 @@ Public Class Frm_repanalysis
         BtnSeekEnd.Visible = False
     End Sub
 
-    Private Sub RadioButton3__Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton3.Click
+    Private Sub RadioButton3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton3.Click
         Label1.Visible = False
         Label2.Visible = False
         Txtdaybegin.Visible = False
@@ -920,7 +920,7 @@ Public Class Frm_repanalysis
         BtnSeekEnd.Visible = False
     End Sub
 
-    Private Sub RadioButton4__Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton4.Click
+    Private Sub RadioButton4_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton4.Click
         Label1.Visible = False
         Label2.Visible = False
         Txtdaybegin.Visible = False
@@ -946,7 +946,7 @@ Public Class Frm_repanalysis
         BtnSeekEnd.Visible = False
     End Sub
 
-    Private Sub RadioButton5__Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton5.Click
+    Private Sub RadioButton5_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton5.Click
         Label1.Visible = False
         Label2.Visible = False
         Txtdaybegin.Visible = False
@@ -972,7 +972,7 @@ Public Class Frm_repanalysis
         BtnSeekEnd.Visible = False
     End Sub
 
-    Private Sub RadioButton6__Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton6.Click
+    Private Sub RadioButton6_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RadioButton6.Click
         Label1.Visible = True
         Label2.Visible = True
         Txtdaybegin.Visible = False

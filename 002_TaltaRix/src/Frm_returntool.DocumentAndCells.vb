@@ -165,7 +165,7 @@ Partial Public Class Frm_returntool
         End Try
     End Sub
 #End Region
-    Private Sub TxtPersoncode_Leave_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPersoncode.Leave
+    Private Sub TxtPersoncode_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles TxtPersoncode.Leave
         If TxtPersoncode.Text.Length > 0 Then
             ShowPersoncode(TxtPersoncode.Text)
         Else

@@ -246,7 +246,7 @@ Partial Public Class Frm_sale
 
     End Sub
 
-    Private Sub TxtArcode_Leave_1(ByVal sender As Object, ByVal e As EventArgs) Handles TxtArcode.Leave
+    Private Sub TxtArcode_Leave(ByVal sender As Object, ByVal e As EventArgs) Handles TxtArcode.Leave
         If TxtArcode.Text.Length > 0 Then
             Call ShowArcode(TxtArcode.Text)
         End If

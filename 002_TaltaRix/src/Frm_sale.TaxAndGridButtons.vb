@@ -56,7 +56,7 @@ Partial Public Class Frm_sale
         End If
     End Sub
 
-    Private Sub RpReduceitem_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles BtnReduceitem.ButtonClick
+    Private Sub BtnReduceitem_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles BtnReduceitem.ButtonClick
         Dim myFrmseek As New Frm_seekcalreduce
         myFrmseek.Location = New Point(129, 101)
         myFrmseek.TxtCost.Value = CDec(GridView.GetFocusedRowCellValue("Sumprice"))

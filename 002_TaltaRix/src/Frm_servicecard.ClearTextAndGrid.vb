@@ -221,7 +221,7 @@ Partial Public Class Frm_servicecard
             ShowServicecardhead(TxtCardno.Text)
         End If
     End Sub
-    Private Sub BtnSeekcode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSeekCardno.Click
+    Private Sub BtnSeekCardno_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnSeekCardno.Click
         Dim mFrmseek As New Frm_seekservicecard
         mFrmseek.Location = New Point(129, 101)
         myFormParameterStrA = ""

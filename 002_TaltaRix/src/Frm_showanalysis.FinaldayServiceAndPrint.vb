@@ -100,7 +100,7 @@ Partial Public Class Frm_showanalysis
             myConn.Close()
         End Try
     End Sub
-    Private Sub BtnGenTopsale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGenService.Click
+    Private Sub BtnGenService_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnGenService.Click
         GenService()
     End Sub
     Private Sub GenService()
@@ -216,20 +216,20 @@ Partial Public Class Frm_showanalysis
             myConn.Close()
         End Try
     End Sub
-    Private Sub BtnPrintSaleyear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrintIncomeyear.Click
+    Private Sub BtnPrintIncomeyear_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrintIncomeyear.Click
         PrintData()
     End Sub
     Private Sub BtnPrintSaleday_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         PrintData()
     End Sub
-    Private Sub BtnPrintprofit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrintjob.Click
+    Private Sub BtnPrintjob_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrintjob.Click
         PrintData()
     End Sub
-    Private Sub BtnPrintStremain_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrintFinalday.Click
+    Private Sub BtnPrintFinalday_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrintFinalday.Click
         PrintData()
     End Sub
 
-    Private Sub BtnPrintTopsale_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrintService.Click
+    Private Sub BtnPrintService_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BtnPrintService.Click
         PrintData()
     End Sub
     Private Sub PrintData()

@@ -69,7 +69,7 @@ Partial Public Class Frm_showanalysis
         End Using
     End Sub
 
-    Private Sub BtnGenprofit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnGenjob.Click
+    Private Sub BtnGenjob_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnGenjob.Click
         GenJob()
     End Sub
 
@@ -215,7 +215,7 @@ Partial Public Class Frm_showanalysis
         End Try
     End Sub
 
-    Private Sub BtnGenSaleyear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnGenIncomeyear.Click
+    Private Sub BtnGenIncomeyear_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnGenIncomeyear.Click
         GenChartIncomeyear()
     End Sub
 
@@ -333,7 +333,7 @@ Partial Public Class Frm_showanalysis
         End Try
     End Sub
 
-    Private Sub BtnGenStremain_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnGenFinalday.Click
+    Private Sub BtnGenFinalday_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnGenFinalday.Click
         GenFinaldayJob()
     End Sub
 End Class
