@@ -2146,7 +2146,7 @@ Module myModule
     End Sub
     ''' <summary>
     ''' Reports whether any two non-blank values in Columns(0) are equal. Only the first column is
-    ''' checked. The array holds 501 entries, so more than 501 non-blank rows overflow it.
+    ''' checked. The array holds one entry for each data row.
     ''' </summary>
     Public Function LocateDupData(ByVal View As ColumnView, ByVal Columns() As GridColumn) As Boolean
         Dim dataRowCount, arraycount, dupcount, mpos As Integer
@@ -2159,7 +2159,7 @@ Module myModule
         Else
             dataRowCount = CType(View, GridView).DataRowCount
         End If
-        ReDim myary(500)
+        ReDim myary(dataRowCount - 1)
         arraycount = 0
         dupcount = 0
         mpos = 0

@@ -754,6 +754,24 @@ Public Class StockTests
         Assert.Equal("SN-A", Value(g, 0, "SN"))
     End Sub
 
+    ''' <summary>
+    ''' The repeated-serial check reads every line of a bill, however long: 600 different serial
+    ''' numbers are no repeat, and the first one again on the last line is.
+    ''' </summary>
+    <Fact>
+    Public Sub SerialRepeatIsFoundOnTheLastLineOfALongBill()
+        Dim f = Open(Of Frm_sale)("ToolsBtnSale")
+        Dim lines = CType(f.GridControl.DataSource, DataTable)
+        For i As Integer = 1 To 600
+            Dim line = lines.NewRow()
+            line("SN") = "SN-" & i
+            lines.Rows.Add(line)
+        Next
+        Assert.False(LocateDupData(f.GridView, {f.SN}))
+        lines.Rows(599)("SN") = "SN-1"
+        Assert.True(LocateDupData(f.GridView, {f.SN}))
+    End Sub
+
 #End Region
 
 #Region "Rules: a line without stock is bought for its job (PO pending status)"
