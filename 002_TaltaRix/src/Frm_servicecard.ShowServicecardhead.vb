@@ -129,6 +129,7 @@ Partial Public Class Frm_servicecard
                 myDsPerson = New DataSet
                 myAdapter.Fill(myDs, "Servicecardperson")
                 myAdapter.Fill(myDsPerson, "Servicecardperson")
+                GridControlPerson.DataSource = myDs.Tables("Servicecardperson")
 
             Else
                 Text = SetMode(mFormtext, "Add")

@@ -679,6 +679,21 @@ Public Class RepairJobTests
     End Sub
 
     <Fact>
+    Public Sub ServiceCardFoundShowsItsTechnicians()
+        InThai(Sub()
+                   Dim f = Card(New Date(2027, 3, 31), Sub(d)
+                                                           d.ComboCondition.SelectedIndex = 1
+                                                           d.TxtDay.Value = 15
+                                                       End Sub)
+                   Technician(f, 0, "T01")
+                   Dim cardno = f.TxtCardno.Text
+                   Confirm(f, "ToolStripSave")
+                   Seek(f, "BtnSeekCardno", cardno, "Cardno", Sub(d) DirectCast(Part(d, "TxtSeek"), TextBox).Text = "Customer")
+                   Assert.Equal({"1 Somsak Chang"}, Enumerable.Range(0, f.GridViewPerson.RowCount).Select(Function(i) f.GridViewPerson.GetRowCellValue(i, "Items") & " " & f.GridViewPerson.GetRowCellValue(i, "Personname")).ToArray())
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ServiceCardTechniciansStayWithTheirVisit()
         InThai(Sub()
                    Dim f = Card(New Date(2027, 3, 31), Sub(d)
