@@ -113,7 +113,7 @@ Partial Public Class Frm_presale
             strSql = strSql & "Reducepercent=" & TxtReducepercent.Value & ","
             strSql = strSql & "Totalreduce=" & TxtTotalreduce.Value & ","
             strSql = strSql & "Totalall=" & TxtTotalall.Value & ","
-            strSql = strSql & "Totalcost=" & TxtTotalall.Value & ","
+            strSql = strSql & "Totalcost=" & TxtTotalcost.Value & ","
             strSql = strSql & "Totaltrade=" & TxtTotaltrade.Value & ","
             strSql = strSql & "Totaltax=" & TxtTotaltax.Value & ","
             strSql = strSql & "Comments='" & TxtComments.Text & "',"

@@ -470,6 +470,21 @@ Public Class RepairJobTests
         Assert.Empty(Harness.Messages)
     End Sub
 
+    ''' <summary>An edited quotation keeps the cost it was saved with, not its grand total.</summary>
+    <Fact>
+    Public Sub EditedQuotationKeepsItsCost()
+        Fresh()
+        Dim f = Open(Of Frm_presale)("ToolsBtnPresale")
+        Harness.Click(f.BtnAutorun)
+        SetCell(f.GridView, 0, "Stcode", "S001")
+        Dim qt = f.TxtDocno.Text
+        Confirm(f, "ToolStripSave")
+        Dim cost = Money(Cell("Select Totalcost From Presalehead Where Docno=@p0", qt))
+        Seek(f, "BtnSeekcode", qt)
+        Confirm(f, "ToolStripSave")
+        Assert.Equal(cost, Money(Cell("Select Totalcost From Presalehead Where Docno=@p0", qt)))
+    End Sub
+
     <Fact>
     Public Sub BillClosesTheJob()
         Dim jobs = Chain("QT")
