@@ -28,7 +28,8 @@ Partial Public Class Frm_presale
                 .Open()
             End With
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
-            strSql = "Select * From Presalehead  Where Docno='" & TxtDocno.Text & "'"
+            myCmd.Parameters.Clear()
+            strSql = "Select * From Presalehead  Where Docno=" & AddParam(TxtDocno.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = strSql
@@ -45,7 +46,8 @@ Partial Public Class Frm_presale
             End If
             mySqldr.Close()
             Dim mySalename As String = ""
-            strSql = "Select * From Personcode Where Personcode='" & TxtSalecode.Text & "'"
+            myCmd.Parameters.Clear()
+            strSql = "Select * From Personcode Where Personcode=" & AddParam(TxtSalecode.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = strSql
@@ -57,7 +59,8 @@ Partial Public Class Frm_presale
             If mySqldr.HasRows = True Then mySalename = mySqldr.Item("Personname")
             mySqldr.Close()
             Dim myJobno As String = ""
-            strSql = "Select * From Presalehead Where Docno='" & TxtDocno.Text & "'"
+            myCmd.Parameters.Clear()
+            strSql = "Select * From Presalehead Where Docno=" & AddParam(TxtDocno.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = strSql
@@ -69,7 +72,8 @@ Partial Public Class Frm_presale
             If mySqldr.HasRows = True Then myJobno = mySqldr.Item("JobNo")
             mySqldr.Close()
             'ลบตาราง jobstatus
-            strSql = "Delete From Jobstatus Where  Docno='" & myJobno & "' And Reftype='" & Me.Name & "' And Refdoc='" & TxtDocno.Text & "'"
+            myCmd.Parameters.Clear()
+            strSql = "Delete From Jobstatus Where  Docno=" & AddParam(myJobno) & " And Reftype='" & Me.Name & "' And Refdoc=" & AddParam(TxtDocno.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = strSql
@@ -78,34 +82,35 @@ Partial Public Class Frm_presale
                 .ExecuteNonQuery()
             End With
             SetJobCurrStatus(myConn, myTr, myJobno)
+            myCmd.Parameters.Clear()
             strSql = "Update Presalehead Set "
             strSql = strSql & "Days='" & CheckDate(TxtDays.DateTime) & "',"
-            strSql = strSql & "Times='" & TxtTimes.Text & "',"
-            strSql = strSql & "JobNo='" & TxtJobNo.Text & "',"
-            strSql = strSql & "Arcode='" & TxtArcode.Text & "',"
-            strSql = strSql & "Artitle='" & TxtArtitle.Text & "',"
-            strSql = strSql & "Arname='" & TxtArname.Text & "',"
-            strSql = strSql & "Araddr1='" & TxtAraddr1.Text & "',"
-            strSql = strSql & "Araddr2='" & TxtAraddr2.Text & "',"
-            strSql = strSql & "Artel='" & TxtArtel.Text & "',"
-            strSql = strSql & "Arfax='" & TxtArfax.Text & "',"
-            strSql = strSql & "Pdcode='" & TxtPdcode.Text & "',"
-            strSql = strSql & "Pddes='" & TxtPddes.Text & "',"
-            strSql = strSql & "Brandcode='" & TxtBrandcode.Text & "',"
-            strSql = strSql & "Pdclass='" & TxtPdclass.Text & "',"
-            strSql = strSql & "Pdmodel='" & TxtPdmodel.Text & "',"
-            strSql = strSql & "PdSN='" & TxtPdSN.Text & "',"
-            strSql = strSql & "Errorcode='" & TxtErrorcode.Text & "',"
-            strSql = strSql & "Errdes1='" & TxtErrdes1.Text & "',"
-            strSql = strSql & "Errdes2='" & TxtErrdes2.Text & "',"
-            strSql = strSql & "Errdes3='" & TxtErrdes3.Text & "',"
-            strSql = strSql & "Errdes4='" & TxtErrdes4.Text & "',"
-            strSql = strSql & "Arpricetype='" & Mid(ComboArpricetype.Text, 1, 1) & "',"
-            strSql = strSql & "Saletype='" & Mid(ComboSaletype.Text, 1, 1) & "',"
+            strSql = strSql & "Times=" & AddParam(TxtTimes.Text) & ","
+            strSql = strSql & "JobNo=" & AddParam(TxtJobNo.Text) & ","
+            strSql = strSql & "Arcode=" & AddParam(TxtArcode.Text) & ","
+            strSql = strSql & "Artitle=" & AddParam(TxtArtitle.Text) & ","
+            strSql = strSql & "Arname=" & AddParam(TxtArname.Text) & ","
+            strSql = strSql & "Araddr1=" & AddParam(TxtAraddr1.Text) & ","
+            strSql = strSql & "Araddr2=" & AddParam(TxtAraddr2.Text) & ","
+            strSql = strSql & "Artel=" & AddParam(TxtArtel.Text) & ","
+            strSql = strSql & "Arfax=" & AddParam(TxtArfax.Text) & ","
+            strSql = strSql & "Pdcode=" & AddParam(TxtPdcode.Text) & ","
+            strSql = strSql & "Pddes=" & AddParam(TxtPddes.Text) & ","
+            strSql = strSql & "Brandcode=" & AddParam(TxtBrandcode.Text) & ","
+            strSql = strSql & "Pdclass=" & AddParam(TxtPdclass.Text) & ","
+            strSql = strSql & "Pdmodel=" & AddParam(TxtPdmodel.Text) & ","
+            strSql = strSql & "PdSN=" & AddParam(TxtPdSN.Text) & ","
+            strSql = strSql & "Errorcode=" & AddParam(TxtErrorcode.Text) & ","
+            strSql = strSql & "Errdes1=" & AddParam(TxtErrdes1.Text) & ","
+            strSql = strSql & "Errdes2=" & AddParam(TxtErrdes2.Text) & ","
+            strSql = strSql & "Errdes3=" & AddParam(TxtErrdes3.Text) & ","
+            strSql = strSql & "Errdes4=" & AddParam(TxtErrdes4.Text) & ","
+            strSql = strSql & "Arpricetype=" & AddParam(Mid(ComboArpricetype.Text, 1, 1)) & ","
+            strSql = strSql & "Saletype=" & AddParam(Mid(ComboSaletype.Text, 1, 1)) & ","
             strSql = strSql & "Dateline='" & CheckDate(TxtDateline.DateTime) & "',"
             strSql = strSql & "Sendday='" & CheckDate(TxtSendday.DateTime) & "',"
-            strSql = strSql & "Sendtime='" & TxtSendtime.Text & "',"
-            strSql = strSql & "Taxtype='" & Mid(ComboTaxtype.Text, 1, 1) & "',"
+            strSql = strSql & "Sendtime=" & AddParam(TxtSendtime.Text) & ","
+            strSql = strSql & "Taxtype=" & AddParam(Mid(ComboTaxtype.Text, 1, 1)) & ","
             strSql = strSql & "Taxrate=" & TxtTaxrate.Value & ","
             strSql = strSql & "Totalprice=" & TxtTotalprice.Value & ","
             strSql = strSql & "TotalReduceitem=" & TxtTotalreduceitem.Value & ","
@@ -116,15 +121,15 @@ Partial Public Class Frm_presale
             strSql = strSql & "Totalcost=" & TxtTotalcost.Value & ","
             strSql = strSql & "Totaltrade=" & TxtTotaltrade.Value & ","
             strSql = strSql & "Totaltax=" & TxtTotaltax.Value & ","
-            strSql = strSql & "Comments='" & TxtComments.Text & "',"
-            strSql = strSql & "Condition1='" & TxtCondition1.Text & "',"
-            strSql = strSql & "Condition2='" & TxtCondition2.Text & "',"
-            strSql = strSql & "Condition3='" & TxtCondition3.Text & "',"
-            strSql = strSql & "Salecode='" & TxtSalecode.Text & "',"
-            strSql = strSql & "Salename='" & mySalename & "',"
-            strSql = strSql & "Usercode='" & myUserCode & "',"
-            strSql = strSql & "Presalestatus='" & Mid(ComboPresalestatus.Text, 1, 1) & "' "
-            strSql = strSql & "Where Docno='" & TxtDocno.Text & "'"
+            strSql = strSql & "Comments=" & AddParam(TxtComments.Text) & ","
+            strSql = strSql & "Condition1=" & AddParam(TxtCondition1.Text) & ","
+            strSql = strSql & "Condition2=" & AddParam(TxtCondition2.Text) & ","
+            strSql = strSql & "Condition3=" & AddParam(TxtCondition3.Text) & ","
+            strSql = strSql & "Salecode=" & AddParam(TxtSalecode.Text) & ","
+            strSql = strSql & "Salename=" & AddParam(mySalename) & ","
+            strSql = strSql & "Usercode=" & AddParam(myUserCode) & ","
+            strSql = strSql & "Presalestatus=" & AddParam(Mid(ComboPresalestatus.Text, 1, 1)) & " "
+            strSql = strSql & "Where Docno=" & AddParam(TxtDocno.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = strSql
@@ -133,8 +138,9 @@ Partial Public Class Frm_presale
                 .ExecuteNonQuery()
             End With
             'ลบตาราง
+            myCmd.Parameters.Clear()
             strSql = "Delete From Presaledetail "
-            strSql = strSql & "Where Docno='" & TxtDocno.Text & "'"
+            strSql = strSql & "Where Docno=" & AddParam(TxtDocno.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = strSql
@@ -143,17 +149,18 @@ Partial Public Class Frm_presale
                 .ExecuteNonQuery()
             End With
             If Trim(TxtJobNo.Text).Length > 0 Then
+                myCmd.Parameters.Clear()
                 strSql = "Insert Into Jobstatus(Docno,Jobday,Jobtime,Jobstatus,Jobdescript,Reftype,Refdoc,Jobpersoncode,Jobpersonname,"
                 strSql = strSql & "Machinelocationcode,Machinelocationdes) Values ("
-                strSql = strSql & "'" & TxtJobNo.Text & "',"
+                strSql = strSql & "" & AddParam(TxtJobNo.Text) & ","
                 strSql = strSql & "'" & CheckDate(TxtDays.DateTime) & "',"
-                strSql = strSql & "'" & TxtTimes.Text & "',"
+                strSql = strSql & "" & AddParam(TxtTimes.Text) & ","
                 strSql = strSql & "'QT',"
                 strSql = strSql & "'ออกใบเสนอราคา',"
                 strSql = strSql & "'" & Me.Name & "',"
-                strSql = strSql & "'" & TxtDocno.Text & "',"
-                strSql = strSql & "'" & TxtSalecode.Text & "',"
-                strSql = strSql & "'" & mySalename & "',"
+                strSql = strSql & "" & AddParam(TxtDocno.Text) & ","
+                strSql = strSql & "" & AddParam(TxtSalecode.Text) & ","
+                strSql = strSql & "" & AddParam(mySalename) & ","
                 strSql = strSql & "'',"
                 strSql = strSql & "'')"
                 With myCmd
@@ -170,24 +177,25 @@ Partial Public Class Frm_presale
             GridView.MoveFirst()
             For myRow = 0 To GridView.RowCount - 1
                 If CellText(GridView.GetFocusedRowCellValue("Stcode")).Length > 0 Then
+                    myCmd.Parameters.Clear()
                     strSql = "Insert Into Presaledetail(Docno,Item,Stcode,Stdes,Stitem,Stcount,Locationmain,Stcut,Layer,Box,"
                     strSql = strSql & "Channel,Cuttype,Costtype,SNtype,SN,Quan,Cutquan,Cost,Price,Sumcost,Sumprice,"
                     strSql = strSql & "Reduceitempercent,Reduceitem,Amount,Sttype)"
-                    strSql = strSql & " Values ('" & TxtDocno.Text & "',"
+                    strSql = strSql & " Values (" & AddParam(TxtDocno.Text) & ","
                     strSql = strSql & "" & GridView.GetFocusedRowCellValue("Item") & ","
-                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
-                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Stdes") & "',"
+                    strSql = strSql & "" & AddParam(CellText(GridView.GetFocusedRowCellValue("Stcode"))) & ","
+                    strSql = strSql & "" & AddParam(CellText(GridView.GetFocusedRowCellValue("Stdes"))) & ","
                     strSql = strSql & "" & GridView.GetFocusedRowCellValue("Stitem") & ","
-                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Stcount") & "',"
-                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Locationmain") & "',"
+                    strSql = strSql & "" & AddParam(CellText(GridView.GetFocusedRowCellValue("Stcount"))) & ","
+                    strSql = strSql & "" & AddParam(CellText(GridView.GetFocusedRowCellValue("Locationmain"))) & ","
                     strSql = strSql & "" & GridView.GetFocusedRowCellValue("Stcut") & ","
-                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Layer") & "',"
-                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Box") & "',"
-                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Channel") & "',"
-                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Cuttype") & "',"
-                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Costtype") & "',"
-                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("SNtype") & "',"
-                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("SN") & "',"
+                    strSql = strSql & "" & AddParam(CellText(GridView.GetFocusedRowCellValue("Layer"))) & ","
+                    strSql = strSql & "" & AddParam(CellText(GridView.GetFocusedRowCellValue("Box"))) & ","
+                    strSql = strSql & "" & AddParam(CellText(GridView.GetFocusedRowCellValue("Channel"))) & ","
+                    strSql = strSql & "" & AddParam(CellText(GridView.GetFocusedRowCellValue("Cuttype"))) & ","
+                    strSql = strSql & "" & AddParam(CellText(GridView.GetFocusedRowCellValue("Costtype"))) & ","
+                    strSql = strSql & "" & AddParam(CellText(GridView.GetFocusedRowCellValue("SNtype"))) & ","
+                    strSql = strSql & "" & AddParam(CellText(GridView.GetFocusedRowCellValue("SN"))) & ","
                     strSql = strSql & "" & GridView.GetFocusedRowCellValue("Quan") & ","
                     strSql = strSql & "" & GridView.GetFocusedRowCellValue("Cutquan") & ","
                     strSql = strSql & "" & GridView.GetFocusedRowCellValue("Cost") & ","
@@ -197,7 +205,7 @@ Partial Public Class Frm_presale
                     strSql = strSql & "" & GridView.GetFocusedRowCellValue("Reduceitempercent") & ","
                     strSql = strSql & "" & GridView.GetFocusedRowCellValue("Reduceitem") & ","
                     strSql = strSql & "" & GridView.GetFocusedRowCellValue("Amount") & ","
-                    strSql = strSql & "'" & GridView.GetFocusedRowCellValue("Sttype") & "')"
+                    strSql = strSql & "" & AddParam(CellText(GridView.GetFocusedRowCellValue("Sttype"))) & ")"
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = strSql

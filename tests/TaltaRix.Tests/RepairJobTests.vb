@@ -485,6 +485,23 @@ Public Class RepairJobTests
         Assert.Equal(cost, Money(Cell("Select Totalcost From Presalehead Where Docno=@p0", qt)))
     End Sub
 
+    ''' <summary>An edited quotation saves a customer name and a comment with an apostrophe.</summary>
+    <Fact>
+    Public Sub EditedQuotationTakesAnApostrophe()
+        Fresh()
+        Dim f = Open(Of Frm_presale)("ToolsBtnPresale")
+        Harness.Click(f.BtnAutorun)
+        SetCell(f.GridView, 0, "Stcode", "S001")
+        Dim qt = f.TxtDocno.Text
+        Confirm(f, "ToolStripSave")
+        Seek(f, "BtnSeekcode", qt)
+        f.TxtArname.Text = "O'Neil"
+        f.TxtComments.Text = "Customer's own part"
+        Confirm(f, "ToolStripSave")
+        Dim head = Harness.Rows("Select Arname,Comments From Presalehead Where Docno=@p0", qt).Rows(0)
+        Assert.Equal({"O'Neil", "Customer's own part"}, {CStr(head(0)), CStr(head(1))})
+    End Sub
+
     <Fact>
     Public Sub BillClosesTheJob()
         Dim jobs = Chain("QT")
