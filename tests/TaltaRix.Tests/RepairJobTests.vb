@@ -470,9 +470,12 @@ Public Class RepairJobTests
         Assert.Empty(Harness.Messages)
     End Sub
 
-    ''' <summary>An edited quotation keeps the cost it was saved with, not its grand total.</summary>
+    ''' <summary>
+    ''' An edited quotation keeps the cost it was saved with, not its grand total, and saves a
+    ''' customer name and a comment with an apostrophe.
+    ''' </summary>
     <Fact>
-    Public Sub EditedQuotationKeepsItsCost()
+    Public Sub EditedQuotationKeepsItsCostAndTakesAnApostrophe()
         Fresh()
         Dim f = Open(Of Frm_presale)("ToolsBtnPresale")
         Harness.Click(f.BtnAutorun)
@@ -481,23 +484,10 @@ Public Class RepairJobTests
         Confirm(f, "ToolStripSave")
         Dim cost = Money(Cell("Select Totalcost From Presalehead Where Docno=@p0", qt))
         Seek(f, "BtnSeekcode", qt)
-        Confirm(f, "ToolStripSave")
-        Assert.Equal(cost, Money(Cell("Select Totalcost From Presalehead Where Docno=@p0", qt)))
-    End Sub
-
-    ''' <summary>An edited quotation saves a customer name and a comment with an apostrophe.</summary>
-    <Fact>
-    Public Sub EditedQuotationTakesAnApostrophe()
-        Fresh()
-        Dim f = Open(Of Frm_presale)("ToolsBtnPresale")
-        Harness.Click(f.BtnAutorun)
-        SetCell(f.GridView, 0, "Stcode", "S001")
-        Dim qt = f.TxtDocno.Text
-        Confirm(f, "ToolStripSave")
-        Seek(f, "BtnSeekcode", qt)
         f.TxtArname.Text = "O'Neil"
         f.TxtComments.Text = "Customer's own part"
         Confirm(f, "ToolStripSave")
+        Assert.Equal(cost, Money(Cell("Select Totalcost From Presalehead Where Docno=@p0", qt)))
         Dim head = Harness.Rows("Select Arname,Comments From Presalehead Where Docno=@p0", qt).Rows(0)
         Assert.Equal({"O'Neil", "Customer's own part"}, {CStr(head(0)), CStr(head(1))})
     End Sub
