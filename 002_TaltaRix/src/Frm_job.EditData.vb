@@ -5,6 +5,21 @@ Imports System.Data.SqlClient
 Partial Public Class Frm_job
     Inherits System.Windows.Forms.Form
 
+    ''' <summary>
+    ''' Adds value as the next parameter of myCmd and returns its placeholder. Nothing becomes
+    ''' DBNull. OleDb matches "?" by position, so for Access, AddParam must be called in the same
+    ''' order as the placeholders appear in the SQL text. myCmd.Parameters is cleared before each
+    ''' statement is built.
+    ''' </summary>
+    Private Function AddParam(ByVal value As Object) As String
+        Dim myParam As IDbDataParameter = myCmd.CreateParameter()
+        myParam.ParameterName = "@p" & myCmd.Parameters.Count
+        myParam.Value = If(value Is Nothing, DBNull.Value, value)
+        myCmd.Parameters.Add(myParam)
+        If myDatabasetype = 0 Then Return "?"
+        Return myParam.ParameterName
+    End Function
+
     Private Sub EditData()
         If mCanedit = "N" Then Exit Sub
         If GridView.RowCount > 0 Then If CheckDupSN() = True Then Exit Sub
@@ -78,8 +93,9 @@ Partial Public Class Frm_job
             mTotReduceitem = Reduceitem.SummaryItem.SummaryValue
             mNewprice = Price.SummaryItem.SummaryValue
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
+            myCmd.Parameters.Clear()
             mysqlcmd = "Select * From Jobhead " & _
-                        " Where Docno='" & TxtDocno.Text & "'"
+                        " Where Docno=" & AddParam(TxtDocno.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mysqlcmd
@@ -97,6 +113,7 @@ Partial Public Class Frm_job
             '*****ReCall Stock   เอา Stock คงเหลือของวันที่เอกสารมา
             RecallStock()
 
+            myCmd.Parameters.Clear()
             mysqlcmd = "Update  Jobhead Set "
             mysqlcmd = mysqlcmd & "Days='" & CheckDate(TxtDays.DateTime) & "',"
             mysqlcmd = mysqlcmd & "Times='" & TxtTimes.Text & "',"
@@ -155,7 +172,7 @@ Partial Public Class Frm_job
             mysqlcmd = mysqlcmd & "UserCode='" & myUserCode & "',"
             mysqlcmd = mysqlcmd & "Currstatus='" & TxtCurrstatus.Text & "',"
             mysqlcmd = mysqlcmd & "Servicevoice='" & Mid(ComboServicevoice.Text, 1, 3) & "' "
-            mysqlcmd = mysqlcmd & " Where Docno='" & TxtDocno.Text & "'"
+            mysqlcmd = mysqlcmd & " Where Docno=" & AddParam(TxtDocno.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mysqlcmd
@@ -164,8 +181,9 @@ Partial Public Class Frm_job
                 .ExecuteNonQuery()
             End With
             '** ลบ Detail เดิม
+            myCmd.Parameters.Clear()
             mysqlcmd = "Delete From Jobdetail "
-            mysqlcmd = mysqlcmd & "Where Docno='" & TxtDocno.Text & "'"
+            mysqlcmd = mysqlcmd & "Where Docno=" & AddParam(TxtDocno.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mysqlcmd
@@ -181,10 +199,11 @@ Partial Public Class Frm_job
                     If Not (Trim(GridView.GetFocusedRowCellValue("Stcode")) = "-") Then
                         Cutstock()
                     End If
+                    myCmd.Parameters.Clear()
                     mysqlcmd = "Insert Into Jobdetail(Docno,Item,Stcode,Stdes,Stitem,Stcount,Locationmain,Stcut,Layer,Box,Channel,Cuttype,Costtype,"
                     mysqlcmd = mysqlcmd & " SNtype,SN,Quan,Cutquan,Cost,Price,Sumcost,Sumprice,Reduceitempercent,Reduceitem,Amount, "
                     mysqlcmd = mysqlcmd & " Sttype,Docref,Docrefno,Repairposition)"
-                    mysqlcmd = mysqlcmd & " Values ('" & TxtDocno.Text & "',"
+                    mysqlcmd = mysqlcmd & " Values (" & AddParam(TxtDocno.Text) & ","
                     mysqlcmd = mysqlcmd & "" & I + 1 & ","
                     mysqlcmd = mysqlcmd & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
                     mysqlcmd = mysqlcmd & "'" & GridView.GetFocusedRowCellValue("Stdes") & "',"
@@ -224,8 +243,9 @@ Partial Public Class Frm_job
                 GridView.MoveNext()
             Next I
             ''' Delete in table JobpPerson 
+            myCmd.Parameters.Clear()
             mysqlcmd = "Delete From Jobperson "
-            mysqlcmd = mysqlcmd & "Where Docno='" & TxtDocno.Text & "'"
+            mysqlcmd = mysqlcmd & "Where Docno=" & AddParam(TxtDocno.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mysqlcmd
@@ -237,8 +257,9 @@ Partial Public Class Frm_job
             GridViewPerson.MoveFirst()
             For I = 0 To GridViewPerson.RowCount - 1
                 If GridViewPerson.GetFocusedRowCellValue("Personcode").ToString.Length > 0 Then
+                    myCmd.Parameters.Clear()
                     mysqlcmd = "Insert Into Jobperson(Docno,Personcode,Personname,Labor,Commition)"
-                    mysqlcmd = mysqlcmd & " Values ('" & TxtDocno.Text & "',"
+                    mysqlcmd = mysqlcmd & " Values (" & AddParam(TxtDocno.Text) & ","
                     mysqlcmd = mysqlcmd & "'" & GridViewPerson.GetFocusedRowCellValue("Personcode") & "',"
                     mysqlcmd = mysqlcmd & "'" & GridViewPerson.GetFocusedRowCellValue("Personname") & "',"
                     mysqlcmd = mysqlcmd & "" & GridViewPerson.GetFocusedRowCellValue("Labor") & ","
@@ -254,13 +275,14 @@ Partial Public Class Frm_job
                 GridViewPerson.MoveNext()
             Next I
             '**** Update Jobmemo
+            myCmd.Parameters.Clear()
             mysqlcmd = "Update Jobmemo Set "
             mysqlcmd = mysqlcmd & "Jobmemo1='" & TxtJobmemo1.Text & "',"
             mysqlcmd = mysqlcmd & "Jobmemo2='" & TxtJobmemo2.Text & "',"
             mysqlcmd = mysqlcmd & "Jobmemo3='" & TxtJobmemo3.Text & "',"
             mysqlcmd = mysqlcmd & "Jobmemo4='" & TxtJobmemo4.Text & "',"
             mysqlcmd = mysqlcmd & "Jobmemo5='" & TxtJobmemo5.Text & "' "
-            mysqlcmd = mysqlcmd & " Where Docno='" & TxtDocno.Text & "' "
+            mysqlcmd = mysqlcmd & " Where Docno=" & AddParam(TxtDocno.Text) & " "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mysqlcmd
@@ -270,8 +292,9 @@ Partial Public Class Frm_job
 
             End With
             '** Delete JobStatus
+            myCmd.Parameters.Clear()
             mysqlcmd = "Delete From Jobstatus "
-            mysqlcmd = mysqlcmd & "Where Docno='" & TxtDocno.Text & "'"
+            mysqlcmd = mysqlcmd & "Where Docno=" & AddParam(TxtDocno.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mysqlcmd
@@ -284,9 +307,10 @@ Partial Public Class Frm_job
             GridViewStatus.MoveFirst()
             For I = 0 To GridViewStatus.RowCount - 1
                 If GridViewStatus.GetFocusedRowCellValue("Jobstatus").ToString.Length > 0 Then
+                    myCmd.Parameters.Clear()
                     mysqlcmd = "Insert Into Jobstatus(Docno,Jobday,Jobtime,Jobstatus,Jobdescript,Reftype,Refdoc,Jobpersoncode,Jobpersonname,"
                     mysqlcmd = mysqlcmd & " Machinelocationcode,Machinelocationdes )"
-                    mysqlcmd = mysqlcmd & " Values ('" & TxtDocno.Text & "',"
+                    mysqlcmd = mysqlcmd & " Values (" & AddParam(TxtDocno.Text) & ","
                     mysqlcmd = mysqlcmd & "'" & CheckDate(GridViewStatus.GetFocusedRowCellValue("Jobday")) & "',"
                     mysqlcmd = mysqlcmd & "'" & GridViewStatus.GetFocusedRowCellValue("Jobtime") & "',"
                     mysqlcmd = mysqlcmd & "'" & GridViewStatus.GetFocusedRowCellValue("Jobstatus") & "',"
@@ -310,8 +334,9 @@ Partial Public Class Frm_job
                 GridViewStatus.MoveNext()
             Next I
             '** Delete Substatus
+            myCmd.Parameters.Clear()
             mysqlcmd = "Delete From Jobsubstatuscode "
-            mysqlcmd = mysqlcmd & "Where Docno='" & TxtDocno.Text & "'"
+            mysqlcmd = mysqlcmd & "Where Docno=" & AddParam(TxtDocno.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mysqlcmd
@@ -324,8 +349,9 @@ Partial Public Class Frm_job
             GridViewSubstatus.MoveFirst()
             For I = 0 To GridViewSubstatus.RowCount - 1
                 If GridViewSubstatus.GetFocusedRowCellValue("Substatusdes").ToString.Length > 0 Then
+                    myCmd.Parameters.Clear()
                     mysqlcmd = "Insert Into Jobsubstatuscode(Docno,Substatusday,Substatustime,Substatuscode,Substatusdes)"
-                    mysqlcmd = mysqlcmd & " Values ('" & TxtDocno.Text & "',"
+                    mysqlcmd = mysqlcmd & " Values (" & AddParam(TxtDocno.Text) & ","
                     mysqlcmd = mysqlcmd & "'" & CheckDate(GridViewSubstatus.GetFocusedRowCellValue("Substatusday")) & "',"
                     mysqlcmd = mysqlcmd & "'" & GridViewSubstatus.GetFocusedRowCellValue("Substatustime") & "',"
                     mysqlcmd = mysqlcmd & "'" & GridViewSubstatus.GetFocusedRowCellValue("Substatuscode") & "',"
@@ -342,8 +368,9 @@ Partial Public Class Frm_job
             Next I
 
             '** Delete Jobdoclink
+            myCmd.Parameters.Clear()
             mysqlcmd = "Delete From Jobdoclink "
-            mysqlcmd = mysqlcmd & "Where Docno='" & TxtDocno.Text & "'"
+            mysqlcmd = mysqlcmd & "Where Docno=" & AddParam(TxtDocno.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mysqlcmd
@@ -356,8 +383,9 @@ Partial Public Class Frm_job
             GridViewDoclink.MoveFirst()
             For I = 0 To GridViewDoclink.RowCount - 1
                 If GridViewDoclink.GetFocusedRowCellValue("Joblinkdes").ToString.Length > 0 Then
+                    myCmd.Parameters.Clear()
                     mysqlcmd = "Insert Into Jobdoclink(Docno,Joblinkitem,Joblinkdes,Joblinkfilepath )"
-                    mysqlcmd = mysqlcmd & " Values ('" & TxtDocno.Text & "',"
+                    mysqlcmd = mysqlcmd & " Values (" & AddParam(TxtDocno.Text) & ","
                     mysqlcmd = mysqlcmd & "" & I + 1 & ","
                     mysqlcmd = mysqlcmd & "'" & GridViewDoclink.GetFocusedRowCellValue("Joblinkdes") & "',"
                     mysqlcmd = mysqlcmd & "'" & GridViewDoclink.GetFocusedRowCellValue("Joblinkfilepath") & "')"
