@@ -318,6 +318,22 @@ Public Class RepairJobTests
         Assert.Equal({"QT"}, Harness.Rows("Select Jobstatus From Jobstatus").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray())
     End Sub
 
+    ''' <summary>A job found again and edited keeps an apostrophe in the customer and in a status description.</summary>
+    <Fact>
+    Public Sub JobEditedWithAnApostropheInTheCustomerAndTheStatusIsSaved()
+        Fresh()
+        Dim f = Open(Of Frm_job)("ToolsBtnJob")
+        Dim b = Intake(f, "Customer B", Nothing, "P001", 1D)
+        SeekJob(f, "BtnSeekcode", b)
+        f.TxtArname.Text = "Ann O'Neil"
+        f.TxtAraddr1.Text = "12 King's Road"
+        SetCell(f.GridViewStatus, 0, "Jobdescript", "Taken in at the customer's")
+        Confirm(f, "ToolStripSave")
+        Dim head = Harness.Rows("Select Arname,Araddr1 From Jobhead Where Docno=@p0", b).Rows(0)
+        Assert.Equal({"Ann O'Neil", "12 King's Road"}, {CStr(head(0)), CStr(head(1))})
+        Assert.Equal("Taken in at the customer's", Cell("Select Jobdescript From Jobstatus Where Docno=@p0", b))
+    End Sub
+
     <Fact>
     Public Sub AssignmentSetsTechniciansAndStatusEA()
         Dim jobs = Chain("BJ")
