@@ -40,7 +40,8 @@ Partial Public Class Frm_adjust
                 .Open()
             End With
             myTr = myConn.BeginTransaction(IsolationLevel.ReadCommitted)
-            mySql = "Select * From Adjusthead  Where Docno='" & TxtDocno.Text & "'"
+            myCmd.Parameters.Clear()
+            mySql = "Select * From Adjusthead  Where Docno=" & AddParam(TxtDocno.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySql
@@ -58,6 +59,7 @@ Partial Public Class Frm_adjust
             mySqldr.Close()
             ReCalcQuan()
             Cutstock()
+            myCmd.Parameters.Clear()
             mySql = "Update Adjusthead Set "
             mySql = mySql & "Days='" & CheckDate(TxtDays.DateTime) & "',"
             mySql = mySql & "Times='" & TxtTimes.Text & "',"
@@ -68,7 +70,7 @@ Partial Public Class Frm_adjust
             mySql = mySql & "Carregno='" & TxtCarregno.Text & "',"
             mySql = mySql & "Totalcost=" & TxtTotalcost.Value & ","
             mySql = mySql & "Comments='" & TxtComments.Text & "' "
-            mySql = mySql & "Where Docno='" & TxtDocno.Text & "' "
+            mySql = mySql & "Where Docno=" & AddParam(TxtDocno.Text) & " "
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySql
@@ -76,8 +78,9 @@ Partial Public Class Frm_adjust
                 .Transaction = myTr
                 .ExecuteNonQuery()
             End With
+            myCmd.Parameters.Clear()
             mySql = "Delete From Adjustdetail "
-            mySql = mySql & "Where Docno='" & TxtDocno.Text & "'"
+            mySql = mySql & "Where Docno=" & AddParam(TxtDocno.Text)
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mySql

@@ -20,15 +20,17 @@ Partial Public Class Frm_adjust
     ''' </summary>
     Private Sub ReCalcQuan()
         Dim strSQL As String
-        ' Single quotes are doubled so that a document number containing an apostrophe stays
-        ' inside the string literal.
-        strSQL = "Select   *  From View_adjust Where  Docno='" & Replace(Me.TxtDocno.Text, "'", "''") & "' "
+        ' The document number goes in as a parameter, so a number containing an apostrophe stays
+        ' a value.
+        strSQL = "Select   *  From View_adjust Where  Docno=@Docno "
         strSQL = strSQL & " Order by Stcode"
         With myCmd
             .CommandType = CommandType.Text
             .CommandText = strSQL
             .Connection = myConn
             .Transaction = myTr
+            .Parameters.Clear()
+            .Parameters.AddWithValue("@Docno", Me.TxtDocno.Text)
             mySqldr = .ExecuteReader()
         End With
         ' Rows are buffered first because the reader holds myConn open, and the updates below can
@@ -94,13 +96,15 @@ Partial Public Class Frm_adjust
     ''' </summary>
     Private Sub Cutstock()
         Dim strSQL As String
-        strSQL = "Select   *  From View_adjust Where  Docno='" & Replace(Me.TxtDocno.Text, "'", "''") & "'"
+        strSQL = "Select   *  From View_adjust Where  Docno=@Docno"
         strSQL = strSQL & " Order by Stcode"
         With myCmd
             .CommandType = CommandType.Text
             .CommandText = strSQL
             .Connection = myConn
             .Transaction = myTr
+            .Parameters.Clear()
+            .Parameters.AddWithValue("@Docno", Me.TxtDocno.Text)
             mySqldr = .ExecuteReader()
         End With
         ' These rows are collected before any command runs, for the same open-reader reason as in
@@ -119,7 +123,7 @@ Partial Public Class Frm_adjust
             Dim ToID As Integer = i - 1
             Dim Cuttype, Stcodei, Locationi, Layeri, Boxi, Channeli, Addquani As Object, SNtypei, SNi As String
             For i = 0 To ToID
-                strSQL = "Select   *  From View_adjust Where  Docno='" & Replace(Me.TxtDocno.Text, "'", "''") & "' "
+                strSQL = "Select   *  From View_adjust Where  Docno=@Docno "
                 strSQL = strSQL & " And Stcode=@Stcode And Item=@Item "
                 strSQL = strSQL & " Order by Stcode"
                 With myCmd
@@ -128,6 +132,7 @@ Partial Public Class Frm_adjust
                     .Connection = myConn
                     .Transaction = myTr
                     .Parameters.Clear()
+                    .Parameters.AddWithValue("@Docno", Me.TxtDocno.Text)
                     .Parameters.AddWithValue("@Stcode", If(Stcode(i), String.Empty))
                     .Parameters.AddWithValue("@Item", Item(i))
                     mySqldr = .ExecuteReader()
