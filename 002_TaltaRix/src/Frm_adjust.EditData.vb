@@ -61,15 +61,15 @@ Partial Public Class Frm_adjust
             Cutstock()
             myCmd.Parameters.Clear()
             mySql = "Update Adjusthead Set "
-            mySql = mySql & "Days='" & CheckDate(TxtDays.DateTime) & "',"
-            mySql = mySql & "Times='" & TxtTimes.Text & "',"
-            mySql = mySql & "Keeptype='" & Microsoft.VisualBasic.Mid(ComboKeeptype.Text, 1, 1) & "',"
-            mySql = mySql & "Personcode='" & TxtPersoncode.Text & "',"
-            mySql = mySql & "Personname='" & TxtPersonname.Text & "',"
-            mySql = mySql & "Carcode='" & TxtCarcode.Text & "',"
-            mySql = mySql & "Carregno='" & TxtCarregno.Text & "',"
+            mySql = mySql & "Days=" & AddParam(Convert.ToString(CheckDate(TxtDays.DateTime))) & ","
+            mySql = mySql & "Times=" & AddParam(TxtTimes.Text) & ","
+            mySql = mySql & "Keeptype=" & AddParam(Microsoft.VisualBasic.Mid(ComboKeeptype.Text, 1, 1)) & ","
+            mySql = mySql & "Personcode=" & AddParam(TxtPersoncode.Text) & ","
+            mySql = mySql & "Personname=" & AddParam(TxtPersonname.Text) & ","
+            mySql = mySql & "Carcode=" & AddParam(TxtCarcode.Text) & ","
+            mySql = mySql & "Carregno=" & AddParam(TxtCarregno.Text) & ","
             mySql = mySql & "Totalcost=" & TxtTotalcost.Value & ","
-            mySql = mySql & "Comments='" & TxtComments.Text & "' "
+            mySql = mySql & "Comments=" & AddParam(TxtComments.Text) & " "
             mySql = mySql & "Where Docno=" & AddParam(TxtDocno.Text) & " "
             With myCmd
                 .CommandType = CommandType.Text

@@ -363,6 +363,21 @@ Public Class StockTests
         Assert.Equal("SN-A@W1:N SN-B@W1:Y", Serials("S1"))
     End Sub
 
+    ''' <summary>A return note found again and saved with an apostrophe in its comment keeps the comment.</summary>
+    <Fact>
+    Public Sub EditedReturnWithAnApostropheInItsComment()
+        IssuedToEM1()
+        Dim f = Open(Of Frm_adjust)("ToolsBtnAdjust")
+        f.TxtPersoncode.Text = "EM1"
+        Leave(f.TxtPersoncode)
+        SaveWithAutorun(f)
+        f.TxtDocno.Text = "AD00001"
+        Leave(f.TxtDocno)
+        f.TxtComments.Text = "O'Neil's phone"
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("O'Neil's phone", Cell("Select Comments From Adjusthead Where Docno='AD00001'"))
+    End Sub
+
 #End Region
 
 #Region "Purchase order"
