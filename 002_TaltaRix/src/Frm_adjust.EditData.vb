@@ -97,9 +97,10 @@ Partial Public Class Frm_adjust
                     mSumAdd = 0
                     '---หายอดสั่งซื้อ
 
-                    mySql = "Select * From  Opendetail Where  Stcode='" & GridView.GetFocusedRowCellValue("Stcode") & "' "
-                    mySql = mySql & " And Docno='" & GridView.GetFocusedRowCellValue("Refdoc") & "' "
-                    mySql = mySql & " AND Item=" & GridView.GetFocusedRowCellValue("RefID") & " "
+                    myCmd.Parameters.Clear()
+                    mySql = "Select * From  Opendetail Where  Stcode=" & AddParam(Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " "
+                    mySql = mySql & " And Docno=" & AddParam(Convert.ToString(GridView.GetFocusedRowCellValue("Refdoc"))) & " "
+                    mySql = mySql & " AND Item=" & AddParam(GridView.GetFocusedRowCellValue("RefID")) & " "
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = mySql
@@ -114,9 +115,10 @@ Partial Public Class Frm_adjust
                     mySqldr.Close()
 
                     '---เช็ครวมยอดคืน-----
-                    mySql = "Select Sum(Addquan) As Addquans  From View_adjust  Where  Stcode='" & GridView.GetFocusedRowCellValue("Stcode") & "' "
-                    mySql = mySql & " And Docno='" & GridView.GetFocusedRowCellValue("Refdoc") & "' "
-                    mySql = mySql & " AND Item=" & GridView.GetFocusedRowCellValue("RefID") & " "
+                    myCmd.Parameters.Clear()
+                    mySql = "Select Sum(Addquan) As Addquans  From View_adjust  Where  Stcode=" & AddParam(Convert.ToString(GridView.GetFocusedRowCellValue("Stcode"))) & " "
+                    mySql = mySql & " And Docno=" & AddParam(Convert.ToString(GridView.GetFocusedRowCellValue("Refdoc"))) & " "
+                    mySql = mySql & " AND Item=" & AddParam(GridView.GetFocusedRowCellValue("RefID")) & " "
                     With myCmd
                         .CommandType = CommandType.Text
                         .CommandText = mySql
