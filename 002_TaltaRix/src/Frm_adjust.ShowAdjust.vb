@@ -137,6 +137,8 @@ Partial Public Class Frm_adjust
                 ds = New DataSet
                 myAdapter.Fill(ds, "Adjustdetail")
                 GridControl.DataSource = ds.Tables("Adjustdetail")
+            Else
+                Me.Text = SetMode(mFormtext, "Add")
             End If
             mySqldr.Close()
             myConn.Close()

@@ -378,6 +378,24 @@ Public Class StockTests
         Assert.Equal("O'Neil's phone", Cell("Select Comments From Adjusthead Where Docno='AD00001'"))
     End Sub
 
+    ''' <summary>A number not used yet, typed after another return note was shown, is saved as a new note.</summary>
+    <Fact>
+    Public Sub NewNumberTypedAfterAShownReturnIsAdded()
+        IssuedToEM1()
+        Dim f = Open(Of Frm_adjust)("ToolsBtnAdjust")
+        f.TxtPersoncode.Text = "EM1"
+        Leave(f.TxtPersoncode)
+        Type(f.GridView, 0, "Quan", 2D)
+        Type(f.GridView, 1, "Quan", 0D)
+        SaveWithAutorun(f)
+        f.TxtDocno.Text = "AD00001"
+        Leave(f.TxtDocno)
+        f.TxtDocno.Text = "AD00002"
+        Leave(f.TxtDocno)
+        Confirm(f, "ToolStripSave")
+        Assert.Equal(1, Count("Adjusthead", "Docno='AD00002'"))
+    End Sub
+
 #End Region
 
 #Region "Purchase order"
