@@ -363,24 +363,12 @@ Public Class StockTests
         Assert.Equal("SN-A@W1:N SN-B@W1:Y", Serials("S1"))
     End Sub
 
-    ''' <summary>A return note found again and saved with an apostrophe in its comment keeps the comment.</summary>
+    ''' <summary>
+    ''' A return note found again and saved with an apostrophe in its comment keeps the comment;
+    ''' a number not used yet, typed after a note was shown, is saved as a new note.
+    ''' </summary>
     <Fact>
-    Public Sub EditedReturnWithAnApostropheInItsComment()
-        IssuedToEM1()
-        Dim f = Open(Of Frm_adjust)("ToolsBtnAdjust")
-        f.TxtPersoncode.Text = "EM1"
-        Leave(f.TxtPersoncode)
-        SaveWithAutorun(f)
-        f.TxtDocno.Text = "AD00001"
-        Leave(f.TxtDocno)
-        f.TxtComments.Text = "O'Neil's phone"
-        Confirm(f, "ToolStripSave")
-        Assert.Equal("O'Neil's phone", Cell("Select Comments From Adjusthead Where Docno='AD00001'"))
-    End Sub
-
-    ''' <summary>A number not used yet, typed after another return note was shown, is saved as a new note.</summary>
-    <Fact>
-    Public Sub NewNumberTypedAfterAShownReturnIsAdded()
+    Public Sub ReturnNoteFoundAgainTakesAnApostropheAndANewNumberIsAdded()
         IssuedToEM1()
         Dim f = Open(Of Frm_adjust)("ToolsBtnAdjust")
         f.TxtPersoncode.Text = "EM1"
@@ -388,6 +376,11 @@ Public Class StockTests
         Type(f.GridView, 0, "Quan", 2D)
         Type(f.GridView, 1, "Quan", 0D)
         SaveWithAutorun(f)
+        f.TxtDocno.Text = "AD00001"
+        Leave(f.TxtDocno)
+        f.TxtComments.Text = "O'Neil's phone"
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("O'Neil's phone", Cell("Select Comments From Adjusthead Where Docno='AD00001'"))
         f.TxtDocno.Text = "AD00001"
         Leave(f.TxtDocno)
         f.TxtDocno.Text = "AD00002"
