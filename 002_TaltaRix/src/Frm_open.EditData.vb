@@ -108,13 +108,15 @@ Partial Public Class Frm_open
             Next
 
             '**************Delete Old Recall Stock*****************
-            mysqlstr = "Select * From View_open  Where Docno='" + TxtDocno.Text + "'"
+            myCmd.Parameters.Clear()
+            mysqlstr = "Select * From View_open  Where Docno=" + AddParam(TxtDocno.Text) + ""
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mysqlstr
                 .Connection = myConn
                 .Transaction = myTr
                 mySqldr = .ExecuteReader
+                .Parameters.Clear()
             End With
             mySqldr.Read()
             If mySqldr.HasRows = False Then
@@ -135,13 +137,15 @@ Partial Public Class Frm_open
             RecallStock()
 
             tOldJobNo = ""
-            mysqlstr = "Select * From Openhead Where Docno='" + TxtDocno.Text + "'"
+            myCmd.Parameters.Clear()
+            mysqlstr = "Select * From Openhead Where Docno=" + AddParam(TxtDocno.Text) + ""
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mysqlstr
                 .Connection = myConn
                 .Transaction = myTr
                 mySqldr = .ExecuteReader
+                .Parameters.Clear()
             End With
             mySqldr.Read()
             If mySqldr.HasRows = True Then
@@ -149,23 +153,27 @@ Partial Public Class Frm_open
             End If
             mySqldr.Close()
 
-            mysqlstr = "Delete From Jobstatus Where  Docno='" + tOldJobNo + "' And Reftype='" + Name + "'" +
-                        " And Refdoc='" + TxtDocno.Text + "'"
+            myCmd.Parameters.Clear()
+            mysqlstr = "Delete From Jobstatus Where  Docno=" + AddParam(tOldJobNo) + " And Reftype='" + Name + "'" +
+                        " And Refdoc=" + AddParam(TxtDocno.Text) + ""
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mysqlstr
                 .Connection = myConn
                 .Transaction = myTr
                 .ExecuteNonQuery()
+                .Parameters.Clear()
             End With
-            mysqlstr = "Delete From Jobdetail Where  Docno='" + tOldJobNo + "' And Docref='" + Name + "'" +
-                        " And Docrefno='" + TxtDocno.Text + "'"
+            myCmd.Parameters.Clear()
+            mysqlstr = "Delete From Jobdetail Where  Docno=" + AddParam(tOldJobNo) + " And Docref='" + Name + "'" +
+                        " And Docrefno=" + AddParam(TxtDocno.Text) + ""
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mysqlstr
                 .Connection = myConn
                 .Transaction = myTr
                 .ExecuteNonQuery()
+                .Parameters.Clear()
             End With
 
             CalJobMoney(myConn, myTr, tOldJobNo)
@@ -223,14 +231,16 @@ Partial Public Class Frm_open
                 .ExecuteNonQuery()
             End With
 
+            myCmd.Parameters.Clear()
             mysqlstr = "Delete From Opendetail "
-            mysqlstr = mysqlstr + "Where Docno='" & TxtDocno.Text & "'"
+            mysqlstr = mysqlstr + "Where Docno=" & AddParam(TxtDocno.Text) & ""
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mysqlstr
                 .Connection = myConn
                 .Transaction = myTr
                 .ExecuteNonQuery()
+                .Parameters.Clear()
             End With
 
             If Mid(ComboOpentype.Text, 1, 1) = "1" Then
