@@ -206,29 +206,31 @@ Partial Public Class Frm_open
 
 
             '*****************************Open Head*********************************
+            myCmd.Parameters.Clear()
             mysqlstr = "Update Openhead Set "
             mysqlstr = mysqlstr + "Days='" + CheckDate(TxtDays.DateTime) + "',"
-            mysqlstr = mysqlstr + "Times='" + TxtTimes.Text + "',"
-            mysqlstr = mysqlstr + "Opentype='" + Mid(ComboOpentype.Text, 1, 1) + "',"
-            mysqlstr = mysqlstr + "JobNo='" + TxtJobNo.Text + "',"
-            mysqlstr = mysqlstr + "Arcode='" + TxtArcode.Text + "',"
-            mysqlstr = mysqlstr + "Arname='" + TxtArname.Text + "',"
-            mysqlstr = mysqlstr + "Artel='" + TxtArtel.Text + "',"
-            mysqlstr = mysqlstr + "Personcode='" + TxtPersoncode.Text + "',"
-            mysqlstr = mysqlstr + "Personname='" + TxtPersonname.Text + "',"
-            mysqlstr = mysqlstr + "Keeptype='" + tKeeptype + "',"
-            mysqlstr = mysqlstr + "Carcode='" + TxtCarcode.Text + "',"
-            mysqlstr = mysqlstr + "Carregno='" + TxtCarregno.Text + "',"
-            mysqlstr = mysqlstr + "Totalcost=" + CStr(TxtTotalcost.Value) + ","
-            mysqlstr = mysqlstr + "Comments='" + TxtComments.Text + "', "
-            mysqlstr = mysqlstr + "Usercode='" + myUserCode + "' "
-            mysqlstr = mysqlstr + "Where Docno='" & TxtDocno.Text & "'"
+            mysqlstr = mysqlstr + "Times=" + AddParam(TxtTimes.Text) + ","
+            mysqlstr = mysqlstr + "Opentype=" + AddParam(Mid(ComboOpentype.Text, 1, 1)) + ","
+            mysqlstr = mysqlstr + "JobNo=" + AddParam(TxtJobNo.Text) + ","
+            mysqlstr = mysqlstr + "Arcode=" + AddParam(TxtArcode.Text) + ","
+            mysqlstr = mysqlstr + "Arname=" + AddParam(TxtArname.Text) + ","
+            mysqlstr = mysqlstr + "Artel=" + AddParam(TxtArtel.Text) + ","
+            mysqlstr = mysqlstr + "Personcode=" + AddParam(TxtPersoncode.Text) + ","
+            mysqlstr = mysqlstr + "Personname=" + AddParam(TxtPersonname.Text) + ","
+            mysqlstr = mysqlstr + "Keeptype=" + AddParam(tKeeptype) + ","
+            mysqlstr = mysqlstr + "Carcode=" + AddParam(TxtCarcode.Text) + ","
+            mysqlstr = mysqlstr + "Carregno=" + AddParam(TxtCarregno.Text) + ","
+            mysqlstr = mysqlstr + "Totalcost=" + AddParam(TxtTotalcost.Value) + ","
+            mysqlstr = mysqlstr + "Comments=" + AddParam(TxtComments.Text) + ", "
+            mysqlstr = mysqlstr + "Usercode=" + AddParam(myUserCode) + " "
+            mysqlstr = mysqlstr + "Where Docno=" & AddParam(TxtDocno.Text) & ""
             With myCmd
                 .CommandType = CommandType.Text
                 .CommandText = mysqlstr
                 .Connection = myConn
                 .Transaction = myTr
                 .ExecuteNonQuery()
+                .Parameters.Clear()
             End With
 
             myCmd.Parameters.Clear()
