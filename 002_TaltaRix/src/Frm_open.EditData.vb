@@ -183,12 +183,14 @@ Partial Public Class Frm_open
             Dim tItem As Integer
             tItem = 0
             If Trim(TxtJobNo.Text).Length > 0 Then
-                mysqlstr = "Select Max(item) As Chkmax From Jobdetail Where Docno='" + TxtJobNo.Text + "'"
+                myCmd.Parameters.Clear()
+                mysqlstr = "Select Max(item) As Chkmax From Jobdetail Where Docno=" + AddParam(TxtJobNo.Text) + ""
                 With myCmd
                     .CommandType = CommandType.Text
                     .CommandText = mysqlstr
                     .Connection = myConn
                     mySqldr = .ExecuteReader
+                    .Parameters.Clear()
                 End With
                 mySqldr.Read()
                 If mySqldr.HasRows = True AndAlso Not IsDBNull(mySqldr.Item("Chkmax")) Then
@@ -273,38 +275,39 @@ Partial Public Class Frm_open
                     End If
 
 
+                    myCmd.Parameters.Clear()
                     mysqlstr = "Insert Into Opendetail(Docno,Item,Stcode,Stdes,Stitem,Stcount,Locationmain,Stcut,Layer,Box,"
                     mysqlstr += "Channel,Cuttype,Costtype,SNtype,SN,Quan,Cutquan,Cost,Price,Sumcost,Sumprice,Sttype,"
                     mysqlstr += "Openstatus,Recvstatus,Returnquan,Addquan,Stockstatus)"
-                    mysqlstr = mysqlstr + " Values ('" + TxtDocno.Text + "',"
-                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Item") & ","
-                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
-                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Stdes") & "',"
-                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Stitem") & ","
-                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Stcount") & "',"
-                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Locationmain") & "',"
-                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Stcut") & ","
-                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Layer") & "',"
-                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Box") & "',"
-                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Channel") & "',"
-                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Cuttype") & "',"
+                    mysqlstr = mysqlstr + " Values (" + AddParam(TxtDocno.Text) + ","
+                    mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Item")) & ","
+                    mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Stcode")) & ","
+                    mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Stdes")) & ","
+                    mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Stitem")) & ","
+                    mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Stcount")) & ","
+                    mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Locationmain")) & ","
+                    mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Stcut")) & ","
+                    mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Layer")) & ","
+                    mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Box")) & ","
+                    mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Channel")) & ","
+                    mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Cuttype")) & ","
 
-                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Costtype") & "',"
-                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("SNtype") & "',"
-                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("SN") & "',"
-                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Quan") & ","
-                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Cutquan") & ","
-                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Price") & ","
-                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Sumcost") & ","
-                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Sumprice") & ","
-                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Sttype") & "',"
+                    mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Costtype")) & ","
+                    mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("SNtype")) & ","
+                    mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("SN")) & ","
+                    mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Quan")) & ","
+                    mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Cutquan")) & ","
+                    mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Cost")) & ","
+                    mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Price")) & ","
+                    mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Sumcost")) & ","
+                    mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Sumprice")) & ","
+                    mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Sttype")) & ","
 
-                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Openstatus") & "',"
-                    mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Recvstatus") & "',"
-                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Returnquan") & ","
-                    mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Addquan") & ","
-                    mysqlstr = mysqlstr + "'" + tDoctype + "')"
+                    mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Openstatus")) & ","
+                    mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Recvstatus")) & ","
+                    mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Returnquan")) & ","
+                    mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Addquan")) & ","
+                    mysqlstr = mysqlstr + AddParam(tDoctype) + ")"
 
                     With myCmd
                         .CommandType = CommandType.Text
@@ -312,43 +315,45 @@ Partial Public Class Frm_open
                         .Connection = myConn
                         .Transaction = myTr
                         .ExecuteNonQuery()
+                        .Parameters.Clear()
                     End With
 
                     '***********Insert Jobdetail*************
                     If Trim(TxtJobNo.Text).Length > 0 Then
                         If Trim(GridView.GetFocusedRowCellValue("Openstatus")) = "PR" Then
                             tItem = tItem + 1
+                            myCmd.Parameters.Clear()
                             mysqlstr = "Insert Into Jobdetail(Docno,Item,Stcode,Stdes,Stitem,Stcount,Locationmain,Stcut,Layer,Box,Channel,Cuttype,Costtype,"
                             mysqlstr += " SNtype,SN,Quan,Cutquan,Cost,Price,Sumcost,Sumprice,Reduceitempercent,Reduceitem,Amount, "
                             mysqlstr += " Sttype,Docref,Docrefno,Repairposition)"
-                            mysqlstr = mysqlstr + " Values ('" + TxtJobNo.Text + "',"
+                            mysqlstr = mysqlstr + " Values (" + AddParam(TxtJobNo.Text) + ","
                             mysqlstr = mysqlstr & "" & tItem & ","
-                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Stcode") & "',"
-                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Stdes") & "',"
-                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Stitem") & ","
-                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Stcount") & "',"
-                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Locationmain") & "',"
-                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Stcut") & ","
-                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Layer") & "',"
-                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Box") & "',"
-                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Channel") & "',"
-                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Cuttype") & "',"
+                            mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Stcode")) & ","
+                            mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Stdes")) & ","
+                            mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Stitem")) & ","
+                            mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Stcount")) & ","
+                            mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Locationmain")) & ","
+                            mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Stcut")) & ","
+                            mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Layer")) & ","
+                            mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Box")) & ","
+                            mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Channel")) & ","
+                            mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Cuttype")) & ","
 
-                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Costtype") & "',"
-                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("SNtype") & "',"
-                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("SN") & "',"
-                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Quan") & ","
-                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Cutquan") & ","
-                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Cost") & ","
-                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Price") & ","
-                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Sumcost") & ","
-                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Sumprice") & ","
+                            mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Costtype")) & ","
+                            mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("SNtype")) & ","
+                            mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("SN")) & ","
+                            mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Quan")) & ","
+                            mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Cutquan")) & ","
+                            mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Cost")) & ","
+                            mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Price")) & ","
+                            mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Sumcost")) & ","
+                            mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Sumprice")) & ","
                             mysqlstr = mysqlstr & "" & 0 & ","
                             mysqlstr = mysqlstr & "" & 0 & ","
-                            mysqlstr = mysqlstr & "" & GridView.GetFocusedRowCellValue("Sumprice") & ","
-                            mysqlstr = mysqlstr & "'" & GridView.GetFocusedRowCellValue("Sttype") & "',"
-                            mysqlstr = mysqlstr + "'" & Me.Name & "',"
-                            mysqlstr = mysqlstr + "'" & TxtDocno.Text & "',"
+                            mysqlstr = mysqlstr & "" & AddParam(GridView.GetFocusedRowCellValue("Sumprice")) & ","
+                            mysqlstr = mysqlstr & AddParam(GridView.GetFocusedRowCellValue("Sttype")) & ","
+                            mysqlstr = mysqlstr + AddParam(Me.Name) + ","
+                            mysqlstr = mysqlstr + AddParam(TxtDocno.Text) + ","
                             mysqlstr += "'')"
 
                             With myCmd
@@ -357,6 +362,7 @@ Partial Public Class Frm_open
                                 .Connection = myConn
                                 .Transaction = myTr
                                 .ExecuteNonQuery()
+                                .Parameters.Clear()
                             End With
                         End If
                     End If
@@ -367,17 +373,18 @@ Partial Public Class Frm_open
 
             '*****************************Jobstatus*****************************
             If Mid(ComboOpentype.Text, 1, 1) = "1" Then
+                myCmd.Parameters.Clear()
                 mysqlstr = "Insert Into Jobstatus(Docno,Jobday,Jobtime,Jobstatus,Jobdescript,Reftype,Refdoc,Jobpersoncode,Jobpersonname,"
                 mysqlstr += "Machinelocationcode,Machinelocationdes) Values ("
-                mysqlstr = mysqlstr + "'" + TxtJobNo.Text + "',"
+                mysqlstr = mysqlstr + AddParam(TxtJobNo.Text) + ","
                 mysqlstr = mysqlstr + "'" + CheckDate(TxtDays.DateTime) + "',"
-                mysqlstr = mysqlstr + "'" + TxtTimes.Text + "',"
-                mysqlstr = mysqlstr + "'" + tPendingcode + "',"
-                mysqlstr = mysqlstr + "'" + tPendingname + "',"
-                mysqlstr = mysqlstr + "'" & Me.Name & "',"
-                mysqlstr = mysqlstr + "'" + TxtDocno.Text + "',"
-                mysqlstr = mysqlstr + "'" + TxtPersoncode.Text + "',"
-                mysqlstr = mysqlstr + "'" + TxtPersonname.Text + "',"
+                mysqlstr = mysqlstr + AddParam(TxtTimes.Text) + ","
+                mysqlstr = mysqlstr + AddParam(tPendingcode) + ","
+                mysqlstr = mysqlstr + AddParam(tPendingname) + ","
+                mysqlstr = mysqlstr + AddParam(Me.Name) + ","
+                mysqlstr = mysqlstr + AddParam(TxtDocno.Text) + ","
+                mysqlstr = mysqlstr + AddParam(TxtPersoncode.Text) + ","
+                mysqlstr = mysqlstr + AddParam(TxtPersonname.Text) + ","
                 mysqlstr += "'',"
                 mysqlstr += "'')"
                 With myCmd
@@ -386,6 +393,7 @@ Partial Public Class Frm_open
                     .Connection = myConn
                     .Transaction = myTr
                     .ExecuteNonQuery()
+                    .Parameters.Clear()
                 End With
                 SetJobCurrStatus(myConn, myTr, TxtJobNo.Text)
                 CalJobMoney(myConn, myTr, TxtJobNo.Text)

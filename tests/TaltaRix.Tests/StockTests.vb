@@ -297,6 +297,31 @@ Public Class StockTests
         Assert.Equal(4D, CDec(g.GetRowCellValue(0, "Cutquan")))
     End Sub
 
+    ''' <summary>
+    ''' An issue to job JB1, found again and saved with a comment and a line description that hold
+    ''' an apostrophe, keeps both: on the document, its line and the job's line.
+    ''' </summary>
+    <Fact>
+    Public Sub EditedIssueKeepsAnApostropheInItsCommentAndLine()
+        Fresh(20)
+        Exec("Insert Into Jobhead (Docno,Days,Arcode,Arname,Artel) Values ('JB1',CurDate(),'AR1','สมศรี มีสุข','081')")
+        Dim f = Open(Of Frm_open)("ToolsBtnOpen")
+        Harness.Click(f.BtnAutorun)
+        f.TxtJobNo.Text = "JB1"
+        Leave(f.TxtJobNo)
+        f.TxtPersoncode.Text = "EM1"
+        Leave(f.TxtPersoncode)
+        Type(f.GridView, 0, "Stcode", "P1")
+        Confirm(f, "ToolStripSave")
+
+        Seek(Of Frm_seekopen)(f, f.BtnSeekdoc, "Docno", "OP00001")
+        Type(f.GridView, 0, "Stdes", "O'Neil's battery")
+        f.TxtComments.Text = "For O'Neil"
+        Confirm(f, "ToolStripSave")
+        Assert.Equal("For O'Neil", Cell("Select Comments From Openhead Where Docno='OP00001'"))
+        Assert.Equal({"O'Neil's battery", "O'Neil's battery"}, Lines("Select Stdes From Opendetail Union All Select Stdes From Jobdetail"))
+    End Sub
+
 #End Region
 
 #Region "Return of issued goods"
